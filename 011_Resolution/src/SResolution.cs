@@ -1,0 +1,315 @@
+using System;
+using System.Windows.Forms;
+using System.Drawing;
+using C1.Win.C1FlexGrid;
+
+namespace Resolution
+{
+    /// <summary>
+    /// Scales a container's children in place from their current bounds. Width and Left are
+    /// multiplied by Cwidth_Size1 and Top and Height by CSize, so calling any entry point twice on
+    /// the same controls compounds the growth.
+    /// </summary>
+    public class SResolution
+    {
+        /// <summary>
+        /// Vertical factor, applied to Top and Height. A Top of 50 becomes 82.
+        /// </summary>
+        double CSize = 1.64;
+        /// <summary>
+        /// Horizontal factor, applied to Left and Width and to grid column widths. A Left of 100
+        /// becomes 136.
+        /// </summary>
+        double Cwidth_Size1 = 1.36;
+      
+        /// <summary>
+        /// Sets the form to the given size, then scales each direct child. GroupBox and Panel
+        /// children are handled recursively.
+        /// </summary>
+        public void ScreenResoultion(Form FrmControls, int Fheight, int Fwidth, double FontSize)
+      {
+            // Convert.ToInt16 throws OverflowException for a scaled value above 32767. The
+            // exception is caught below, so controls already handled keep their new bounds and the
+            // rest stay unchanged.
+            try
+            {
+              
+                int formHeight = Fheight;
+                int formWidth = Fwidth;
+                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+
+                foreach (Control c in FrmControls.Controls)
+                {
+
+                    // This is a separate if, not part of the chain below. A grid therefore also
+                    // reaches the final else branch and has its bounds scaled there.
+                    if (c.GetType() == typeof(C1.Win.C1FlexGrid.C1FlexGrid))
+                        ResizeDatGridView((C1FlexGrid)c, FontSize);
+
+                    // Type checks compare exact types. Subclasses such as FlowLayoutPanel or a
+                    // derived GroupBox go to the plain branch, and their children are not visited.
+                    if (c.GetType() == typeof(GroupBox))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeGropBox((GroupBox)c, FontSize);
+                    }
+                    else if (c.GetType() == typeof(Panel))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeControls((Panel)c, FontSize);
+                    }
+                    else
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+
+
+                        // Only these exact control types get larger text. Text boxes, combo boxes
+                        // and grids keep their font size.
+                        if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
+                        {
+                            // The size is rounded to a whole point. For example, 8.25 * 1.2 = 9.9
+                            // becomes 10. The Font(name, size) constructor also resets the style
+                            // to regular.
+                            uint size = Convert.ToUInt16(c.Font.Size * FontSize);
+                            Font Fsize = new Font(c.Font.Name, size);
+                            c.Font = Fsize;
+                        }
+
+                    }
+
+
+                }
+            }
+            catch (Exception ex)
+            {
+                // The exception is swallowed, so callers cannot tell whether scaling finished.
+                string a = ex.Message;
+            }
+        }
+
+        //-----------Control has controls-----------
+        void ResizeControls(Panel pnl, double panelFont)
+        {
+            // Recurses only into exact Panel children. A GroupBox inside a panel is scaled but its
+            // own children are not.
+            foreach (Control cntrlPanel in pnl.Controls)
+            {
+
+                if (cntrlPanel.GetType() == typeof(Panel))
+                {
+                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * Cwidth_Size1);
+                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * CSize);
+                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * CSize);
+                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * Cwidth_Size1);
+
+                    ResizeControls((Panel)cntrlPanel, panelFont);
+                }
+                else
+                {
+                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * Cwidth_Size1);
+                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * CSize);
+                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * CSize);
+                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * Cwidth_Size1);
+
+
+                    if (cntrlPanel.GetType() == typeof(Button) || cntrlPanel.GetType() == typeof(Label) || cntrlPanel.GetType() == typeof(LinkLabel) || cntrlPanel.GetType() == typeof(DateTimePicker))
+                    {
+                        // Whole-point rounding, as in the top-level pass.
+                        uint FSize = Convert.ToUInt16(cntrlPanel.Font.Size * panelFont);
+                        Font FntSize = new Font(cntrlPanel.Font.Name, FSize);
+                        cntrlPanel.Font = FntSize;
+                    }
+                }
+            }
+        }
+
+        //---------GroupBox Controls Resizing------
+        void ResizeGropBox(GroupBox GB, double BoxFont)
+        {
+            // Recurses only into exact GroupBox children. A Panel inside a group box is scaled but
+            // its own children are not.
+            foreach (Control c in GB.Controls)
+            {
+                if (c.GetType() == typeof(GroupBox))
+                {
+                    c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                    c.Top = Convert.ToInt16(c.Top * CSize);
+                    c.Height = Convert.ToInt16(c.Height * CSize);
+                    c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                    ResizeGropBox((GroupBox)c, BoxFont);
+                }
+                else
+                {
+                    c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                    c.Top = Convert.ToInt16(c.Top * CSize);
+                    c.Height = Convert.ToInt16(c.Height * CSize);
+                    c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+
+                    // The GroupBox test here never matches, because nested group boxes take the
+                    // branch above. Their own caption font is left unchanged.
+                    if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(GroupBox) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
+                    {
+                        uint FSize = Convert.ToUInt16(c.Font.Size * BoxFont);
+                        Font FntSize = new Font(c.Font.Name, FSize);
+                        c.Font = FntSize;
+                    }
+
+                }
+            }
+        }
+
+        //---------End Groupbox Resizing--------
+
+        public void TabResolution(TabPage FrmControls, int Fheight, int Fwidth, double FontSize)
+        {
+            try
+            {
+              
+                int formHeight = Fheight;
+                int formWidth = Fwidth;
+                // Same steps as ScreenResoultion, applied to a tab page's children.
+                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+
+                foreach (Control c in FrmControls.Controls)
+                {
+
+                    if (c.GetType() == typeof(C1.Win.C1FlexGrid.C1FlexGrid))
+                        ResizeDatGridView((C1FlexGrid)c, FontSize);
+
+                    if (c.GetType() == typeof(GroupBox))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeGropBox((GroupBox)c, FontSize);
+                    }
+                    else if (c.GetType() == typeof(Panel))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeControls((Panel)c, FontSize);
+                    }
+                    else
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+
+
+                        if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
+                        {
+                            uint size = Convert.ToUInt16(c.Font.Size * FontSize);
+                            Font Fsize = new Font(c.Font.Name, size);
+                            c.Font = Fsize;
+                        }
+
+                    }
+
+
+                }
+            }
+            catch (Exception ex)
+            {
+                string a = ex.Message;
+            }
+        }
+
+       
+
+        /// <summary>
+        /// Same steps as ScreenResoultion, applied to a user control's children.
+        /// </summary>
+        public void ScreenResoultion_USERCONTROL(UserControl FrmControls, int Fheight, int Fwidth, double FontSize)
+        {
+            try
+            {
+
+                int formHeight = Fheight;
+                int formWidth = Fwidth;
+                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+
+                foreach (Control c in FrmControls.Controls)
+                {
+
+                    if (c.GetType() == typeof(C1.Win.C1FlexGrid.C1FlexGrid))
+                        ResizeDatGridView((C1FlexGrid)c, FontSize);
+
+                    if (c.GetType() == typeof(GroupBox))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeGropBox((GroupBox)c, FontSize);
+                    }
+                    else if (c.GetType() == typeof(Panel))
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        ResizeControls((Panel)c, FontSize);
+                    }
+                    else
+                    {
+                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
+                        c.Top = Convert.ToInt16(c.Top * CSize);
+                        c.Height = Convert.ToInt16(c.Height * CSize);
+                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+
+
+                        if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
+                        {
+                            uint size = Convert.ToUInt16(c.Font.Size * FontSize);
+                            Font Fsize = new Font(c.Font.Name, size);
+                            c.Font = Fsize;
+                        }
+
+                    }
+                }
+            }
+            catch (Exception ex)
+            {
+                string a = ex.Message;
+            }
+        }
+
+        void ResizeDatGridView(C1FlexGrid  Grd, double GridFont)
+        {
+            // The body runs once for each child control the grid hosts. A grid without child
+            // controls has no column or font changes.
+            foreach (Control c in Grd.Controls)
+            {
+                int colCount = Grd.Cols.Count;
+
+                int rowCount = Grd.Rows.Count;
+
+                for (int x = 0; x <= colCount - 1; x++)
+                {
+                    // Column width grows by the horizontal factor, so 100 becomes 136.
+                    Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * Cwidth_Size1);
+                    // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
+                    // 9 becomes 8.37, which rounds to 8.
+                    Grd.Styles.Fixed.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Fixed.Font.Size * 0.93));
+                    // The Normal and Alternate styles take the Fixed style's font name. After this
+                    // line, they share the header typeface.
+                    Grd.Styles.Normal.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Normal.Font.Size * 0.93));
+                    Grd.Styles.Alternate.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Alternate.Font.Size * 0.93));
+                }
+            }
+        }
+    }
+}

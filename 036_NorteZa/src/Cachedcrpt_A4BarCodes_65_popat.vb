@@ -1,0 +1,63 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System.ComponentModel
+
+''' <summary>
+''' Supplies the crpt_A4BarCodes_65_popat layout to the report cache. It holds no fields, so every
+''' instance behaves the same.
+''' </summary>
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(Global.CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class Cachedcrpt_A4BarCodes_65_popat
+    Inherits Component
+    Implements ICachedReport
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    ''' <summary>
+    ''' All three property setters ignore what is assigned, so the getters always return these fixed
+    ''' values.
+    ''' </summary>
+    <Browsable(False)> _
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set
+        End Set
+    End Property
+
+    <Browsable(False)> _
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set
+        End Set
+    End Property
+
+    <Browsable(False)> _
+    Public Overridable Property CacheTimeOut() As TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+        End Set
+    End Property
+
+    Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
+        Dim report As crpt_A4BarCodes_65_popat
+        report = New crpt_A4BarCodes_65_popat
+        ' Each call builds a new report and gives it this component's Site.
+        report.Site = Me.Site
+        Return report
+    End Function
+
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        ' No request-specific cache key is ever supplied.
+        Dim key As String = Nothing
+        Return key
+    End Function
+End Class

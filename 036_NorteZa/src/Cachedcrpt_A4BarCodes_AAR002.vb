@@ -1,0 +1,62 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System.ComponentModel
+
+''' <summary>
+''' Supplies the crpt_A4BarCodes_AAR002 layout to the report cache. Without fields, all instances of
+''' it behave the same.
+''' </summary>
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(Global.CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class Cachedcrpt_A4BarCodes_AAR002
+    Inherits Component
+    Implements ICachedReport
+
+    Public Sub New()
+        MyBase.New
+    End Sub
+
+    ''' <summary>
+    ''' Empty setters make these three properties fixed, whatever is assigned.
+    ''' </summary>
+    <Browsable(False)> _
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set
+        End Set
+    End Property
+
+    <Browsable(False)> _
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set
+        End Set
+    End Property
+
+    <Browsable(False)> _
+    Public Overridable Property CacheTimeOut() As TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+        End Set
+    End Property
+
+    Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
+        Dim report As crpt_A4BarCodes_AAR002
+        report = New crpt_A4BarCodes_AAR002
+        ' A new report is created for every call and is given this component's Site.
+        report.Site = Me.Site
+        Return report
+    End Function
+
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        ' No key is derived from the request; the result is Nothing.
+        Dim key As String = Nothing
+        Return key
+    End Function
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmGoodsReceiptConfirmationWOPO
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,12 @@
+Imports System.ComponentModel
+Imports Microsoft.Win32
+
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Windows Form Designer generated code "
+
+#End Region
+
+
+End Class

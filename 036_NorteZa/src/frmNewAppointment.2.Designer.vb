@@ -1,0 +1,4 @@
+Partial Class frmNewAppointment
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmProducts_MultiCurrency
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents grdProductPricing As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents grdSupplierCodes As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents cmbVatPercentage As System.Windows.Forms.ComboBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtWeight As System.Windows.Forms.TextBox
+    Friend WithEvents txtDimension As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtCostPrice As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCategory2 As System.Windows.Forms.Button
+    Friend WithEvents cmdCategory1 As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblCaption As System.Windows.Forms.Label
+    Friend WithEvents cmdCategory4 As System.Windows.Forms.Button
+    Friend WithEvents cmdCategory3 As System.Windows.Forms.Button
+    Friend WithEvents cmbCategoryLevel4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCategoryLevel3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents chkHasExpiry As System.Windows.Forms.CheckBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents grdMultipleProducts As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdateStock As System.Windows.Forms.Button
+    Friend WithEvents lblCurrentStock As System.Windows.Forms.Label
+    Friend WithEvents cmdGenerateBarCode As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents lblImagePath As System.Windows.Forms.Label
+    Friend WithEvents cmdSelectImage As System.Windows.Forms.Button
+    Friend WithEvents ImageDlg As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents PicProduct As System.Windows.Forms.PictureBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents lblBackOrder As System.Windows.Forms.Label
+    Friend WithEvents cmdBackOrders As System.Windows.Forms.Button
+    Friend WithEvents cmdSubCategory As System.Windows.Forms.Button
+    Friend WithEvents cmbSubCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents chkHotProduct As System.Windows.Forms.CheckBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cmdProductHistory As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmProducts_sizes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdCategory4 As System.Windows.Forms.Button
+    Friend WithEvents cmdCategory3 As System.Windows.Forms.Button
+    Friend WithEvents cmbCategoryLevel4 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbCategoryLevel3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentStock As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtReorderLevel As System.Windows.Forms.TextBox
+    Friend WithEvents txtMaxLevel As System.Windows.Forms.TextBox
+    Friend WithEvents txtCatalogueDescription As System.Windows.Forms.TextBox
+    Friend WithEvents txtPopUpNotes As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtCataloguePageNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents grdProductPricing As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents grdMultipleProducts As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents chkHasExpiry As System.Windows.Forms.CheckBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtDimension As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtWeight As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents chkNottobeReordered As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNonStockableItem As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents grdSupplierCodes As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents grdProductSizesList As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents txtSellingPrice As System.Windows.Forms.TextBox
+    Friend WithEvents txtMargin As System.Windows.Forms.TextBox
+    Friend WithEvents cmdSelectImage As System.Windows.Forms.Button
+    Friend WithEvents lblImagePath As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents PicProduct As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageDlg As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmdBackOrders As System.Windows.Forms.Button
+    Friend WithEvents cmdSubCategory As System.Windows.Forms.Button
+    Friend WithEvents cmbSubCategory As System.Windows.Forms.ComboBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents chkNonStockableItem1 As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdProductHistory As System.Windows.Forms.Button
+End Class

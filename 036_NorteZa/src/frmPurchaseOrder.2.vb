@@ -1,0 +1,4 @@
+Partial Public Class frmPurchaseOrder
+    Inherits Form
+
+End Class

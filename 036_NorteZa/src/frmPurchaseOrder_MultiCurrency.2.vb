@@ -1,0 +1,955 @@
+Option Strict Off
+Option Explicit On
+
+Imports System.Data.SqlClient
+Imports CrystalDecisions.CrystalReports.Engine
+
+
+Partial Public Class frmPurchaseOrder_MultiCurrency
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+     Private Sub InitializeComponent()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.cmbCurrency = New System.Windows.Forms.ComboBox
+        Me.lblCurrentExcHANEGrATE = New System.Windows.Forms.Label
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.lblOrderDateExchangeRate = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.cmdUpdateMultiCurrency = New System.Windows.Forms.Button
+        Me.cmdSelectSupplier = New System.Windows.Forms.Button
+        Me.dtpDeliveryDate = New System.Windows.Forms.DateTimePicker
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.lblOrderStatus = New System.Windows.Forms.Label
+        Me.lblOrderDate = New System.Windows.Forms.Label
+        Me.lblOrderRef = New System.Windows.Forms.Label
+        Me.lblOrderStatusCaption = New System.Windows.Forms.Label
+        Me.lblOrderDateCaption = New System.Windows.Forms.Label
+        Me.lblOrderRefCaption = New System.Windows.Forms.Label
+        Me.cmbSupplierList = New System.Windows.Forms.ComboBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txtNotes = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.grdPurchaseOrderList = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.cmdAddProduct = New System.Windows.Forms.Button
+        Me.cmdUpdatePrices = New System.Windows.Forms.Button
+        Me.lblBranchLinesText = New System.Windows.Forms.Label
+        Me.cmdSelectProduct = New System.Windows.Forms.Button
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.cmdSave = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.lblOrderValue = New System.Windows.Forms.Label
+        Me.grdIndividualBranches = New C1.Win.C1FlexGrid.C1FlexGrid
+        Me.lblNewUOSTotal = New System.Windows.Forms.Label
+        Me.lblTotalUOSBranchSummary = New System.Windows.Forms.Label
+        Me.lblActualUOSTotal = New System.Windows.Forms.Label
+        Me.lblTotalIncVAT = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.lblVATTotal = New System.Windows.Forms.Label
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.lblLastPurchasedSupplier_PurchaseDate = New System.Windows.Forms.Label
+        Me.lblLastPurchasedSupplier_CostPrice = New System.Windows.Forms.Label
+        Me.lblLastPurchasedSupplier_LastOrderQuantity = New System.Windows.Forms.Label
+        Me.lblLastSupplier = New System.Windows.Forms.Label
+        Me.lblCurrentSupplier = New System.Windows.Forms.Label
+        Me.cmdViewBackOrders = New System.Windows.Forms.Button
+        Me.cmdViewCurrentStock = New System.Windows.Forms.Button
+        Me.lblTotal4Weeks = New System.Windows.Forms.Label
+        Me.Label18 = New System.Windows.Forms.Label
+        Me.lblSalesWeek4 = New System.Windows.Forms.Label
+        Me.Label20 = New System.Windows.Forms.Label
+        Me.lblSalesWeek3 = New System.Windows.Forms.Label
+        Me.Label22 = New System.Windows.Forms.Label
+        Me.lblSalesWeek2 = New System.Windows.Forms.Label
+        Me.Label24 = New System.Windows.Forms.Label
+        Me.lblSalesWeek1 = New System.Windows.Forms.Label
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.lblBackOrder = New System.Windows.Forms.Label
+        Me.Label16 = New System.Windows.Forms.Label
+        Me.lblCurrentStock = New System.Windows.Forms.Label
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.lblSelectedSupplier_PurchasedDate = New System.Windows.Forms.Label
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.lblSelectedSupplier_CostPrice = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.lblSelectedSupplier_LastOrderQuantity = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.lblexternalcurrencycaption = New System.Windows.Forms.Label
+        Me.lblExternalCurrencyTotal = New System.Windows.Forms.Label
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.grdPurchaseOrderList, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel2.SuspendLayout()
+        CType(Me.grdIndividualBranches, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.GroupBox2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.cmbCurrency)
+        Me.GroupBox1.Controls.Add(Me.lblCurrentExcHANEGrATE)
+        Me.GroupBox1.Controls.Add(Me.Label11)
+        Me.GroupBox1.Controls.Add(Me.lblOrderDateExchangeRate)
+        Me.GroupBox1.Controls.Add(Me.Label9)
+        Me.GroupBox1.Controls.Add(Me.cmdUpdateMultiCurrency)
+        Me.GroupBox1.Controls.Add(Me.cmdSelectSupplier)
+        Me.GroupBox1.Controls.Add(Me.dtpDeliveryDate)
+        Me.GroupBox1.Controls.Add(Me.Label1)
+        Me.GroupBox1.Controls.Add(Me.lblOrderStatus)
+        Me.GroupBox1.Controls.Add(Me.lblOrderDate)
+        Me.GroupBox1.Controls.Add(Me.lblOrderRef)
+        Me.GroupBox1.Controls.Add(Me.lblOrderStatusCaption)
+        Me.GroupBox1.Controls.Add(Me.lblOrderDateCaption)
+        Me.GroupBox1.Controls.Add(Me.lblOrderRefCaption)
+        Me.GroupBox1.Controls.Add(Me.cmbSupplierList)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.txtNotes)
+        Me.GroupBox1.Controls.Add(Me.Label3)
+        Me.GroupBox1.Location = New System.Drawing.Point(4, 8)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(1012, 155)
+        Me.GroupBox1.TabIndex = 138
+        Me.GroupBox1.TabStop = False
+        '
+        'cmbCurrency
+        '
+        Me.cmbCurrency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.Simple
+        Me.cmbCurrency.Enabled = False
+        Me.cmbCurrency.Location = New System.Drawing.Point(220, 120)
+        Me.cmbCurrency.Name = "cmbCurrency"
+        Me.cmbCurrency.Size = New System.Drawing.Size(108, 21)
+        Me.cmbCurrency.TabIndex = 43
+        '
+        'lblCurrentExcHANEGrATE
+        '
+        Me.lblCurrentExcHANEGrATE.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCurrentExcHANEGrATE.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblCurrentExcHANEGrATE.Location = New System.Drawing.Point(423, 118)
+        Me.lblCurrentExcHANEGrATE.Name = "lblCurrentExcHANEGrATE"
+        Me.lblCurrentExcHANEGrATE.Size = New System.Drawing.Size(77, 24)
+        Me.lblCurrentExcHANEGrATE.TabIndex = 42
+        Me.lblCurrentExcHANEGrATE.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label11
+        '
+        Me.Label11.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label11.Location = New System.Drawing.Point(328, 118)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(91, 24)
+        Me.Label11.TabIndex = 41
+        Me.Label11.Text = "Exchange Rate"
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderDateExchangeRate
+        '
+        Me.lblOrderDateExchangeRate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrderDateExchangeRate.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblOrderDateExchangeRate.Location = New System.Drawing.Point(756, 117)
+        Me.lblOrderDateExchangeRate.Name = "lblOrderDateExchangeRate"
+        Me.lblOrderDateExchangeRate.Size = New System.Drawing.Size(250, 24)
+        Me.lblOrderDateExchangeRate.TabIndex = 40
+        Me.lblOrderDateExchangeRate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label9
+        '
+        Me.Label9.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label9.Location = New System.Drawing.Point(644, 117)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(90, 24)
+        Me.Label9.TabIndex = 39
+        Me.Label9.Text = "Order Date Exchange Rate"
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmdUpdateMultiCurrency
+        '
+        Me.cmdUpdateMultiCurrency.BackColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
+        Me.cmdUpdateMultiCurrency.Location = New System.Drawing.Point(502, 116)
+        Me.cmdUpdateMultiCurrency.Name = "cmdUpdateMultiCurrency"
+        Me.cmdUpdateMultiCurrency.Size = New System.Drawing.Size(59, 32)
+        Me.cmdUpdateMultiCurrency.TabIndex = 38
+        Me.cmdUpdateMultiCurrency.Tag = "Suppliers"
+        Me.cmdUpdateMultiCurrency.Text = "Update Currency"
+        '
+        'cmdSelectSupplier
+        '
+        Me.cmdSelectSupplier.BackColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
+        Me.cmdSelectSupplier.Location = New System.Drawing.Point(493, 16)
+        Me.cmdSelectSupplier.Name = "cmdSelectSupplier"
+        Me.cmdSelectSupplier.Size = New System.Drawing.Size(57, 21)
+        Me.cmdSelectSupplier.TabIndex = 37
+        Me.cmdSelectSupplier.Tag = "Suppliers"
+        Me.cmdSelectSupplier.Text = "S&elect"
+        '
+        'dtpDeliveryDate
+        '
+        Me.dtpDeliveryDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtpDeliveryDate.Location = New System.Drawing.Point(125, 120)
+        Me.dtpDeliveryDate.Name = "dtpDeliveryDate"
+        Me.dtpDeliveryDate.Size = New System.Drawing.Size(90, 20)
+        Me.dtpDeliveryDate.TabIndex = 2
+        Me.dtpDeliveryDate.Value = New Date(2003, 11, 15, 0, 0, 0, 0)
+        '
+        'Label1
+        '
+        Me.Label1.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label1.Location = New System.Drawing.Point(4, 118)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(122, 24)
+        Me.Label1.TabIndex = 31
+        Me.Label1.Text = "Expected Delivery Date"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderStatus
+        '
+        Me.lblOrderStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrderStatus.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblOrderStatus.Location = New System.Drawing.Point(756, 83)
+        Me.lblOrderStatus.Name = "lblOrderStatus"
+        Me.lblOrderStatus.Size = New System.Drawing.Size(250, 24)
+        Me.lblOrderStatus.TabIndex = 30
+        Me.lblOrderStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderDate
+        '
+        Me.lblOrderDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrderDate.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblOrderDate.Location = New System.Drawing.Point(756, 49)
+        Me.lblOrderDate.Name = "lblOrderDate"
+        Me.lblOrderDate.Size = New System.Drawing.Size(250, 24)
+        Me.lblOrderDate.TabIndex = 29
+        Me.lblOrderDate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderRef
+        '
+        Me.lblOrderRef.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrderRef.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblOrderRef.Location = New System.Drawing.Point(756, 15)
+        Me.lblOrderRef.Name = "lblOrderRef"
+        Me.lblOrderRef.Size = New System.Drawing.Size(250, 24)
+        Me.lblOrderRef.TabIndex = 28
+        Me.lblOrderRef.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderStatusCaption
+        '
+        Me.lblOrderStatusCaption.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblOrderStatusCaption.Location = New System.Drawing.Point(644, 83)
+        Me.lblOrderStatusCaption.Name = "lblOrderStatusCaption"
+        Me.lblOrderStatusCaption.Size = New System.Drawing.Size(68, 24)
+        Me.lblOrderStatusCaption.TabIndex = 27
+        Me.lblOrderStatusCaption.Text = "Order Status"
+        Me.lblOrderStatusCaption.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderDateCaption
+        '
+        Me.lblOrderDateCaption.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblOrderDateCaption.Location = New System.Drawing.Point(644, 49)
+        Me.lblOrderDateCaption.Name = "lblOrderDateCaption"
+        Me.lblOrderDateCaption.Size = New System.Drawing.Size(68, 24)
+        Me.lblOrderDateCaption.TabIndex = 26
+        Me.lblOrderDateCaption.Text = "Order Date"
+        Me.lblOrderDateCaption.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderRefCaption
+        '
+        Me.lblOrderRefCaption.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblOrderRefCaption.Location = New System.Drawing.Point(644, 15)
+        Me.lblOrderRefCaption.Name = "lblOrderRefCaption"
+        Me.lblOrderRefCaption.Size = New System.Drawing.Size(110, 24)
+        Me.lblOrderRefCaption.TabIndex = 25
+        Me.lblOrderRefCaption.Text = "Purchase Order Ref:"
+        Me.lblOrderRefCaption.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmbSupplierList
+        '
+        Me.cmbSupplierList.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbSupplierList.Location = New System.Drawing.Point(125, 17)
+        Me.cmbSupplierList.Name = "cmbSupplierList"
+        Me.cmbSupplierList.Size = New System.Drawing.Size(367, 21)
+        Me.cmbSupplierList.TabIndex = 0
+        '
+        'Label8
+        '
+        Me.Label8.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label8.Location = New System.Drawing.Point(4, 15)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(110, 24)
+        Me.Label8.TabIndex = 23
+        Me.Label8.Text = "Supplier Code:"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'txtNotes
+        '
+        Me.txtNotes.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtNotes.Location = New System.Drawing.Point(125, 46)
+        Me.txtNotes.MaxLength = 500
+        Me.txtNotes.Multiline = True
+        Me.txtNotes.Name = "txtNotes"
+        Me.txtNotes.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.txtNotes.Size = New System.Drawing.Size(425, 66)
+        Me.txtNotes.TabIndex = 1
+        Me.txtNotes.Text = ""
+        '
+        'Label3
+        '
+        Me.Label3.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label3.Location = New System.Drawing.Point(4, 46)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(52, 24)
+        Me.Label3.TabIndex = 15
+        Me.Label3.Text = "Notes"
+        '
+        'grdPurchaseOrderList
+        '
+        Me.grdPurchaseOrderList.BackColor = System.Drawing.SystemColors.Window
+        Me.grdPurchaseOrderList.ColumnInfo = "28,1,0,0,0,75,Columns:0{Width:1;}" & Microsoft.VisualBasic.ChrW(9) & "1{Width:36;Caption:""" & _
+            "Sr. No."";AllowEditing:False;TextAlign:CenterCenter;TextAlignFixed:CenterCenter;}" & _
+            Microsoft.VisualBasic.ChrW(9) & "2{Width:70;Caption:""Product Code"";AllowEditing:False;TextAlign:LeftC" & _
+            "enter;TextAlignFixed:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9) & "3{Width:101;Caption:""Prod" & _
+            "uct Description"";AllowEditing:False;TextAlign:LeftCenter;TextAlignFixed:LeftCent" & _
+            "er;}" & Microsoft.VisualBasic.ChrW(9) & "4{Width:86;Caption:""Supp Prod. Code"";AllowEditing:False;" & _
+            "TextAlign:LeftCenter;TextAlignFixed:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9) & "5{Width:60;Caption:""Lea" & _
+            "d Time"";Visible:False;AllowEditing:False;TextAlign:LeftCenter;TextAlignFixed:Lef" & _
+            "tCenter;}" & Microsoft.VisualBasic.ChrW(9) & "6{Caption:""Notes"";Visible:False;TextAlign:LeftCenter;TextAlignF" & _
+            "ixed:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9) & "7{Width:61;Caption:""UOP"";AllowEditing:False;TextAlign:Le" & _
+            "ftCenter;TextAlignFixed:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9) & "8{Width:83;Caption:""Cost P" & _
+            "rice/UOP"";DataType:System.Decimal;Format:""0.000"";TextAlign:CenterCenter;TextAli" & _
+            "gnFixed:CenterCenter;}" & Microsoft.VisualBasic.ChrW(9) & "9{Width:64;Caption:""Qty in UOP"";DataType:Syst" & _
+            "em.Int64;TextAlign:RightCenter;TextAlignFixed:RightCenter;}" & Microsoft.VisualBasic.ChrW(9) & "10{Width:5" & _
+            "7;Caption:""Line Price"";AllowEditing:False;DataType:System.Decimal;Format:""0.00""" & _
+            ";TextAlign:RightCenter;TextAlignFixed:RightCenter;}" & Microsoft.VisualBasic.ChrW(9) & "11{Width:40;Captio" & _
+            "n:""VAT "";DataType:System.Decimal;Format:""0.00"";TextAlign:CenterCenter;TextAlig" & _
+            "nFixed:CenterCenter;}" & Microsoft.VisualBasic.ChrW(9) & "12{Width:77;Caption:""Total INC VAT"";AllowEdit" & _
+            "ing:False;DataType:System.Decimal;Format:""0.00"";}" & Microsoft.VisualBasic.ChrW(9) & "13{Width:61;Capti" & _
+            "on:""Qty in UOS"";DataType:System.Int64;TextAlign:RightCenter;TextAlignFixed:Right" & _
+            "Center;}" & Microsoft.VisualBasic.ChrW(9) & "14{Width:53;Caption:""Received"";AllowEditing:False;DataTyp" & _
+            "e:System.Int64;TextAlign:RightCenter;TextAlignFixed:RightCenter;}" & Microsoft.VisualBasic.ChrW(9) & "15{Ca" & _
+            "ption:""EquivalentUOS"";Visible:False;AllowEditing:False;DataType:System.Int64;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "16{Caption:""PurchaseOrderValue"";Visible:False;AllowEditing:False;DataType:System" & _
+            ".String;TextAlign:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9) & "17{Caption:""PurchaseEquivalent"";Vis" & _
+            "ible:False;AllowEditing:False;DataType:System.Decimal;}" & Microsoft.VisualBasic.ChrW(9) & "18{Caption:""Pre" & _
+            "viousUOSQty"";Visible:False;AllowEditing:False;}" & Microsoft.VisualBasic.ChrW(9) & "19{Width:40;Caption:""" & _
+            "Min."";Visible:False;AllowEditing:False;TextAlign:CenterCenter;TextAlignFixed:Cen" & _
+            "terCenter;}" & Microsoft.VisualBasic.ChrW(9) & "20{Width:39;Caption:""Max."";Visible:False;AllowEditing:Fal" & _
+            "se;TextAlign:CenterCenter;TextAlignFixed:CenterCenter;}" & Microsoft.VisualBasic.ChrW(9) & "21{Width:48;Cap" & _
+            "tion:""Avail."";Visible:False;AllowEditing:False;TextAlign:CenterCenter;TextAlignF" & _
+            "ixed:CenterCenter;}" & Microsoft.VisualBasic.ChrW(9) & "22{Caption:""IndividualBranchCodes"";Visible:False;A" & _
+            "llowEditing:False;}" & Microsoft.VisualBasic.ChrW(9) & "23{Caption:""InvividualBranchesTotal"";Visible:False;" & _
+            "AllowEditing:False;DataType:System.Decimal;}" & Microsoft.VisualBasic.ChrW(9) & "24{Width:78;Caption:""Pur" & _
+            "chase Price"";Visible:False;AllowEditing:False;DataType:System.Decimal;Format:""0" & _
+            ".000"";}" & Microsoft.VisualBasic.ChrW(9) & "25{Width:66;Caption:""Original Cost"";AllowEditing:False;DataTyp" & _
+            "e:System.Decimal;Format:""0.000"";}" & Microsoft.VisualBasic.ChrW(9) & "26{Width:69;Caption:""Supplier Cos" & _
+            "t"";DataType:System.Decimal;}" & Microsoft.VisualBasic.ChrW(9) & "27{Width:58;Caption:""Total"";AllowEditin" & _
+            "g:False;DataType:System.Decimal;}" & Microsoft.VisualBasic.ChrW(9)
+        Me.grdPurchaseOrderList.ExtendLastCol = True
+        Me.grdPurchaseOrderList.KeyActionEnter = C1.Win.C1FlexGrid.KeyActionEnum.MoveAcross
+        Me.grdPurchaseOrderList.KeyActionTab = C1.Win.C1FlexGrid.KeyActionEnum.MoveAcross
+        Me.grdPurchaseOrderList.Location = New System.Drawing.Point(-1, 169)
+        Me.grdPurchaseOrderList.Name = "grdPurchaseOrderList"
+        Me.grdPurchaseOrderList.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
+        Me.grdPurchaseOrderList.Size = New System.Drawing.Size(1020, 346)
+        Me.grdPurchaseOrderList.Styles = New C1.Win.C1FlexGrid.CellStyleCollection("Alternate{BackColor:214, 241, 250;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Fixed{BackColor:147, 205, 230;ForeColor:ControlText;Border:Flat,1,ControlDark,Both;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Highlight{BackColor:MidnightBlue;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Focus{BackColor:SteelBlue;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Search{BackColor:Highlight;ForeColor:HighlightText;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Frozen{BackColor:Beige;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "EmptyArea{BackColor:AppWorkspace;Border:Flat,1,ControlDarkDark,Both;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "GrandTotal{BackColor:Black;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal0{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal1{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal2{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal3{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal4{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal5{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9))
+        Me.grdPurchaseOrderList.TabIndex = 3
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(147, Byte), Integer), CType(CType(205, Byte), Integer), CType(CType(230, Byte), Integer))
+        Me.Panel2.Controls.Add(Me.cmdAddProduct)
+        Me.Panel2.Controls.Add(Me.cmdUpdatePrices)
+        Me.Panel2.Controls.Add(Me.lblBranchLinesText)
+        Me.Panel2.Controls.Add(Me.cmdSelectProduct)
+        Me.Panel2.Controls.Add(Me.Button1)
+        Me.Panel2.Controls.Add(Me.cmdSave)
+        Me.Panel2.Location = New System.Drawing.Point(-1, 681)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1019, 62)
+        Me.Panel2.TabIndex = 140
+        '
+        'cmdAddProduct
+        '
+        Me.cmdAddProduct.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdAddProduct.Location = New System.Drawing.Point(680, 9)
+        Me.cmdAddProduct.Name = "cmdAddProduct"
+        Me.cmdAddProduct.Size = New System.Drawing.Size(108, 48)
+        Me.cmdAddProduct.TabIndex = 144
+        Me.cmdAddProduct.Text = "&Add New Product"
+        '
+        'cmdUpdatePrices
+        '
+        Me.cmdUpdatePrices.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdUpdatePrices.Location = New System.Drawing.Point(788, 9)
+        Me.cmdUpdatePrices.Name = "cmdUpdatePrices"
+        Me.cmdUpdatePrices.Size = New System.Drawing.Size(108, 48)
+        Me.cmdUpdatePrices.TabIndex = 143
+        Me.cmdUpdatePrices.Text = "&Update the Prices"
+        '
+        'lblBranchLinesText
+        '
+        Me.lblBranchLinesText.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBranchLinesText.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblBranchLinesText.Location = New System.Drawing.Point(328, 19)
+        Me.lblBranchLinesText.Name = "lblBranchLinesText"
+        Me.lblBranchLinesText.Size = New System.Drawing.Size(330, 24)
+        Me.lblBranchLinesText.TabIndex = 142
+        Me.lblBranchLinesText.Text = "** Click On Line to see the Individual Branch Purchases"
+        Me.lblBranchLinesText.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblBranchLinesText.Visible = False
+        '
+        'cmdSelectProduct
+        '
+        Me.cmdSelectProduct.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSelectProduct.Location = New System.Drawing.Point(896, 9)
+        Me.cmdSelectProduct.Name = "cmdSelectProduct"
+        Me.cmdSelectProduct.Size = New System.Drawing.Size(108, 48)
+        Me.cmdSelectProduct.TabIndex = 20
+        Me.cmdSelectProduct.Text = "Select &Product"
+        '
+        'Button1
+        '
+        Me.Button1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button1.Location = New System.Drawing.Point(13, 7)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(148, 48)
+        Me.Button1.TabIndex = 5
+        Me.Button1.Text = "&Close"
+        '
+        'cmdSave
+        '
+        Me.cmdSave.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdSave.Location = New System.Drawing.Point(161, 7)
+        Me.cmdSave.Name = "cmdSave"
+        Me.cmdSave.Size = New System.Drawing.Size(148, 48)
+        Me.cmdSave.TabIndex = 4
+        Me.cmdSave.Text = "&Save"
+        '
+        'Label2
+        '
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label2.Location = New System.Drawing.Point(688, 526)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(68, 24)
+        Me.Label2.TabIndex = 141
+        Me.Label2.Text = "Order Value (Exc VAT)"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblOrderValue
+        '
+        Me.lblOrderValue.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrderValue.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblOrderValue.Location = New System.Drawing.Point(762, 526)
+        Me.lblOrderValue.Name = "lblOrderValue"
+        Me.lblOrderValue.Size = New System.Drawing.Size(96, 24)
+        Me.lblOrderValue.TabIndex = 142
+        Me.lblOrderValue.Text = "0.00"
+        Me.lblOrderValue.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'grdIndividualBranches
+        '
+        Me.grdIndividualBranches.BackColor = System.Drawing.SystemColors.Window
+        Me.grdIndividualBranches.ColumnInfo = "7,1,0,0,0,75,Columns:0{Width:1;}" & Microsoft.VisualBasic.ChrW(9) & "1{Caption:""Sr.No"";AllowEditing:False;" & _
+            "DataType:System.Int64;}" & Microsoft.VisualBasic.ChrW(9) & "2{Width:110;Caption:""Branch Code"";AllowE" & _
+            "diting:False;}" & Microsoft.VisualBasic.ChrW(9) & "3{Width:121;Caption:""Actual Requested UOS"";AllowEditin" & _
+            "g:False;DataType:System.Decimal;Format:""0"";TextAlign:CenterCenter;TextAlignFixe" & _
+            "d:CenterCenter;ImageAlign:LeftBottom;}" & Microsoft.VisualBasic.ChrW(9) & "4{Caption:""New UOS"";DataType:S" & _
+            "ystem.Decimal;Format:""0"";TextAlign:CenterCenter;TextAlignFixed:CenterCenter;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "5{Width:95;Caption:""Already Received"";AllowEditing:False;DataType:System.Decimal" & _
+            ";}" & Microsoft.VisualBasic.ChrW(9) & "6{Caption:""Purchase ID"";Visible:False;AllowEditing:False;DataType:S" & _
+            "ystem.String;TextAlign:LeftCenter;}" & Microsoft.VisualBasic.ChrW(9)
+        Me.grdIndividualBranches.ExtendLastCol = True
+        Me.grdIndividualBranches.Location = New System.Drawing.Point(-1, 518)
+        Me.grdIndividualBranches.Name = "grdIndividualBranches"
+        Me.grdIndividualBranches.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
+        Me.grdIndividualBranches.Size = New System.Drawing.Size(34, 7)
+        Me.grdIndividualBranches.Styles = New C1.Win.C1FlexGrid.CellStyleCollection("Alternate{BackColor:230, 240, 230;ForeColor:Black;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Fixed{BackColor:135, 159, 142;ForeColor:Black;Border:Flat,1,ControlDark,Both;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Highlight{BackColor:Highlight;ForeColor:HighlightText;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Focus{BackColor:White;ForeColor:Black;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Search{BackColor:Highlight;ForeColor:HighlightText;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Frozen{BackColor:Beige;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "EmptyArea{BackColor:AppWorkspace;Border:Flat,1,ControlDarkDark,Both;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "GrandTotal{BackColor:Black;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal0{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal1{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal2{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal3{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal4{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9) & _
+            "Subtotal5{BackColor:ControlDarkDark;ForeColor:White;}" & Microsoft.VisualBasic.ChrW(9))
+        Me.grdIndividualBranches.TabIndex = 143
+        Me.grdIndividualBranches.Visible = False
+        '
+        'lblNewUOSTotal
+        '
+        Me.lblNewUOSTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNewUOSTotal.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblNewUOSTotal.Location = New System.Drawing.Point(105, 515)
+        Me.lblNewUOSTotal.Name = "lblNewUOSTotal"
+        Me.lblNewUOSTotal.Size = New System.Drawing.Size(14, 24)
+        Me.lblNewUOSTotal.TabIndex = 144
+        Me.lblNewUOSTotal.Text = "0"
+        Me.lblNewUOSTotal.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblNewUOSTotal.Visible = False
+        '
+        'lblTotalUOSBranchSummary
+        '
+        Me.lblTotalUOSBranchSummary.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalUOSBranchSummary.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblTotalUOSBranchSummary.Location = New System.Drawing.Point(42, 523)
+        Me.lblTotalUOSBranchSummary.Name = "lblTotalUOSBranchSummary"
+        Me.lblTotalUOSBranchSummary.Size = New System.Drawing.Size(26, 24)
+        Me.lblTotalUOSBranchSummary.TabIndex = 145
+        Me.lblTotalUOSBranchSummary.Text = "Total UOS Quantities"
+        Me.lblTotalUOSBranchSummary.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTotalUOSBranchSummary.Visible = False
+        '
+        'lblActualUOSTotal
+        '
+        Me.lblActualUOSTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblActualUOSTotal.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblActualUOSTotal.Location = New System.Drawing.Point(73, 518)
+        Me.lblActualUOSTotal.Name = "lblActualUOSTotal"
+        Me.lblActualUOSTotal.Size = New System.Drawing.Size(18, 24)
+        Me.lblActualUOSTotal.TabIndex = 146
+        Me.lblActualUOSTotal.Text = "0"
+        Me.lblActualUOSTotal.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblActualUOSTotal.Visible = False
+        '
+        'lblTotalIncVAT
+        '
+        Me.lblTotalIncVAT.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotalIncVAT.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblTotalIncVAT.Location = New System.Drawing.Point(762, 604)
+        Me.lblTotalIncVAT.Name = "lblTotalIncVAT"
+        Me.lblTotalIncVAT.Size = New System.Drawing.Size(96, 24)
+        Me.lblTotalIncVAT.TabIndex = 147
+        Me.lblTotalIncVAT.Text = "0.00"
+        Me.lblTotalIncVAT.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label6
+        '
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label6.Location = New System.Drawing.Point(688, 565)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(68, 24)
+        Me.Label6.TabIndex = 148
+        Me.Label6.Text = "VAT Value"
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label7
+        '
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label7.Location = New System.Drawing.Point(688, 604)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(68, 24)
+        Me.Label7.TabIndex = 149
+        Me.Label7.Text = "Total Order Value"
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblVATTotal
+        '
+        Me.lblVATTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVATTotal.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblVATTotal.Location = New System.Drawing.Point(762, 565)
+        Me.lblVATTotal.Name = "lblVATTotal"
+        Me.lblVATTotal.Size = New System.Drawing.Size(96, 24)
+        Me.lblVATTotal.TabIndex = 150
+        Me.lblVATTotal.Text = "0.00"
+        Me.lblVATTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.lblLastPurchasedSupplier_PurchaseDate)
+        Me.GroupBox2.Controls.Add(Me.lblLastPurchasedSupplier_CostPrice)
+        Me.GroupBox2.Controls.Add(Me.lblLastPurchasedSupplier_LastOrderQuantity)
+        Me.GroupBox2.Controls.Add(Me.lblLastSupplier)
+        Me.GroupBox2.Controls.Add(Me.lblCurrentSupplier)
+        Me.GroupBox2.Controls.Add(Me.cmdViewBackOrders)
+        Me.GroupBox2.Controls.Add(Me.cmdViewCurrentStock)
+        Me.GroupBox2.Controls.Add(Me.lblTotal4Weeks)
+        Me.GroupBox2.Controls.Add(Me.Label18)
+        Me.GroupBox2.Controls.Add(Me.lblSalesWeek4)
+        Me.GroupBox2.Controls.Add(Me.Label20)
+        Me.GroupBox2.Controls.Add(Me.lblSalesWeek3)
+        Me.GroupBox2.Controls.Add(Me.Label22)
+        Me.GroupBox2.Controls.Add(Me.lblSalesWeek2)
+        Me.GroupBox2.Controls.Add(Me.Label24)
+        Me.GroupBox2.Controls.Add(Me.lblSalesWeek1)
+        Me.GroupBox2.Controls.Add(Me.Label26)
+        Me.GroupBox2.Controls.Add(Me.lblBackOrder)
+        Me.GroupBox2.Controls.Add(Me.Label16)
+        Me.GroupBox2.Controls.Add(Me.lblCurrentStock)
+        Me.GroupBox2.Controls.Add(Me.Label13)
+        Me.GroupBox2.Controls.Add(Me.lblSelectedSupplier_PurchasedDate)
+        Me.GroupBox2.Controls.Add(Me.Label12)
+        Me.GroupBox2.Controls.Add(Me.lblSelectedSupplier_CostPrice)
+        Me.GroupBox2.Controls.Add(Me.Label10)
+        Me.GroupBox2.Controls.Add(Me.lblSelectedSupplier_LastOrderQuantity)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        Me.GroupBox2.Location = New System.Drawing.Point(1, 519)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(681, 163)
+        Me.GroupBox2.TabIndex = 153
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Product Summary"
+        '
+        'lblLastPurchasedSupplier_PurchaseDate
+        '
+        Me.lblLastPurchasedSupplier_PurchaseDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLastPurchasedSupplier_PurchaseDate.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblLastPurchasedSupplier_PurchaseDate.Location = New System.Drawing.Point(360, 70)
+        Me.lblLastPurchasedSupplier_PurchaseDate.Name = "lblLastPurchasedSupplier_PurchaseDate"
+        Me.lblLastPurchasedSupplier_PurchaseDate.Size = New System.Drawing.Size(78, 33)
+        Me.lblLastPurchasedSupplier_PurchaseDate.TabIndex = 123
+        Me.lblLastPurchasedSupplier_PurchaseDate.Text = "0.00"
+        Me.lblLastPurchasedSupplier_PurchaseDate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblLastPurchasedSupplier_CostPrice
+        '
+        Me.lblLastPurchasedSupplier_CostPrice.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLastPurchasedSupplier_CostPrice.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblLastPurchasedSupplier_CostPrice.Location = New System.Drawing.Point(280, 70)
+        Me.lblLastPurchasedSupplier_CostPrice.Name = "lblLastPurchasedSupplier_CostPrice"
+        Me.lblLastPurchasedSupplier_CostPrice.Size = New System.Drawing.Size(69, 33)
+        Me.lblLastPurchasedSupplier_CostPrice.TabIndex = 122
+        Me.lblLastPurchasedSupplier_CostPrice.Text = "0.00"
+        Me.lblLastPurchasedSupplier_CostPrice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblLastPurchasedSupplier_LastOrderQuantity
+        '
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.Location = New System.Drawing.Point(184, 70)
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.Name = "lblLastPurchasedSupplier_LastOrderQuantity"
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.Size = New System.Drawing.Size(90, 27)
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.TabIndex = 121
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.Text = "0.00"
+        Me.lblLastPurchasedSupplier_LastOrderQuantity.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblLastSupplier
+        '
+        Me.lblLastSupplier.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblLastSupplier.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblLastSupplier.Location = New System.Drawing.Point(4, 69)
+        Me.lblLastSupplier.Name = "lblLastSupplier"
+        Me.lblLastSupplier.Size = New System.Drawing.Size(171, 25)
+        Me.lblLastSupplier.TabIndex = 120
+        Me.lblLastSupplier.Text = "Last Purchased From"
+        Me.lblLastSupplier.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblCurrentSupplier
+        '
+        Me.lblCurrentSupplier.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCurrentSupplier.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblCurrentSupplier.Location = New System.Drawing.Point(2, 32)
+        Me.lblCurrentSupplier.Name = "lblCurrentSupplier"
+        Me.lblCurrentSupplier.Size = New System.Drawing.Size(171, 32)
+        Me.lblCurrentSupplier.TabIndex = 119
+        Me.lblCurrentSupplier.Text = "Selected Supplier"
+        Me.lblCurrentSupplier.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'cmdViewBackOrders
+        '
+        Me.cmdViewBackOrders.BackColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
+        Me.cmdViewBackOrders.Location = New System.Drawing.Point(204, 136)
+        Me.cmdViewBackOrders.Name = "cmdViewBackOrders"
+        Me.cmdViewBackOrders.Size = New System.Drawing.Size(90, 24)
+        Me.cmdViewBackOrders.TabIndex = 118
+        Me.cmdViewBackOrders.Text = "View Orders"
+        '
+        'cmdViewCurrentStock
+        '
+        Me.cmdViewCurrentStock.BackColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
+        Me.cmdViewCurrentStock.Location = New System.Drawing.Point(204, 107)
+        Me.cmdViewCurrentStock.Name = "cmdViewCurrentStock"
+        Me.cmdViewCurrentStock.Size = New System.Drawing.Size(90, 24)
+        Me.cmdViewCurrentStock.TabIndex = 117
+        Me.cmdViewCurrentStock.Text = "View Stock"
+        '
+        'lblTotal4Weeks
+        '
+        Me.lblTotal4Weeks.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTotal4Weeks.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblTotal4Weeks.Location = New System.Drawing.Point(587, 138)
+        Me.lblTotal4Weeks.Name = "lblTotal4Weeks"
+        Me.lblTotal4Weeks.Size = New System.Drawing.Size(82, 22)
+        Me.lblTotal4Weeks.TabIndex = 36
+        Me.lblTotal4Weeks.Text = "0.00"
+        Me.lblTotal4Weeks.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label18
+        '
+        Me.Label18.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label18.Location = New System.Drawing.Point(451, 138)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(132, 22)
+        Me.Label18.TabIndex = 35
+        Me.Label18.Text = "Total Avg 4 Weeks Sales"
+        Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSalesWeek4
+        '
+        Me.lblSalesWeek4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSalesWeek4.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSalesWeek4.Location = New System.Drawing.Point(587, 114)
+        Me.lblSalesWeek4.Name = "lblSalesWeek4"
+        Me.lblSalesWeek4.Size = New System.Drawing.Size(82, 22)
+        Me.lblSalesWeek4.TabIndex = 34
+        Me.lblSalesWeek4.Text = "0.00"
+        Me.lblSalesWeek4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label20
+        '
+        Me.Label20.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label20.Location = New System.Drawing.Point(451, 114)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(113, 22)
+        Me.Label20.TabIndex = 33
+        Me.Label20.Text = "Avg Sales Week 4"
+        Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSalesWeek3
+        '
+        Me.lblSalesWeek3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSalesWeek3.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSalesWeek3.Location = New System.Drawing.Point(587, 82)
+        Me.lblSalesWeek3.Name = "lblSalesWeek3"
+        Me.lblSalesWeek3.Size = New System.Drawing.Size(82, 22)
+        Me.lblSalesWeek3.TabIndex = 32
+        Me.lblSalesWeek3.Text = "0.00"
+        Me.lblSalesWeek3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label22
+        '
+        Me.Label22.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label22.Location = New System.Drawing.Point(451, 82)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(113, 22)
+        Me.Label22.TabIndex = 31
+        Me.Label22.Text = "Avg Sales Week 3"
+        Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSalesWeek2
+        '
+        Me.lblSalesWeek2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSalesWeek2.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSalesWeek2.Location = New System.Drawing.Point(587, 58)
+        Me.lblSalesWeek2.Name = "lblSalesWeek2"
+        Me.lblSalesWeek2.Size = New System.Drawing.Size(82, 22)
+        Me.lblSalesWeek2.TabIndex = 30
+        Me.lblSalesWeek2.Text = "0.00"
+        Me.lblSalesWeek2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label24
+        '
+        Me.Label24.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label24.Location = New System.Drawing.Point(451, 58)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(107, 22)
+        Me.Label24.TabIndex = 29
+        Me.Label24.Text = "Avg Sales Week 2"
+        Me.Label24.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSalesWeek1
+        '
+        Me.lblSalesWeek1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSalesWeek1.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSalesWeek1.Location = New System.Drawing.Point(587, 26)
+        Me.lblSalesWeek1.Name = "lblSalesWeek1"
+        Me.lblSalesWeek1.Size = New System.Drawing.Size(82, 22)
+        Me.lblSalesWeek1.TabIndex = 28
+        Me.lblSalesWeek1.Text = "0.00"
+        Me.lblSalesWeek1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label26
+        '
+        Me.Label26.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label26.Location = New System.Drawing.Point(451, 26)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(108, 22)
+        Me.Label26.TabIndex = 27
+        Me.Label26.Text = "Avg Sales Week 1"
+        Me.Label26.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblBackOrder
+        '
+        Me.lblBackOrder.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBackOrder.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblBackOrder.Location = New System.Drawing.Point(128, 136)
+        Me.lblBackOrder.Name = "lblBackOrder"
+        Me.lblBackOrder.Size = New System.Drawing.Size(73, 22)
+        Me.lblBackOrder.TabIndex = 26
+        Me.lblBackOrder.Text = "0.00"
+        Me.lblBackOrder.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label16
+        '
+        Me.Label16.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label16.Location = New System.Drawing.Point(8, 136)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(113, 22)
+        Me.Label16.TabIndex = 25
+        Me.Label16.Text = "Back Order"
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblCurrentStock
+        '
+        Me.lblCurrentStock.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCurrentStock.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblCurrentStock.Location = New System.Drawing.Point(128, 108)
+        Me.lblCurrentStock.Name = "lblCurrentStock"
+        Me.lblCurrentStock.Size = New System.Drawing.Size(76, 22)
+        Me.lblCurrentStock.TabIndex = 24
+        Me.lblCurrentStock.Text = "0.00"
+        Me.lblCurrentStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label13
+        '
+        Me.Label13.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label13.Location = New System.Drawing.Point(8, 108)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(113, 22)
+        Me.Label13.TabIndex = 23
+        Me.Label13.Text = "Current Stock"
+        Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSelectedSupplier_PurchasedDate
+        '
+        Me.lblSelectedSupplier_PurchasedDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSelectedSupplier_PurchasedDate.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSelectedSupplier_PurchasedDate.Location = New System.Drawing.Point(360, 37)
+        Me.lblSelectedSupplier_PurchasedDate.Name = "lblSelectedSupplier_PurchasedDate"
+        Me.lblSelectedSupplier_PurchasedDate.Size = New System.Drawing.Size(78, 26)
+        Me.lblSelectedSupplier_PurchasedDate.TabIndex = 22
+        Me.lblSelectedSupplier_PurchasedDate.Text = "0.00"
+        Me.lblSelectedSupplier_PurchasedDate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label12
+        '
+        Me.Label12.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label12.Location = New System.Drawing.Point(360, 19)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(86, 17)
+        Me.Label12.TabIndex = 21
+        Me.Label12.Text = "Last Purchased"
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSelectedSupplier_CostPrice
+        '
+        Me.lblSelectedSupplier_CostPrice.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSelectedSupplier_CostPrice.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSelectedSupplier_CostPrice.Location = New System.Drawing.Point(280, 37)
+        Me.lblSelectedSupplier_CostPrice.Name = "lblSelectedSupplier_CostPrice"
+        Me.lblSelectedSupplier_CostPrice.Size = New System.Drawing.Size(69, 26)
+        Me.lblSelectedSupplier_CostPrice.TabIndex = 20
+        Me.lblSelectedSupplier_CostPrice.Text = "0.00"
+        Me.lblSelectedSupplier_CostPrice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label10
+        '
+        Me.Label10.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label10.Location = New System.Drawing.Point(280, 19)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(81, 17)
+        Me.Label10.TabIndex = 19
+        Me.Label10.Text = "Last Cost Price"
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblSelectedSupplier_LastOrderQuantity
+        '
+        Me.lblSelectedSupplier_LastOrderQuantity.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSelectedSupplier_LastOrderQuantity.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblSelectedSupplier_LastOrderQuantity.Location = New System.Drawing.Point(184, 37)
+        Me.lblSelectedSupplier_LastOrderQuantity.Name = "lblSelectedSupplier_LastOrderQuantity"
+        Me.lblSelectedSupplier_LastOrderQuantity.Size = New System.Drawing.Size(90, 27)
+        Me.lblSelectedSupplier_LastOrderQuantity.TabIndex = 18
+        Me.lblSelectedSupplier_LastOrderQuantity.Text = "0.00"
+        Me.lblSelectedSupplier_LastOrderQuantity.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'Label4
+        '
+        Me.Label4.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.Label4.Location = New System.Drawing.Point(176, 19)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(106, 17)
+        Me.Label4.TabIndex = 16
+        Me.Label4.Text = "Last Order Quantity"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblexternalcurrencycaption
+        '
+        Me.lblexternalcurrencycaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblexternalcurrencycaption.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblexternalcurrencycaption.Location = New System.Drawing.Point(903, 527)
+        Me.lblexternalcurrencycaption.Name = "lblexternalcurrencycaption"
+        Me.lblexternalcurrencycaption.Size = New System.Drawing.Size(112, 24)
+        Me.lblexternalcurrencycaption.TabIndex = 154
+        Me.lblexternalcurrencycaption.Text = "Total Order Value (External Currency)"
+        Me.lblexternalcurrencycaption.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblExternalCurrencyTotal
+        '
+        Me.lblExternalCurrencyTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExternalCurrencyTotal.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.lblExternalCurrencyTotal.Location = New System.Drawing.Point(908, 556)
+        Me.lblExternalCurrencyTotal.Name = "lblExternalCurrencyTotal"
+        Me.lblExternalCurrencyTotal.Size = New System.Drawing.Size(96, 24)
+        Me.lblExternalCurrencyTotal.TabIndex = 155
+        Me.lblExternalCurrencyTotal.Text = "0.00"
+        Me.lblExternalCurrencyTotal.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'frmPurchaseOrder_MultiCurrency
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(241, Byte), Integer), CType(CType(250, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(1018, 743)
+        Me.Controls.Add(Me.lblExternalCurrencyTotal)
+        Me.Controls.Add(Me.lblexternalcurrencycaption)
+        Me.Controls.Add(Me.GroupBox2)
+        Me.Controls.Add(Me.lblVATTotal)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.lblTotalIncVAT)
+        Me.Controls.Add(Me.lblActualUOSTotal)
+        Me.Controls.Add(Me.lblTotalUOSBranchSummary)
+        Me.Controls.Add(Me.lblNewUOSTotal)
+        Me.Controls.Add(Me.grdIndividualBranches)
+        Me.Controls.Add(Me.lblOrderValue)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.grdPurchaseOrderList)
+        Me.Controls.Add(Me.GroupBox1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmPurchaseOrder_MultiCurrency"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Purchase Order"
+        Me.GroupBox1.ResumeLayout(False)
+        CType(Me.grdPurchaseOrderList, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        CType(Me.grdIndividualBranches, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+#End Region
+
+End Class

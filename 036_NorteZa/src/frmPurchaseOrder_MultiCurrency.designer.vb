@@ -1,0 +1,59 @@
+Partial Class frmPurchaseOrder_MultiCurrency
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdSelectProduct As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dtpDeliveryDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblOrderValue As System.Windows.Forms.Label
+    Friend WithEvents lblBranchLinesText As System.Windows.Forms.Label
+    Friend WithEvents grdIndividualBranches As C1.Win.C1FlexGrid.C1FlexGrid
+    Friend WithEvents lblNewUOSTotal As System.Windows.Forms.Label
+    Friend WithEvents lblActualUOSTotal As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalUOSBranchSummary As System.Windows.Forms.Label
+    Friend WithEvents lblTotalIncVAT As System.Windows.Forms.Label
+    Friend WithEvents lblVATTotal As System.Windows.Forms.Label
+    Friend WithEvents cmdUpdatePrices As System.Windows.Forms.Button
+    Friend WithEvents cmdAddProduct As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblLastPurchasedSupplier_PurchaseDate As System.Windows.Forms.Label
+    Friend WithEvents lblLastPurchasedSupplier_CostPrice As System.Windows.Forms.Label
+    Friend WithEvents lblLastPurchasedSupplier_LastOrderQuantity As System.Windows.Forms.Label
+    Friend WithEvents lblLastSupplier As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentSupplier As System.Windows.Forms.Label
+    Friend WithEvents cmdViewBackOrders As System.Windows.Forms.Button
+    Friend WithEvents cmdViewCurrentStock As System.Windows.Forms.Button
+    Friend WithEvents lblTotal4Weeks As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblSalesWeek4 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lblSalesWeek3 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents lblSalesWeek2 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents lblSalesWeek1 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents lblBackOrder As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentStock As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lblSelectedSupplier_PurchasedDate As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblSelectedSupplier_CostPrice As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lblSelectedSupplier_LastOrderQuantity As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmdSelectSupplier As System.Windows.Forms.Button
+    Friend WithEvents cmdUpdateMultiCurrency As System.Windows.Forms.Button
+    Friend WithEvents lblOrderDateExchangeRate As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblCurrentExcHANEGrATE As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmbCurrency As System.Windows.Forms.ComboBox
+    Friend WithEvents lblExternalCurrencyTotal As System.Windows.Forms.Label
+    Friend WithEvents lblexternalcurrencycaption As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,19 @@
+Partial Class frm_AccessReports
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Public WithEvents dtp_Products_ToDate As System.Windows.Forms.DateTimePicker
+    Public WithEvents dtp_Products_FromDate As System.Windows.Forms.DateTimePicker
+End Class

@@ -1,0 +1,4 @@
+Partial Class frm_AccessReports
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmSales
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lblWeightItemTotalPrice As System.Windows.Forms.Label
+    Friend WithEvents lblWeightItemWeight As System.Windows.Forms.Label
+    Friend WithEvents lblWeightItemUnitPrice As System.Windows.Forms.Label
+    Friend WithEvents btnWeightProducts As System.Windows.Forms.Button
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents lblCurrentStock As System.Windows.Forms.Label
+    Friend WithEvents lblBasicVrsion As System.Windows.Forms.Label
+    Friend WithEvents chkSalesRefund As System.Windows.Forms.CheckBox
+    Friend WithEvents chkIsGiftCard As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlPayment As System.Windows.Forms.Panel
+    Public WithEvents cmdExactValue As System.Windows.Forms.Button
+    Public WithEvents cmdNearestValue As System.Windows.Forms.Button
+    Public WithEvents cmd50 As System.Windows.Forms.Button
+    Public WithEvents cmd20 As System.Windows.Forms.Button
+    Public WithEvents cmd10 As System.Windows.Forms.Button
+    Public WithEvents cmdpound5 As System.Windows.Forms.Button
+    Friend WithEvents txtNumPad As System.Windows.Forms.TextBox
+    Public WithEvents cmddot As System.Windows.Forms.Button
+    Public WithEvents cmd00 As System.Windows.Forms.Button
+    Public WithEvents cmdBkp As System.Windows.Forms.Button
+    Public WithEvents cmd6 As System.Windows.Forms.Button
+    Public WithEvents cmd0 As System.Windows.Forms.Button
+    Public WithEvents cmd8 As System.Windows.Forms.Button
+    Public WithEvents cmd7 As System.Windows.Forms.Button
+    Public WithEvents cmd3 As System.Windows.Forms.Button
+    Public WithEvents cmdclear As System.Windows.Forms.Button
+    Public WithEvents cmd1 As System.Windows.Forms.Button
+    Public WithEvents cmd5 As System.Windows.Forms.Button
+    Public WithEvents cmdOK As System.Windows.Forms.Button
+    Public WithEvents cmd2 As System.Windows.Forms.Button
+    Public WithEvents cmd9 As System.Windows.Forms.Button
+    Public WithEvents cmd4 As System.Windows.Forms.Button
+    Friend WithEvents cmdCash As System.Windows.Forms.Button
+    Friend WithEvents cmdHide As System.Windows.Forms.Button
+    Friend WithEvents cmdShowPayment As System.Windows.Forms.Button
+    Friend WithEvents cmdCard As System.Windows.Forms.Button
+    Friend WithEvents lblLoyaltyPoints As System.Windows.Forms.Label
+    Friend WithEvents lblLoyaltyPoints_Caption As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents cmdUsers As System.Windows.Forms.Button
+    Friend WithEvents cmdProductsmenu As System.Windows.Forms.Button
+    Friend WithEvents cmdUser1 As System.Windows.Forms.Button
+    Friend WithEvents cmdUser2 As System.Windows.Forms.Button
+    Friend WithEvents cmdUser3 As System.Windows.Forms.Button
+    Friend WithEvents cmduser4 As System.Windows.Forms.Button
+    Friend WithEvents cmduser5 As System.Windows.Forms.Button
+    Friend WithEvents cmdUser6 As System.Windows.Forms.Button
+End Class

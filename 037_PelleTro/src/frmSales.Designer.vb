@@ -1,0 +1,63 @@
+Partial Class frmSales
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblServices_OverallDiscount As System.Windows.Forms.Label
+    Friend WithEvents lblServices_LineDiscountTotal As System.Windows.Forms.Label
+    Friend WithEvents lblServicesTotal As System.Windows.Forms.Label
+    Friend WithEvents grpProducts As System.Windows.Forms.GroupBox
+    Friend WithEvents lblProductsNett As System.Windows.Forms.Label
+    Friend WithEvents lblProducts_OverallDiscount As System.Windows.Forms.Label
+    Friend WithEvents lblProducts_LineDiscount As System.Windows.Forms.Label
+    Friend WithEvents lblProductsTotal As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblNettAmounttoPay As System.Windows.Forms.Label
+    Friend WithEvents lblDeposit As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+
+    Friend WithEvents cmbTherapistLinkedToSales As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdAppointments As System.Windows.Forms.Button
+    Friend WithEvents Pic_ProdImage As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents cmdOpenCashDrawer As System.Windows.Forms.Button
+    Friend WithEvents cmdCategoryUp As System.Windows.Forms.Button
+    Friend WithEvents cmdCategoryDown As System.Windows.Forms.Button
+    Friend WithEvents pnlCategory_1 As System.Windows.Forms.Panel
+    Private WithEvents pnlCategory_2 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_SubCategory1 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_SubCategory2 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_Products1 As System.Windows.Forms.Panel
+    Friend WithEvents pnl_Products2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdSubCategorUp As System.Windows.Forms.Button
+    Friend WithEvents cmdSubCategoryDown As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents cmdItemsUp As System.Windows.Forms.Button
+    Friend WithEvents cmdItemsDown As System.Windows.Forms.Button
+    Friend WithEvents cmdqty As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents cmdWeightProduct As System.Windows.Forms.Button
+    Friend WithEvents cmbTables As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdAdmin As System.Windows.Forms.Button
+    Friend WithEvents cmdMiscNonVAT As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lnkExpiryDays As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblPopUpMessages As System.Windows.Forms.Label
+    Friend WithEvents tmrPopUp As System.Windows.Forms.Timer
+    Friend WithEvents cmdPayOut As System.Windows.Forms.Button
+    Friend WithEvents MiscCtrl1 As PelleTro.MiscCtrl
+    Friend WithEvents cmdHotKeys As Button
+    Friend WithEvents cmdPayPoint As Button
+    Friend WithEvents cmdPayzone As Button
+    Friend WithEvents grpWeighingScale As GroupBox
+    Friend WithEvents lblWeightItemProductDescription1 As Label
+    Friend WithEvents lblWeightItemProductDescription As Label
+    Friend WithEvents LabelErrortext As Label
+    Friend WithEvents LabelError As Label
+    Friend WithEvents cmdRecalculateWeighingScale As Button
+    Friend WithEvents cmdCancelWeighingScale As Button
+    Friend WithEvents cmdConfirmWeighingScale As Button
+End Class
