@@ -2,7 +2,6 @@ namespace AxCODISPLib16
 {
     using System.Security.Permissions;
     using System.Windows.Forms;
-    using AxHost = System.Windows.Forms.AxHost;
     using CODISPLib16;
     /// <summary>
     ///Support class for the _DCoDispEvents_StatusUpdateEventEvent event

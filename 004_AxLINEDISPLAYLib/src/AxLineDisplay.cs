@@ -11,7 +11,7 @@ namespace AxLINEDISPLAYLib {
     [DefaultEvent("DirectIOEvent")]
     [DesignTimeVisible(true)]
     [AxHost.ClsidAttribute("{4559cc03-36bf-11cf-88f3-02608ca3be43}")]
-    public class AxLineDisplay : System.Windows.Forms.AxHost {
+    public class AxLineDisplay : AxHost {
         /// <summary>
         /// Null until AttachInterfaces succeeds, and it stays null if that fails. Every property
         /// and method checks it first and throws AxHost.InvalidActiveXStateException. That
@@ -28,7 +28,7 @@ namespace AxLINEDISPLAYLib {
         /// <summary>
         /// Set only by CreateSink and null if that failed, a case DetachSink tolerates.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
         /// Null while nothing is subscribed. It is written only inside the Synchronized add and
@@ -886,7 +886,7 @@ namespace AxLINEDISPLAYLib {
                 // The cookie must be kept so DetachSink can disconnect. Without that, the
                 // connection point would keep holding the multicaster after this control is
                 // detached.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(LINEDISPLAYLib._DLineDisplayEvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(LINEDISPLAYLib._DLineDisplayEvents));
             }
             catch (System.Exception) {
             }

@@ -11,7 +11,7 @@ namespace AxMSRLib {
     [System.Windows.Forms.AxHost.ClsidAttribute("{d6810aa3-45d7-11cf-88f3-02608ca3be43}")]
     [DefaultEvent("DataEvent")]
     [DesignTimeVisible(true)]
-    public class AxMSR : System.Windows.Forms.AxHost {
+    public class AxMSR : AxHost {
         
         /// <summary>
         /// Holds the control's dispatch interface. It stays null until AttachInterfaces succeeds.
@@ -30,7 +30,7 @@ namespace AxMSRLib {
         /// Kept so DetachSink can undo the connection made in CreateSink. It stays null when
         /// CreateSink did not get as far as the connection.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         
         /// <summary>
         /// This string must name the same CLSID as the ClsidAttribute on the class. AxHost creates
@@ -1044,7 +1044,7 @@ namespace AxMSRLib {
                 // Connects the sink to the control's _DMSREvents source interface. The returned
                 // cookie is the only handle for disconnecting later. If this line throws, the
                 // cookie stays unset and no events arrive.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster,typeof(MSRLib._DMSREvents));
+                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster,typeof(MSRLib._DMSREvents));
             }
             catch (System.Exception ) {
             }

@@ -9,7 +9,7 @@ namespace AxSCALELib
     [System.Windows.Forms.AxHost.ClsidAttribute("{83029fa3-4740-11cf-88f3-02608ca3be43}")]
     [System.ComponentModel.DefaultEvent("DirectIOEvent")]
     [System.ComponentModel.DesignTimeVisible(true)]
-    public class AxScale : System.Windows.Forms.AxHost
+    public class AxScale : AxHost
     {
         /// <summary>
         /// Null until AttachInterfaces succeeds. Every member checks it first, so nothing below
@@ -25,7 +25,7 @@ namespace AxSCALELib
         /// Holds the event connection made in CreateSink and is disconnected in DetachSink. It
         /// stays null if CreateSink failed.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private AxHost.ConnectionPointCookie cookie;
         /// <summary>
         /// Backing delegates for the four public events. They are written only through the
         /// compare-and-swap accessors below and read by the RaiseOn methods. Null means no
@@ -983,7 +983,7 @@ namespace AxSCALELib
                 // DirectIO, data, error or status notification reaches the handlers, while
                 // property and method calls still work.
                 eventMulticaster = new AxSCALELib.AxScaleEventMulticaster(this);
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(SCALELib._DScaleEvents));
+                cookie = new AxHost.ConnectionPointCookie(ocx, eventMulticaster, typeof(SCALELib._DScaleEvents));
             }
             catch (System.Exception)
             {

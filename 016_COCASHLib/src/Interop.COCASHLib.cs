@@ -11,7 +11,7 @@ namespace COCASHLib
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("A9CD2884-061D-11D4-B62B-00004C937F50")]
     [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
-    public interface _DCoCash
+    public partial interface _DCoCash
     {
         /// <summary>
         /// With PreserveSig the int result is returned as-is rather than turned into an exception,
@@ -142,7 +142,7 @@ namespace COCASHLib
     [ClassInterface(ClassInterfaceType.None), ComSourceInterfaces("COCASHLib._DCoCashEvents\0\0"), Guid("A9CD2886-061D-11D4-B62B-00004C937F50")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     [ComImport]
-    public class OPOSCashDrawerClass : _DCoCash, OPOSCashDrawer, _DCoCashEvents_Event
+    public partial class OPOSCashDrawerClass : _DCoCash, OPOSCashDrawer, _DCoCashEvents_Event
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(22)]

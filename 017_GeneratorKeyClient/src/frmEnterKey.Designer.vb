@@ -11,11 +11,11 @@ Partial Class frmEnterKey
         End If
         MyBase.Dispose(disposing)
     End Sub
-    Friend WithEvents txtKey1 As System.Windows.Forms.TextBox
-    Friend WithEvents txtKey2 As System.Windows.Forms.TextBox
-    Friend WithEvents txtKey3 As System.Windows.Forms.TextBox
-    Friend WithEvents txtKey4 As System.Windows.Forms.TextBox
-    Friend WithEvents txtKey5 As System.Windows.Forms.TextBox
+    Public WithEvents txtKey1 As System.Windows.Forms.TextBox
+    Public WithEvents txtKey2 As System.Windows.Forms.TextBox
+    Public WithEvents txtKey3 As System.Windows.Forms.TextBox
+    Public WithEvents txtKey4 As System.Windows.Forms.TextBox
+    Public WithEvents txtKey5 As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
@@ -791,12 +791,12 @@ Partial Class frmEnterKey
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents lblExpiresOn As System.Windows.Forms.Label
+    Public WithEvents lblExpiresOn As System.Windows.Forms.Label
     Friend WithEvents dtpExpiryDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents lblCompanyName1 As System.Windows.Forms.Label
-    Friend WithEvents lblCompanyName As System.Windows.Forms.TextBox
+    Public WithEvents lblCompanyName As System.Windows.Forms.TextBox
     Friend WithEvents cmd9 As System.Windows.Forms.Button
     Friend WithEvents cmd8 As System.Windows.Forms.Button
     Friend WithEvents cmd7 As System.Windows.Forms.Button

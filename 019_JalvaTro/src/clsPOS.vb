@@ -28,6 +28,15 @@ Public Class clsPOS
         ''' regardless.
         ''' </summary>
         None = 40
+        ' The names the till passes, joined to the makes above.
+        J2 = J2Display
+        DigiPos = DigiPosD510
+        Other = BatchFileBased
+        EpsonFrance = Epson
+        IBM_Display = IBM
+        DynamicTower = Toshiba
+        UnknownCompany = Epson
+        SurePos = IBM
     End Enum
     Sub OpenCashDrawer(ByVal tCompanyType As CompanyType, ByVal DeviceName As String)
         ' Partner, RS232 and IBM have no drawer handler, so for them this call does nothing.

@@ -266,13 +266,8 @@ namespace OPOSDRWLib
 
         private global::System.Runtime.InteropServices.UCOMIConnectionPoint m_ConnectionPoint;
 
-        /// <summary>
-        /// SuppressFinalize after the cleanup keeps the finalizer from running the same cleanup a
-        /// second time.
-        /// </summary>
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -286,7 +281,7 @@ namespace OPOSDRWLib
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("OPOSDRWLib._DOPOSDRWEvents\0\0")]
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(34)))]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public class OPOSDRWClass : global::OPOSDRWLib._DOPOSDRW, global::OPOSDRWLib.OPOSDRW, global::OPOSDRWLib._DOPOSDRWEvents_Event
+    public partial class OPOSDRWClass : global::OPOSDRWLib._DOPOSDRW, global::OPOSDRWLib.OPOSDRW, global::OPOSDRWLib._DOPOSDRWEvents_Event
     {
         /// <summary>
         /// PreserveSig passes the returned int straight through as the device's result code, so a
@@ -348,7 +343,7 @@ namespace OPOSDRWLib
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4112)))]
     [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _DOPOSDRW
+    public partial interface _DOPOSDRW
     {
         [global::System.Runtime.InteropServices.DispIdAttribute(16)]
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
@@ -413,11 +408,9 @@ namespace OPOSDRWLib
     /// The ref parameters mirror the sink signature, so a handler's changes to pData and pString
     /// flow back to the device.
     /// </summary>
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DOPOSDRWEvents_DirectIOEventEventHandler(int EventNumber, ref int pData, [global::System.Runtime.InteropServices.MarshalAs(global::System.Runtime.InteropServices.UnmanagedType.BStr)] ref string pString);
 
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(16)))]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void _DOPOSDRWEvents_StatusUpdateEventEventHandler(int Data);
 }

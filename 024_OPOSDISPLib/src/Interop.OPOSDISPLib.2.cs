@@ -95,7 +95,6 @@ namespace OPOSDISPLib
 
 		public void  Dispose()
 		{
-			this.Finalize();
 			System.GC.SuppressFinalize(this);
 		}
 	}

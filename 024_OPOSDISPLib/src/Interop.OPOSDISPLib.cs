@@ -62,7 +62,7 @@ namespace OPOSDISPLib {
     [ClassInterface(ClassInterfaceType.None)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
     [ComSourceInterfaces((typeof(_DOPOSDISPEvents)))]
-    public class OPOSDISPClass : _DOPOSDISP, OPOSDISP, _DOPOSDISPEvents_Event {
+    public partial class OPOSDISPClass : _DOPOSDISP, OPOSDISP, _DOPOSDISPEvents_Event {
 
         /// <summary>
         /// PreserveSig keeps the integer result as returned by the control instead of turning a
@@ -158,7 +158,7 @@ namespace OPOSDISPLib {
     [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     [Guid("CE3694E1-0FC2-11D0-8370-444553540000")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    public interface _DOPOSDISP {
+    public partial interface _DOPOSDISP {
         
         /// <summary>
         /// Each DispId here must match the one on the class member of the same name, because calls
@@ -260,6 +260,5 @@ namespace OPOSDISPLib {
     /// back through the sink.
     /// </summary>
     [ComVisible(false)]
-    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public delegate void _DOPOSDISPEvents_DirectIOEventEventHandler(int EventNumber, ref int pData, [MarshalAs(UnmanagedType.BStr)] ref string pString);
 }

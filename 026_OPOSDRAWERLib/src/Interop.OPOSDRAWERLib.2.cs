@@ -176,7 +176,6 @@ namespace OPOSDRAWERLib
 
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
 

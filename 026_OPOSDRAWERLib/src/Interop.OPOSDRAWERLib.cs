@@ -71,7 +71,7 @@ namespace OPOSDRAWERLib
 	[ComSourceInterfaces("OPOSDRAWERLib._DOPOSDRAWEREvents\0\0")]
 	[Guid("81C797A6-D4CA-11D3-A61E-00C0F6B05A9C")]
 	[ClassInterface(ClassInterfaceType.None)]
-	public class OPOSDRAWERClass : _DOPOSDRAWER, OPOSDRAWER, _DOPOSDRAWEREvents_Event
+	public partial class OPOSDRAWERClass : _DOPOSDRAWER, OPOSDRAWER, _DOPOSDRAWEREvents_Event
 	{
 		/// <summary>
 		/// PreserveSig keeps these results as plain int codes; a failing call returns a code and
@@ -145,7 +145,7 @@ namespace OPOSDRAWERLib
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
 	[TypeLibType(4112)]
 	[Guid("81C797A4-D4CA-11D3-A61E-00C0F6B05A9C")]
-	public interface _DOPOSDRAWER
+	public partial interface _DOPOSDRAWER
 	{
 		[DispId(20)]
 		[MethodImpl(MethodImplOptions.InternalCall | MethodImplOptions.PreserveSig)]
@@ -222,11 +222,9 @@ namespace OPOSDRAWERLib
 	/// Handler signature must match DirectIOEvent, including both ref parameters, for the sink to
 	/// forward it.
 	/// </summary>
-	[TypeLibType(16)]
 	[ComVisible(false)]
 	public delegate void _DOPOSDRAWEREvents_DirectIOEventEventHandler([In] int EventNumber, [In][Out] ref int pData, [In][Out][MarshalAs(UnmanagedType.BStr)] ref string pString);
 
 	[ComVisible(false)]
-	[TypeLibType(16)]
 	public delegate void _DOPOSDRAWEREvents_StatusUpdateEventEventHandler([In] int Data);
 }

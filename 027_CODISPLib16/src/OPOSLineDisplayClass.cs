@@ -9,7 +9,7 @@ namespace CODISPLib16
     /// object. The event names are taken from the source interface named here.
     /// </summary>
     [ComImport, ComSourceInterfaces("CODISPLib16._DCoDispEvents\0\0"), TypeLibType((short) 0x22), ClassInterface((short) 0), Guid("49EDDE15-DE45-11D5-858D-006008C9A3C7")]
-    public class OPOSLineDisplayClass : _DCoDisp, OPOSLineDisplay, _DCoDispEvents_Event
+    public partial class OPOSLineDisplayClass : _DCoDisp, OPOSLineDisplay, _DCoDispEvents_Event
     {
         /// <summary>
         /// PreserveSig keeps the device's result code as the int return value and raises no
@@ -100,7 +100,7 @@ namespace CODISPLib16
     /// DispId must match the one on the class member of the same name.
     /// </summary>
     [ComImport, Guid("49EDDE13-DE45-11D5-858D-006008C9A3C7"), TypeLibType((short) 0x1010), InterfaceType((short) 2)]
-    public interface _DCoDisp
+    public partial interface _DCoDisp
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x2c)]
         int Open([MarshalAs(UnmanagedType.BStr)] string DeviceName);

@@ -8,7 +8,7 @@ namespace LINEDISPLAYLib
     /// events come through the _DLineDisplayEvents source interface.
     /// </summary>
     [ComImport, TypeLibType((short) 34), Guid("4559CC03-36BF-11CF-88F3-02608CA3BE43"), ComSourceInterfaces("LINEDISPLAYLib._DLineDisplayEvents\0\0"), ClassInterface((short) 0)]
-    public class LineDisplayClass : _DLineDisplay, LineDisplay, _DLineDisplayEvents_Event
+    public partial class LineDisplayClass : _DLineDisplay, LineDisplay, _DLineDisplayEvents_Event
     {
         /// <summary>
         /// PreserveSig means each method gives back the control's integer result code instead of

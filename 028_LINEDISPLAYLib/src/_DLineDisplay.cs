@@ -8,7 +8,7 @@ namespace LINEDISPLAYLib
     /// member order, decide which control method runs.
     /// </summary>
     [ComImport, Guid("4559CC01-36BF-11CF-88F3-02608CA3BE43"), TypeLibType((short) 4112), InterfaceType((short) 2)]
-    public interface _DLineDisplay
+    public partial interface _DLineDisplay
     {
         /// <summary>
         /// BStr marshalling turns the managed string into a COM BSTR for the call.

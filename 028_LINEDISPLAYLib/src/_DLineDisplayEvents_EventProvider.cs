@@ -83,7 +83,6 @@ namespace LINEDISPLAYLib
 
 		public void Dispose()
 		{
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
 

@@ -52,7 +52,6 @@ namespace ZalroZo
 
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
 

@@ -274,6 +274,8 @@ Public Class FinderUK
 
 
         Dim objPAFSvc As New postcodeanywhere.services.LookupUK()
+        ' The service's address comes from the PostcodeLookupUrl setting when one is given.
+        If getStringValue(System.Configuration.ConfigurationManager.AppSettings("PostcodeLookupUrl"), True) <> "" Then objPAFSvc.Url = System.Configuration.ConfigurationManager.AppSettings("PostcodeLookupUrl")
 
         Dim oHistoryItem As New HistoryItem
         Dim Results As NorteZa.postcodeanywhere.services.AddressResults

@@ -49,8 +49,8 @@ Module ModReports
             For Each Crtable In sourcereport.Database.Tables
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -177,8 +177,8 @@ Module ModReports
             For Each Crtable In sourcereport.Database.Tables
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -273,8 +273,8 @@ Module ModReports
             For Each Crtable In sourcereport.Database.Tables
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
 
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)
@@ -367,8 +367,8 @@ Module ModReports
             For Each Crtable In sourcereport.Database.Tables
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -459,7 +459,7 @@ Module ModReports
         ' Built from Appinfo items 15 (server), 16 (database), 2 and 3. The same four values are
         ' applied to the report login below, so the data and the report tables refer to the same
         ' database.
-        sourceSQLConnString = "Server=" & Appinfo.Item(15) & ";Database=" & Appinfo.Item(16) & ";Uid=" & Appinfo.Item(2) & ";Pwd=" & Appinfo.Item(3)
+        sourceSQLConnString = "Server=" & Appinfo(15) & ";Database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3)
         ' This is loaded before the report file. A failed query leaves data_set as Nothing and
         ' only surfaces later, at SetDataSource.
         data_set = Loaddatatable1(Sql, sourceSQLConnString)
@@ -469,7 +469,7 @@ Module ModReports
             sourcerReport.Load(ReportPath)
             ' SetDatabaseLogon covers the main report and its subreports. The per-table loop below
             ' also overrides the server and database names stored in the .rpt.
-            sourcerReport.SetDatabaseLogon(Appinfo.Item(2), Appinfo.Item(3), Appinfo.Item(15), Appinfo.Item(16))
+            sourcerReport.SetDatabaseLogon(Appinfo(2), Appinfo(3), Appinfo(15), Appinfo(16))
 
             ' Unlike the print routines, a report without a "SearchCriteria" parameter is allowed
             ' here. The error is swallowed and the report shows unfiltered.
@@ -528,10 +528,10 @@ Module ModReports
             For Each crtable In sourcerReport.Database.Tables
                 crtableLogoninfo = crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
-                    .DatabaseName = Appinfo.Item(16)
-                    .ServerName = Appinfo.Item(15)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
+                    .DatabaseName = Appinfo(16)
+                    .ServerName = Appinfo(15)
                 End With
                 crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -650,8 +650,8 @@ Module ModReports
             For Each crtable In sourcerReport.Database.Tables
                 crtableLogoninfo = crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
 
                 crtable.ApplyLogOnInfo(crtableLogoninfo)
@@ -710,8 +710,8 @@ Module ModReports
             For Each crtable In sourcerReport.Database.Tables
                 crtableLogoninfo = crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
                 crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -772,8 +772,8 @@ Module ModReports
             For Each crtable In sourcerReport.Database.Tables
                 crtableLogoninfo = crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
 
                 crtable.ApplyLogOnInfo(crtableLogoninfo)
@@ -841,8 +841,8 @@ Module ModReports
             For Each crtable In sourcerReport.Database.Tables
                 crtableLogoninfo = crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
 
                 crtable.ApplyLogOnInfo(crtableLogoninfo)
@@ -1096,8 +1096,8 @@ Module ModReports
             For Each Crtable In RTP.Database.Tables
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                 End With
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)
             Next
@@ -1160,7 +1160,7 @@ Module ModReports
     Public Sub PrintReporttoPrinterSubReport_sqlconn_1(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal SubReportParam1 As String = "", Optional ByVal SubReportsql1 As String = "", Optional ByVal SubReportParam2 As String = "", Optional ByVal SubReportsql2 As String = "", Optional ByVal SubReportParam3 As String = "", Optional ByVal SubReportsql3 As String = "", Optional ByVal SubReportParam4 As String = "", Optional ByVal SubReportsql4 As String = "", Optional ByVal SubReportParam5 As String = "", Optional ByVal SubReportsql5 As String = "", Optional ByVal SubReportParam6 As String = "", Optional ByVal SubReportsql6 As String = "", Optional ByVal SubReportParam7 As String = "", Optional ByVal SubReportsql7 As String = "", Optional ByVal SubReportParam8 As String = "", Optional ByVal SubReportsql8 As String = "", Optional ByVal DisplayOnly As Boolean = False, Optional ByVal export As Boolean = False)
         ' Built from Appinfo items 15, 16, 2 and 3, the same values applied to the report tables
         ' below. The connection stays open while the subreport queries run.
-        Dim con As New SqlClient.SqlConnection("server=" & Appinfo(15) & ";database=" & Appinfo(16) & ";Uid=" & Appinfo.Item(2) & ";Pwd=" & Appinfo.Item(3))
+        Dim con As New SqlClient.SqlConnection("server=" & Appinfo(15) & ";database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
         con.Open()
         Dim cmd As New SqlClient.SqlCommand(Sql, con)
 
@@ -1314,8 +1314,8 @@ Module ModReports
                 crtableLogoninfo = Crtable.LogOnInfo
                 With crtableLogoninfo.ConnectionInfo
                     .ServerName = Appinfo(15)
-                    .UserID = Appinfo.Item(2)
-                    .Password = Appinfo.Item(3)
+                    .UserID = Appinfo(2)
+                    .Password = Appinfo(3)
                     .DatabaseName = Appinfo(16)
                 End With
                 Crtable.ApplyLogOnInfo(crtableLogoninfo)

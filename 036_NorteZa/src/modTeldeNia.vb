@@ -707,8 +707,6 @@ Partial Module modTeldeNia
         NewMainScreen.ShowDialog()
     End Sub
 
-    Public Property sqlstr As String
-
     ''' <summary>
     ''' GetAppInfo must run first because the connection is built from Appinfo entries 15, 16, 2 and
     ''' 3.

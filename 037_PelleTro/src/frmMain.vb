@@ -188,31 +188,31 @@ Public Class frmMain
 
             If DisplayCustomisedSalesReceipt = "Yes" Then
                 If PriceType = "Wholesale" Then
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary", "", "", "")
                 Else
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "BranchDetails", "PaymentDetails")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "BranchDetails", "PaymentDetails", "", "", "")
                 End If
 
             ElseIf DisplayNewSalesReceipt = "Yes" Then
                 If PriceType = "Wholesale" Then
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary", "", "", "")
                 Else
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "PaymentDetails", "VATSummary")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "PaymentDetails", "VATSummary", "", "", "")
                 End If
             Else
                 If PriceType = "Wholesale" Then
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt", "PaymentDetails", "VATSummary", "", "", "")
                 Else
-                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "BranchDetails", "PaymentDetails", "VATSummary")
+                    IntialiseSalesReport("..\crpt_ReceiptSize_ProductsReceipt.rpt", "BranchDetails", "PaymentDetails", "VATSummary", "", "")
                 End If
             End If
             If PriceType = "Wholesale" Then
-                IntialiseSalesReport("..\crpt_ReceiptSize_refundReceipt_Ev.rpt", "BranchDetails", "PaymentDetails", , , , ReceiptType.Refunds)
+                IntialiseSalesReport("..\crpt_ReceiptSize_refundReceipt_Ev.rpt", "BranchDetails", "PaymentDetails", "", "", "", ReceiptType.Refunds)
             Else
-                IntialiseSalesReport("..\crpt_ReceiptSize_refundReceipt.rpt", "BranchDetails", "PaymentDetails", , , , ReceiptType.Refunds)
+                IntialiseSalesReport("..\crpt_ReceiptSize_refundReceipt.rpt", "BranchDetails", "PaymentDetails", "", "", "", ReceiptType.Refunds)
             End If
 
-            IntialiseSalesReport("..\crptEndOfDayBalancingDenominations_Receipt.rpt", "BranchDetails", "PayOut", "SalesVATReport", , , ReceiptType.EndofDay)
+            IntialiseSalesReport("..\crptEndOfDayBalancingDenominations_Receipt.rpt", "BranchDetails", "PayOut", "SalesVATReport", "", "", ReceiptType.EndofDay)
             IntialiseSalesReport("..\crptSalesSummaryReport.rpt", "BranchInformation", "CategoriesSummary", "Takings", "DiscountsSummary", "PayOut", ReceiptType.SalesSummaryorXZReadings, "SalesVAT")
             System.Windows.Forms.Cursor.Current = Cursors.Default
         Catch ex As Exception

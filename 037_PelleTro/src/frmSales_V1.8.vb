@@ -12,8 +12,6 @@ Imports System.Security.Cryptography
 Partial Public Class frmSales_V1
     Inherits System.Windows.Forms.Form
 
-    Private Property ClickedHotKeyMenu As String
-
     Private Sub cmdUnHoldSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUnHoldSales.Click
 
         ' Row 0 is the grid's header, so more than one row means the current order already has

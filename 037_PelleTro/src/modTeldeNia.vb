@@ -57,8 +57,6 @@ Partial Module modTeldeNia
     Private _DoNotDisplayEOD As Boolean = False
     Private _Paypoint As Boolean = False
     Private _PayZone As Boolean = False
-    Private _OnlyTill As Boolean = False
-    Private _EnableMiscCommission As Boolean = False
     Public ScreenType1 As String = ""
 
     Public EditingAppointmentID As Integer

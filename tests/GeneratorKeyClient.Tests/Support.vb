@@ -1,0 +1,96 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Linq
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>
+''' Test support (shared with POSConfig.Tests): starts a stand-in server when nothing listens on its
+''' port, and answers the dialogs a handler opens.
+''' </summary>
+Public Module Support
+    Public Function RepoRoot() As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(dir, "Enterprise.sln"))
+            dir = Path.GetDirectoryName(dir)
+        End While
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' Starts stubs/&lt;exe&gt; (arguments args) unless something listens on 127.0.0.1:port; disposing
+    ''' the result stops what was started here.
+    ''' </summary>
+    Public Function Serving(ByVal port As Integer, ByVal exe As String, ByVal args As String) As IDisposable
+        If Listening(port) Then Return New Started(Nothing)
+        Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), exe) & """ " & args) With {.UseShellExecute = False})
+        For i As Integer = 1 To 100
+            If Listening(port) Then Exit For
+            Thread.Sleep(100)
+        Next
+        Return New Started(p)
+    End Function
+
+    ''' <summary>The SQL Server stand-in on 127.0.0.1:1433 (own data folder when started here).</summary>
+    Public Function SqlStandIn() As IDisposable
+        Dim data As String = Path.Combine(Path.GetTempPath(), "licencetests-" & Guid.NewGuid().ToString("N"))
+        Return Serving(1433, "stubs/SqlServerStandIn/bin/Debug/SqlServerStandIn.exe", "--data """ & data & """")
+    End Function
+
+    Private Class Started
+        Implements IDisposable
+        Private ReadOnly p As Process
+        Public Sub New(ByVal p As Process)
+            Me.p = p
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+        End Sub
+    End Class
+
+    Private Function Listening(ByVal port As Integer) As Boolean
+        Try
+            Using New TcpClient("127.0.0.1", port)
+                Return True
+            End Using
+        Catch ex As SocketException
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs action on this thread. Each message box it opens is recorded as "caption: text" and
+    ''' closed; any other modal form is handed once to onDialog (run from the form's message loop),
+    ''' which must close it.
+    ''' </summary>
+    Public Function Answering(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim handled As New HashSet(Of Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                       seen.Add(f.Text & ": " & CStr(text.GetValue(f)))
+                                       f.Close()
+                                   ElseIf f.Modal AndAlso onDialog IsNot Nothing AndAlso handled.Add(f) Then
+                                       Dim dlg As Form = f
+                                       dlg.BeginInvoke(Sub() onDialog(dlg))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>The control named name anywhere on form.</summary>
+    Public Function Ctl(ByVal form As Form, ByVal name As String) As Control
+        Return form.Controls.Find(name, True)(0)
+    End Function
+End Module
