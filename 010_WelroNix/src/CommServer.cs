@@ -399,9 +399,30 @@ namespace WelroNix
 		{
 			get {return _RefPhonenumber;}
 		}
-		public TranStatus TransactionStatus
+		// Named CurrentStatus: the name TransactionStatus is the nested enum below.
+		public TranStatus CurrentStatus
 		{
 			get {return _TransactionStatus;}
+		}
+
+		/// <summary>
+		/// TranStatus and TranAutorisation under the names 036's card-present payment form uses.
+		/// </summary>
+		public enum TransactionStatus
+		{
+			Complete = TranStatus.Authorised,
+			CommitRequired = TranStatus.Completed,
+			MessageFromDevice = TranStatus.Reversed,
+			AuthoriseReferralRequired = TranStatus.Referred,
+			Refused = TranStatus.Declined,
+			DeviceRequestTimedOut = TranStatus.TimedOut,
+			HostError = TranStatus.SystemError
+		}
+
+		public enum TransactionAuthorisationStatus
+		{
+			Authorised = TranAutorisation.CompleteTransaction,
+			Refused = TranAutorisation.SignNotMatched
 		}
 		public string  TransactionMessage
 		{

@@ -25,6 +25,14 @@ Public Class Form1
     Public gDbName, gDbUser, gDbPassword, gServerName As String
 
     Private Sub SetDbConnections()
+        ' Run on its own, no caller has set the g fields: they come from the program's settings.
+        If gServerName = "" Then
+            GetParameters()
+            gDbName = ModConn.Till_DetailsDatabase
+            gServerName = ModConn.Till_DetailsIP
+            gDbUser = ModConn.Till_DetailsUserID
+            gDbPassword = ModConn.Till_DetailsPassword
+        End If
         ModConn.Till_DetailsDatabase = gDbName
         ModConn.Till_DetailsIP = gServerName
         ModConn.Till_DetailsUserID = gDbUser

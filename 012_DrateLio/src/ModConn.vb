@@ -82,8 +82,16 @@ Module ModConn
         End If
     End Sub
 
+    ''' <summary>
+    ''' The database the program connects to, from its settings (App.config).
+    ''' </summary>
     Public Sub GetParameters()
-
+        Dim appSettings As System.Collections.Specialized.NameValueCollection
+        appSettings = System.Configuration.ConfigurationSettings.AppSettings
+        Till_DetailsIP = appSettings.Get("ServerName")
+        Till_DetailsDatabase = appSettings.Get("DBName")
+        Till_DetailsUserID = appSettings.Get("UserID")
+        Till_DetailsPassword = appSettings.Get("Password")
     End Sub
 
     ''' <summary>

@@ -64,15 +64,16 @@ Public Module modGenareteClient
 
     ''' <summary>
     ''' Keeps licence values out of plain sight in sysKeys/sysModules1; Decrypt gives the text back.
-    ''' This pair is written from its callers (a reversible text transform) and is not the maker's
-    ''' scheme, so values stored by the maker's own builds do not read back (they count as expired).
+    ''' The scheme belongs to the maker's licensing and is in none of these files; it is not
+    ''' recreated. Both raise, so nothing is stored and no stored value reads back (it counts as
+    ''' expired): documented gap, the check stays closed.
     ''' </summary>
     Public Function Encrypt(ByVal Text As String) As String
-        Return Convert.ToBase64String(System.Text.Encoding.Unicode.GetBytes(StrReverse(Text)))
+        Throw New NotSupportedException("The licence value scheme is not available.")
     End Function
 
     Public Function Decrypt(ByVal Text As String) As String
-        Return StrReverse(System.Text.Encoding.Unicode.GetString(Convert.FromBase64String(Text)))
+        Throw New NotSupportedException("The licence value scheme is not available.")
     End Function
 
     ''' <summary>

@@ -99,8 +99,8 @@ Public Class frmPosConfigv2
             End Try
 
             If SoftwareType = "QUARIREN" Then
-                Me.PictureBox1.Image = Image.FromFile(Application.StartupPath + "\logo.png")
-                Me.PictureBox2.Image = Image.FromFile(Application.StartupPath + "\logo.png")
+                Me.PictureBox1.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
+                Me.PictureBox2.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
                 Me.Label8.Text = "Thank you for choosing a quariren system" & vbCrLf & "We will now ask you some questions to configure your system." & vbCrLf & vbCrLf & "Is this the only system you have or the server?"
 
 
@@ -114,8 +114,8 @@ Public Class frmPosConfigv2
 
             Else
 
-                Me.PictureBox1.Image = Image.FromFile(Application.StartupPath + "\logo.png")
-                Me.PictureBox2.Image = Image.FromFile(Application.StartupPath + "\logo.png")
+                Me.PictureBox1.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
+                Me.PictureBox2.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "logo.png"))
                 Me.Label8.Text = "Thank you for choosing a Obsatia system" & vbCrLf & "We will now ask you some questions to configure your system." & vbCrLf & vbCrLf & "Is this the only system you have or the server?"
 
                 Me.Label3.Text = Replace(Me.Label3.Text, "quariren", "Obsatia")

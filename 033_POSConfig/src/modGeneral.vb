@@ -28,6 +28,18 @@ Public Module modGeneral
     Private Const SqlPwd As String = "DB_PASSWORD_A"
 
     ''' <summary>
+    ''' Start: runs the wizard. Its Load ends the program with Application.Exit when ValidLicense.txt
+    ''' says setup is done; Mono then disposes the form before Run shows it, which ends the run here.
+    ''' </summary>
+    Public Sub Main()
+        Dim frm As New frmPosConfigv2
+        Try
+            Application.Run(frm)
+        Catch ex As ObjectDisposedException When frm.IsDisposed
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Looks up the config files of the chosen software in app.config ("RetailAdminConfig",
     ''' "RetailTillConfig", ...); relative paths are from the wizard's folder.
     ''' </summary>

@@ -21,7 +21,13 @@ Public Class FinderUK
 
     Public Sub New()
         m_objList = New ArrayList
+        ' The service's address, from the PostcodeLookupUrl setting when one is given. It is read here,
+        ' before any proxy exists: under Mono, making a web service proxy turns the settings over to the
+        ' web configuration, where this setting is not found.
+        m_strLookupUrl = getStringValue(System.Configuration.ConfigurationManager.AppSettings("PostcodeLookupUrl"), True)
     End Sub
+
+    Protected m_strLookupUrl As String
 
 
 
@@ -274,8 +280,7 @@ Public Class FinderUK
 
 
         Dim objPAFSvc As New postcodeanywhere.services.LookupUK()
-        ' The service's address comes from the PostcodeLookupUrl setting when one is given.
-        If getStringValue(System.Configuration.ConfigurationManager.AppSettings("PostcodeLookupUrl"), True) <> "" Then objPAFSvc.Url = System.Configuration.ConfigurationManager.AppSettings("PostcodeLookupUrl")
+        If m_strLookupUrl <> "" Then objPAFSvc.Url = m_strLookupUrl
 
         Dim oHistoryItem As New HistoryItem
         Dim Results As NorteZa.postcodeanywhere.services.AddressResults

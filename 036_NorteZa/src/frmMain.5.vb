@@ -90,7 +90,8 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Fills the left list with the entries of one MainMenu key: the screens the user may open
     ''' (and whose menu item this edition shows), or the group names for "Main Menu". A sub-list
-    ''' starts with an entry back to the main menu.
+    ''' starts with an entry back to the main menu. The first column holds the icon, the second
+    ''' the caption.
     ''' </summary>
     Public Sub FillListView(ByVal MenuName As String)
         Dim lvItem As ListViewItem
@@ -101,13 +102,15 @@ Partial Public Class frmMain
         lstVwMenu.BeginUpdate()
         lstVwMenu.Items.Clear()
         If MenuName <> "Main Menu" Then
-            lvItem = lstVwMenu.Items.Add("<< Main Menu", 1)
+            lvItem = lstVwMenu.Items.Add("", 1)
+            lvItem.SubItems.Add("<< Main Menu")
             lvItem.Tag = "Main Menu"
         End If
         For Each Entry As String In CType(MainMenu(MenuName), ArrayList)
             If MainMenu.ContainsKey(Entry) _
                OrElse (gAccessScreens.Contains(Entry) AndAlso CType(MenuItemOf(Entry), MenuItem).Visible) Then
-                lvItem = lstVwMenu.Items.Add(Entry, IIf(MainMenu.ContainsKey(Entry), 1, 0))
+                lvItem = lstVwMenu.Items.Add("", IIf(MainMenu.ContainsKey(Entry), 1, 0))
+                lvItem.SubItems.Add(Entry)
                 lvItem.Tag = Entry
             End If
         Next
@@ -135,7 +138,6 @@ Partial Public Class frmMain
         End Try
         Me.Text = AppTitle
         lblCompany.Text = gBranchName
-        lblCompany.Visible = True
         lstVwMenu.Height = Me.ClientSize.Height - lstVwMenu.Top
         BuildMainMenu()
         If SystemUniqueID = "" Then GetSystemID()

@@ -1,4 +1,4 @@
-Public Class frmNewEmployee
+﻿Public Class frmNewEmployee
     Dim rsUser As ADODB.Recordset = New ADODB.Recordset
     Public Mode As String
     Public SelectedUserCode As String
@@ -261,7 +261,8 @@ Public Class frmNewEmployee
             Exit Function
         End If
 
-        If Not Vldn_CheckNotNull(cmbAccessGroup, "Access Group") Then
+        ' The access group is asked for only where access rights go by group; otherwise its box is hidden.
+        If AccessRightsbyGroup = "Yes" AndAlso Not Vldn_CheckNotNull(cmbAccessGroup, "Access Group") Then
             ValidateForm = False
             Exit Function
         End If

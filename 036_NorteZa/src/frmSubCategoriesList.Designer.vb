@@ -19,6 +19,12 @@ Partial Class frmSubCategoriesList
     Friend WithEvents NetResize1 As Softgroup.NetResize.NetResize
     Friend WithEvents grdSubCategoriesList As C1.Win.C1FlexGrid.C1FlexGrid
     Friend WithEvents lblCaption As System.Windows.Forms.Label
+    Friend WithEvents lblCategory As System.Windows.Forms.Label
+    Friend WithEvents cmbCategoryLevel1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCategoryName As System.Windows.Forms.Label
+    Friend WithEvents txtCategoryName As System.Windows.Forms.TextBox
+    Friend WithEvents lblDescription As System.Windows.Forms.Label
+    Friend WithEvents txtDescription As System.Windows.Forms.TextBox
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents btnModify As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
@@ -30,6 +36,12 @@ Partial Class frmSubCategoriesList
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.lblCaption = New System.Windows.Forms.Label
+        Me.lblCategory = New System.Windows.Forms.Label
+        Me.cmbCategoryLevel1 = New System.Windows.Forms.ComboBox
+        Me.lblCategoryName = New System.Windows.Forms.Label
+        Me.txtCategoryName = New System.Windows.Forms.TextBox
+        Me.lblDescription = New System.Windows.Forms.Label
+        Me.txtDescription = New System.Windows.Forms.TextBox
         Me.NetResize1 = New Softgroup.NetResize.NetResize(Me.components)
         Me.grdSubCategoriesList = New C1.Win.C1FlexGrid.C1FlexGrid
         Me.btnAdd = New System.Windows.Forms.Button
@@ -65,11 +77,58 @@ Partial Class frmSubCategoriesList
         Me.grdSubCategoriesList.BorderStyle = C1.Win.C1FlexGrid.Util.BaseControls.BorderStyleEnum.FixedSingle
         Me.grdSubCategoriesList.ExtendLastCol = True
         Me.grdSubCategoriesList.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.grdSubCategoriesList.Location = New System.Drawing.Point(0, 61)
+        Me.grdSubCategoriesList.Location = New System.Drawing.Point(0, 100)
         Me.grdSubCategoriesList.Name = "grdSubCategoriesList"
         Me.grdSubCategoriesList.SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
-        Me.grdSubCategoriesList.Size = New System.Drawing.Size(844, 683)
+        Me.grdSubCategoriesList.Size = New System.Drawing.Size(844, 644)
         Me.grdSubCategoriesList.TabIndex = 1
+        '
+        'lblCategory
+        '
+        Me.lblCategory.Location = New System.Drawing.Point(8, 70)
+        Me.lblCategory.Name = "lblCategory"
+        Me.lblCategory.Size = New System.Drawing.Size(90, 21)
+        Me.lblCategory.TabIndex = 2
+        Me.lblCategory.Text = "Category"
+        '
+        'cmbCategoryLevel1
+        '
+        Me.cmbCategoryLevel1.Location = New System.Drawing.Point(100, 70)
+        Me.cmbCategoryLevel1.Name = "cmbCategoryLevel1"
+        Me.cmbCategoryLevel1.Size = New System.Drawing.Size(200, 21)
+        Me.cmbCategoryLevel1.TabIndex = 3
+        '
+        'lblCategoryName
+        '
+        Me.lblCategoryName.Location = New System.Drawing.Point(310, 70)
+        Me.lblCategoryName.Name = "lblCategoryName"
+        Me.lblCategoryName.Size = New System.Drawing.Size(90, 21)
+        Me.lblCategoryName.TabIndex = 4
+        Me.lblCategoryName.Text = "Sub Category"
+        '
+        'txtCategoryName
+        '
+        Me.txtCategoryName.Location = New System.Drawing.Point(400, 70)
+        Me.txtCategoryName.Name = "txtCategoryName"
+        Me.txtCategoryName.Size = New System.Drawing.Size(180, 21)
+        Me.txtCategoryName.TabIndex = 5
+        '
+        'lblDescription
+        '
+        Me.lblDescription.Location = New System.Drawing.Point(590, 70)
+        Me.lblDescription.Name = "lblDescription"
+        Me.lblDescription.Size = New System.Drawing.Size(80, 21)
+        Me.lblDescription.TabIndex = 6
+        Me.lblDescription.Text = "Description"
+        '
+        'txtDescription
+        '
+        Me.txtDescription.Location = New System.Drawing.Point(670, 70)
+        Me.txtDescription.Name = "txtDescription"
+        Me.txtDescription.Size = New System.Drawing.Size(170, 21)
+        Me.txtDescription.TabIndex = 7
+        Me.cmbCategoryLevel1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.txtCategoryName.MaxLength = 50
         '
         'btnAdd
         '
@@ -115,6 +174,12 @@ Partial Class frmSubCategoriesList
         Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.btnModify)
         Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.lblCategory)
+        Me.Controls.Add(Me.cmbCategoryLevel1)
+        Me.Controls.Add(Me.lblCategoryName)
+        Me.Controls.Add(Me.txtCategoryName)
+        Me.Controls.Add(Me.lblDescription)
+        Me.Controls.Add(Me.txtDescription)
         Me.Controls.Add(Me.lblCaption)
         Me.Controls.Add(Me.grdSubCategoriesList)
         Me.Name = "frmSubCategoriesList"

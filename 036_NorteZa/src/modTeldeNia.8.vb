@@ -1,5 +1,8 @@
 Imports System.Data.SqlClient
 
+' The tests (tests/NorteZa.Tests) drive the screens through their controls and menu items.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("NorteZa.Tests")>
+
 Partial Module modTeldeNia
 
     ''' <summary>

@@ -2402,4 +2402,72 @@ Module ModReports
         VoucherReport.Refresh()
     End Sub
 
+#Region "Sales receipt and vouchers"
+    ''' <summary>
+    ''' Prints a sale's receipt through the shared SalesReport, with the layout and sub-reports
+    ''' frmMain.IntalisesalesReportThread loads for the same settings (the first print of a session
+    ''' loads them when that thread has not). An account customer's sale also goes to the A4 printer
+    ''' when one is set.
+    ''' </summary>
+    Public Sub PrintSalesRceipt(ByVal SalesOrderID As Decimal, ByVal PrinterName As String, ByVal A4PrinterName As String)
+        Dim ReportPath As String = "..\crpt_ReceiptSize_ProductsReceipt.rpt"
+        Dim Sub1, Sub2, Sub3 As String
+        Dim DT As DataTable
+
+        If PriceType = "Wholesale" Then
+            ReportPath = "..\crpt_ReceiptSize_ProductsReceipt_Ev.rpt"
+            Sub1 = "PaymentDetails" : Sub2 = "VATSummary" : Sub3 = ""
+        ElseIf DisplayCustomisedSalesReceipt = "Yes" Then
+            Sub1 = "BranchDetails" : Sub2 = "PaymentDetails" : Sub3 = ""
+        ElseIf DisplayNewSalesReceipt = "Yes" Then
+            Sub1 = "PaymentDetails" : Sub2 = "VATSummary" : Sub3 = ""
+        Else
+            Sub1 = "BranchDetails" : Sub2 = "PaymentDetails" : Sub3 = "VATSummary"
+        End If
+
+        PrintReporttoPrinterSubReport_sqlconn_Sales("Select * from View_SalesOrderReceipt where Sales_OrderID=" & SalesOrderID, ReportPath, PrinterName, 1, _
+            Sub1, ReceiptSubReportSql(Sub1, SalesOrderID), Sub2, ReceiptSubReportSql(Sub2, SalesOrderID), "", Sub3, ReceiptSubReportSql(Sub3, SalesOrderID))
+
+        If A4PrinterName <> "" Then
+            DT = LoadDataTable("Select IsNull(Cust_Id,'') as Cust_Id from Sales_mst where Sales_OrderID=" & SalesOrderID)
+            If DT.Rows.Count > 0 AndAlso getStringValue(DT.Rows(0)("Cust_Id"), True) <> "" Then
+                PrintReporttoPrinterSubReport("Select * from View_SalesOrderReceipt where Sales_OrderID=" & SalesOrderID, "..\crptA4SalesReceipt.rpt", A4PrinterName, 1, _
+                    "BranchDetails", ReceiptSubReportSql("BranchDetails", SalesOrderID), "PaymentDetails", ReceiptSubReportSql("PaymentDetails", SalesOrderID))
+            End If
+            DT.Dispose()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The rows each receipt sub-report shows for a sale.
+    ''' </summary>
+    Private Function ReceiptSubReportSql(ByVal SubReport As String, ByVal SalesOrderID As Decimal) As String
+        Select Case SubReport
+            Case "BranchDetails"
+                Return "Select * from Branch_Information where Br_Code='" & FixQuotes(gBranchCode) & "'"
+            Case "PaymentDetails"
+                Return "Select * from View_SalesPayments where Sales_OrderID=" & SalesOrderID
+            Case "VATSummary"
+                Return "Select Vat_Percentage,sum(VatAmount) as VatAmount,sum(Selling_Price) as Total from Sales_Dtl where Sales_OrderID=" & SalesOrderID & " group by Vat_Percentage"
+            Case Else
+                Return ""
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Prints one voucher for each gift card or voucher bought in the sale.
+    ''' </summary>
+    Public Sub CheckandPrintVouchers(ByVal SalesOrderID As Decimal, ByVal PrinterName As String)
+        Dim DT As DataTable
+        Dim i As Integer
+
+        DT = LoadDataTable("Select GiftCardRef from GiftCardLog where SalesOrderID=" & SalesOrderID & " and TransactionType='Buying'")
+        For i = 0 To DT.Rows.Count - 1
+            PrintReporttoPrinterSubReport_sqlconn_Voucher("Select * from GiftCardMaster where GiftCardRef='" & FixQuotes(getStringValue(DT.Rows(i)("GiftCardRef"), True)) & "'", "..\crpt_ReceiptSize_Voucher.rpt", PrinterName, 1, _
+                "BranchDetails", ReceiptSubReportSql("BranchDetails", SalesOrderID))
+        Next
+        DT.Dispose()
+    End Sub
+#End Region
+
 End Module

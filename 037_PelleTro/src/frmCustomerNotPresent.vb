@@ -74,6 +74,7 @@ Public Class frmCustomerNotPresent
 
         Parent = DirectCast(sender, TextBox)
 
+        obj.ShowDialog()
         Parent.Text = obj.gEnteredText
 
     End Sub

@@ -279,7 +279,7 @@ Partial Public Class frmPaymentForm_1
 
     End Sub
 
-    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
 
@@ -408,11 +408,11 @@ Partial Public Class frmPaymentForm_1
     End Sub
 
     ''' <summary>
-    ''' This handler is wired only to cmdCreditCustomer. The Card button reaches it through the call
-    ''' in Load. The local cmdCard hides the form field of the same name, so only the sender is
-    ''' recoloured.
+    ''' Serves the Card, Cheque, Bank Transfer and Credit Customer buttons (and Voucher, once its
+    ''' number is taken); the quick screen's Card reaches it through the call in Load. The local
+    ''' cmdCard hides the form field of the same name, so only the sender is recoloured.
     ''' </summary>
-    Private Sub cmdCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreditCustomer.Click
+    Private Sub cmdCard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreditCustomer.Click, cmdCard.Click, cmdCheque.Click, cmdBankTransfer.Click
 
         Dim cmdCard As Button
         SetDefaultColors()

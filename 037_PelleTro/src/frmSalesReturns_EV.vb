@@ -30,7 +30,7 @@ Partial Public Class frmSalesReturns_EV
     Friend WithEvents lblDeposit As System.Windows.Forms.Label
     Friend WithEvents lblAlreadyRefundedDeposit As System.Windows.Forms.Label
 
-    Private Sub txtSalesRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSalesRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSalesRef.KeyPress
         onlyNumbers(txtSalesRef, e, False, False)
         Try
             ' Enter (character 13), as sent by a scanner, triggers the lookup.
@@ -297,11 +297,11 @@ Partial Public Class frmSalesReturns_EV
         lblPostCode.Text = ""
     End Sub
 
-    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
 
-    Private Sub grdSales_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grdSales_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSales.Click
         Try
             If grdSales.Col = 10 Or grdSales.Col = 11 Then
                 Dim frmLogin As New frmNumPad

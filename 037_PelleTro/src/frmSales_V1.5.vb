@@ -255,7 +255,7 @@ Partial Public Class frmSales_V1
             ' A failure sending this byte is ignored so the text is still written.
             Try
 
-                CustomerDisp.Write(New Byte() {12})
+                CustomerDisp.Write(Chr(12))
             Catch ex As Exception
 
             End Try

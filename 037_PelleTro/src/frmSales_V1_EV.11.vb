@@ -492,7 +492,7 @@ Partial Public Class frmSales_V1_EV
         Catch ex As Exception
             ' Nothing is shown to the user on failure; the message is only logged with this
             ' method's name.
-            CaptureFailedLog(ex.Message, "frmSales_Load-frmSales_V1")
+            CaptureFailedLog(ex.Message, "frmSales_Load-frmSales_V1_EV")
         End Try
 
     End Sub

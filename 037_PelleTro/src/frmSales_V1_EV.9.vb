@@ -210,7 +210,7 @@ Partial Public Class frmSales_V1_EV
                 ' A configured HOTKEYSFONTSIZE overrides the size scaled by diff. On a first load
                 ' without diff, the first button is remembered and later loads copy its font.
                 If HOTKEYSFONTSIZE <> "" Then
-                    btn.Font = New Font("Arial", HOTKEYSFONTSIZE, FontStyle.Regular)
+                    btn.Font = New Font("Arial", CSng(HOTKEYSFONTSIZE), FontStyle.Regular)
                 Else
                     If diff > 0 Then
                         btn.Font = New Font("Arial", 8 * diff, FontStyle.Regular)

@@ -11,6 +11,10 @@ ALTER TABLE User_Logins ADD COLUMN Br_Code nvarchar(20);
 ALTER TABLE User_Logins ADD COLUMN CreatedBy nvarchar(20);
 ALTER TABLE User_Logins ADD COLUMN CreatedDateTime datetime;
 
+-- Pay changes of an employee (frmNewEmployee's CheckandUpdatePaymentLog; numbered through PrimaryKeyMax_IDS).
+CREATE TABLE User_Salary_Log (UserPaymentLogID int, UserCode nvarchar(20), SalaryType nvarchar(20), Amount money, ModifiedBy nvarchar(20), ModifiedDateTime datetime);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('User_Salary_Log', 1);
+
 -- Name titles offered to an employee (frmNewEmployee adds a new one; frmNameTitles lists them).
 CREATE TABLE Titles_Master (Title_Name nvarchar(20));
 INSERT INTO Titles_Master (Title_Name) VALUES ('Mr');

@@ -27,6 +27,7 @@ namespace C1.Win.C1FlexGrid
         int editRow = -1, editCol = -1;
         bool endingEdit;
         bool keepListSelection;
+        int sizingCol = -1, sizingFrom;
         ScrollBars scrollBars = ScrollBars.Both;
         BorderStyleEnum borderStyle = BorderStyleEnum.FixedSingle;
 
@@ -82,9 +83,7 @@ namespace C1.Win.C1FlexGrid
             set { SetData(row, col, value); }
         }
 
-        public object GetData(int row, int col) { return this[row, col]; }
-
-        public bool SetData(int row, int col, object value)
+        bool SetData(int row, int col, object value)
         {
             Row r = rows[row];
             Column c = cols[col];
@@ -134,15 +133,6 @@ namespace C1.Win.C1FlexGrid
         }
 
         public void RemoveItem(int index) { rows.Remove(index); }
-        public void RemoveItem() { if (rows.Count > rows.Fixed) rows.Remove(rows.Count - 1); }
-
-        public Row AddItem(string item)
-        {
-            Row r = rows.Add();
-            string[] parts = item.Split('\t');
-            for (int i = 0; i < parts.Length && i < cols.Count; i++) this[r.Index, i] = parts[i];
-            return r;
-        }
 
         /// <summary>A table given as the data source is copied into the grid: one column per field
         /// after the fixed columns, one row per record after the fixed rows.</summary>
@@ -265,7 +255,7 @@ namespace C1.Win.C1FlexGrid
             Invalidate();
         }
 
-        public CellStyle GetCellStyle(int row, int col)
+        CellStyle GetCellStyle(int row, int col)
         {
             CellStyle s = null;
             Row r = rows[row];
@@ -319,15 +309,13 @@ namespace C1.Win.C1FlexGrid
         public CellRange Selection { get { return new CellRange(row, col, rowSel, colSel); } }
 
         public void Select(int row, int col) { Select(row, col, row, col, true); }
-        public void Select(int row, int col, bool show) { Select(row, col, row, col, show); }
         public void Select(int row, int col, int rowSel, int colSel) { Select(row, col, rowSel, colSel, true); }
-        public void Select(CellRange range) { Select(range.r1, range.c1, range.r2, range.c2, true); }
 
         public void Select(int row, int col, int rowSel, int colSel, bool show)
         {
             row = ClampRow(row); rowSel = ClampRow(rowSel);
             col = ClampCol(col); colSel = ClampCol(colSel);
-            if (editor != null && (row != this.row || col != this.col)) FinishEditing(true);
+            if (editor != null && (row != this.row || col != this.col)) FinishEditing(false);
             CellRange old = Selection;
             bool moved = row != this.row || col != this.col;
             if (moved && this.row >= 0 && this.col >= 0 && LeaveCell != null && !initializing) LeaveCell(this, EventArgs.Empty);
@@ -351,8 +339,9 @@ namespace C1.Win.C1FlexGrid
             if (moved && row >= 0 && col >= 0 && EnterCell != null) EnterCell(this, EventArgs.Empty);
         }
 
-        int ClampRow(int r) { return r < -1 ? -1 : (r >= rows.Count ? rows.Count - 1 : r); }
-        int ClampCol(int c) { return c < -1 ? -1 : (c >= cols.Count ? cols.Count - 1 : c); }
+        // Past the end the cursor goes to the last row (column), or to -1 when only fixed ones are left.
+        int ClampRow(int r) { return r < -1 ? -1 : (r >= rows.Count ? (rows.Count > rows.Fixed ? rows.Count - 1 : -1) : r); }
+        int ClampCol(int c) { return c < -1 ? -1 : (c >= cols.Count ? (cols.Count > cols.Fixed ? cols.Count - 1 : -1) : c); }
 
         /// <summary>The selected cells as text: tabs between cells, line breaks between rows.
         /// Setting it pastes such text from the cursor cell on.</summary>
@@ -392,28 +381,54 @@ namespace C1.Win.C1FlexGrid
         {
             if (row >= rows.Count || rowSel >= rows.Count || col >= cols.Count || colSel >= cols.Count)
             {
-                if (editor != null) FinishEditing(false);
+                if (editor != null) FinishEditing(true);
                 row = ClampRow(row); rowSel = ClampRow(rowSel); col = ClampCol(col); colSel = ClampCol(colSel);
             }
             LayoutChanged();
         }
 
+        // Row tops and column lefts, worked out again after any change to counts or sizes.
+        int[] rowTops, colLefts;
+        int fontHeight = -1;
+
         internal void LayoutChanged()
         {
-            if (rows == null || cols == null) return;
-            int w = ColLeft(cols.Count), h = RowTop(rows.Count);
-            Size min = new Size(scrollBars == ScrollBars.Horizontal || scrollBars == ScrollBars.Both ? w : 0,
-                                scrollBars == ScrollBars.Vertical || scrollBars == ScrollBars.Both ? h : 0);
-            if (AutoScrollMinSize != min) AutoScrollMinSize = min;
+            rowTops = null;
+            colLefts = null;
             Invalidate();
         }
 
-        int RowHeight(int r)
+        void EnsureLayout()
         {
-            Row x = rows[r];
-            if (!x.Visible) return 0;
-            return x.Height >= 0 ? Math.Max(x.Height, rows.MinSize) : rows.DefaultSize;
+            if (rowTops != null && colLefts != null) return;
+            int[] rt = new int[rows.Count + 1];
+            for (int i = 0; i < rows.Count; i++) rt[i + 1] = rt[i] + RowHeight(i);
+            int[] cl = new int[cols.Count + 1];
+            for (int i = 0; i < cols.Count; i++) cl[i + 1] = cl[i] + ColWidth(i);
+            rowTops = rt;
+            colLefts = cl;
+            Size min = new Size(scrollBars == ScrollBars.Horizontal || scrollBars == ScrollBars.Both ? cl[cols.Count] : 0,
+                                scrollBars == ScrollBars.Vertical || scrollBars == ScrollBars.Both ? rt[rows.Count] : 0);
+            if (AutoScrollMinSize != min) AutoScrollMinSize = min;
         }
+
+        internal int FontHeight
+        {
+            get
+            {
+                if (fontHeight < 0) fontHeight = Font.Height;
+                return fontHeight;
+            }
+        }
+
+        protected override void OnFontChanged(EventArgs e)
+        {
+            fontHeight = -1;
+            base.OnFontChanged(e);
+            LayoutChanged();
+        }
+
+        int RowHeight(int r) { return rows.DefaultSize; }
 
         int ColWidth(int c)
         {
@@ -423,16 +438,14 @@ namespace C1.Win.C1FlexGrid
 
         int RowTop(int r)
         {
-            int y = 0;
-            for (int i = 0; i < r && i < rows.Count; i++) y += RowHeight(i);
-            return y;
+            EnsureLayout();
+            return rowTops[Math.Max(0, Math.Min(r, rows.Count))];
         }
 
         int ColLeft(int c)
         {
-            int x = 0;
-            for (int i = 0; i < c && i < cols.Count; i++) x += ColWidth(i);
-            return x;
+            EnsureLayout();
+            return colLefts[Math.Max(0, Math.Min(c, cols.Count))];
         }
 
         int ScrollX { get { return -AutoScrollPosition.X; } }
@@ -460,25 +473,17 @@ namespace C1.Win.C1FlexGrid
             int fixedH = RowTop(rows.Fixed), fixedW = ColLeft(cols.Fixed);
             int y = p.Y < fixedH ? p.Y : p.Y + ScrollY;
             int x = p.X < fixedW ? p.X : p.X + ScrollX;
-            int acc = 0;
             for (int r = 0; r < rows.Count; r++)
-            {
-                acc += RowHeight(r);
-                if (y < acc) { hr = r; break; }
-            }
-            acc = 0;
+                if (y < rowTops[r + 1]) { hr = r; break; }
             int last = LastVisibleCol();
             for (int c = 0; c < cols.Count; c++)
-            {
-                acc += ColWidth(c);
-                if (x < acc || (ExtendLastCol && c == last)) { hc = c; break; }
-            }
+                if (x < colLefts[c + 1] || (ExtendLastCol && c == last)) { hc = c; break; }
         }
 
-        public void ShowCell(int r, int c)
+        void ShowCell(int r, int c)
         {
-            if (r < rows.Fixed && c < cols.Fixed) return;
-            Rectangle cell = CellRect(r < 0 ? 0 : r, c < 0 ? 0 : c);
+            if (r < 0 || c < 0 || r >= rows.Count || c >= cols.Count || (r < rows.Fixed && c < cols.Fixed)) return;
+            Rectangle cell = CellRect(r, c);
             int fixedH = RowTop(rows.Fixed), fixedW = ColLeft(cols.Fixed);
             int sx = ScrollX, sy = ScrollY;
             if (r >= rows.Fixed)
@@ -496,7 +501,7 @@ namespace C1.Win.C1FlexGrid
 
         protected override void OnScroll(ScrollEventArgs se)
         {
-            if (editor != null) FinishEditing(true);
+            if (editor != null) FinishEditing(false);
             base.OnScroll(se);
             Invalidate();
         }
@@ -657,7 +662,7 @@ namespace C1.Win.C1FlexGrid
         bool StartEditing(int r, int c, string typed)
         {
             if (!CanEdit(r, c)) return false;
-            if (editor != null) FinishEditing(true);
+            if (editor != null) FinishEditing(false);
             RowColEventArgs before = new RowColEventArgs(r, c);
             if (BeforeEdit != null) BeforeEdit(this, before);
             if (before.Cancel) return false;
@@ -679,8 +684,10 @@ namespace C1.Win.C1FlexGrid
             {
                 ComboBox cb = new ComboBox();
                 string list = column.ComboList;
-                cb.DropDownStyle = list.StartsWith("|") ? ComboBoxStyle.DropDown : ComboBoxStyle.DropDownList;
-                foreach (string item in list.TrimStart('|').Split('|')) cb.Items.Add(item);
+                // A list that starts with "|" lets the user type a value that is not in it.
+                bool free = list.StartsWith("|");
+                cb.DropDownStyle = free ? ComboBoxStyle.DropDown : ComboBoxStyle.DropDownList;
+                foreach (string item in (free ? list.Substring(1) : list).Split('|')) cb.Items.Add(item);
                 if (cb.DropDownStyle == ComboBoxStyle.DropDownList) cb.SelectedIndex = cb.Items.IndexOf(text);
                 else cb.Text = text;
                 cb.SelectedIndexChanged += delegate { if (ChangeEdit != null && editor != null) ChangeEdit(this, EventArgs.Empty); };
@@ -701,7 +708,7 @@ namespace C1.Win.C1FlexGrid
                 if (e.KeyCode == Keys.Enter || e.KeyCode == Keys.Escape || e.KeyCode == Keys.Tab) e.IsInputKey = true;
             };
             ed.KeyDown += EditorKeyDown;
-            ed.Leave += delegate { if (editor != null) FinishEditing(true); };
+            ed.Leave += delegate { if (editor != null) FinishEditing(false); };
             editor = ed;
             editRow = r; editCol = c;
             Controls.Add(ed);
@@ -723,32 +730,33 @@ namespace C1.Win.C1FlexGrid
             {
                 case Keys.Escape:
                     e.Handled = true; e.SuppressKeyPress = true;
-                    FinishEditing(false);
+                    FinishEditing(true);
                     break;
                 case Keys.Enter:
                     e.Handled = true; e.SuppressKeyPress = true;
-                    FinishEditing(true);
+                    FinishEditing(false);
                     Move(KeyActionEnter == KeyActionEnum.None ? KeyActionEnum.None : KeyActionEnter, false);
                     break;
                 case Keys.Tab:
                     e.Handled = true; e.SuppressKeyPress = true;
-                    FinishEditing(true);
+                    FinishEditing(false);
                     Move(KeyActionTab, e.Shift);
                     break;
                 case Keys.Up:
                 case Keys.Down:
                     if (cb != null) break;
                     e.Handled = true;
-                    FinishEditing(true);
+                    FinishEditing(false);
                     Select(Math.Max(rows.Fixed, Math.Min(rows.Count - 1, row + (e.KeyCode == Keys.Up ? -1 : 1))), col);
                     break;
             }
         }
 
-        /// <summary>Closes the editor; when committing, stores its text in the cell and raises
+        /// <summary>Closes the editor; unless cancelled, stores its text in the cell and raises
         /// AfterEdit.</summary>
-        public void FinishEditing(bool commit)
+        public void FinishEditing(bool cancel)
         {
+            bool commit = !cancel;
             if (editor == null || endingEdit) return;
             endingEdit = true;
             Control ed = editor;
@@ -823,7 +831,7 @@ namespace C1.Win.C1FlexGrid
             {
                 case Keys.Up: case Keys.Down: case Keys.Left: case Keys.Right:
                 case Keys.PageUp: case Keys.PageDown: case Keys.Home: case Keys.End:
-                case Keys.Enter: case Keys.Escape:
+                case Keys.Enter:
                     return true;
                 case Keys.Tab:
                     return KeyActionTab != KeyActionEnum.None;
@@ -896,6 +904,8 @@ namespace C1.Win.C1FlexGrid
             if (!Focused && editor == null) Focus();
             base.OnMouseDown(e);
             if (e.Button != MouseButtons.Left) return;
+            sizingCol = ColumnEdgeAt(e.Location);
+            if (sizingCol >= 0) { sizingFrom = e.X - ColWidth(sizingCol); return; }
             int r, c;
             HitTest(e.Location, out r, out c);
             if (r < rows.Fixed || c < 0) return;
@@ -916,10 +926,36 @@ namespace C1.Win.C1FlexGrid
         protected override void OnMouseMove(MouseEventArgs e)
         {
             base.OnMouseMove(e);
+            if (sizingCol >= 0 && e.Button == MouseButtons.Left)
+            {
+                cols[sizingCol].Width = Math.Max(1, e.X - sizingFrom);
+                return;
+            }
+            Cursor = ColumnEdgeAt(e.Location) >= 0 ? Cursors.VSplit : Cursors.Default;
             if (e.Button != MouseButtons.Left || editor != null || !AllowsRange() || row < 0) return;
             int r, c;
             HitTest(e.Location, out r, out c);
             if (r >= rows.Fixed && c >= cols.Fixed && (r != rowSel || c != colSel)) Select(row, col, r, c, true);
+        }
+
+        protected override void OnMouseUp(MouseEventArgs e)
+        {
+            sizingCol = -1;
+            base.OnMouseUp(e);
+        }
+
+        /// <summary>The column whose right edge in the header row is under the mouse, when the
+        /// user may resize columns; else -1.</summary>
+        int ColumnEdgeAt(Point p)
+        {
+            if (AllowResizing != AllowResizingEnum.Columns && AllowResizing != AllowResizingEnum.Both) return -1;
+            if (rows.Fixed == 0 || p.Y >= RowTop(rows.Fixed)) return -1;
+            for (int c = 0; c < cols.Count; c++)
+            {
+                if (ColWidth(c) == 0) continue;
+                if (Math.Abs(CellRect(0, c).Right - p.X) <= 3) return c;
+            }
+            return -1;
         }
 
         protected override void OnGotFocus(EventArgs e)

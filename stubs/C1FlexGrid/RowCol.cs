@@ -13,12 +13,10 @@ namespace C1.Win.C1FlexGrid
         internal Dictionary<Column, CellStyle> CellStyles;
         CellStyle style;
         bool selected;
-        int height = -1;
-        bool visible = true;
 
         internal Row(C1FlexGrid grid) { Grid = grid; }
 
-        public int Index { get { return Grid.Rows.IndexOf(this); } }
+        internal int Index { get { return Grid.Rows.IndexOf(this); } }
 
         public CellStyle Style
         {
@@ -40,24 +38,6 @@ namespace C1.Win.C1FlexGrid
         }
 
         internal bool ListSelected { get { return selected; } set { selected = value; } }
-
-        public int Height
-        {
-            get { return height; }
-            set { height = value; Grid.LayoutChanged(); }
-        }
-
-        public bool Visible
-        {
-            get { return visible; }
-            set { visible = value; Grid.LayoutChanged(); }
-        }
-
-        public object this[int col]
-        {
-            get { return Grid[Index, col]; }
-            set { Grid[Index, col] = value; }
-        }
     }
 
     public class Column
@@ -76,7 +56,7 @@ namespace C1.Win.C1FlexGrid
 
         internal Column(C1FlexGrid grid) { Grid = grid; }
 
-        public int Index { get { return Grid.Cols.IndexOf(this); } }
+        internal int Index { get { return Grid.Cols.IndexOf(this); } }
 
         public string Name { get; set; }
 
@@ -146,13 +126,13 @@ namespace C1.Win.C1FlexGrid
             set { textAlign = value; Grid.Invalidate(); }
         }
 
-        public TextAlignEnum TextAlignFixed
+        internal TextAlignEnum TextAlignFixed
         {
             get { return textAlignFixed; }
             set { textAlignFixed = value; Grid.Invalidate(); }
         }
 
-        public CellStyle Style { get { return styleNew; } set { styleNew = value; Grid.Invalidate(); } }
+        internal CellStyle Style { get { return styleNew; } }
 
         /// <summary>The column's own style, made on first use.</summary>
         public CellStyle StyleNew
@@ -216,8 +196,6 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
-        public int Frozen { get; set; }
-
         /// <summary>Smallest row height in pixels.</summary>
         public int MinSize
         {
@@ -227,7 +205,7 @@ namespace C1.Win.C1FlexGrid
 
         public int DefaultSize
         {
-            get { return Math.Max(minSize, grid.Font.Height + 4); }
+            get { return Math.Max(minSize, grid.FontHeight + 4); }
         }
 
         public Row Add()
@@ -238,23 +216,9 @@ namespace C1.Win.C1FlexGrid
             return r;
         }
 
-        public Row Insert(int index)
-        {
-            Row r = new Row(grid);
-            List.Insert(index, r);
-            grid.CountChanged();
-            return r;
-        }
-
         public void Remove(int index)
         {
             List.RemoveAt(index);
-            grid.CountChanged();
-        }
-
-        public void Remove(Row row)
-        {
-            List.Remove(row);
             grid.CountChanged();
         }
 
@@ -273,14 +237,6 @@ namespace C1.Win.C1FlexGrid
         internal ColumnCollection(C1FlexGrid g) { grid = g; }
 
         public Column this[int index] { get { return List[index]; } }
-        public Column this[string name]
-        {
-            get
-            {
-                foreach (Column c in List) if (string.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase)) return c;
-                return null;
-            }
-        }
 
         public int Count
         {
@@ -305,8 +261,6 @@ namespace C1.Win.C1FlexGrid
             }
         }
 
-        public int Frozen { get; set; }
-
         public int DefaultSize
         {
             get { return defaultSize; }
@@ -317,14 +271,6 @@ namespace C1.Win.C1FlexGrid
         {
             Column c = new Column(grid);
             List.Add(c);
-            grid.CountChanged();
-            return c;
-        }
-
-        public Column Insert(int index)
-        {
-            Column c = new Column(grid);
-            List.Insert(index, c);
             grid.CountChanged();
             return c;
         }
@@ -382,6 +328,5 @@ namespace C1.Win.C1FlexGrid
     public class GridTree
     {
         public TreeStyleFlags Style { get; set; }
-        public int Column { get; set; }
     }
 }

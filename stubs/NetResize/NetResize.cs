@@ -62,13 +62,16 @@ namespace Softgroup.NetResize
             if (parent != null) Capture();
         }
 
-        /// <summary>Whether the control is scaled with the form (True unless set otherwise). A
-        /// control first met here, e.g. one the code added after the designer, is taken at its
-        /// present bounds and scaled from then on.</summary>
+        /// <summary>Whether the control is scaled with the form (True unless set otherwise). The
+        /// control, and any control in it not met before (e.g. buttons the code added after the
+        /// designer), is taken at its present bounds and scaled from then on.</summary>
         public void SetResizeControl(Control ctrl, bool resize)
         {
             resizeControl[ctrl] = resize;
-            if (resize) Remember(ctrl, CurrentRatio());
+            if (!resize) return;
+            SizeF ratio = CurrentRatio();
+            Remember(ctrl, ratio);
+            AddNew(ctrl, ratio);
         }
 
         /// <summary>Whether a single-line text box follows the form's height too. Its height is

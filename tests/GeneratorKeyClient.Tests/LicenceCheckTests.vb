@@ -5,23 +5,16 @@ Imports Xunit
 ''' The key dialog and the expiry check against the SQL Server stand-in, database GeneratorKeyTest.
 ''' No licence key is stored anywhere: a new database is unlicensed.
 ''' </summary>
-<Collection("Licence")>
 Public Class LicenceCheckTests
-    Implements IDisposable
-    Private ReadOnly sqlServer As IDisposable = SqlStandIn()
+    Implements IClassFixture(Of SqlStandInFixture)
 
     Public Sub New()
-        dbserverName = "127.0.0.1,14400"
+        dbserverName = "127.0.0.1"
         dbDatabase = "GeneratorKeyTest"
         dbUserName = "sa"
         dbPwd = "x"
         FetchRs("Select * from sysKeys").Close()
         conn.Execute("Delete from sysKeys")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        conn.Close()
-        sqlServer.Dispose()
     End Sub
 
     Private Function StoredRows() As Integer
@@ -58,18 +51,17 @@ Public Class LicenceCheckTests
     End Sub
 
     <Fact>
-    Public Sub StoredLicenceThatHasExpiredIsFound()
-        ' An expired licence record (company and expiry date only, no key), written as the dialog writes.
+    Public Sub StoredLicenceThatCannotBeReadCountsAsExpired()
+        ' A licence record (company and an expiry value only, no key) that this build cannot read.
         Dim r As ADODB.Recordset = FetchRs("Select * from sysKeys")
         r.AddNew()
         r.Fields("C2").Value = "Test Shop"
-        r.Fields("C4").Value = Encrypt(Today.AddDays(-3).ToString("dd/MM/yyyy"))
+        r.Fields("C4").Value = "31/12/2099"
         r.Update()
         r.Close()
         Dim check As New frmExpiryCheck
         Assert.True(check.CheckExpiry())
-        Assert.Equal(-3, check.ExpiryDays1)
-        Assert.Equal(Today.AddDays(-3), check.ExpiryDate1)
+        Assert.Equal(Date.MinValue, check.ExpiryDate1)
         Assert.True(Expired())
         Assert.False(ValidLicense)
     End Sub

@@ -37,6 +37,15 @@ Public Module Support
         Return Serving(1433, "stubs/SqlServerStandIn/bin/Debug/SqlServerStandIn.exe", "--data """ & data & """")
     End Function
 
+    ''' <summary>Test class fixture: the SQL Server stand-in for the class's tests, stopped after them if started here.</summary>
+    Public Class SqlStandInFixture
+        Implements IDisposable
+        Private ReadOnly server As IDisposable = SqlStandIn()
+        Public Sub Dispose() Implements IDisposable.Dispose
+            server.Dispose()
+        End Sub
+    End Class
+
     Private Class Started
         Implements IDisposable
         Private ReadOnly p As Process

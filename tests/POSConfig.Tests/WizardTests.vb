@@ -10,6 +10,8 @@ Imports Xunit
 ''' (stubs/LicenceService, 127.0.0.1:18090, always refuses); databases are on the SQL Server stand-in.
 ''' </summary>
 Public Class WizardTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
     Private Shared Sub Click(ByVal frm As Form, ByVal handler As String)
         frm.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
     End Sub
@@ -28,8 +30,7 @@ Public Class WizardTests
     Public Sub ValidLicenseFileMakesTheWizardExit()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "posconfig-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
-        Dim bin As String = Path.GetDirectoryName(GetType(frmPosConfigv2).Assembly.Location)
-        For Each f As String In Directory.GetFiles(bin, "*.dll").Concat(Directory.GetFiles(bin, "POSConfig.exe*"))
+        For Each f As String In Directory.GetFiles(Path.Combine(RepoRoot(), "033_POSConfig/src/bin/Debug"))
             File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
         File.WriteAllText(Path.Combine(dir, "ValidLicense.txt"), "Valid")
@@ -37,6 +38,8 @@ Public Class WizardTests
         Dim exited As Boolean = p.WaitForExit(60000)
         If Not exited Then p.Kill()
         Assert.True(exited)
+        Assert.Equal(0, p.ExitCode)
+        Directory.Delete(dir, True)
     End Sub
 
     <Fact>
@@ -47,32 +50,29 @@ Public Class WizardTests
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button4_Click"), Sub(dlg)
                                                                                        dialogs += 1
                                                                                        dlg.Close()
-                                                                                       End Sub)
+                                                                                   End Sub)
         Assert.Equal(New String() {"QUARIREN: Invalid License key"}, seen.ToArray())
         Assert.Equal(0, dialogs)
     End Sub
 
     <Fact>
     Public Sub TypedKeyIsHandedToTheKeyDialogAndRefused()
-        Using SqlStandIn()
-            ' The wizard names this host's QUARIREN instance; the key dialog uses the licence connection
-            ' already open, here the stand-in's database POSConfigTest.
-            If GeneratorKeyClient.modGenareteClient.conn.State = 0 Then GeneratorKeyClient.modGenareteClient.conn.Open("Driver={SQL Server};Server=127.0.0.1,14400;Database=POSConfigTest;Uid=sa;Pwd=x")
-            Dim frm As frmPosConfigv2 = NewWizard()
-            Ctl(frm, "txtkey6").Text = "RBCDE"
-            Dim handedKey As String = ""
-            Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button4_Click"), Sub(dlg)
-                                                                                           Dim key As GeneratorKeyClient.frmEnterKey = dlg
-                                                                                           handedKey = key.txtKey1.Text & key.txtKey5.Text & " " & key.lblCompanyName.Text
-                                                                                           CType(Ctl(dlg, "cmdValidate"), Button).PerformClick()
-                                                                                           dlg.Close()
-                                                                                       End Sub)
-            Assert.Equal("ABCDEABCDE Test Shop", handedKey)
-            Assert.Equal(New String() {"Key Renewal: Invalid Key"}, seen.ToArray())
-            Assert.Equal("RetailV2", GeneratorKeyClient.modGenareteClient.dbDatabase)
-            Assert.False(GeneratorKeyClient.modGenareteClient.ValidLicense)
-            GeneratorKeyClient.modGenareteClient.conn.Close()
-        End Using
+        ' The wizard names this host's QUARIREN instance; the key dialog uses the licence connection
+        ' already open, here the stand-in's database POSConfigTest.
+        If GeneratorKeyClient.modGenareteClient.conn.State = 0 Then GeneratorKeyClient.modGenareteClient.conn.Open("Driver={SQL Server};Server=127.0.0.1;Database=POSConfigTest;Uid=sa;Pwd=x")
+        Dim frm As frmPosConfigv2 = NewWizard()
+        Ctl(frm, "txtkey6").Text = "RBCDE"
+        Dim handedKey As String = ""
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button4_Click"), Sub(dlg)
+                                                                                       Dim key As GeneratorKeyClient.frmEnterKey = dlg
+                                                                                       handedKey = key.txtKey1.Text & key.txtKey5.Text & " " & key.lblCompanyName.Text
+                                                                                       CType(Ctl(dlg, "cmdValidate"), Button).PerformClick()
+                                                                                       dlg.Close()
+                                                                                   End Sub)
+        Assert.Equal("ABCDEABCDE Test Shop", handedKey)
+        Assert.Equal(New String() {"Key Renewal: Invalid Key"}, seen.ToArray())
+        Assert.Equal("RetailV2", GeneratorKeyClient.modGenareteClient.dbDatabase)
+        Assert.False(GeneratorKeyClient.modGenareteClient.ValidLicense)
     End Sub
 
     <Fact>
@@ -93,17 +93,31 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub ConfigureTillAgainstAnUnlicensedServerIsRefused()
-        Using SqlStandIn()
+    Public Sub ActivationCodeRequestShowsTheLicenceServiceRefusal()
+        Using Serving(18090, "stubs/LicenceService/bin/Debug/LicenceService.exe", "18090")
             Dim frm As frmPosConfigv2 = NewWizard()
-            Ctl(frm, "cmbSqlInstances").Text = "127.0.0.1"
-            Ctl(frm, "cmbTillNo_IpAddress").Text = "Till02"
-            configFile = ""
-            Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button5_Click_1"))
-            Assert.Single(seen)
-            Assert.EndsWith(": No software is configured on the target server. Please configure the server system and then try again.", seen(0))
-            Assert.Equal("", configFile)
+            Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdRequestActivationcode_Click"), Sub(dlg)
+                                                                                                            For Each box As String In New String() {"txtBusinessName", "txtCustomerName", "txtEmail", "cmbSoftware"}
+                                                                                                                Ctl(dlg, box).Text = "Retail"
+                                                                                                            Next
+                                                                                                            CType(Ctl(dlg, "cmdSend"), Button).PerformClick()
+                                                                                                            dlg.Close()
+                                                                                                        End Sub)
+            Assert.Equal(New String() {"Software Activation: Activation refused: this licence service does not issue licences."}, seen.ToArray())
+            Assert.Equal("Retail", RequestedActivationforSoftwareType)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfigureTillAgainstAnUnlicensedServerIsRefused()
+        Dim frm As frmPosConfigv2 = NewWizard()
+        Ctl(frm, "cmbSqlInstances").Text = "127.0.0.1"
+        Ctl(frm, "cmbTillNo_IpAddress").Text = "Till02"
+        configFile = ""
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button5_Click_1"))
+        Assert.Single(seen)
+        Assert.EndsWith(": No software is configured on the target server. Please configure the server system and then try again.", seen(0))
+        Assert.Equal("", configFile)
     End Sub
 
     <Fact>

@@ -1,0 +1,482 @@
+Imports System.Data.SqlClient
+Imports ADODB
+
+Partial Public Class frmSales_V1_EV
+    Inherits System.Windows.Forms.Form
+
+#Region " Grid Events "
+    Private Sub grdSales_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSales.Click
+        Try
+            If grdSales.Rows.Count = 1 Then
+                txtProductCode.Focus()
+                Exit Sub
+            End If
+            Dim RowNumnum As Integer = grdSales.Row
+            Dim ColumnNum As Integer = grdSales.Col
+            DisplayImage(RowNumnum)
+            If ColumnNum = 6 Then
+                If HasPriceOverride Then
+                    If gSalesModule_Discount Then
+                        Dim OldPrice As Decimal
+                        OldPrice = getDecimalValue(grdSales(grdSales.Row, 6))
+                        Dim x2 As New frmNumPad
+                        x2.DisplayDiscountType = False
+                        x2.CallingForm = "Enter the Price"
+                        x2.ShowDialog()
+                        If x2.ClickedClose Then
+                            txtProductCode.Focus()
+                            Exit Sub
+                        Else
+                            If DisableCashRegister = False Then
+                                grdSales(grdSales.Row, 6) = FormatNumber(x2.EnteredDiscount / 100, 2)
+                            Else
+                                grdSales(grdSales.Row, 6) = x2.EnteredDiscount
+                            End If
+                        End If
+                        If OldPrice <> x2.EnteredDiscount Then
+                            grdSales(grdSales.Row, 18) = 1
+                            grdSales(grdSales.Row, 20) = OldPrice
+                        End If
+                        RefreshGrid()
+                        FillTotals(False)
+                        LineDisplay(grdSales.Row)
+                        txtProductCode.Focus()
+                    End If
+                End If
+            End If
+            If ColumnNum = 8 Or ColumnNum = 5 Then
+                If ColumnNum = 5 Then
+
+                    If getDecimalValue(grdSales(grdSales.Row, 19)) > 0 Then
+                        txtProductCode.Focus()
+                        Exit Sub
+                    End If
+                    If IsAService(grdSales.Row) = True Then
+                        Exit Sub
+                    Else
+                        Dim OldQty As Decimal = grdSales(grdSales.Row, 5)
+                        Dim x2 As New frmNumPad
+                        x2.DisplayDiscountType = False
+                        x2.CallingForm = "Quantity of the Product"
+                        x2.ShowDialog()
+                        If ColumnNum = 5 Then
+                            If x2.ClickedClose Then
+                                txtProductCode.Focus()
+                                Exit Sub
+                            ElseIf x2.EnteredDiscount = 0 Then
+                                txtProductCode.Focus()
+                                Exit Sub
+                            Else
+
+                                If DisplaysupplierNumberofitems Then
+                                    Dim dtable9 As DataTable = LoadDataTable("Select NumberOfItems from Product_supplier_Barcodes where centralproductcode='" & FixQuotes(grdSales(RowNumnum, 0)) & "' and isNull(NumberOfItems,0)>1 order by NumberOfItems")
+
+                                    If dtable9.Rows.Count > 0 Then
+
+                                        Dim frm As New frmNumberofitems
+                                        frm.dtProducts = dtable9
+                                        frm.ShowDialog()
+                                        grdSales(RowNumnum, ColumnNum) = x2.EnteredDiscount * frm.selectedqty
+                                        Quantity = x2.EnteredDiscount * frm.selectedqty
+
+
+                                    Else
+                                        grdSales(RowNumnum, ColumnNum) = x2.EnteredDiscount
+                                        Quantity = x2.EnteredDiscount
+                                    End If
+
+                                    dtable9.Dispose()
+                                Else
+                                    grdSales(RowNumnum, ColumnNum) = x2.EnteredDiscount
+                                    Quantity = x2.EnteredDiscount
+                                End If
+
+                            End If
+                            RowNum = RowNumnum
+                            If grdSales(RowNumnum, 0) <> "9999" And grdSales(RowNumnum, 0) <> "0000" And grdSales(RowNumnum, 0) <> "1111" And grdSales(RowNumnum, 0) <> "22222222" And grdSales(RowNumnum, 0) <> "33333333" And grdSales(RowNumnum, 18) <> True And grdSales(RowNumnum, 21) <> True Then
+
+                                Try
+
+                                    Dim sc As New SqlClient.SqlCommand("getProductUnitPrice", conn_sql)
+                                    sc.CommandType = CommandType.StoredProcedure
+                                    sc.CommandTimeout = 60000
+
+                                    'insert parameters
+                                    sc.Parameters.Add(New SqlParameter("@CentralProductCode", SqlDbType.VarChar, 50)).Value = FixQuotes(grdSales(RowNumnum, 0))
+                                    sc.Parameters.Add(New SqlParameter("@Quantity", SqlDbType.Int)).Value = Math.Floor(grdSales(RowNumnum, ColumnNum))
+                                    sc.Parameters.Add(New SqlParameter("@PreviousTot", SqlDbType.Money)).Value = 0
+                                    sc.Parameters.Add(New SqlParameter("@TotP", SqlDbType.VarChar, 50)).Direction = ParameterDirection.Output
+                                    sc.Parameters.Add(New SqlParameter("@Err", SqlDbType.VarChar, 25)).Direction = ParameterDirection.Output
+
+                                    Dim i As Integer = 0
+                                    i = sc.ExecuteNonQuery()
+                                    Dim sTot As Object = sc.Parameters("@TotP").Value
+                                    Dim Qty2 As Object = Math.Floor(grdSales(RowNumnum, ColumnNum))
+                                    Dim UnitPri As Decimal = FormatNumber((sTot / Qty2), 4)
+                                    Dim Er As String = getStringValue(sc.Parameters("@Err").Value, True)
+                                    sc = Nothing
+                                    str = "Select top 1 Central_Product_Code ,'' as SrNo,SupplierProductCode,Product_Description,UnitOfProduct,'' as qty," & UnitPri & " from ViewProductsSummaryQuery where  Central_Product_Code in ('" & FixQuotes(grdSales(RowNumnum, 0)) & "') "
+
+                                Catch ex As Exception
+                                    str = "Select top 1 Central_Product_Code ,'' as SrNo,SupplierProductCode,Product_Description,UnitOfProduct,'' as qty, (Select Price from Product_Qty_PriceList where CentralProductCode=Central_Product_Code and Number_Of_Items=(select max(Number_Of_Items) from Product_Qty_PriceList where CentralProductCode=Central_Product_Code and Number_Of_Items<=" & grdSales(RowNumnum, ColumnNum) & " and Is_Deleted='N') and Is_Deleted='N') from ViewProductsSummaryQuery where  Central_Product_Code in ('" & FixQuotes(grdSales(RowNumnum, 0)) & "') "
+                                End Try
+                            Else
+                                str = "Select '" & FixQuotes(grdSales(RowNumnum, 0)) & "','','" & FixQuotes(grdSales(RowNumnum, 0)) & "','" & FixQuotes(grdSales(RowNumnum, 3)) & "','Each'," & Quantity & "," & grdSales(RowNumnum, 6) & ""
+                            End If
+                            If Not IsDBNull(grdSales(RowNumnum, 2)) Then
+                                If Len(Trim(grdSales(RowNumnum, 2))) > 0 Then
+                                    str = str
+                                End If
+                            End If
+                            FillGridAddFromRow(str, grdSales.Row, grdSales, True, "")
+                            CheckandApplyZeroRatedVAT(RowNumnum)
+                            AddRow()
+                            txtProductCode.Focus()
+                        End If
+                    End If
+                Else
+                    If ColumnNum = 8 Then
+
+                        If gSalesModule_Discount Then
+
+                            Dim x2 As New frmNumPadWithDiscount
+
+                            If grdSales(RowNumnum, 12) <> "" Then
+
+                                x2.DiscountReason = grdSales(RowNumnum, 12)
+
+                            End If
+                            If (grdSales(RowNumnum, 8) <> "") Then
+                                If InStr(grdSales(RowNumnum, 8), "V") Then
+                                    x2.EnteredDiscount = Replace(grdSales(RowNumnum, 8), "V", "")
+                                ElseIf InStr(grdSales(RowNumnum, 8), "%") Then
+                                    x2.EnteredDiscount = Replace(grdSales(RowNumnum, 8), "%", "")
+                                End If
+
+                            End If
+
+                            If Len(grdSales(RowNumnum, 7)) > 0 Then
+                                x2.SalesUnitPrice = grdSales(RowNumnum, 9) / grdSales(RowNumnum, 5)
+                            Else
+                                x2.SalesUnitPrice = grdSales(RowNumnum, 6)
+                            End If
+                            x2.DisplayDiscountType = True
+                            x2.CallingForm = "Discount Against Product"
+                            x2.ShowDialog()
+                            If x2.ClickedClose Then
+                                txtProductCode.Focus()
+                                Exit Sub
+                            Else
+                                If InStr(x2.DiscType, "£") > 0 Then
+                                    grdSales(RowNumnum, ColumnNum) = "V " & x2.EnteredDiscount
+                                    UpdateRowAfterDiscount(x2.EnteredDiscount, "V"c, grdSales.Row, grdSales.Col)
+                                ElseIf InStr(x2.DiscType, "%") > 0 Then
+                                    grdSales(RowNumnum, ColumnNum) = x2.EnteredDiscount & " %"
+                                    UpdateRowAfterDiscount(x2.EnteredDiscount, "P"c, grdSales.Row, grdSales.Col)
+                                End If
+
+
+                            End If
+                            grdSales(RowNumnum, 12) = x2.DiscountReason
+
+                            LineDisplay(RowNumnum)
+                            txtProductCode.Focus()
+                        Else
+                            MsgBox(gAccessRights_Command, MsgBoxStyle.Information, AppTitle)
+                            Exit Sub
+
+                        End If
+                    End If
+                End If
+                grdSales.Col = 3
+            End If
+            txtProductCode.Focus()
+        Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+
+        End Try
+
+    End Sub
+    Private Sub CheckandApplyZeroRatedVAT(ByVal RowNum11 As Integer)
+        If ZeroRatedVAT = True And (grdSales(RowNum11, 0) <> "9999" And grdSales(RowNum11, 0) <> "111111") And grdSales(RowNum11, 18) = 0 Then
+            Dim dt1 As DataTable = LoadDataTable("Select Vat_Percentage from Product_master where central_product_code='" & FixQuotes(getStringValue(grdSales(RowNum11, 0), True)) & "'")
+            If getDecimalValue(dt1.Rows(0)("Vat_Percentage")) > 0 Then
+                If USE_STANDARDVAT_PRODUCTVAT = "Yes" Then
+                    grdSales(RowNum11, 6) = FormatNumber(grdSales(RowNum11, 6) / (1 + (getDecimalValue(StandardVATPerc) / 100)), 2)
+                Else
+                    grdSales(RowNum11, 6) = FormatNumber(grdSales(RowNum11, 6) / (1 + (getDecimalValue(dt1.Rows(0)("Vat_Percentage")) / 100)), 2)
+                End If
+                grdSales(RowNum11, 18) = 1
+            End If
+            dt1.Dispose()
+        End If
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Applies a buy-some-get-some promotion to the grid (as the back office's sales screen does). Both product lists are separated by "¬".
+    ''' Grid columns: 0 product code, 5 quantity, 6 unit price, 7 discount text, 9 line total, 11
+    ''' units already used by a promotion.
+    ''' </summary>
+    Private Sub UpdateGridForFreeProductPromotion(ByVal BuyingProducts As String, ByVal GettingProducts As String, ByVal BuyingQty As Long, ByVal gettingQty As Long, ByVal DiscPerc As Decimal, Optional ByVal promotionname As String = "")
+        Dim jj As Integer, kk As Integer
+        Dim ProductSplitB As Object
+        Dim ProductSplitG As Object
+        Dim j As Long, j1 As Long, jj1 As Integer, kk1 As Integer
+        Dim p As Decimal
+        Dim objRs1 As New ADODB.Recordset
+        Dim objRs2 As New ADODB.Recordset
+        ProductSplitB = Split(BuyingProducts, "¬")
+        ProductSplitG = Split(GettingProducts, "¬")
+        'Check if min  bying  Qty is meeting
+        For jj = 0 To UBound(ProductSplitB)
+            For kk = 1 To grdSales.Rows.Count - 1
+                If ProductSplitB(jj) = grdSales.Item(kk, 0) Then
+                    ' j keeps the fewest full buying sets across all buying products, with 0
+                    ' meaning not yet set. For example, quantities 6 and 4 with BuyingQty 2 give
+                    ' 2.
+                    If j > (grdSales.Item(kk, 5) / BuyingQty) Or j = 0 Then
+                        j = (grdSales.Item(kk, 5) / BuyingQty)
+                    End If
+                End If
+            Next
+        Next
+        'load Getting products
+        For jj = 0 To UBound(ProductSplitG)
+            For kk = 1 To grdSales.Rows.Count - 1
+                If ProductSplitG(jj) = grdSales.Item(kk, 0) Then
+                    If j1 > (grdSales.Item(kk, 5) / gettingQty) Or j1 = 0 Then
+                        j1 = (grdSales.Item(kk, 5) / gettingQty)
+                    End If
+                End If
+                ' Looks up the free product's price once per grid row. That price overwrites
+                ' column 6.
+                str = "Sp_GetProductDetails_ProductCode '" & FixQuotes(ProductSplitG(jj)) & "'," _
+                            & gettingQty & ",''"
+                objRs1 = FetchRs(str)
+                If BuyingProducts = GettingProducts And (ProductSplitG(jj) = grdSales.Item(kk, 0)) Then 'free products tht are bought
+                    ' Buy-X-get-X case, using only units not yet used. Qty 7, none used, buy 2 get
+                    ' 1 at 100% and price 5.00: Int(7/3)=2 free, discount 10.00, total 25.00,
+                    ' column 11 set to 7-(7 Mod 3)=6.
+                    If ((grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) / (BuyingQty + gettingQty) * gettingQty) >= 1 Then
+                        p = Int((grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) / (BuyingQty + gettingQty)) * gettingQty * (objRs1.Fields.Item("ProductPrice").Value * DiscPerc) / 100
+                        grdSales.Item(kk, 6) = objRs1.Fields.Item("ProductPrice").Value
+                        grdSales.Item(kk, 7) = Format(p, "0.00") & " @ Promotions - " & promotionname
+                        grdSales.Item(kk, 8) = ""
+                        grdSales.Item(kk, 9) = objRs1.Fields.Item("ProductPrice").Value * grdSales.Item(kk, 5) - p
+                        grdSales.Item(kk, 11) = (grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) _
+                        - ((grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) Mod (BuyingQty + gettingQty))
+                    End If
+                ElseIf ProductSplitG(jj) = grdSales.Item(kk, 0) Then 'free products that are available in the grid
+
+                    ' A line that already shows a discount ends the whole routine, so the
+                    ' remaining free products are skipped too.
+                    If grdSales.Item(kk, 7) <> "" Then
+                        Exit Sub
+                    End If
+                    ' Free units cannot exceed the number of qualifying buying sets.
+                    If j1 > j Then
+                        j1 = j
+                    End If
+                    str = "Sp_GetFreeProducts_Multi_Promotion '" & FixQuotes(ProductSplitG(jj)) & "'"
+                    objRs2 = FetchRs(str)
+                    PreviousPromotionlPrice = 0
+                    PreviousPromotionQty = 0
+                    If objRs2.EOF = False Then
+                        Do Until objRs2.EOF = True
+                            ' Each promotion row names its own buying products. If none of them
+                            ' has unused units, the routine stops.
+                            j = getBuyingQtyCount(objRs2.Fields("Buying_CentralProductCode").Value)
+                            If j > 0 Then                                 'Open check when buying product not present
+                                ' Every unit on this line is already discounted.
+                                If PreviousPromotionQty = grdSales.Item(kk, 5) Then
+                                    Exit Sub
+                                End If
+                                If PreviousPromotionQty = 0 Then
+                                    j1 = j1
+                                Else
+                                    ' Only units not discounted by earlier promotions are left for
+                                    ' this one.
+                                    j1 = grdSales.Item(kk, 5) - PreviousPromotionQty
+                                End If
+                                If j1 > j Or j1 = 0 Then
+                                    j1 = j
+                                End If
+                                ' With several buying codes, column 11 is not updated. With one
+                                ' code, its used count grows by the free units granted, so later
+                                ' promotions cannot reuse them.
+                                If InStr(objRs2.Fields("Buying_CentralProductCode").Value, "¬") > 0 Then
+                                Else
+                                    If 0 < j1 Then
+                                        ProductSplitB = Split(objRs2.Fields("Buying_CentralProductCode").Value, "¬")
+                                        For kk1 = 0 To UBound(ProductSplitB)
+                                            For jj1 = 1 To grdSales.Rows.Count - 1
+                                                If ProductSplitB(kk1) = grdSales.Item(jj1, 0) Then
+                                                    grdSales.Item(jj1, 11) = grdSales.Item(jj1, 11) + j1
+                                                End If
+                                            Next
+                                        Next
+                                    End If
+                                End If
+                                p = Int(j1) * (objRs1.Fields.Item("ProductPrice").Value * objRs2.Fields.Item("Discount_Percentage").Value) / 100
+                                ' Discounts from several promotions add up on the same line and
+                                ' show as one total in column 7.
+                                PreviousPromotionlPrice = PreviousPromotionlPrice + p
+                                PreviousPromotionQty = PreviousPromotionQty + j1
+                                grdSales.Item(kk, 6) = objRs1.Fields.Item("ProductPrice").Value
+                                grdSales.Item(kk, 7) = Format(PreviousPromotionlPrice, "0.00") & " @ Promotions - " & promotionname
+                                grdSales.Item(kk, 8) = ""
+                                grdSales.Item(kk, 9) = objRs1.Fields.Item("ProductPrice").Value * grdSales.Item(kk, 5) - PreviousPromotionlPrice
+                                If objRs2.EOF = True Then Exit Sub
+                                objRs2.MoveNext()
+                            Else
+                                Exit Sub
+                            End If
+                        Loop
+                    End If
+                End If
+            Next 'next row number loop
+        Next ' next freeproducts loop
+    End Sub
+
+
+    ''' <summary>
+    ''' Returns unused quantity (column 5 minus column 11) of the last grid row matching any listed
+    ''' code. Returns 0 when nothing matches.
+    ''' </summary>
+    Private Function getBuyingQtyCount(ByVal BuyingProducts As String) As Long
+        Dim jj As Object, kk As Object
+        Dim k As Object
+
+        Dim ProductSplitB As Object
+
+        ProductSplitB = Split(BuyingProducts, "¬")
+        'Check if min  bying  Qty is meeting
+        For jj = 0 To UBound(ProductSplitB)
+            For kk = 1 To grdSales.Rows.Count - 1
+                If ProductSplitB(jj) = grdSales.Item(kk, 0) Then _
+                k = grdSales.Item(kk, 5) - grdSales.Item(kk, 11)
+            Next
+        Next
+        getBuyingQtyCount = k
+    End Function
+
+
+    Private Function IsAService(ByVal RowNum As Integer) As Boolean
+        ' Any product code containing "SERVICE", in any case, counts as a service line.
+        Return InStr(getStringValue(grdSales.Item(RowNum, 0), True), "SERVICE", CompareMethod.Text) > 0
+    End Function
+
+    Private Sub txtProductCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtProductCode.KeyPress
+        If Asc(e.KeyChar) = 13 Then
+            e.Handled = True
+            If Len(Trim(txtProductCode.Text)) = 0 Then
+                OkMsg("Please enter the product to add")
+                txtProductCode.Focus()
+                Exit Sub
+            End If
+            ' A weighed-item barcode opens the scale panel instead of a product line.
+            CALLWEIGHINGCODE()
+            If grpWeighingScale.Visible Then Exit Sub
+            txtProductCode.Text = Removenewline(Trim(txtProductCode.Text))
+            Me.Cursor = Cursors.WaitCursor
+            GetProductDetails()
+            Me.Cursor = Cursors.Default
+            txtProductCode.Text = ""
+        End If
+    End Sub
+
+    Private Sub Callweighingbarcode()
+        cmdWeightProduct_Click(Me, Nothing)
+        txtProductCode.Focus()
+    End Sub
+
+    Private Sub txtQty_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtQty.KeyPress
+        onlyNumbers(txtQty, e, False, False)
+        If Asc(e.KeyChar) = 13 Then
+            If Len(Trim(txtProductCode.Text)) = 0 Then
+                txtProductCode.Focus()
+                Exit Sub
+            End If
+            GetProductDetails()
+        End If
+    End Sub
+
+    Private Sub lblQty_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblQty.Click
+        cmdqty_Click(sender, e)
+    End Sub
+
+    Private Sub chkSalesRefund_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSalesRefund.CheckedChanged
+        txtProductCode.Focus()
+    End Sub
+
+    Private Sub lblProductsNett_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblProductsNett.Enter
+        txtProductCode.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Every resize forces the form back to maximised with no window buttons. KeyPreview lets the
+    ''' function keys work while a text box has focus.
+    ''' </summary>
+    Private Sub frmSales_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        Me.WindowState = FormWindowState.Maximized
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.ControlBox = False
+        Me.KeyPreview = True
+    End Sub
+
+    Private Sub frmSales_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+    End Sub
+
+    Private Sub grdSales_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles grdSales.Paint
+    End Sub
+
+    Private Sub pnl_Products2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnl_Products2.Paint
+    End Sub
+
+    Private Sub pnl_SubCategory2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnl_SubCategory2.Paint
+    End Sub
+
+    ''' <summary>
+    ''' Opens a Log_Master row for a change the sale makes to another table (the appointment it pays).
+    ''' </summary>
+    Private Sub UpdateLogMaster(ByVal TaskDone As String, ByVal TableName As String, ByVal ColumnName As String, ByVal ColumnValue As String)
+        lMaxLogId = CDec(LoadDataTable("Select isNull(max(LogMaster_Id),0)+1 from Log_Master").Rows(0)(0))
+        Dim rs As New ADODB.Recordset
+        rs.Open("Select * from Log_Master", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        rs.AddNew()
+        rs.Fields("LogMaster_Id").Value = lMaxLogId
+        rs.Fields("TableChanged").Value = TableName
+        rs.Fields("PrimaryKeyCoulumnName").Value = ColumnName
+        rs.Fields("PrimaryKeyValue").Value = ColumnValue
+        rs.Fields("ModifiedDateTime").Value = Date.Now()
+        rs.Fields("ModifiedBranch").Value = gBranchCode
+        rs.Fields("ModifiedBy").Value = gUserID
+        rs.Fields("TaskDone").Value = TaskDone
+        rs.Update()
+        rs.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Logs, under the Log_Master row just opened, the appointment totals the sale is about to overwrite.
+    ''' </summary>
+    Private Sub UpdateLogChanges()
+        Dim dt As DataTable = LoadSalesTable("Select TotalAmount,ServicesTotal,ProductsTotal from Appointments_Master where AppointmentID=@p0", AppointmentID)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim NewValues() As String = {getDecimalValue(lblNettAmounttoPay.Text) + getDecimalValue(lblDeposit.Text), lblServicesNett.Text, lblProductsNett.Text}
+        Call Open_SqlConnection1()
+        For i As Integer = 0 To 2
+            If getDecimalValue(dt.Rows(0)(i)) <> getDecimalValue(NewValues(i)) Then
+                Dim cmd As New SqlCommand("Insert into Log_Detail(Log_MasterID,ColumnName,PreviousValue,NewValue,Br_Code) values (@Id,@Col,@Prev,@New,@Br)", conn_sql)
+                cmd.Parameters.AddWithValue("@Id", lMaxLogId)
+                cmd.Parameters.AddWithValue("@Col", dt.Columns(i).ColumnName)
+                cmd.Parameters.AddWithValue("@Prev", getStringValue(dt.Rows(0)(i), True))
+                cmd.Parameters.AddWithValue("@New", NewValues(i))
+                cmd.Parameters.AddWithValue("@Br", getStringValue(gBranchCode, True))
+                cmd.ExecuteNonQuery()
+            End If
+        Next
+        dt.Dispose()
+    End Sub
+End Class

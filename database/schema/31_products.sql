@@ -1,0 +1,226 @@
+-- Products, categories, suppliers, units, promotions, services and the lists the back office (036) keeps
+-- for them, with the views its product screens and lists query. Ids the screens do not set themselves
+-- (Product_Supplier_Id, Product_Qty_Id, Product_MixedID) number themselves; flags the screens leave
+-- unset default to the value the lists filter on (Is_Deleted 'N').
+
+CREATE TABLE Product_Categories_Level1 (
+    Category_Id1 int, Category_Name1 nvarchar(50), Description1 nvarchar(255), IsProduct bit DEFAULT 1,
+    DoNotApplyDiscount bit DEFAULT 0, PopUpMsg nvarchar(255), BackColor nvarchar(50), ForeColor nvarchar(50),
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+-- Level 2 are the brands, each under a category.
+CREATE TABLE Product_Categories_Level2 (
+    Category_Id2 int, Category_Name2 nvarchar(50), Description2 nvarchar(255), Category_ID1 int, CommPerc decimal(18,2),
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+-- Sub categories, each under a category; level 3 (sub sub categories) hang under them.
+CREATE TABLE SubCategories (
+    Category_ID2 int, Category_Name2 nvarchar(50), Description2 nvarchar(255), Category_ID1 int,
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Product_Categories_Level3 (
+    Category_Id3 int, Category_Name3 nvarchar(50), Description3 nvarchar(255), Category_ID2 int, Category_ID1 int,
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Product_Categories_Level4 (
+    Category_Id4 int, Category_Name4 nvarchar(50), Description4 nvarchar(255), Category_ID3 int,
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Unit_Of_Measure (
+    Unit_Id int IDENTITY(1,1), Unit_Name nvarchar(50), Description nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Each', 'Single item', 'N');
+
+CREATE TABLE Supplier_Details (
+    Supplier_Code nvarchar(20), Supplier_Name nvarchar(100), Supplier_Description nvarchar(255), AddressLine1 nvarchar(100),
+    AddressLine2 nvarchar(100), Town nvarchar(50), County nvarchar(50), Country nvarchar(50), PostCode nvarchar(20),
+    PhoneNumber1 nvarchar(30), PhoneNumber2 nvarchar(30), Mobile nvarchar(30), Fax nvarchar(30), Email nvarchar(100),
+    ContactPerson nvarchar(100), Condition_Of_Purchase nvarchar(255), LeadTime int, CreditLimit decimal(18,2),
+    BankName nvarchar(100), AccountNumber nvarchar(30), SortCode nvarchar(20), CurrencyType nvarchar(20),
+    PopUpNotes nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Product_Master (
+    Central_Product_Code nvarchar(50), Product_Name nvarchar(100), Product_Description nvarchar(255),
+    MainProductCode nvarchar(50), MainProductDescription nvarchar(255), Category_Id1 int, Category_Id2 int,
+    SubCategoryID int, Category_Id3 int, Category_Id4 int, UnitOfSale int, Vat_Percentage decimal(18,2),
+    Cost_Price decimal(18,4), Weight decimal(18,3), Dimension nvarchar(50), ReOrder_Level decimal(18,2),
+    Stock_Max_Level decimal(18,2), Physical_Qty decimal(18,3) DEFAULT 0, BackOrder_Qty decimal(18,3) DEFAULT 0,
+    NonStockableItem nvarchar(1) DEFAULT 'N', NotToReOrdered nvarchar(1) DEFAULT 'N', HotProduct bit DEFAULT 0,
+    WeighProduct bit DEFAULT 0, HasExpiry nvarchar(1) DEFAULT 'N', Catalogue_PageNumber nvarchar(50),
+    Catalogue_Description nvarchar(255), PopUpNotes nvarchar(255), Supplier_Code nvarchar(20), ProductSize nvarchar(50),
+    ProductColor nvarchar(50), Fitting nvarchar(50), PriceLast4Digits bit DEFAULT 0, ProductUnitSize decimal(18,3),
+    ProductUnitMeasure nvarchar(20), DoNotApplyDiscount bit DEFAULT 0, UploadtoWeb bit DEFAULT 0, SubTaxLevel nvarchar(50),
+    ExporttoWeighingScale bit DEFAULT 0, WeighingScaleDepartment nvarchar(50), NotaWeighingProduct bit DEFAULT 0,
+    QtyEmbeddedProduct bit DEFAULT 0, WeightEmbeddedProduct bit DEFAULT 0, Prod_Image nvarchar(255),
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Product_Supplier_BarCodes (
+    Product_Supplier_Id int IDENTITY(1,1), SrNo int, CentralProductCode nvarchar(50), Supplier_Product_Code nvarchar(50),
+    Supplier_Code nvarchar(20), Supplier_Description nvarchar(255), Purchase_Price decimal(18,4), Vat_Percentage decimal(18,2),
+    LeadTime int, Unit_Of_Purchase int, Unit_Of_Sale_Equivalent decimal(18,3) DEFAULT 1, Availabilty_Indicator nvarchar(1) DEFAULT 'Y',
+    SupplierCostPrice decimal(18,4), Recommended_RetailPrice decimal(18,4), Suppliers_Catalogue_PageNumber nvarchar(50),
+    NumberOfItems decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+-- Selling prices by quantity: the row with Number_Of_Items 1 is the unit price the till sells at.
+CREATE TABLE Product_Qty_PriceList (
+    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items decimal(18,2), Price decimal(18,4),
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+
+CREATE TABLE Product_Qty_PriceList_Branch (
+    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Br_Code nvarchar(20), Number_Of_Items decimal(18,2),
+    Price decimal(18,4), Is_Deleted nvarchar(1) DEFAULT 'N', ModifiedBy nvarchar(50), ModifiedDateTime datetime);
+
+-- Products made of other products (a main code and its parts).
+CREATE TABLE Product_MixedProducts (
+    Product_MixedID int IDENTITY(1,1), MainCode nvarchar(50), Sub_CentralProductCode nvarchar(50), OptionalTopping bit DEFAULT 0,
+    PercentageoFUOS decimal(18,3), CreatedBy nvarchar(50), CreatedDateTime datetime);
+
+-- Product groupings (multi-buy prices): GroupQty of the listed products for GroupPrice.
+CREATE TABLE Product_DiscountGrouping (
+    Product_DiscountGroupingID int, Product_DiscountGroupingName nvarchar(100), Description nvarchar(255), GroupQty decimal(18,2),
+    GroupPrice decimal(18,4), StartDate datetime, EndDate datetime, CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime);
+CREATE TABLE Product_DiscountGrouping_Detail (
+    Product_DiscountGrouping_DetailID int IDENTITY(1,1), Product_DiscountGrouping_MasterID int, CentralProductCode nvarchar(50));
+
+CREATE TABLE Log_Master (
+    LogMaster_Id decimal(18,0), TableChanged nvarchar(100), PrimaryKeyCoulumnName nvarchar(100), PrimaryKeyValue nvarchar(100),
+    ModifiedDateTime datetime, ModifiedBranch nvarchar(20), ModifiedBy nvarchar(50), TaskDone nvarchar(50));
+CREATE TABLE Log_Detail (
+    Log_DetailID int IDENTITY(1,1), Log_MasterID decimal(18,0), ColumnName nvarchar(100), PreviousValue nvarchar(255),
+    NewValue nvarchar(255), Br_Code nvarchar(20));
+
+CREATE TABLE ShelfEdge_ProductsList (ID int IDENTITY(1,1), ProductCode nvarchar(50), printedref int);
+CREATE TABLE ExcelQueue (ID int IDENTITY(1,1), Productcode nvarchar(50), clearedfromqueue bit DEFAULT 0);
+
+CREATE TABLE Till_Category_Linking (
+    CategoryId int, TillNo nvarchar(20), Display bit, ModifiedBy nvarchar(50), ModifiedDateTime datetime);
+GO
+
+CREATE PROCEDURE TillCategoriesLinking @CategoryId int, @TillNo nvarchar(20), @Display bit, @UserId nvarchar(50) AS
+delete from Till_Category_Linking where CategoryId = @CategoryId and TillNo = @TillNo;
+insert into Till_Category_Linking (CategoryId, TillNo, Display, ModifiedBy, ModifiedDateTime) values (@CategoryId, @TillNo, @Display, @UserId, getdate());
+GO
+
+-- Promotions: one master row per promotion, its kind in Type_Of_Promotion ("Discount on Product/s",
+-- "Bundle For Fixed Price", "Free Less Price Products On Purchase"), details per kind.
+CREATE TABLE Promotions_Master (
+    Promotion_Id int, Promotion_Name nvarchar(100), Description nvarchar(255), Type_Of_Promotion nvarchar(100),
+    Promotion_From datetime, Promotion_To datetime, Param1OrAmount decimal(18,4), Param2OrCount decimal(18,4),
+    CreatedBranch nvarchar(20), CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+CREATE TABLE Promotions_Detail (
+    Promotion_DetailId int IDENTITY(1,1), Promotion_MasterID int, Buying_CentralProductCode nvarchar(50), Buying_Qty decimal(18,2),
+    Discount_Percentage decimal(18,4), Price decimal(18,4), CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+CREATE TABLE PromotionsBundle (
+    Promotion_Id int, Serial_No int, Quantity decimal(18,2), Clasification nvarchar(100), Br_Code nvarchar(20));
+CREATE TABLE PromotionProducts (
+    PromotionId int, Serial_No nvarchar(10), Product_Id nvarchar(50), Br_Code nvarchar(20));
+CREATE TABLE PromotionBranchLinking (PromotionID int, BranchCode nvarchar(20));
+CREATE TABLE Branches_List (BranchCode nvarchar(20), BranchName nvarchar(100));
+
+-- Services (salon/clinic side): each service, its prices, the services a mixed service is made of,
+-- and the rooms and users it is linked to.
+CREATE TABLE Services_Master (
+    Service_Code nvarchar(50), ServiceName nvarchar(100), ServiceDescription nvarchar(255), Category_Id1 int, Category_Id2 int,
+    Vat_Percentage decimal(18,2), ServiceTime int, Service_BarCode nvarchar(50), MixedCourseYesNo nvarchar(1),
+    CommissionPercentage decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+CREATE TABLE Services_Pricing (
+    Service_PriceID int IDENTITY(1,1), Service_Code nvarchar(50), NumberOfServices decimal(18,2), Price decimal(18,4),
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
+CREATE TABLE Services_MixedServices (
+    Service_DtlID int IDENTITY(1,1), Service_Code nvarchar(50), IndividualService_Code nvarchar(50), Product_Description nvarchar(255),
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+CREATE TABLE Service_Rooms_Linking (
+    ServiceRoomLinkID int IDENTITY(1,1), Service_Code nvarchar(50), RoomID int, Linked bit, Br_Code nvarchar(20));
+CREATE TABLE Services_Users_Linking (Service_Code nvarchar(50), User_Id nvarchar(50), Linked bit);
+
+-- Views the product screens and lists read.
+CREATE VIEW ViewCategories12 AS
+SELECT c2.Category_Id2, c2.Category_Name2, c2.Description2, c1.Category_Id1, c1.Category_Name1, c1.IsProduct
+FROM Product_Categories_Level2 c2 INNER JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = c2.Category_ID1
+WHERE c2.Is_Deleted = 'N' AND c1.Is_Deleted = 'N';
+
+CREATE VIEW ViewCategoriessubcategories AS
+SELECT s.Category_ID2, s.Category_Name2, s.Description2, c1.Category_Id1, c1.Category_Name1, c1.IsProduct
+FROM SubCategories s INNER JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = s.Category_ID1
+WHERE s.Is_Deleted = 'N' AND c1.Is_Deleted = 'N';
+
+CREATE VIEW ViewCategories123 AS
+SELECT c3.Category_Id3, c3.Category_Name3, c3.Description3, s.Category_ID2, s.Category_Name2, c1.Category_Id1, c1.Category_Name1
+FROM Product_Categories_Level3 c3 INNER JOIN SubCategories s ON s.Category_ID2 = c3.Category_ID2
+INNER JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = s.Category_ID1
+WHERE c3.Is_Deleted = 'N' AND s.Is_Deleted = 'N' AND c1.Is_Deleted = 'N';
+
+CREATE VIEW ViewCategories1234 AS
+SELECT c4.Category_Id4, c4.Category_Name4, v.Category_Id3, v.Category_Name3, v.Category_ID2, v.Category_Name2, v.Category_Id1, v.Category_Name1
+FROM Product_Categories_Level4 c4 INNER JOIN ViewCategories123 v ON v.Category_Id3 = c4.Category_ID3
+WHERE c4.Is_Deleted = 'N';
+
+CREATE VIEW ViewProductSupplierCodes AS
+SELECT b.Product_Supplier_Id, '' AS SrNo, b.Supplier_Product_Code, s.Supplier_Name, b.Supplier_Code, b.Supplier_Description,
+    b.Purchase_Price, b.Vat_Percentage, b.LeadTime, b.Unit_Of_Purchase, b.Unit_Of_Sale_Equivalent, b.Availabilty_Indicator,
+    b.Suppliers_Catalogue_PageNumber, b.Recommended_RetailPrice, b.NumberOfItems, b.SupplierCostPrice, b.CentralProductCode
+FROM Product_Supplier_BarCodes b LEFT JOIN Supplier_Details s ON s.Supplier_Code = b.Supplier_Code
+WHERE b.Is_Deleted = 'N';
+
+CREATE VIEW View_MixedProductsList AS
+SELECT m.Product_MixedID, m.MainCode, m.Sub_CentralProductCode, p.Product_Description, m.OptionalTopping, m.PercentageoFUOS, u.Unit_Name
+FROM Product_MixedProducts m LEFT JOIN Product_Master p ON p.Central_Product_Code = m.Sub_CentralProductCode
+LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale;
+
+CREATE VIEW ViewProductsSummaryQuery AS
+SELECT p.*, c1.Category_Name1, c2.Category_Name2, c3.Category_Name3, c4.Category_Name4, u.Unit_Name AS UnitOfProduct,
+    (SELECT b.Supplier_Product_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N' LIMIT 1) AS Supplier_Product_Code
+FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_Id1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_Id2
+LEFT JOIN Product_Categories_Level3 c3 ON c3.Category_Id3 = p.Category_Id3
+LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4
+LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale
+WHERE p.Is_Deleted = 'N';
+
+CREATE VIEW ViewProductsLinktoPricing AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Vat_Percentage, p.Cost_Price, p.Category_Id1,
+    c1.Category_Name1, p.Catalogue_PageNumber, q.Product_Qty_Id, q.Number_Of_Items, q.Price
+FROM Product_Master p INNER JOIN Product_Qty_PriceList q ON q.CentralProductCode = p.Central_Product_Code AND q.Is_Deleted = 'N'
+LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_Id1
+WHERE p.Is_Deleted = 'N';
+
+CREATE VIEW View_ProductSizes_Details AS
+SELECT p.Central_Product_Code, p.MainProductCode, p.Product_Name, p.MainProductDescription, p.Product_Description,
+    p.Category_Id1, p.Category_Id2, p.UnitOfSale, p.Vat_Percentage, p.Cost_Price,
+    (SELECT q.Price FROM Product_Qty_PriceList q WHERE q.CentralProductCode = p.Central_Product_Code AND q.Number_Of_Items = 1 AND q.Is_Deleted = 'N' LIMIT 1) AS Price,
+    p.Supplier_Code, p.ProductSize, p.ProductColor, p.Fitting, p.ReOrder_Level, p.Stock_Max_Level, p.Physical_Qty,
+    (SELECT b.Supplier_Product_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N' LIMIT 1) AS Supplier_Product_Code,
+    p.PopUpNotes, p.Catalogue_PageNumber, p.Catalogue_Description, p.Is_Deleted
+FROM Product_Master p
+WHERE p.MainProductCode <> '';
+
+CREATE VIEW ViewForProductGrouping AS
+SELECT g.Product_DiscountGroupingID AS FamilyGroupID, g.Product_DiscountGroupingName AS FamilyGroupName, g.Description,
+    d.CentralProductCode
+FROM Product_DiscountGrouping g LEFT JOIN Product_DiscountGrouping_Detail d ON d.Product_DiscountGrouping_MasterID = g.Product_DiscountGroupingID;
+
+CREATE VIEW viewpromotions AS
+SELECT m.Promotion_Id, m.Promotion_Name, m.Type_Of_Promotion, m.Promotion_From, m.Promotion_To, d.Promotion_DetailId,
+    d.Buying_CentralProductCode, d.Buying_Qty, d.Discount_Percentage
+FROM Promotions_Master m INNER JOIN Promotions_Detail d ON d.Promotion_MasterID = m.Promotion_Id;
+
+CREATE VIEW View_ServicesList AS
+SELECT s.Service_Code, '' AS SrNo, s.Service_Code AS Code, s.ServiceName, s.ServiceDescription, c1.Category_Name1,
+    (SELECT pr.Price FROM Services_Pricing pr WHERE pr.Service_Code = s.Service_Code AND pr.NumberOfServices = 1 AND pr.Is_Deleted = 'N' LIMIT 1) AS Price,
+    s.ServiceTime
+FROM Services_Master s LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = s.Category_Id1
+WHERE s.Is_Deleted = 'N';

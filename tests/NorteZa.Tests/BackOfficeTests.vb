@@ -1,0 +1,147 @@
+Imports NorteZa
+Imports Xunit
+
+''' <summary>
+''' The back office's start and issue 7's jobs through its own screens, against the SQL Server stand-in,
+''' database NorteZaTest (the test host's config). Seeded user: 1001, pass code 1234 (database/schema/00_core.sql).
+''' </summary>
+Public Class BackOfficeTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    ''' <summary>Fills the login dialog with the seeded user and presses O.K.</summary>
+    Private Sub LogIn(ByVal dlg As Form, ByVal passcode As String)
+        Ctl(dlg, "txtUserCode").Text = "1001"
+        Ctl(dlg, "txtPasscode").Text = passcode
+        CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Starts the main screen (its Load connects and asks for the login), unless it is running.</summary>
+    Private Function Start(Optional ByVal onLogin As Action(Of Form) = Nothing) As List(Of String)
+        If NewMainScreen IsNot Nothing Then Return New List(Of String)
+        If onLogin Is Nothing Then onLogin = Sub(dlg) LogIn(dlg, "1234")
+        Return Answering(Sub()
+                             NewMainScreen = New frmMain
+                             NewMainScreen.Show()
+                         End Sub, onLogin)
+    End Function
+
+    <Fact>
+    Public Sub StartRefusesWrongPasscodeThenShowsTheMenusOfTheSeededUser()
+        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
+        If Conn.State = 1 Then Conn.Close()
+        Dim refusedUser As Object = Nothing
+        Dim seen As List(Of String) = Start(Sub(dlg)
+                                                LogIn(dlg, "9999")
+                                                refusedUser = gUserID
+                                                LogIn(dlg, "1234")
+                                            End Sub)
+        Assert.Equal(New String() {AppTitle & ": Not a Valid User"}, seen.ToArray())
+        Assert.True(String.IsNullOrEmpty(refusedUser))
+        Assert.Equal("1001", gUserID)
+        Assert.True(gCompany_CompanyInfo)
+        Assert.True(NewMainScreen.mnuCompanyInformation.Enabled)
+        Assert.Equal(8, NewMainScreen.lstVwMenu.Items.Count)
+        Assert.Equal("Company Information", NewMainScreen.lstVwMenu.Items(0).Tag)
+    End Sub
+
+    <Fact>
+    Public Sub CompanyInformationSavesAChangedBranchName()
+        Start()
+        NewMainScreen.mnuCompanyInformation.PerformClick()
+        Dim frm As Form = NewCompanyInfo
+        Dim oldName As String = Ctl(frm, "txtBranchName").Text
+        Ctl(frm, "txtBranchName").Text = "Renamed Branch"
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(frm, "cmdSave"), Button).PerformClick())
+        Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
+        Assert.Equal("Renamed Branch", Scalar("Select Br_Name from Branch_Information"))
+        Assert.Equal("Renamed Branch", NewMainScreen.lblCompany.Text)
+        Ctl(frm, "txtBranchName").Text = oldName
+        Answering(Sub() CType(Ctl(frm, "cmdSave"), Button).PerformClick())
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmployeesListsTheUsersAndAddsOne()
+        Start()
+        NewMainScreen.mnuEmployees.PerformClick()
+        Dim list As Form = NewEmployeeList
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(list, "grdEmployeesList")
+        Assert.Equal("1001", grid(1, 2))
+        Dim code As String = "E" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
+            Sub(dlg)
+                Ctl(dlg, "cmbTitle").Text = "Mr"
+                Ctl(dlg, "txtFirstName").Text = "New"
+                Ctl(dlg, "txtLastName").Text = "Employee"
+                Ctl(dlg, "txtAddress").Text = "1 Example Street"
+                Ctl(dlg, "txtTown").Text = "Sampleton"
+                Ctl(dlg, "txtCounty").Text = "Exampleshire"
+                Ctl(dlg, "txtPostCode").Text = "ZZ1 1AA"
+                Ctl(dlg, "txtAmount").Text = "9"
+                Ctl(dlg, "txtUserName").Text = code
+                Ctl(dlg, "txtPassword").Text = "5678"
+                CType(Ctl(dlg, "cmdSave"), Button).PerformClick()
+                dlg.Close()
+            End Sub)
+        Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
+        Assert.Equal(1, CInt(Scalar("Select count(*) from User_Logins where Usr_Code='" & code & "' and Usr_Password='5678' and Is_Deleted='N'")))
+        Assert.Contains(code, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 2))))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ChangePasswordChangesTheUsersPasscode()
+        Start()
+        For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
+            Dim seen As List(Of String) = Answering(Sub() NewMainScreen.mnuChangepassword.PerformClick(),
+                Sub(dlg)
+                    Ctl(dlg, "txtOldPassword").Text = change(0)
+                    Ctl(dlg, "txtNewPassword").Text = change(1)
+                    Ctl(dlg, "txtConfirmPassword").Text = change(1)
+                    CType(Ctl(dlg, "cmdSave"), Button).PerformClick()
+                End Sub)
+            Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
+            Assert.Equal(change(1), Scalar("Select Usr_Password from User_Logins where Usr_Code='1001'"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LogOutStampsTheLogoutAndReturnsToTheLogin()
+        Start()
+        Dim stampedBefore As Integer = Scalar("Select count(*) from Login_History where User_Id='1001' and LogOut_DateTime is not null")
+        Dim loginForm As String = Nothing
+        Dim userAtLogin As Object = Nothing
+        Answering(Sub() NewMainScreen.mnuLogOut.PerformClick(),
+            Sub(dlg)
+                loginForm = dlg.Name
+                userAtLogin = gUserID
+                LogIn(dlg, "1234")
+            End Sub)
+        Assert.Equal("frmLogin", loginForm)
+        Assert.Equal("", userAtLogin)
+        Assert.Equal("1001", gUserID)
+        Assert.Equal(stampedBefore + 1, CInt(Scalar("Select count(*) from Login_History where User_Id='1001' and LogOut_DateTime is not null")))
+    End Sub
+    <Fact>
+    Public Sub AddressLookupFindsAPostcodeAndFillsTheChosenAddress()
+        Using Serving(8089, "stubs/PostcodeLookup/bin/Debug/PostcodeLookup.exe", "8089")
+            If Conn.State = 0 Then OpenConnection()
+            Dim frm As New Form1
+            frm.Show()
+            Ctl(frm, "txtPostcode").Text = "ZZ1 2AB"
+            CType(Ctl(frm, "btnFind"), Button).PerformClick()
+            Dim finder As FinderUK = Ctl(frm, "objFinder")
+            Assert.Equal(2, finder.Items.Count)
+            finder.SelectedIndex = 1
+            finder.FindNext()
+            Assert.Equal("12 Test Road", frm.Address1)
+            Assert.Equal("Sampleton", frm.Town)
+            Assert.Equal("ZZ1 2AB", frm.PostCode)
+            frm.Close()
+        End Using
+    End Sub
+End Class
