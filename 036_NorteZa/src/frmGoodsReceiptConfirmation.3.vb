@@ -19,18 +19,19 @@ Partial Public Class frmGoodsReceiptConfirmation
         lblDeliveryNoteDate.Text = Format(Today.Date, "dd/MM/yyyy")
         If Mode = "Modify" Then
             ' A received note is shown as it was saved.
-            Dim Rs As ADODB.Recordset = FetchRs("Select * from Grn_Mst where Grn_No='" & FixQuotes(SelectedID) & "'")
-            If Not Rs.EOF Then
-                cmbSupplierList.Text = Rs.Fields("Supplier_Code").Value & ""
-                cmbPurchaseOrderList.Text = Rs.Fields("Pur_order_Code").Value & ""
-                lblOrderRef.Text = Rs.Fields("Pur_order_Code").Value & ""
-                lblOrderStatus.Text = Rs.Fields("Status").Value & ""
-                lblDeliveryNoteDate.Text = Rs.Fields("Grn_Date").Value & ""
-                txtNotes.Text = Rs.Fields("GoodsReceiptNotes").Value & ""
-                txtSupplierInvRef.Text = Rs.Fields("SupplierInvRef").Value & ""
+            Dim Rs As DataTable = ParamTable("Select * from Grn_Mst where Grn_No=@p0", SelectedID)
+            If Rs.Rows.Count > 0 Then
+                Dim Note As DataRow = Rs.Rows(0)
+                cmbSupplierList.Text = Note("Supplier_Code") & ""
+                cmbPurchaseOrderList.Text = Note("Pur_order_Code") & ""
+                lblOrderRef.Text = Note("Pur_order_Code") & ""
+                lblOrderStatus.Text = Note("Status") & ""
+                lblDeliveryNoteDate.Text = Note("Grn_Date") & ""
+                txtNotes.Text = Note("GoodsReceiptNotes") & ""
+                txtSupplierInvRef.Text = Note("SupplierInvRef") & ""
             End If
-            Rs.Close()
-            FillGrid("Select Grn_DtlId,'',CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),Supplier_Product_Code,'',OrderedQty,0,0,0,ReceivedQty From Grn_Dtl where GrnMst_No='" & FixQuotes(SelectedID) & "'", grdDeliveryNote, True, True)
+            Rs.Dispose()
+            ParamFillGrid("Select Grn_DtlId,'',CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),Supplier_Product_Code,'',OrderedQty,0,0,0,ReceivedQty From Grn_Dtl where GrnMst_No=@p0", grdDeliveryNote, SelectedID)
             cmdSave.Enabled = False
             cmdConfirm.Enabled = False
             grdDeliveryNote.AllowEditing = False
@@ -39,8 +40,7 @@ Partial Public Class frmGoodsReceiptConfirmation
 
     Private Sub cmbSupplierList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSupplierList.SelectedIndexChanged
         If Mode = "Modify" Then Exit Sub
-        Dim SuppCode As Object = Split(cmbSupplierList.Text, "-")
-        FillCombo(cmbPurchaseOrderList, "Select PUR_ORDER_CODE from Purchase_Orders where IS_DELETED='N' and STATUS<>'Full Order Received' and SUPPLIER_CODE='" & FixQuotes(SuppCode(0)) & "' Order By PURCHASE_ID")
+        ParamFillCombo(cmbPurchaseOrderList, "Select PUR_ORDER_CODE from Purchase_Orders where IS_DELETED='N' and STATUS<>'Full Order Received' and SUPPLIER_CODE=@p0 Order By PURCHASE_ID", SupplierCodeOf(cmbSupplierList.Text))
         grdDeliveryNote.Rows.Count = 1
     End Sub
 
@@ -56,19 +56,16 @@ Partial Public Class frmGoodsReceiptConfirmation
     End Sub
 
     Private Sub FillPurchaseOrderDetails(ByVal PurOrderCode As String)
-        Dim Rs As ADODB.Recordset = FetchRs("Select ORDER_DATE,STATUS,PUR_ORDER_CODE,isNull(BranchPurchase_FromHO,0) as FromHO from Purchase_Orders where PUR_ORDER_CODE='" & FixQuotes(PurOrderCode) & "'")
-        If Rs.EOF Then
-            Rs.Close()
-            Exit Sub
-        End If
-        lblOrderedDate.Text = Rs.Fields("ORDER_DATE").Value & ""
-        lblOrderStatus.Text = Rs.Fields("STATUS").Value & ""
-        lblOrderRef.Text = Rs.Fields("PUR_ORDER_CODE").Value & ""
-        lblMultiBranchingOrder.Text = IIf(getBooleanValue(Rs.Fields("FromHO").Value), "True", "False")
-        Rs.Close()
+        Dim Rs As DataTable = ParamTable("Select ORDER_DATE,STATUS,PUR_ORDER_CODE,isNull(BranchPurchase_FromHO,0) as FromHO from Purchase_Orders where PUR_ORDER_CODE=@p0", PurOrderCode)
+        If Rs.Rows.Count = 0 Then Exit Sub
+        lblOrderedDate.Text = Rs.Rows(0)("ORDER_DATE") & ""
+        lblOrderStatus.Text = Rs.Rows(0)("STATUS") & ""
+        lblOrderRef.Text = Rs.Rows(0)("PUR_ORDER_CODE") & ""
+        lblMultiBranchingOrder.Text = IIf(getBooleanValue(Rs.Rows(0)("FromHO")), "True", "False")
+        Rs.Dispose()
         grdDeliveryNote.Rows.Count = 1
         grdDeliveryNote.Rows.Count = 2
-        FillGrid("Select POD_ID,'',CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),SUPP_PROD_CODE,Notes,QTY_IN_UOP,isNull(QTY_RECEIVED,0),0,QTY_IN_UOP-isNull(QTY_RECEIVED,0),0,'" & FixQuotes(defaultlocation) & "',0,'',0,case when QTY_IN_UOP=0 then 1 else QTY_IN_UOS/QTY_IN_UOP end,'','01/01/2050','',COST_PER_UOP,0 From Purchase_Order_Details where PUR_ORDER_CODE='" & FixQuotes(PurOrderCode) & "' Order By POD_ID", grdDeliveryNote, True, False)
+        ParamFillGrid("Select POD_ID,'',CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),SUPP_PROD_CODE,Notes,QTY_IN_UOP,isNull(QTY_RECEIVED,0),0,QTY_IN_UOP-isNull(QTY_RECEIVED,0),0,@p1,0,'',0,case when QTY_IN_UOP=0 then 1 else QTY_IN_UOS/QTY_IN_UOP end,'','01/01/2050','',COST_PER_UOP,0 From Purchase_Order_Details where PUR_ORDER_CODE=@p0 Order By POD_ID", grdDeliveryNote, PurOrderCode, defaultlocation)
         selrow = 0
     End Sub
 
@@ -225,10 +222,10 @@ Partial Public Class frmGoodsReceiptConfirmation
                 Dim Code As String = grdDeliveryNote(i, 2) & ""
                 Dim Delivered As Decimal = getDecimalValue(grdDeliveryNote(i, 10))
                 If Code = "" Or Delivered <= 0 Then Continue For
-                ExcuteQry_SqlConn_Scalar("Insert into Grn_Dtl (GrnMst_No,CentralProductCode,Supplier_Product_Code,ReceivedQty,OrderedQty) Values ('" & FixQuotes(GrnNo) & "','" & FixQuotes(Code) & "','" & FixQuotes(grdDeliveryNote(i, 4) & "") & "'," & SqlNum(Delivered) & "," & SqlNum(getDecimalValue(grdDeliveryNote(i, 6))) & ")")
-                ExcuteQry_SqlConn_Scalar("AddModifyGrnLogs '" & FixQuotes(GrnNo) & "','" & FixQuotes(PurOrderCode) & "','" & FixQuotes(grdDeliveryNote(i, 4) & "") & "','" & FixQuotes(Code) & "'," & SqlNum(Delivered) & "," & SqlNum(getDecimalValue(grdDeliveryNote(i, 19))) & ",'" & FixQuotes(gUserID) & "'")
+                ParamExecute("Insert into Grn_Dtl (GrnMst_No,CentralProductCode,Supplier_Product_Code,ReceivedQty,OrderedQty) Values (@p0,@p1,@p2,@p3,@p4)", GrnNo, Code, grdDeliveryNote(i, 4) & "", Delivered, getDecimalValue(grdDeliveryNote(i, 6)))
+                ParamExecute("Exec AddModifyGrnLogs @p0,@p1,@p2,@p3,@p4,@p5,@p6", GrnNo, PurOrderCode, grdDeliveryNote(i, 4) & "", Code, Delivered, getDecimalValue(grdDeliveryNote(i, 19)), gUserID)
                 If Len(grdDeliveryNote(i, 0)) > 0 Then
-                    ExcuteQry_SqlConn_Scalar("Update Purchase_Order_Details set QTY_RECEIVED=isNull(QTY_RECEIVED,0)+" & SqlNum(Delivered) & ",StockUpdatedAt=getdate() where POD_ID=" & CLng(grdDeliveryNote(i, 0)))
+                    ParamExecute("Update Purchase_Order_Details set QTY_RECEIVED=isNull(QTY_RECEIVED,0)+@p0,StockUpdatedAt=getdate() where POD_ID=@p1", Delivered, CLng(grdDeliveryNote(i, 0)))
                 End If
                 Dim Allocations As String = IIf(lblMultiBranchingOrder.Text = "True" And Len(grdDeliveryNote(i, 18)) > 0, grdDeliveryNote(i, 18) & "", grdDeliveryNote(i, 13) & "")
                 For Each Allocation As String In Split(Allocations, "~~")
@@ -241,18 +238,16 @@ Partial Public Class frmGoodsReceiptConfirmation
                         Location = f(1)
                     End If
                     If Units = 0 Then Continue For
-                    Dim dt As DataTable = LoadDataTable("Select CentralProductCode from Product_StockList where CentralProductCode='" & FixQuotes(Code) & "' and Location_Code='" & FixQuotes(Location) & "'")
-                    Dim InList As Boolean = dt.Rows.Count > 0
-                    dt.Dispose()
+                    Dim InList As Boolean = ParamTable("Select CentralProductCode from Product_StockList where CentralProductCode=@p0 and Location_Code=@p1", Code, Location).Rows.Count > 0
                     If InList Then
-                        ExcuteQry_SqlConn_Scalar("Update Product_StockList set Quantity=Quantity+" & SqlNum(Units) & ",ModifiedBy='" & FixQuotes(gUserID) & "',ModifiedDateTime=getdate() where Location_Code='" & FixQuotes(Location) & "' and CentralProductCode='" & FixQuotes(Code) & "'")
+                        ParamExecute("Update Product_StockList set Quantity=Quantity+@p0,ModifiedBy=@p1,ModifiedDateTime=getdate() where Location_Code=@p2 and CentralProductCode=@p3", Units, gUserID, Location, Code)
                     Else
-                        ExcuteQry_SqlConn_Scalar("insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,Location_Code,br_code,Expiry_Date) values ('" & FixQuotes(Code) & "'," & SqlNum(Units) & ",'" & FixQuotes(gUserID) & "',getdate(),'" & FixQuotes(Location) & "','" & FixQuotes(sBranchCode) & "','" & FormatDate(CDate(IIf(IsDate(grdDeliveryNote(i, 17)), grdDeliveryNote(i, 17), "01/01/2050"))) & "')")
+                        ParamExecute("insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,Location_Code,br_code,Expiry_Date) values (@p0,@p1,@p2,getdate(),@p3,@p4,@p5)", Code, Units, gUserID, Location, sBranchCode, CDate(IIf(IsDate(grdDeliveryNote(i, 17)), grdDeliveryNote(i, 17), "01/01/2050")))
                     End If
-                    ExcuteQry_SqlConn_Scalar("Sp_GrnConfirmation_DeliveryNote " & IIf(Len(grdDeliveryNote(i, 0)) > 0, grdDeliveryNote(i, 0), 0) & ",'" & FixQuotes(Code) & "',0," & SqlNum(Delivered) & ",'" & FixQuotes(PurOrderCode) & "','" & FixQuotes(GrnNo) & "','" & FixQuotes(Location) & "'," & SqlNum(Units) & ",'" & IIf(InList, "T", "N") & "','" & FixQuotes(gUserID) & "','" & FixQuotes(sBranchCode) & "'," & SqlNum(getDecimalValue(grdDeliveryNote(i, 19))) & ",0,0")
+                    ParamExecute("Exec Sp_GrnConfirmation_DeliveryNote @p0,@p1,0,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,0,0", CLng(getDecimalValue(grdDeliveryNote(i, 0))), Code, Delivered, PurOrderCode, GrnNo, Location, Units, IIf(InList, "T", "N"), gUserID, sBranchCode, getDecimalValue(grdDeliveryNote(i, 19)))
                 Next
             Next
-            ExcuteQry_SqlConn_Scalar("Update Purchase_Orders set STATUS='" & Status & "',FINISH_FLAG='" & IIf(AllReceived, "Y", "N") & "',ModifiedBy='" & FixQuotes(gUserID) & "',ModifiedDateTime=getdate() where PUR_ORDER_CODE='" & FixQuotes(PurOrderCode) & "'")
+            ParamExecute("Update Purchase_Orders set STATUS=@p0,FINISH_FLAG=@p1,ModifiedBy=@p2,ModifiedDateTime=getdate() where PUR_ORDER_CODE=@p3", Status, IIf(AllReceived, "Y", "N"), gUserID, PurOrderCode)
             Me.Enabled = True
             MsgBox("GRN Process Successfully Done", MsgBoxStyle.Information, AppTitle)
             Me.Close()
@@ -261,8 +256,4 @@ Partial Public Class frmGoodsReceiptConfirmation
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
-
-    Private Function SqlNum(ByVal Value As Decimal) As String
-        Return Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
-    End Function
 End Class

@@ -33,14 +33,13 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
     ''' with no code typed, every product of the supplier is listed with no quantity yet.
     ''' </summary>
     Private Sub FillPurchaseOrderDetails(ByVal DeliveryNote As String, ByVal PurchaseOrder As String)
-        Dim SuppCode As Object = Split(cmbSupplierList.Text, "-")
-        Dim Sql As String = "Select '','',Central_Product_Code,Product_Description,(Select Top 1 Supplier_Product_Code from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code='" & FixQuotes(SuppCode(0)) & "'),'',0,0,0," & _
-            "isNull((Select Top 1 Purchase_Price from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code='" & FixQuotes(SuppCode(0)) & "'),isNull(Cost_Price,0))," & getDecimalValue(txtQty.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & _
-            ",'',0,'" & FixQuotes(defaultlocation) & "',0,0,'',0,0,'01/01/2050','','',0,'" & FixQuotes(PurchaseOrder) & "',0,'','',isNull(Vat_Percentage,0),1 from Product_Master where Is_Deleted='N' and Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Code='" & FixQuotes(SuppCode(0)) & "')"
+        Dim Sql As String = "Select '','',Central_Product_Code,Product_Description,(Select Top 1 Supplier_Product_Code from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code=@p0),'',0,0,0," & _
+            "isNull((Select Top 1 Purchase_Price from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code=@p0),isNull(Cost_Price,0)),@p1" & _
+            ",'',0,@p2,0,0,'',0,0,'01/01/2050','','',0,@p3,0,'','',isNull((Select Top 1 Vat_Percentage from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code=@p0),isNull(Vat_Percentage,0)),isNull((Select Top 1 case when isNull(Unit_Of_Sale_Equivalent,0)=0 then 1 else Unit_Of_Sale_Equivalent end from Product_Supplier_BarCodes b where b.Is_Deleted='N' and b.CentralProductCode=Product_Master.Central_Product_Code and b.Supplier_Code=@p0),1) from Product_Master where Is_Deleted='N' and Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Code=@p0)"
         If Len(Trim(txtcpcspc.Text)) > 0 Then
-            Sql = Sql & " and Central_Product_Code=(Select Top 1 CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and (Supplier_Product_Code='" & FixQuotes(txtcpcspc.Text) & "' or CentralProductCode='" & FixQuotes(txtcpcspc.Text) & "'))"
+            Sql = Sql & " and Central_Product_Code=(Select Top 1 CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and (Supplier_Product_Code=@p4 or CentralProductCode=@p4))"
         End If
-        FillGridAddFromRow(Sql & " Order By Central_Product_Code", grdDeliveryNote.Rows.Count - 1, grdDeliveryNote, False, False)
+        ParamFillGridAddFromRow(Sql & " Order By Central_Product_Code", grdDeliveryNote.Rows.Count - 1, grdDeliveryNote, SupplierCodeOf(cmbSupplierList.Text), getDecimalValue(txtQty.Text), defaultlocation, PurchaseOrder, Trim(txtcpcspc.Text))
         Fill_GridIndex(grdDeliveryNote)
     End Sub
 

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
@@ -458,60 +456,96 @@ Partial Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' Runs the licence service checks of Timer1 at once.
+    ''' </summary>
     Private Sub cmdSyncNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSyncNow.Click
         Timer1_Tick(Me, e)
     End Sub
 
+    ''' <summary>
+    ''' The product screen, for entering new products.
+    ''' </summary>
     Private Sub mnuProductsQuickEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductsQuickEntry.Click
         Dim i As New frmProducts()
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
 
+    ''' <summary>
+    ''' The categories each till shows as its quick menu buttons (frmTillCategories).
+    ''' </summary>
     Private Sub mnuQuickMenus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuQuickMenus.Click
         mnuTillCategoriesLinking_Click(Me, e)
     End Sub
 
+    ''' <summary>
+    ''' The sales enquiry that reconciles the tills' takings (frmSalesEnquiry_1; its VAT and resilience
+    ''' tills reconciliation settings).
+    ''' </summary>
     Private Sub mnuReconciliation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReconciliation.Click
-        mnuReportModule_Click(Me, e)
+        Dim i As New frmSalesEnquiry_1()
+        i.MdiParent = NewMainScreen
+        i.Show()
     End Sub
 
+    ''' <summary>
+    ''' The reports screen, which holds the stock reports.
+    ''' </summary>
     Private Sub mnuStockwastagebyCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStockwastagebyCategory.Click
         mnuReportModule_Click(Me, e)
     End Sub
 
+    ''' <summary>
+    ''' Stock conversion: raw stock made into finished products.
+    ''' </summary>
     Private Sub mnuProductionScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductionScreen.Click
         openForm(Me, "StockConversion")
     End Sub
 
+    ''' <summary>
+    ''' The stock requests list, where requests to pick up (web orders) are managed.
+    ''' </summary>
     Private Sub mnuWebOrdersMgmt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebOrdersMgmt.Click
         openForm(Me, "StockRequestLists")
     End Sub
 
+    ''' <summary>
+    ''' The magazine rounds screen, which sets each customer's magazine price from the product's price.
+    ''' </summary>
     Private Sub mnuCustomerMagazinesPriceAdjustment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCustomerMagazinesPriceAdjustment.Click
-        mnuCustomerMagazineLink_Click(Me, e)
+        mnuCustomerMagazineRounding_Click(Me, e)
     End Sub
 
 #Region "Licence service"
     ''' <summary>
-    ''' Calls one operation of the vendor's licence service (setting LicenceServiceUrl) with this
-    ''' branch's name, postcode and system id, and returns its answer, or Nothing when the service
-    ''' refuses or cannot be reached.
+    ''' Calls one operation of the vendor's licence web service (SOAP, setting LicenceServiceUrl) with
+    ''' this branch's name, postcode and system id, and returns the data set it answers with, or
+    ''' Nothing when it refuses (an answer without data) or cannot be reached.
     ''' </summary>
     Private Function CallLicenceService(ByVal Operation As String) As DataSet
         Try
-            Dim Url As String = System.Configuration.ConfigurationManager.AppSettings("LicenceServiceUrl")
-            If getStringValue(Url, True) = "" Then Return Nothing
+            Dim Url As String = getStringValue(System.Configuration.ConfigurationManager.AppSettings("LicenceServiceUrl"), True)
+            If Url = "" Then Return Nothing
             Dim dtBranch As DataTable = LoadDataTable("Select Br_Name,Br_PostCode from Branch_Information")
             If dtBranch.Rows.Count = 0 Then Return Nothing
+            Dim Request As String = "<?xml version=""1.0"" encoding=""utf-8""?><soap:Envelope xmlns:soap=""http://schemas.xmlsoap.org/soap/envelope/""><soap:Body>" _
+                & "<" & Operation & " xmlns=""http://tempuri.org/"">" _
+                & "<BranchName>" & System.Security.SecurityElement.Escape(getStringValue(dtBranch.Rows(0)("Br_Name"), True)) & "</BranchName>" _
+                & "<PostCode>" & System.Security.SecurityElement.Escape(Replace(getStringValue(dtBranch.Rows(0)("Br_PostCode"), True), " ", "")) & "</PostCode>" _
+                & "<SystemID>" & System.Security.SecurityElement.Escape(SystemUniqueID & "") & "</SystemID>" _
+                & "</" & Operation & "></soap:Body></soap:Envelope>"
             Dim client As New System.Net.WebClient
-            Dim Values As New System.Collections.Specialized.NameValueCollection
-            Values.Add("BranchName", getStringValue(dtBranch.Rows(0)("Br_Name"), True))
-            Values.Add("PostCode", Replace(getStringValue(dtBranch.Rows(0)("Br_PostCode"), True), " ", ""))
-            Values.Add("SystemID", SystemUniqueID & "")
-            Dim Reply As Byte() = client.UploadValues(Url.TrimEnd("/"c) & "/" & Operation, Values)
+            client.Headers.Add("Content-Type", "text/xml; charset=utf-8")
+            client.Headers.Add("SOAPAction", """http://tempuri.org/" & Operation & """")
+            Dim Reply As New Xml.XmlDocument
+            Reply.LoadXml(client.UploadString(Url, Request))
+            Dim Schema As Xml.XmlNodeList = Reply.GetElementsByTagName("schema", "http://www.w3.org/2001/XMLSchema")
+            Dim Diffgram As Xml.XmlNodeList = Reply.GetElementsByTagName("diffgram", "urn:schemas-microsoft-com:xml-diffgram-v1")
+            If Schema.Count = 0 OrElse Diffgram.Count = 0 Then Return Nothing
             Dim ds As New DataSet
-            ds.ReadXml(New MemoryStream(Reply))
+            ds.ReadXmlSchema(New Xml.XmlNodeReader(Schema(0)))
+            ds.ReadXml(New Xml.XmlNodeReader(Diffgram(0)), XmlReadMode.DiffGram)
             Return ds
         Catch ex As Exception
             Return Nothing
@@ -550,7 +584,7 @@ Partial Public Class frmMain
     Private Sub AutoRenewal()
         Dim ds As DataSet = CallLicenceService("AutoRenewal")
         If ds Is Nothing OrElse ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Exit Sub
-        If IsDate(ds.Tables(0).Rows(0)("ExpiryDate")) Then SoftwareExpiryDate = CDate(ds.Tables(0).Rows(0)("ExpiryDate"))
+        If ds.Tables(0).Columns.Contains("ExpiryDate") AndAlso IsDate(ds.Tables(0).Rows(0)("ExpiryDate")) Then SoftwareExpiryDate = CDate(ds.Tables(0).Rows(0)("ExpiryDate"))
     End Sub
 
     ''' <summary>

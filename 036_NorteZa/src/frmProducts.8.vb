@@ -90,10 +90,10 @@ Partial Public Class frmProducts
         chkHotProduct.Checked = getBooleanValue(r("HotProduct"))
         chkWeightProduct.Checked = getBooleanValue(r("WeighProduct"))
         chkPriceLast4Digits.Checked = getBooleanValue(r("PriceLast4Digits"))
-        chkDoNotApplyOverallDiscount.Checked = getBooleanValue(r("DoNotApplyDiscount"))
+        chkDoNotApplyOverallDiscount.Checked = getBooleanValue(r("HasNoDiscount"))
         chkUploadtoweb.Checked = getBooleanValue(r("UploadtoWeb"))
         chkexporttoweighingscale.Checked = getBooleanValue(r("ExporttoWeighingScale"))
-        Chknotaweighingproduct.Checked = getBooleanValue(r("NotaWeighingProduct"))
+        Chknotaweighingproduct.Checked = getBooleanValue(r("NotaweightProduct"))
         chkQtyEmbeededProduct.Checked = getBooleanValue(r("QtyEmbeddedProduct"))
         chkWeighTEmbeddedProduct.Checked = getBooleanValue(r("WeightEmbeddedProduct"))
         cmbWeighingScaleDepartments.Text = getStringValue(r("WeighingScaleDepartment"), True)
@@ -124,8 +124,7 @@ Partial Public Class frmProducts
         txtReorderLevel.Tag = txtReorderLevel.Tag & txtReorderLevel.Text
         lblCurrentStock.Text = getDecimalValue(r("Physical_Qty"))
         lblBackOrder.Text = getDecimalValue(r("BackOrder_Qty"))
-        lblImagePath.Text = getStringValue(r("Prod_Image"), True)
-        If lblImagePath.Text <> "" AndAlso System.IO.File.Exists(lblImagePath.Text) Then PicProduct.Image = Image.FromFile(lblImagePath.Text)
+        If TypeOf r("Prod_Image") Is Byte() Then PicProduct.Image = Image.FromStream(New System.IO.MemoryStream(CType(r("Prod_Image"), Byte())))
         lblCreatedDateTime.Text = getStringValue(r("CreatedDateTime"), True)
         lblModifiedDateTime.Text = getStringValue(r("ModifiedDateTime"), True)
 
@@ -208,11 +207,11 @@ Partial Public Class frmProducts
         v("HotProduct") = chkHotProduct.Checked
         v("WeighProduct") = chkWeightProduct.Checked
         v("PriceLast4Digits") = chkPriceLast4Digits.Checked
-        v("DoNotApplyDiscount") = chkDoNotApplyOverallDiscount.Checked
+        v("HasNoDiscount") = chkDoNotApplyOverallDiscount.Checked
         v("UploadtoWeb") = chkUploadtoweb.Checked
         v("ExporttoWeighingScale") = chkexporttoweighingscale.Checked
         v("WeighingScaleDepartment") = cmbWeighingScaleDepartments.Text
-        v("NotaWeighingProduct") = Chknotaweighingproduct.Checked
+        v("NotaweightProduct") = Chknotaweighingproduct.Checked
         v("QtyEmbeddedProduct") = chkQtyEmbeededProduct.Checked
         v("WeightEmbeddedProduct") = chkWeighTEmbeddedProduct.Checked
         v("SubTaxLevel") = cmbSubVATLevels.Text
@@ -223,7 +222,12 @@ Partial Public Class frmProducts
         v("Catalogue_PageNumber") = IIf(CataloguePageNo_Aisle = "Yes", cmbAisleLocation.Text, txtCataloguePageNo.Text)
         v("Catalogue_Description") = txtCatalogueDescription.Text
         v("PopUpNotes") = txtPopUpNotes.Text
-        v("Prod_Image") = lblImagePath.Text
+        ' The picture is kept in the product row itself (the till's buttons show it).
+        If PicProduct.Image Is Nothing Then
+            v("Prod_Image") = DBNull.Value
+        ElseIf lblImagePath.Text <> "" AndAlso System.IO.File.Exists(lblImagePath.Text) Then
+            v("Prod_Image") = System.IO.File.ReadAllBytes(lblImagePath.Text)
+        End If
         v("ModifiedBy") = CStr(gUserID)
         v("ModifiedDateTime") = Now
         v("Br_Code") = CStr(gBranchCode)

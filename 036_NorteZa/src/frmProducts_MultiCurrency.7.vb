@@ -67,7 +67,6 @@ Partial Public Class frmProducts_MultiCurrency
         v("Catalogue_PageNumber") = txtCataloguePageNo.Text
         v("Catalogue_Description") = txtCatalogueDescription.Text
         v("PopUpNotes") = txtPopUpNotes.Text
-        v("Prod_Image") = lblImagePath.Text
         v("ModifiedBy") = CStr(gUserID)
         v("ModifiedDateTime") = Now
         v("Br_Code") = CStr(gBranchCode)

@@ -74,8 +74,7 @@ Partial Public Class frmProducts_sizes
             v("Vat_Percentage") = getDecimalValue(cmbVatPercentage.Text)
             v("Cost_Price") = getDecimalValue(txtCostPrice.Text)
             v("NonStockableItem") = IIf(chkNonStockableItem1.Checked, "Y", "N")
-            v("Prod_Image") = lblImagePath.Text
-            v("ModifiedBy") = CStr(gUserID)
+                v("ModifiedBy") = CStr(gUserID)
             v("ModifiedDateTime") = Now
             v("Br_Code") = CStr(gBranchCode)
             If Insert Then

@@ -38,25 +38,25 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
     Private Sub FillPurchaseOrderDetails()
         Try
             OrderDetailsvisible()
-            Dim Rs As New ADODB.Recordset
-            Rs = FetchRs("Select *,(Select Supplier_Name from Supplier_Details where Supplier_Code=Purchase_Orders.SUPPLIER_CODE) as SupplierName from Purchase_Orders where PUR_ORDER_CODE='" & FixQuotes(SelectedID) & "'")
-            If Rs.EOF = False Then
-                cmbSupplierList.Text = Rs.Fields("SUPPLIER_CODE").Value & "-" & Rs.Fields("SupplierName").Value
-                txtNotes.Text = Rs.Fields("Notes").Value & ""
-                lblOrderDate.Text = Rs.Fields("ORDER_DATE").Value & ""
-                lblOrderStatus.Text = Rs.Fields("STATUS").Value & ""
-                lblOrderRef.Text = Rs.Fields("PUR_ORDER_CODE").Value & ""
-                If Not IsDBNull(Rs.Fields("Delivery_Date").Value) Then dtpDeliveryDate.Value = Rs.Fields("Delivery_Date").Value
-                cmbCurrency.Text = Rs.Fields("CurrencyDisplay").Value & ""
-                lblOrderDateExchangeRate.Text = Rs.Fields("ExchangeRate").Value & ""
-                lblCurrentExcHANEGrATE.Text = Rs.Fields("ExchangeRate").Value & ""
+            Dim Rs As DataTable = ParamTable("Select *,(Select Supplier_Name from Supplier_Details where Supplier_Code=Purchase_Orders.SUPPLIER_CODE) as SupplierName from Purchase_Orders where PUR_ORDER_CODE=@p0", SelectedID)
+            If Rs.Rows.Count > 0 Then
+                Dim Order As DataRow = Rs.Rows(0)
+                cmbSupplierList.Text = Order("SUPPLIER_CODE") & "-" & Order("SupplierName")
+                txtNotes.Text = Order("Notes") & ""
+                lblOrderDate.Text = Order("ORDER_DATE") & ""
+                lblOrderStatus.Text = Order("STATUS") & ""
+                lblOrderRef.Text = Order("PUR_ORDER_CODE") & ""
+                If IsDate(Order("Delivery_Date")) Then dtpDeliveryDate.Value = CDate(Order("Delivery_Date"))
+                cmbCurrency.Text = Order("CurrencyDisplay") & ""
+                lblOrderDateExchangeRate.Text = Order("ExchangeRate") & ""
+                lblCurrentExcHANEGrATE.Text = Order("ExchangeRate") & ""
                 grdPurchaseOrderList.Rows.Count = 1
                 grdPurchaseOrderList.Rows.Count = 2
-                FillGrid("SELECT POD_ID, '' AS SrNo, CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),SUPP_PROD_CODE,'',Notes,(Select Unit_Name from Unit_Of_Measure where Unit_Id=UOP_ID),COST_PER_UOP,QTY_IN_UOP,TOTAL_COST,Vat_Percentage,Total_Cost_IncVAT,QTY_IN_UOS,isNull(QTY_RECEIVED,0),case when QTY_IN_UOP=0 then 0 else QTY_IN_UOS/QTY_IN_UOP end,'','','','','','','',0,0,COST_PER_UOP,isNull(Currency_Cost_Per_UOP,COST_PER_UOP),isNull(Currency_Cost_Per_UOP,COST_PER_UOP)*QTY_IN_UOP From Purchase_Order_Details where PUR_ORDER_CODE='" & FixQuotes(SelectedID) & "' Order By POD_ID", grdPurchaseOrderList, True, False)
+                ParamFillGrid("SELECT POD_ID, '' AS SrNo, CentralProductCode,(Select Product_Description from Product_Master where Central_Product_Code=CentralProductCode),SUPP_PROD_CODE,'',Notes,(Select Unit_Name from Unit_Of_Measure where Unit_Id=UOP_ID),COST_PER_UOP,QTY_IN_UOP,TOTAL_COST,Vat_Percentage,Total_Cost_IncVAT,QTY_IN_UOS,isNull(QTY_RECEIVED,0),case when QTY_IN_UOP=0 then 0 else QTY_IN_UOS/QTY_IN_UOP end,'','','','','','','',0,0,COST_PER_UOP,isNull(Currency_Cost_Per_UOP,COST_PER_UOP),isNull(Currency_Cost_Per_UOP,COST_PER_UOP)*QTY_IN_UOP From Purchase_Order_Details where PUR_ORDER_CODE=@p0 Order By POD_ID", grdPurchaseOrderList, SelectedID)
                 grdPurchaseOrderList.Rows.Add()
                 Fill_GridIndex(grdPurchaseOrderList)
             End If
-            Rs.Close()
+            Rs.Dispose()
             cmbSupplierList.Enabled = False
             cmdSelectSupplier.Enabled = False
             HO_PUR_CODE = SelectedID
@@ -236,15 +236,11 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
     ''' </summary>
     Private Sub SaveOrderLines(ByVal PurchaseCode As String)
         Dim Rs As New ADODB.Recordset
-        Dim RsUnit As ADODB.Recordset
         Dim UnitId As Long
         Rs.Open("Select Top 1 * from Purchase_Order_Details", Conn, 2, 3)
         For i As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
             If Len(grdPurchaseOrderList.Item(i, 2)) > 0 And Len(grdPurchaseOrderList.Item(i, 0)) = 0 Then
-                RsUnit = FetchRs("Select Unit_Id from unit_Of_Measure where Unit_Name='" & FixQuotes(grdPurchaseOrderList.Item(i, 7) & "") & "'")
-                UnitId = 0
-                If Not RsUnit.EOF Then UnitId = RsUnit(0).Value
-                RsUnit.Close()
+                UnitId = getDecimalValue(ParamScalar("Select Unit_Id from unit_Of_Measure where Unit_Name=@p0", grdPurchaseOrderList.Item(i, 7) & ""))
                 Rs.AddNew()
                 Rs("PUR_ORDER_CODE").Value = PurchaseCode
                 Rs("CentralProductCode").Value = grdPurchaseOrderList.Item(i, 2)
@@ -263,7 +259,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
                 Rs("ModifiedDate").Value = Now()
                 Rs.Update()
                 If BranchPurchaseFromHeadOffice = False Then
-                    Conn.Execute("Update Product_Master set BackOrder_Qty=isNull(BackOrder_Qty,0)+" & CDec(grdPurchaseOrderList.Item(i, 13)).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where Central_Product_Code='" & FixQuotes(grdPurchaseOrderList.Item(i, 2)) & "'")
+                    ParamExecute("Update Product_Master set BackOrder_Qty=isNull(BackOrder_Qty,0)+@p0 where Central_Product_Code=@p1", CDec(grdPurchaseOrderList.Item(i, 13)), grdPurchaseOrderList.Item(i, 2))
                 End If
             End If
         Next
@@ -282,37 +278,16 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
             End If
             If ValidateForm() = False Then Exit Sub
             Me.Enabled = False
-            Dim Rs As New ADODB.Recordset
-            Rs.Open("Select * from Purchase_Orders where PUR_ORDER_CODE='" & FixQuotes(SelectedID) & "'", Conn, 2, 3)
-            Rs("NOTES").Value = txtNotes.Text
-            Rs("Delivery_Date").Value = dtpDeliveryDate.Value
-            Rs("ModifiedBy").Value = gUserID
-            Rs("ModifiedDateTime").Value = Now()
-            Rs("TotalEx_VAT").Value = CDec(lblOrderValue.Text)
-            Rs("Total_VAT").Value = CDec(lblVATTotal.Text)
-            Rs("TotalInc_VAT").Value = CDec(lblTotalIncVAT.Text)
-            Rs.Update()
-            Rs.Close()
+            ParamExecute("Update Purchase_Orders set NOTES=@p0,Delivery_Date=@p1,ModifiedBy=@p2,ModifiedDateTime=getdate(),TotalEx_VAT=@p3,Total_VAT=@p4,TotalInc_VAT=@p5 where PUR_ORDER_CODE=@p6", txtNotes.Text, dtpDeliveryDate.Value, gUserID, CDec(lblOrderValue.Text), CDec(lblVATTotal.Text), CDec(lblTotalIncVAT.Text), SelectedID)
             For i As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
                 If Len(grdPurchaseOrderList.Item(i, 2)) > 0 And Len(grdPurchaseOrderList.Item(i, 0)) > 0 Then
-                    Rs.Open("Select * from Purchase_Order_Details where POD_ID=" & CLng(grdPurchaseOrderList.Item(i, 0)), Conn, 2, 3)
-                    If Not Rs.EOF Then
-                        Dim OldUOS As Decimal = getDecimalValue(Rs("QTY_IN_UOS").Value)
-                        Rs("COST_PER_UOP").Value = Format(grdPurchaseOrderList.Item(i, 8), "0.000")
-                        Rs("QTY_IN_UOP").Value = CDec(grdPurchaseOrderList.Item(i, 9))
-                        Rs("TOTAL_COST").Value = Format(grdPurchaseOrderList.Item(i, 10), "0.000")
-                        Rs("Vat_Percentage").Value = Format(grdPurchaseOrderList.Item(i, 11), "0.00")
-                        Rs("Total_Cost_IncVAT").Value = Format(grdPurchaseOrderList.Item(i, 12), "0.00")
-                        Rs("QTY_IN_UOS").Value = CDec(grdPurchaseOrderList.Item(i, 13))
-                        Rs("Currency_Cost_Per_UOP").Value = getDecimalValue(grdPurchaseOrderList.Item(i, 26))
-                        Rs("Notes").Value = grdPurchaseOrderList.Item(i, 6)
-                        Rs("ModifiedDate").Value = Now()
-                        Rs.Update()
-                        If BranchPurchaseFromHeadOffice = False Then
-                            Conn.Execute("Update Product_Master set BackOrder_Qty=isNull(BackOrder_Qty,0)+" & (CDec(grdPurchaseOrderList.Item(i, 13)) - OldUOS).ToString(System.Globalization.CultureInfo.InvariantCulture) & " where Central_Product_Code='" & FixQuotes(grdPurchaseOrderList.Item(i, 2)) & "'")
-                        End If
+                    Dim PODID As Long = CLng(grdPurchaseOrderList.Item(i, 0))
+                    Dim OldUOS As Decimal = getDecimalValue(ParamScalar("Select QTY_IN_UOS from Purchase_Order_Details where POD_ID=@p0", PODID))
+                    ParamExecute("Update Purchase_Order_Details set COST_PER_UOP=@p0,QTY_IN_UOP=@p1,TOTAL_COST=@p2,Vat_Percentage=@p3,Total_Cost_IncVAT=@p4,QTY_IN_UOS=@p5,Notes=@p6,ModifiedDate=getdate(),Currency_Cost_Per_UOP=@p8 where POD_ID=@p7", _
+                        Math.Round(getDecimalValue(grdPurchaseOrderList.Item(i, 8)), 3), CDec(grdPurchaseOrderList.Item(i, 9)), Math.Round(getDecimalValue(grdPurchaseOrderList.Item(i, 10)), 3), Math.Round(getDecimalValue(grdPurchaseOrderList.Item(i, 11)), 2), Math.Round(getDecimalValue(grdPurchaseOrderList.Item(i, 12)), 2), CDec(grdPurchaseOrderList.Item(i, 13)), grdPurchaseOrderList.Item(i, 6) & "", PODID, getDecimalValue(grdPurchaseOrderList.Item(i, 26)))
+                    If BranchPurchaseFromHeadOffice = False Then
+                        ParamExecute("Update Product_Master set BackOrder_Qty=isNull(BackOrder_Qty,0)+@p0 where Central_Product_Code=@p1", CDec(grdPurchaseOrderList.Item(i, 13)) - OldUOS, grdPurchaseOrderList.Item(i, 2))
                     End If
-                    Rs.Close()
                 End If
             Next
             SaveOrderLines(SelectedID)
@@ -355,29 +330,28 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
         Try
             If DoNotGetPreviousPOValues <> "Yes" Then
                 Dim tempArr As Object = Split(cmbSupplierList.Text, "-")
-                Dim rsTemp As ADODB.Recordset
+                Dim rsTemp As DataTable
                 Dim PODID As Long
                 Dim QtyIn_UOP As Decimal
                 For Cnt As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
                     If Len(grdPurchaseOrderList.Item(Cnt, 2)) > 0 And grdPurchaseOrderList.Item(Cnt, 16) & "" <> "Y" Then
                         PODID = 0
-                        rsTemp = FetchRs("Select max(POD_ID) from Purchase_Order_Details,Purchase_orders where QTY_IN_UOP>0 and Purchase_orders.Pur_Order_Code=Purchase_Order_Details.Pur_Order_Code and CentralProductCode='" & FixQuotes(grdPurchaseOrderList.Item(Cnt, 2)) & "' and SUPPLIER_CODE='" & FixQuotes(tempArr(0)) & "' and Is_Deleted='N'")
-                        If Not rsTemp.EOF Then PODID = IIf(IsDBNull(rsTemp.Fields(0).Value), 0, rsTemp.Fields(0).Value)
-                        rsTemp.Close()
+                        PODID = getDecimalValue(ParamScalar("Select max(POD_ID) from Purchase_Order_Details,Purchase_orders where QTY_IN_UOP>0 and Purchase_orders.Pur_Order_Code=Purchase_Order_Details.Pur_Order_Code and CentralProductCode=@p0 and SUPPLIER_CODE=@p1 and Is_Deleted='N'", grdPurchaseOrderList.Item(Cnt, 2), tempArr(0)))
                         If PODID > 0 Then
-                            rsTemp = FetchRs("Select (Select Unit_Name from Unit_Of_Measure where Unit_ID=UOP_ID) as UOPName,COST_PER_UOP,QTY_IN_UOS,QTY_IN_UOP,Vat_Percentage,ModifiedDate,isNull((Select Top 1 isNull(ModifiedDateTime,'01/01/1900') from Product_Supplier_BarCodes where supplier_code='" & FixQuotes(tempArr(0)) & "' and CentralProductCode=Purchase_Order_details.CentralProductCode),'01/01/1900') as Productmodifiedtime from Purchase_Order_details where POD_ID=" & PODID)
-                            If CDate(rsTemp.Fields("Productmodifiedtime").Value) < CDate(rsTemp.Fields("ModifiedDate").Value) Then
-                                QtyIn_UOP = rsTemp.Fields("QTY_IN_UOS").Value / rsTemp.Fields("QTY_IN_UOP").Value
-                                grdPurchaseOrderList.Item(Cnt, 7) = rsTemp.Fields("UOPName").Value
-                                grdPurchaseOrderList.Item(Cnt, 8) = rsTemp.Fields("COST_PER_UOP").Value
+                            rsTemp = ParamTable("Select (Select Unit_Name from Unit_Of_Measure where Unit_ID=UOP_ID) as UOPName,COST_PER_UOP,QTY_IN_UOS,QTY_IN_UOP,Vat_Percentage,ModifiedDate,isNull((Select Top 1 isNull(ModifiedDateTime,'01/01/1900') from Product_Supplier_BarCodes where supplier_code=@p0 and CentralProductCode=Purchase_Order_details.CentralProductCode),'01/01/1900') as Productmodifiedtime from Purchase_Order_details where POD_ID=@p1", tempArr(0), PODID)
+                            Dim Last As DataRow = rsTemp.Rows(0)
+                            If CDate(Last("Productmodifiedtime")) < CDate(Last("ModifiedDate")) Then
+                                QtyIn_UOP = Last("QTY_IN_UOS") / Last("QTY_IN_UOP")
+                                grdPurchaseOrderList.Item(Cnt, 7) = Last("UOPName")
+                                grdPurchaseOrderList.Item(Cnt, 8) = Last("COST_PER_UOP")
                                 grdPurchaseOrderList.Item(Cnt, 9) = Math.Ceiling(getDecimalValue(grdPurchaseOrderList.Item(Cnt, 13)) / QtyIn_UOP)
-                                grdPurchaseOrderList.Item(Cnt, 11) = rsTemp.Fields("Vat_Percentage").Value
+                                grdPurchaseOrderList.Item(Cnt, 11) = Last("Vat_Percentage")
                                 grdPurchaseOrderList.Item(Cnt, 13) = grdPurchaseOrderList.Item(Cnt, 9) * QtyIn_UOP
                                 grdPurchaseOrderList.Item(Cnt, 15) = QtyIn_UOP
                                 grdPurchaseOrderList.Item(Cnt, 17) = QtyIn_UOP
                                 grdPurchaseOrderList.Item(Cnt, 16) = "Y"
                             End If
-                            rsTemp.Close()
+                            rsTemp.Dispose()
                         End If
                     End If
                 Next Cnt
@@ -429,14 +403,13 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
         End If
         If grdPurchaseOrderList.RowSel < 1 OrElse Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2)) = 0 Then Exit Sub
         If lAppType = "DisplayOnSizes" Then
-            Dim RsTemp As ADODB.Recordset = FetchRs("Select MainProductCode from Product_Master where Central_Product_Code='" & FixQuotes(grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2)) & "'")
-            If Not RsTemp.EOF Then
+            Dim MainCode As Object = ParamScalar("Select MainProductCode from Product_Master where Central_Product_Code=@p0", grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2))
+            If MainCode IsNot Nothing Then
                 Dim ProductsFrm As New frmProducts_sizes
                 ProductsFrm.Mode = "Modify"
-                ProductsFrm.SelectedProductCode = RsTemp.Fields("MainProductCode").Value
+                ProductsFrm.SelectedProductCode = MainCode & ""
                 ProductsFrm.ShowDialog()
             End If
-            RsTemp.Close()
         Else
             Dim ProductsFrm As New frmProducts
             ProductsFrm.Mode = "Modify"
@@ -444,7 +417,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
             ProductsFrm.ShowDialog()
         End If
         ' The line takes the supplier's cost price as the product screen left it.
-        Dim dt As DataTable = LoadDataTable("Select Purchase_Price from Product_Supplier_BarCodes where Is_Deleted='N' and CentralProductCode='" & FixQuotes(grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2)) & "' and Supplier_Code='" & FixQuotes(Split(cmbSupplierList.Text, "-")(0)) & "'")
+        Dim dt As DataTable = ParamTable("Select Purchase_Price from Product_Supplier_BarCodes where Is_Deleted='N' and CentralProductCode=@p0 and Supplier_Code=@p1", grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2), SupplierCodeOf(cmbSupplierList.Text))
         If dt.Rows.Count > 0 Then grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 8) = dt.Rows(0)(0)
         dt.Dispose()
         UpdateTotals()
@@ -481,12 +454,10 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
         Try
             Dim Row As Integer = grdPurchaseOrderList.RowSel
             If grdPurchaseOrderList.ColSel = 11 Then
-                Dim rsVat As ADODB.Recordset = FetchRs("Select * from Vat_Master where Is_Deleted='N' and Vat_Percentage=" & getDecimalValue(grdPurchaseOrderList(Row, 11)).ToString(System.Globalization.CultureInfo.InvariantCulture))
-                If rsVat.EOF Then
+                If ParamTable("Select * from Vat_Master where Is_Deleted='N' and Vat_Percentage=@p0", getDecimalValue(grdPurchaseOrderList(Row, 11))).Rows.Count = 0 Then
                     MsgBox("You cannot key in your own VAT Percentages", MsgBoxStyle.Information, AppTitle)
                     grdPurchaseOrderList(Row, 11) = 0
                 End If
-                rsVat.Close()
             End If
             ' The supplier's cost (column 26, in the order's currency) and the cost in the home currency
             ' (column 8) follow each other at the exchange rate.
@@ -494,7 +465,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
                 grdPurchaseOrderList(Row, 8) = Format(getDecimalValue(grdPurchaseOrderList(Row, 26)) / ExchangeRate(), "0.000")
             End If
             If grdPurchaseOrderList.ColSel = 8 Then
-                grdPurchaseOrderList(Row, 26) = Format(getDecimalValue(grdPurchaseOrderList(Row, 8)) * IIf(ExchangeRate() > 0, ExchangeRate(), 1), "0.000")
+                grdPurchaseOrderList(Row, 26) = Format(getDecimalValue(grdPurchaseOrderList(Row, 8)) * ExchangeRate(), "0.000")
             End If
             ' Units of sale follow the packs ordered.
             If grdPurchaseOrderList.ColSel = 9 And getDecimalValue(grdPurchaseOrderList(Row, 15)) > 0 Then
@@ -540,14 +511,14 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
     Private Sub ShowProductSummary(ByVal ProductCode As String)
         Try
             Dim SuppCode As String = Split(cmbSupplierList.Text, "-")(0)
-            Dim dt As DataTable = LoadDataTable("Select isNull(Physical_Qty,0),isNull(BackOrder_Qty,0) from Product_Master where Central_Product_Code='" & FixQuotes(ProductCode) & "'")
+            Dim dt As DataTable = ParamTable("Select isNull(Physical_Qty,0),isNull(BackOrder_Qty,0) from Product_Master where Central_Product_Code=@p0", ProductCode)
             If dt.Rows.Count > 0 Then
                 lblCurrentStock.Text = Format(getDecimalValue(dt.Rows(0)(0)), "0.00")
                 lblBackOrder.Text = Format(getDecimalValue(dt.Rows(0)(1)), "0.00")
             End If
             dt.Dispose()
-            Dim LastSql As String = "Select Top 1 Purchase_Orders.ORDER_DATE,COST_PER_UOP,QTY_IN_UOP,Purchase_Orders.SUPPLIER_CODE from Purchase_Order_Details,Purchase_Orders where Purchase_Orders.PUR_ORDER_CODE=Purchase_Order_Details.PUR_ORDER_CODE and Purchase_Orders.IS_DELETED='N' and CentralProductCode='" & FixQuotes(ProductCode) & "'"
-            dt = LoadDataTable(LastSql & " and Purchase_Orders.SUPPLIER_CODE='" & FixQuotes(SuppCode) & "' Order By POD_ID desc")
+            Dim LastSql As String = "Select Top 1 Purchase_Orders.ORDER_DATE,COST_PER_UOP,QTY_IN_UOP,Purchase_Orders.SUPPLIER_CODE from Purchase_Order_Details,Purchase_Orders where Purchase_Orders.PUR_ORDER_CODE=Purchase_Order_Details.PUR_ORDER_CODE and Purchase_Orders.IS_DELETED='N' and CentralProductCode=@p0"
+            dt = ParamTable(LastSql & " and Purchase_Orders.SUPPLIER_CODE=@p1 Order By POD_ID desc", ProductCode, SuppCode)
             lblSelectedSupplier_PurchasedDate.Text = "" : lblSelectedSupplier_CostPrice.Text = "0.00" : lblSelectedSupplier_LastOrderQuantity.Text = "0.00"
             If dt.Rows.Count > 0 Then
                 lblSelectedSupplier_PurchasedDate.Text = Format(CDate(dt.Rows(0)(0)), "dd/MM/yyyy")
@@ -555,7 +526,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
                 lblSelectedSupplier_LastOrderQuantity.Text = Format(getDecimalValue(dt.Rows(0)(2)), "0.00")
             End If
             dt.Dispose()
-            dt = LoadDataTable(LastSql & " Order By POD_ID desc")
+            dt = ParamTable(LastSql & " Order By POD_ID desc", ProductCode)
             lblLastPurchasedSupplier_PurchaseDate.Text = "" : lblLastPurchasedSupplier_CostPrice.Text = "0.00" : lblLastPurchasedSupplier_LastOrderQuantity.Text = "0.00"
             If dt.Rows.Count > 0 Then
                 lblLastSupplier.Text = "Last Purchased From " & dt.Rows(0)(3)
@@ -567,7 +538,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
             Dim Weeks() As Label = {lblSalesWeek1, lblSalesWeek2, lblSalesWeek3, lblSalesWeek4}
             Dim Total As Decimal = 0
             For w As Integer = 0 To 3
-                dt = LoadDataTable("Select isNull(sum(Qty),0) from Sales_Dtl where CentralProductCode='" & FixQuotes(ProductCode) & "' and Sales_OrderID in (Select Sales_OrderID from Sales_Mst where Sales_OrderDate>='" & FormatDate(Today.AddDays(-7 * (w + 1))) & "' and Sales_OrderDate<'" & FormatDate(Today.AddDays(-7 * w + 1)) & "')")
+                dt = ParamTable("Select isNull(sum(Qty),0) from Sales_Dtl where CentralProductCode=@p0 and Sales_OrderID in (Select Sales_OrderID from Sales_Mst where Sales_OrderDate>=@p1 and Sales_OrderDate<@p2)", ProductCode, Today.AddDays(-7 * (w + 1)), Today.AddDays(-7 * w + 1))
                 Dim Qty As Decimal = 0
                 If dt.Rows.Count > 0 Then Qty = getDecimalValue(dt.Rows(0)(0))
                 dt.Dispose()
@@ -604,7 +575,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
     Private Sub cmdSelectProduct_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSelectProduct.Click
         Try
             Dim SearchFrm As frmPurchaseProductSearch
-            Dim Codes As String = ""
+            Dim Codes As New List(Of String)
             If cmbSupplierList.Text = "" Then
                 MsgBox("Please select the supplier than click select Product", MsgBoxStyle.Information, AppTitle)
                 Return
@@ -620,14 +591,16 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
                     For rcnt As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
                         If StrComp(Code, grdPurchaseOrderList.Item(rcnt, 2) & "", CompareMethod.Text) = 0 Then Added = True
                     Next rcnt
-                    If Added = False Then Codes = Codes & IIf(Codes = "", "", ",") & "'" & FixQuotes(Code) & "'"
+                    If Added = False Then Codes.Add(Code)
                 Next
             End If
-            If Codes <> "" Then
-                FillGridAddFromRow("SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price, QtyinUOP,(QtyinUOP * Purchase_Price) AS LinePrice, Vat_percentage as VATPerc, (QtyinUOP * Purchase_Price) + ((Vat_percentage) * ((QtyinUOP * Purchase_Price)/100)) as LineTotalIncVAT,case when Unit_Of_Sale_Equivalent=0 then QtyInUOS else QtyinUOP*Unit_Of_Sale_Equivalent end, Qtyreceived,Unit_Of_Sale_Equivalent,'','','',Reorder_Level,Stock_Max_Level,AvailableStock FROM View_OrderItems where Supplier_Code='" & FixQuotes(tempArr(0)) & "' and Central_Product_Code in (" & Codes & ")", grdPurchaseOrderList.Rows.Count - 1, grdPurchaseOrderList, False, False)
+            If Codes.Count > 0 Then
+                For Each Code As String In Codes
+                    ParamFillGridAddFromRow("SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price, QtyinUOP,(QtyinUOP * Purchase_Price) AS LinePrice, Vat_percentage as VATPerc, (QtyinUOP * Purchase_Price) + ((Vat_percentage) * ((QtyinUOP * Purchase_Price)/100)) as LineTotalIncVAT,case when Unit_Of_Sale_Equivalent=0 then QtyInUOS else QtyinUOP*Unit_Of_Sale_Equivalent end, Qtyreceived,Unit_Of_Sale_Equivalent,'','','',Reorder_Level,Stock_Max_Level,AvailableStock FROM View_OrderItems where Supplier_Code=@p0 and Central_Product_Code=@p1", grdPurchaseOrderList.Rows.Count - 1, grdPurchaseOrderList, tempArr(0), Code)
+                Next
                 RemoveDuplicateRows()
-                SetCurrencyCosts()
                 Update_CostPrices()
+                SetCurrencyCosts()
             End If
             grdPurchaseOrderList_RowColChange(Me, e)
         Catch ex As Exception
@@ -655,6 +628,7 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
                 If getDecimalValue(grdPurchaseOrderList.Item(i, 26)) = 0 Then grdPurchaseOrderList.Item(i, 26) = Format(getDecimalValue(grdPurchaseOrderList.Item(i, 8)) * ExchangeRate(), "0.000")
             End If
         Next
+        UpdateTotals()
     End Sub
 
     Private Sub cmdUpdateMultiCurrency_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateMultiCurrency.Click
@@ -662,19 +636,17 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
             MsgBox("Please select the Currency", MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End If
-        Dim dt As DataTable = LoadDataTable("Select ExchangeRate from ExchangeRates where CurrencyDisplay='" & FixQuotes(cmbCurrency.Text) & "'")
-        If dt.Rows.Count = 0 OrElse getDecimalValue(dt.Rows(0)(0)) = 0 Then
-            dt.Dispose()
+        Dim Rate As Decimal = getDecimalValue(ParamScalar("Select ExchangeRate from ExchangeRates where CurrencyDisplay=@p0", cmbCurrency.Text))
+        If Rate = 0 Then
             MsgBox("Please set the Exchange Rate for the Currency", MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End If
-        lblCurrentExcHANEGrATE.Text = getDecimalValue(dt.Rows(0)(0))
-        dt.Dispose()
+        lblCurrentExcHANEGrATE.Text = Rate
         ClickedCurrency = True
         ' The supplier's costs stay as agreed; the home-currency costs follow the current rate.
         For i As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
             If Len(grdPurchaseOrderList.Item(i, 2)) > 0 And getDecimalValue(grdPurchaseOrderList.Item(i, 26)) > 0 Then
-                grdPurchaseOrderList.Item(i, 8) = Format(getDecimalValue(grdPurchaseOrderList.Item(i, 26)) / ExchangeRate(), "0.000")
+                grdPurchaseOrderList.Item(i, 8) = Format(getDecimalValue(grdPurchaseOrderList.Item(i, 26)) / Rate, "0.000")
             End If
         Next
         UpdateTotals()
@@ -702,4 +674,5 @@ Partial Public Class frmPurchaseOrder_MultiCurrency
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
+
 End Class

@@ -20,13 +20,13 @@ Public Class frmPaymentSummary
     Friend WithEvents cmdOK As System.Windows.Forms.Button
 
     Public Sub New()
-        lblTotalBillCaption = NewLabel("Total Bill", 12, 12, 10.0!)
-        lblTotalBill = NewLabel("0.00", 160, 12, 10.0!)
-        lblPaidCaption = NewLabel("Paid", 12, 42, 10.0!)
-        lblPaid = NewLabel("0.00", 160, 42, 10.0!)
-        lblChangeCaption = NewLabel("Change", 12, 76, 16.0!)
-        lblChange = NewLabel("0.00", 160, 76, 16.0!)
-        lblCashBack = NewLabel("", 12, 116, 12.0!)
+        lblTotalBillCaption = NewLabel("lblTotalBillCaption", "Total Bill", 12, 12, 10.0!)
+        lblTotalBill = NewLabel("lblTotalBill", "0.00", 160, 12, 10.0!)
+        lblPaidCaption = NewLabel("lblPaidCaption", "Paid", 12, 42, 10.0!)
+        lblPaid = NewLabel("lblPaid", "0.00", 160, 42, 10.0!)
+        lblChangeCaption = NewLabel("lblChangeCaption", "Change", 12, 76, 16.0!)
+        lblChange = NewLabel("lblChange", "0.00", 160, 76, 16.0!)
+        lblCashBack = NewLabel("lblCashBack", "", 12, 116, 12.0!)
         lblCashBack.Width = 296
         txtNextItem = New System.Windows.Forms.TextBox
         txtNextItem.Name = "txtNextItem"
@@ -44,11 +44,13 @@ Public Class frmPaymentSummary
         Me.ControlBox = False
         Me.KeyPreview = True
         Me.AcceptButton = cmdOK
+        Me.Name = "frmPaymentSummary"
         Me.Text = "Payment Summary"
     End Sub
 
-    Private Function NewLabel(ByVal Text As String, ByVal X As Integer, ByVal Y As Integer, ByVal Size As Single) As System.Windows.Forms.Label
+    Private Function NewLabel(ByVal Name As String, ByVal Text As String, ByVal X As Integer, ByVal Y As Integer, ByVal Size As Single) As System.Windows.Forms.Label
         Dim l As New System.Windows.Forms.Label
+        l.Name = Name
         l.Text = Text
         l.Location = New System.Drawing.Point(X, Y)
         l.Size = New System.Drawing.Size(140, CInt(Size * 2.2))

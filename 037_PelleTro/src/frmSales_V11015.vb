@@ -351,27 +351,27 @@ Partial Public Class frmSales_V1
                 If ColorName = "Orange" Then
                     ' A missing image file throws to the outer Catch, which skips the rest of the
                     ' load.
-                    .cmdCategoryUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_up_Red.png")
-                    .cmdSubCategorUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_up_Red.png")
-                    .Button8.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up_Red.png")
-                    .cmdItemsUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up_Red.png")
+                    .cmdCategoryUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_up_Red.png"))
+                    .cmdSubCategorUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_up_Red.png"))
+                    .Button8.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up_Red.png"))
+                    .cmdItemsUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up_Red.png"))
 
-                    .cmdCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down_Red.png")
-                    .cmdSubCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down_Red.png")
-                    .Button7.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down_Red.png")
-                    .cmdItemsDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down_Red.png")
+                    .cmdCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down_Red.png"))
+                    .cmdSubCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down_Red.png"))
+                    .Button7.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down_Red.png"))
+                    .cmdItemsDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down_Red.png"))
 
                 Else
-                    .cmdCategoryUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .cmdSubCategorUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .Button8.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .cmdItemsUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
+                    .cmdCategoryUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .cmdSubCategorUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .Button8.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .cmdItemsUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
 
 
-                    .cmdCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .cmdSubCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .Button7.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .cmdItemsDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
+                    .cmdCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .cmdSubCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .Button7.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .cmdItemsDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
 
 
                 End If
@@ -430,7 +430,7 @@ Partial Public Class frmSales_V1
 
                 Try
                     If Not SalesGridImage Then
-                        .grdSales.BackgroundImage = Image.FromFile(Application.StartupPath & "\Images\salesbkg.png")
+                        .grdSales.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", "salesbkg.png"))
                         .grdSales.BackgroundImageLayout = ImageLayout.Center
                     End If
 
@@ -442,14 +442,14 @@ Partial Public Class frmSales_V1
                     ' These run after the colour-dependent block above, so the plain _Up/_Down
                     ' images are what the buttons end up showing. A missing file here is ignored,
                     ' unlike in the earlier block.
-                    .cmdCategoryUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .cmdSubCategorUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .Button8.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .cmdItemsUp.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Up.png")
-                    .cmdCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .cmdSubCategoryDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .Button7.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
-                    .cmdItemsDown.Image = Image.FromFile(Application.StartupPath & "\Images\" & ArrowsBackGround & "_Down.png")
+                    .cmdCategoryUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .cmdSubCategorUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .Button8.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .cmdItemsUp.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Up.png"))
+                    .cmdCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .cmdSubCategoryDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .Button7.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
+                    .cmdItemsDown.Image = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", ArrowsBackGround & "_Down.png"))
 
                 Catch ex As Exception
 

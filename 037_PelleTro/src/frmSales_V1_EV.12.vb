@@ -47,6 +47,17 @@ Partial Public Class frmSales_V1_EV
             End If
             dt.Dispose()
 
+            If weighingItems Then
+                ' A product picked from the weighing categories goes to the scale panel; its line is
+                ' added with the scale's weight when the weight is confirmed (AddWeightItemLine).
+                lblWeightItemProductDescription.Text = getStringValue(LoadSalesTable("Select Product_Description from Product_Master where Central_Product_Code=@p0", CentralCode).Rows(0)(0), True)
+                lblWeightItemProductDescription.Tag = CentralCode
+                GetItemPriceDtls(CentralCode)
+                grpWeighingScale.BringToFront()
+                txtProductCode.Text = ""
+                Exit Sub
+            End If
+
             Quantity = IIf(getDecimalValue(txtQty.Text) = 0, 1, getDecimalValue(txtQty.Text))
             ' A product already on the sale gets its quantity added to its line (refund lines
             ' always get a line of their own).

@@ -48,6 +48,7 @@ Public Class obsatia_commideachippin
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.ControlBox = False
+        Me.Name = "obsatia_commideachippin"
         Me.Text = "Chip and Pin"
     End Sub
 

@@ -34,12 +34,6 @@ CREATE VIEW View_QuickMenus AS
     SELECT q.Central_product_code, p.Product_Description AS Product_name, q.BackColor, q.ForeColor, p.Prod_Image, q.DisplayOrder
     FROM QuickMenus q INNER JOIN Product_Master p ON p.Central_Product_Code = q.Central_product_code;
 
-CREATE VIEW ViewProductsSummaryQuery AS
-    SELECT p.Central_Product_Code, p.SupplierProductCode, p.Product_Name, p.Product_Description, p.UnitOfProduct, p.UnitOfSale,
-        p.Physical_Qty, c1.Category_Name1, c2.Category_Name2, '' AS Category_Name3, '' AS Category_Name4, p.Is_Deleted
-    FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_ID1 = p.Category_ID1
-        LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_ID2 = p.Category_ID2;
-
 CREATE TABLE Customer_Types (Customer_TypeID int, Customer_Type nvarchar(50), RegistrationRequired nvarchar(1),
     CustomerFlatDisc decimal(18,2), Is_Deleted nvarchar(1));
 CREATE TABLE CustomerType_Product_Qty_PriceList (CentralProductCode nvarchar(50), CustomerType int, Number_Of_Items int,
@@ -202,3 +196,30 @@ INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, I
 INSERT INTO Customer_Types (Customer_TypeID, Customer_Type, RegistrationRequired, CustomerFlatDisc, Is_Deleted) VALUES (1, 'Staff', 'N', 10, 'N');
 INSERT INTO Customers (Cust_ID, CUSTOMER_ACNO, CompanyName, CUSTOMER_ADDRESS, Customer_AddressLine2, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_Type, CREDIT_LIMIT)
     VALUES (1, 'C0001', 'Jane Walker', '12 High Street', '', 'Leeds', 'West Yorkshire', 'LS1 4AB', '', 500);
+
+-- Promotion lists the screens load when they open: spend promotions, buy-get (free or cheaper) promotions, and bundles
+-- (a detail row whose buying products are several codes joined by '¬').
+CREATE VIEW View_Prom_Amt_Spend AS
+    SELECT Promotion_ID, Promotion_Name, StartDate, EndDate, SpentAmount, OverallDiscountPercentage FROM Promotions_Master
+    WHERE Is_Deleted = 'N' AND isNull(SpentAmount, 0) > 0;
+CREATE VIEW View_Products_Prom_Amt_Spend AS
+    SELECT d.Promotion_ID, d.Buying_CentralProductCode FROM Promotions_Detail d INNER JOIN View_Prom_Amt_Spend m ON m.Promotion_ID = d.Promotion_ID;
+CREATE VIEW View_Prom_free_cheap AS
+    SELECT DISTINCT m.Promotion_ID, m.Promotion_Name, m.StartDate, m.EndDate FROM Promotions_Master m INNER JOIN Promotions_Detail d ON d.Promotion_ID = m.Promotion_ID
+    WHERE m.Is_Deleted = 'N' AND isNull(d.Getting_CentralProductCode, '') <> '';
+CREATE VIEW View_products_promo_free_cheap AS
+    SELECT d.* FROM Promotions_Detail d INNER JOIN View_Prom_free_cheap m ON m.Promotion_ID = d.Promotion_ID WHERE isNull(d.Getting_CentralProductCode, '') <> '';
+CREATE VIEW View_products_prom_bundle AS
+    SELECT d.* FROM Promotions_Detail d WHERE charindex('¬', d.Buying_CentralProductCode) > 0;
+CREATE VIEW View_Prom_Bundle AS
+    SELECT DISTINCT m.Promotion_ID, m.Promotion_Name, m.StartDate, m.EndDate FROM Promotions_Master m INNER JOIN View_products_prom_bundle d ON d.Promotion_ID = m.Promotion_ID
+    WHERE m.Is_Deleted = 'N';
+CREATE VIEW View_prom_bundle_clasify AS
+    SELECT Promotion_ID, Promotion_DetailID, Buying_CentralProductCode, Buying_Qty, Discount_Percentage FROM View_products_prom_bundle;
+
+-- Errors the screens catch and log (CaptureFailedLog).
+CREATE TABLE FailedLog (FailedLogID int IDENTITY(1,1), FailureDesc ntext, FailureMethodScreen nvarchar(255), FailedOn datetime DEFAULT getdate());
+
+-- Reasons offered for a line or overall discount (frmNumPadWithDiscount).
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Damaged packaging', 'Discount Reason List');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Manager offer', 'Discount Reason List');

@@ -3,23 +3,125 @@
 -- (Product_Supplier_Id, Product_Qty_Id, Product_MixedID) number themselves; flags the screens leave
 -- unset default to the value the lists filter on (Is_Deleted 'N').
 
-CREATE TABLE Product_Categories_Level1 (
-    Category_Id1 int, Category_Name1 nvarchar(50), Description1 nvarchar(255), IsProduct bit DEFAULT 1,
-    DoNotApplyDiscount bit DEFAULT 0, PopUpMsg nvarchar(255), BackColor nvarchar(50), ForeColor nvarchar(50),
-    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
+-- Tables 21_sales.sql creates first for the till: the columns the back office's screens add to them.
+ALTER TABLE Product_Categories_Level1 ADD COLUMN Description1 nvarchar(255);
+ALTER TABLE Product_Categories_Level1 ADD COLUMN DoNotApplyDiscount bit DEFAULT 0;
+ALTER TABLE Product_Categories_Level1 ADD COLUMN PopUpMsg nvarchar(255);
+ALTER TABLE Product_Categories_Level1 ADD COLUMN CreatedBy nvarchar(50);
+ALTER TABLE Product_Categories_Level1 ADD COLUMN CreatedDateTime datetime;
+ALTER TABLE Product_Categories_Level1 ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE Product_Categories_Level1 ADD COLUMN ModifiedDateTime datetime;
+ALTER TABLE Product_Categories_Level1 ADD COLUMN Br_Code nvarchar(20);
 
 -- Level 2 are the brands, each under a category.
-CREATE TABLE Product_Categories_Level2 (
-    Category_Id2 int, Category_Name2 nvarchar(50), Description2 nvarchar(255), Category_ID1 int, CommPerc decimal(18,2),
-    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
+ALTER TABLE Product_Categories_Level2 ADD COLUMN Description2 nvarchar(255);
+ALTER TABLE Product_Categories_Level2 ADD COLUMN CommPerc decimal(18,2);
+ALTER TABLE Product_Categories_Level2 ADD COLUMN CreatedBy nvarchar(50);
+ALTER TABLE Product_Categories_Level2 ADD COLUMN CreatedDateTime datetime;
+ALTER TABLE Product_Categories_Level2 ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE Product_Categories_Level2 ADD COLUMN ModifiedDateTime datetime;
+ALTER TABLE Product_Categories_Level2 ADD COLUMN Br_Code nvarchar(20);
 
 -- Sub categories, each under a category; level 3 (sub sub categories) hang under them.
-CREATE TABLE SubCategories (
-    Category_ID2 int, Category_Name2 nvarchar(50), Description2 nvarchar(255), Category_ID1 int,
+ALTER TABLE SubCategories ADD COLUMN Category_Name2 nvarchar(50);
+ALTER TABLE SubCategories ADD COLUMN Description2 nvarchar(255);
+ALTER TABLE SubCategories ADD COLUMN Category_ID1 int;
+ALTER TABLE SubCategories ADD COLUMN CreatedBy nvarchar(50);
+ALTER TABLE SubCategories ADD COLUMN CreatedDateTime datetime;
+ALTER TABLE SubCategories ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE SubCategories ADD COLUMN ModifiedDateTime datetime;
+ALTER TABLE SubCategories ADD COLUMN Br_Code nvarchar(20);
+
+ALTER TABLE Product_Master ADD COLUMN MainProductDescription nvarchar(255);
+ALTER TABLE Product_Master ADD COLUMN Category_Id3 int;
+ALTER TABLE Product_Master ADD COLUMN Category_Id4 int;
+ALTER TABLE Product_Master ADD COLUMN Dimension nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN ReOrder_Level decimal(18,2);
+ALTER TABLE Product_Master ADD COLUMN Stock_Max_Level decimal(18,2);
+ALTER TABLE Product_Master ADD COLUMN BackOrder_Qty decimal(18,3) DEFAULT 0;
+ALTER TABLE Product_Master ADD COLUMN NotToReOrdered nvarchar(1) DEFAULT 'N';
+ALTER TABLE Product_Master ADD COLUMN HasExpiry nvarchar(1) DEFAULT 'N';
+ALTER TABLE Product_Master ADD COLUMN Catalogue_PageNumber nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN Catalogue_Description nvarchar(255);
+ALTER TABLE Product_Master ADD COLUMN Supplier_Code nvarchar(20);
+ALTER TABLE Product_Master ADD COLUMN ProductSize nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN ProductColor nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN Fitting nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN ProductUnitSize decimal(18,3);
+ALTER TABLE Product_Master ADD COLUMN ProductUnitMeasure nvarchar(20);
+ALTER TABLE Product_Master ADD COLUMN UploadtoWeb bit DEFAULT 0;
+ALTER TABLE Product_Master ADD COLUMN SubTaxLevel nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN ExporttoWeighingScale bit DEFAULT 0;
+ALTER TABLE Product_Master ADD COLUMN WeighingScaleDepartment nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN QtyEmbeddedProduct bit DEFAULT 0;
+ALTER TABLE Product_Master ADD COLUMN WeightEmbeddedProduct bit DEFAULT 0;
+ALTER TABLE Product_Master ADD COLUMN CreatedBy nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN CreatedDateTime datetime;
+ALTER TABLE Product_Master ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE Product_Master ADD COLUMN ModifiedDateTime datetime;
+ALTER TABLE Product_Master ADD COLUMN Br_Code nvarchar(20);
+
+ALTER TABLE Till_Category_Linking ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE Till_Category_Linking ADD COLUMN ModifiedDateTime datetime;
+
+ALTER TABLE Promotions_Master ADD COLUMN Description nvarchar(255);
+ALTER TABLE Promotions_Master ADD COLUMN Type_Of_Promotion nvarchar(100);
+ALTER TABLE Promotions_Master ADD COLUMN Promotion_From datetime;
+ALTER TABLE Promotions_Master ADD COLUMN Promotion_To datetime;
+ALTER TABLE Promotions_Master ADD COLUMN Param1OrAmount decimal(18,4);
+ALTER TABLE Promotions_Master ADD COLUMN Param2OrCount decimal(18,4);
+ALTER TABLE Promotions_Master ADD COLUMN CreatedBranch nvarchar(20);
+ALTER TABLE Promotions_Master ADD COLUMN CreatedBy nvarchar(50);
+ALTER TABLE Promotions_Master ADD COLUMN CreatedDateTime datetime;
+ALTER TABLE Promotions_Master ADD COLUMN ModifiedBy nvarchar(50);
+ALTER TABLE Promotions_Master ADD COLUMN ModifiedDateTime datetime;
+ALTER TABLE Promotions_Master ADD COLUMN Br_Code nvarchar(20);
+
+-- Rows the back office's screens add without an id, and later change or delete by it, need ids the database
+-- gives: these tables are made again with an IDENTITY id, keeping the rows and columns 21_sales.sql gave them.
+CREATE TABLE Product_Qty_PriceList_New (
+    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items int, Price money,
     Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
     ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Product_Qty_PriceList_New (CentralProductCode, Number_Of_Items, Price, Is_Deleted)
+    SELECT CentralProductCode, Number_Of_Items, Price, Is_Deleted FROM Product_Qty_PriceList;
+
+CREATE TABLE Product_Supplier_BarCodes_New (
+    Product_Supplier_Id int IDENTITY(1,1), BarCodeID int, SrNo int, CentralProductCode nvarchar(50), Supplier_Product_Code nvarchar(50),
+    Supplier_Code nvarchar(20), Supplier_Description nvarchar(255), Purchase_Price money, Vat_Percentage decimal(18,2),
+    LeadTime int, Unit_Of_Purchase int, Unit_Of_Sale_Equivalent decimal(18,3) DEFAULT 1, Availabilty_Indicator nvarchar(1) DEFAULT 'Y',
+    SupplierCostPrice money, Recommended_RetailPrice money, Suppliers_Catalogue_PageNumber nvarchar(50),
+    NumberOfItems int, Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Product_Supplier_BarCodes_New (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted)
+    SELECT BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted FROM Product_Supplier_BarCodes;
+
+CREATE TABLE Unit_Of_Measure_New (
+    Unit_Id int IDENTITY(1,1), Unit_Name nvarchar(50), Description nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Unit_Of_Measure_New (Unit_Id, Unit_Name) SELECT Unit_Id, Unit_Name FROM Unit_Of_Measure;
+
+CREATE TABLE Promotions_Detail_New (
+    Promotion_DetailId int IDENTITY(1,1), Promotion_ID int, Promotion_MasterID int, Buying_CentralProductCode nvarchar(255),
+    Buying_Qty int, Getting_CentralProductCode nvarchar(255), Getting_Qty int, Discount_Percentage decimal(18,4), Price money,
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Promotions_Detail_New (Promotion_DetailId, Promotion_ID, Promotion_MasterID, Buying_CentralProductCode, Buying_Qty,
+    Getting_CentralProductCode, Getting_Qty, Discount_Percentage)
+    SELECT Promotion_DetailID, Promotion_ID, Promotion_ID, Buying_CentralProductCode, Buying_Qty, Getting_CentralProductCode, Getting_Qty,
+    Discount_Percentage FROM Promotions_Detail;
+
+-- The old tables go and the new take their names; views naming them read the new ones.
+PRAGMA legacy_alter_table = ON;
+DROP TABLE Product_Qty_PriceList;
+ALTER TABLE Product_Qty_PriceList_New RENAME TO Product_Qty_PriceList;
+DROP TABLE Product_Supplier_BarCodes;
+ALTER TABLE Product_Supplier_BarCodes_New RENAME TO Product_Supplier_BarCodes;
+DROP TABLE Unit_Of_Measure;
+ALTER TABLE Unit_Of_Measure_New RENAME TO Unit_Of_Measure;
+DROP TABLE Promotions_Detail;
+ALTER TABLE Promotions_Detail_New RENAME TO Promotions_Detail;
+PRAGMA legacy_alter_table = OFF;
+INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Each', 'Single item', 'N');
 
 CREATE TABLE Product_Categories_Level3 (
     Category_Id3 int, Category_Name3 nvarchar(50), Description3 nvarchar(255), Category_ID2 int, Category_ID1 int,
@@ -31,11 +133,6 @@ CREATE TABLE Product_Categories_Level4 (
     Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
     ModifiedDateTime datetime, Br_Code nvarchar(20));
 
-CREATE TABLE Unit_Of_Measure (
-    Unit_Id int IDENTITY(1,1), Unit_Name nvarchar(50), Description nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
-    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Each', 'Single item', 'N');
-
 CREATE TABLE Supplier_Details (
     Supplier_Code nvarchar(20), Supplier_Name nvarchar(100), Supplier_Description nvarchar(255), AddressLine1 nvarchar(100),
     AddressLine2 nvarchar(100), Town nvarchar(50), County nvarchar(50), Country nvarchar(50), PostCode nvarchar(20),
@@ -45,39 +142,9 @@ CREATE TABLE Supplier_Details (
     PopUpNotes nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
     ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 
-CREATE TABLE Product_Master (
-    Central_Product_Code nvarchar(50), Product_Name nvarchar(100), Product_Description nvarchar(255),
-    MainProductCode nvarchar(50), MainProductDescription nvarchar(255), Category_Id1 int, Category_Id2 int,
-    SubCategoryID int, Category_Id3 int, Category_Id4 int, UnitOfSale int, Vat_Percentage decimal(18,2),
-    Cost_Price decimal(18,4), Weight decimal(18,3), Dimension nvarchar(50), ReOrder_Level decimal(18,2),
-    Stock_Max_Level decimal(18,2), Physical_Qty decimal(18,3) DEFAULT 0, BackOrder_Qty decimal(18,3) DEFAULT 0,
-    NonStockableItem nvarchar(1) DEFAULT 'N', NotToReOrdered nvarchar(1) DEFAULT 'N', HotProduct bit DEFAULT 0,
-    WeighProduct bit DEFAULT 0, HasExpiry nvarchar(1) DEFAULT 'N', Catalogue_PageNumber nvarchar(50),
-    Catalogue_Description nvarchar(255), PopUpNotes nvarchar(255), Supplier_Code nvarchar(20), ProductSize nvarchar(50),
-    ProductColor nvarchar(50), Fitting nvarchar(50), PriceLast4Digits bit DEFAULT 0, ProductUnitSize decimal(18,3),
-    ProductUnitMeasure nvarchar(20), DoNotApplyDiscount bit DEFAULT 0, UploadtoWeb bit DEFAULT 0, SubTaxLevel nvarchar(50),
-    ExporttoWeighingScale bit DEFAULT 0, WeighingScaleDepartment nvarchar(50), NotaWeighingProduct bit DEFAULT 0,
-    QtyEmbeddedProduct bit DEFAULT 0, WeightEmbeddedProduct bit DEFAULT 0, Prod_Image nvarchar(255),
-    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
-
-CREATE TABLE Product_Supplier_BarCodes (
-    Product_Supplier_Id int IDENTITY(1,1), SrNo int, CentralProductCode nvarchar(50), Supplier_Product_Code nvarchar(50),
-    Supplier_Code nvarchar(20), Supplier_Description nvarchar(255), Purchase_Price decimal(18,4), Vat_Percentage decimal(18,2),
-    LeadTime int, Unit_Of_Purchase int, Unit_Of_Sale_Equivalent decimal(18,3) DEFAULT 1, Availabilty_Indicator nvarchar(1) DEFAULT 'Y',
-    SupplierCostPrice decimal(18,4), Recommended_RetailPrice decimal(18,4), Suppliers_Catalogue_PageNumber nvarchar(50),
-    NumberOfItems decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
-    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-
--- Selling prices by quantity: the row with Number_Of_Items 1 is the unit price the till sells at.
-CREATE TABLE Product_Qty_PriceList (
-    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items decimal(18,2), Price decimal(18,4),
-    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
-
 CREATE TABLE Product_Qty_PriceList_Branch (
-    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Br_Code nvarchar(20), Number_Of_Items decimal(18,2),
-    Price decimal(18,4), Is_Deleted nvarchar(1) DEFAULT 'N', ModifiedBy nvarchar(50), ModifiedDateTime datetime);
+    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Br_Code nvarchar(20), Number_Of_Items int,
+    Price money, Is_Deleted nvarchar(1) DEFAULT 'N', ModifiedBy nvarchar(50), ModifiedDateTime datetime);
 
 -- Products made of other products (a main code and its parts).
 CREATE TABLE Product_MixedProducts (
@@ -92,20 +159,11 @@ CREATE TABLE Product_DiscountGrouping (
 CREATE TABLE Product_DiscountGrouping_Detail (
     Product_DiscountGrouping_DetailID int IDENTITY(1,1), Product_DiscountGrouping_MasterID int, CentralProductCode nvarchar(50));
 
-CREATE TABLE Log_Master (
-    LogMaster_Id decimal(18,0), TableChanged nvarchar(100), PrimaryKeyCoulumnName nvarchar(100), PrimaryKeyValue nvarchar(100),
-    ModifiedDateTime datetime, ModifiedBranch nvarchar(20), ModifiedBy nvarchar(50), TaskDone nvarchar(50));
-CREATE TABLE Log_Detail (
-    Log_DetailID int IDENTITY(1,1), Log_MasterID decimal(18,0), ColumnName nvarchar(100), PreviousValue nvarchar(255),
-    NewValue nvarchar(255), Br_Code nvarchar(20));
-
 CREATE TABLE ShelfEdge_ProductsList (ID int IDENTITY(1,1), ProductCode nvarchar(50), printedref int);
 CREATE TABLE ExcelQueue (ID int IDENTITY(1,1), Productcode nvarchar(50), clearedfromqueue bit DEFAULT 0);
 
-CREATE TABLE Till_Category_Linking (
-    CategoryId int, TillNo nvarchar(20), Display bit, ModifiedBy nvarchar(50), ModifiedDateTime datetime);
-GO
 
+GO
 CREATE PROCEDURE TillCategoriesLinking @CategoryId int, @TillNo nvarchar(20), @Display bit, @UserId nvarchar(50) AS
 delete from Till_Category_Linking where CategoryId = @CategoryId and TillNo = @TillNo;
 insert into Till_Category_Linking (CategoryId, TillNo, Display, ModifiedBy, ModifiedDateTime) values (@CategoryId, @TillNo, @Display, @UserId, getdate());
@@ -113,15 +171,6 @@ GO
 
 -- Promotions: one master row per promotion, its kind in Type_Of_Promotion ("Discount on Product/s",
 -- "Bundle For Fixed Price", "Free Less Price Products On Purchase"), details per kind.
-CREATE TABLE Promotions_Master (
-    Promotion_Id int, Promotion_Name nvarchar(100), Description nvarchar(255), Type_Of_Promotion nvarchar(100),
-    Promotion_From datetime, Promotion_To datetime, Param1OrAmount decimal(18,4), Param2OrCount decimal(18,4),
-    CreatedBranch nvarchar(20), CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
-CREATE TABLE Promotions_Detail (
-    Promotion_DetailId int IDENTITY(1,1), Promotion_MasterID int, Buying_CentralProductCode nvarchar(50), Buying_Qty decimal(18,2),
-    Discount_Percentage decimal(18,4), Price decimal(18,4), CreatedBy nvarchar(50), CreatedDateTime datetime,
-    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 CREATE TABLE PromotionsBundle (
     Promotion_Id int, Serial_No int, Quantity decimal(18,2), Clasification nvarchar(100), Br_Code nvarchar(20));
 CREATE TABLE PromotionProducts (
@@ -181,15 +230,15 @@ SELECT m.Product_MixedID, m.MainCode, m.Sub_CentralProductCode, p.Product_Descri
 FROM Product_MixedProducts m LEFT JOIN Product_Master p ON p.Central_Product_Code = m.Sub_CentralProductCode
 LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale;
 
+-- 21_sales.sql's product summary lacks the columns the back office's product search reads: made again with them all.
+DROP VIEW ViewProductsSummaryQuery;
 CREATE VIEW ViewProductsSummaryQuery AS
-SELECT p.*, c1.Category_Name1, c2.Category_Name2, c3.Category_Name3, c4.Category_Name4, u.Unit_Name AS UnitOfProduct,
+SELECT p.*, c1.Category_Name1, c2.Category_Name2, c3.Category_Name3, c4.Category_Name4,
     (SELECT b.Supplier_Product_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N' LIMIT 1) AS Supplier_Product_Code
 FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_Id1
 LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_Id2
 LEFT JOIN Product_Categories_Level3 c3 ON c3.Category_Id3 = p.Category_Id3
-LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4
-LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale
-WHERE p.Is_Deleted = 'N';
+LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4;
 
 CREATE VIEW ViewProductsLinktoPricing AS
 SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Vat_Percentage, p.Cost_Price, p.Category_Id1,

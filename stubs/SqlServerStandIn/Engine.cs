@@ -59,9 +59,9 @@ namespace SqlServerStandIn
             {
                 if (!File.Exists(file)) Create(db, file);
             }
-            var c = new SqliteConnection("Data Source=" + file + ";Version=3;");
+            var c = new SqliteConnection("Data Source=" + file + ";Version=3;Journal Mode=WAL;");
             c.Open();
-            using (var cmd = new SqliteCommand("PRAGMA busy_timeout=30000; PRAGMA journal_mode=WAL;", c)) cmd.ExecuteNonQuery();
+            using (var cmd = new SqliteCommand("PRAGMA busy_timeout=30000;", c)) cmd.ExecuteNonQuery();
             return c;
         }
 
@@ -80,6 +80,8 @@ namespace SqlServerStandIn
             using (var c = new SqliteConnection("Data Source=" + tmp + ";Version=3;"))
             {
                 c.Open();
+                // WAL stays set in the file: readers and a writer of other sessions don't block each other.
+                using (var cmd = new SqliteCommand("PRAGMA journal_mode=WAL;", c)) cmd.ExecuteNonQuery();
                 var runner = new Engine(c, db, new NullSink());
                 using (var cmd = new SqliteCommand("BEGIN;" + Internal, c)) cmd.ExecuteNonQuery();
                 var files = Directory.Exists(SchemaFolder) ? Directory.GetFiles(SchemaFolder, "*.sql").OrderBy(f => Path.GetFileName(f), StringComparer.Ordinal).ToArray() : new string[0];

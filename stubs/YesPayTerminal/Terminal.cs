@@ -39,12 +39,16 @@ namespace YesPayTerminal
         [DllImport("libc", SetLastError = true)]
         static extern int link(string oldpath, string newpath);
 
+        // mkdir as named: under MONO_IOMAP, Directory.CreateDirectory would map the backslashes.
+        [DllImport("libc", SetLastError = true)]
+        static extern int mkdir(string path, int mode);
+
         public Terminal(string root)
         {
             this.root = Path.GetFullPath(root);
             foreach (var dir in new[] { Folder, Folder + @"\FILE" })
             {
-                Directory.CreateDirectory(Path.Combine(this.root, dir));
+                mkdir(Path.Combine(this.root, dir), Convert.ToInt32("755", 8));
                 Directory.CreateDirectory(Mapped(dir));
             }
         }

@@ -7,8 +7,10 @@ Imports Xunit
 ''' <summary>
 ''' 012's card transactions against the YesPay terminal stand-in (stubs/YesPayTerminal, one answering pass at a
 ''' time, in the test's working folder where C:\YESEFT lands) and the SQL Server stand-in, database DrateLioTest.
+''' The YESEFT collection runs one test at a time: each sets the process's working folder.
 ''' Amount rules of the stand-in: pence .05 declined, .09 cancelled on the PIN pad, else approved.
 ''' </summary>
+<Collection("YESEFT")>
 Public Class CardTests
     Implements IDisposable
 
@@ -44,24 +46,18 @@ Public Class CardTests
         Return f.TargetRef
     End Function
 
+    ''' <summary>The transaction's row, read through the program's own connection (ModConn.Conn).</summary>
     Private Function Row(ByVal ref As String) As ADODB.Fields
-        Dim settings As Specialized.NameValueCollection = Configuration.ConfigurationManager.AppSettings
-        Dim cn As New ADODB.Connection
-        cn.Open("Driver={SQL Server};Server=" & settings("ServerName") & ";Database=" & settings("DBName") & ";Uid=" & settings("UserID") & ";Pwd=" & settings("Password"))
+        Dim cn As ADODB.Connection = GetType(Form1).Assembly.GetType("DrateLio.ModConn").GetField("Conn").GetValue(Nothing)
         Return cn.Execute("Select Status, TillStatus, isNull(CCAuthCode,'') as CCAuthCode, IsDeleted from CCTransactionDetails where TargetRef = '" & ref & "'").Fields
     End Function
 
     <Fact>
     Public Sub SaleApprovedAndDeclinedAreListedForToday()
-        Console.Error.WriteLine("DBG0 " & Row("1")("Status").Value)
         Dim approved As String = Start("SALE1", "12.34")
-        Console.Error.WriteLine("DBG1 " & Row("1")("Status").Value)
         Dim declined As String = Start("SALE2", "12.05")
-        Console.Error.WriteLine("DBG2 " & Row("1")("Status").Value)
         terminal.AnswerRequests()
-        Console.Error.WriteLine("DBG3 " & Row("1")("Status").Value)
         f.loadpayments()
-        Console.Error.WriteLine("DBG4 " & Row("1")("Status").Value)
         Assert.Equal("Approved Online", Row(approved)("Status").Value)
         Assert.Equal("Authorised", Row(approved)("TillStatus").Value)
         Assert.Equal(6, CStr(Row(approved)("CCAuthCode").Value).Length)
@@ -100,6 +96,10 @@ Public Class CardTests
         f.Close()
         server.Dispose()
         Environment.CurrentDirectory = before
-        Directory.Delete(folder, True)
+        Try
+            Directory.Delete(folder, True)
+        Catch ex As IOException
+            ' Under MONO_IOMAP the one-name folders ("C:\YESEFT") cannot be removed this way: left in the temp folder.
+        End Try
     End Sub
 End Class

@@ -9,19 +9,33 @@ Imports Xunit
 ''' </summary>
 <Collection("Till")>
 Public Class TillTests
-    Public Sub New()
-        EnsureSqlStandIn()
-        If Conn.State = 0 Then OpenConnection()
-        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
-    End Sub
+    Implements IClassFixture(Of SqlStandInFixture)
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
+    ''' <summary>The till's module (Friend in the till's assembly), reached by name.</summary>
+    Private Shared ReadOnly Till As Type = GetType(frmMain).Assembly.GetType("PelleTro.modTeldeNia")
+
+    Private Shared Function Value(ByVal name As String) As Object
+        Dim f As Reflection.FieldInfo = Till.GetField(name)
+        If f IsNot Nothing Then Return f.GetValue(Nothing)
+        Return Till.GetProperty(name).GetValue(Nothing)
     End Function
+
+    Private Shared Function Run(ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return Till.GetMethod(name).Invoke(Nothing, args)
+    End Function
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        Return CType(Run("LoadDataTable", sql), DataTable).Rows(0)(0)
+    End Function
+
+    Public Sub New()
+        If Value("Conn").State = 0 Then Run("OpenConnection")
+        If Value("NewMainScreen") Is Nothing Then Till.GetField("NewMainScreen").SetValue(Nothing, New frmMain)
+    End Sub
 
     <Fact>
     Public Sub LoginRefusesWrongPasscodeAndAcceptsSeededUser()
-        gUserID = ""
+        Till.GetField("gUserID").SetValue(Nothing, "")
         Dim loginsBefore As Integer = Scalar("Select count(*) from Login_History where User_Id='1001'")
         Dim refusedUser As Object = Nothing
         Dim seen As List(Of String) = Answering(Sub() Call New frmLogin().ShowDialog(),
@@ -29,14 +43,14 @@ Public Class TillTests
                 Ctl(dlg, "txtUserCode").Text = "1001"
                 Ctl(dlg, "txtPasscode").Text = "9999"
                 CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                refusedUser = gUserID
+                refusedUser = Value("gUserID")
                 Ctl(dlg, "txtPasscode").Text = "1234"
                 CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
             End Sub)
-        Assert.Equal(New String() {AppTitle & ": Not a Valid User"}, seen.ToArray())
+        Assert.Equal(New String() {Value("AppTitle") & ": Not a Valid User"}, seen.ToArray())
         Assert.Equal("", refusedUser)
-        Assert.Equal("1001", gUserID)
-        Assert.True(gSalesModule_Sales)
+        Assert.Equal("1001", Value("gUserID"))
+        Assert.True(Value("gSalesModule_Sales"))
         Assert.Equal(loginsBefore + 1, CInt(Scalar("Select count(*) from Login_History where User_Id='1001'")))
     End Sub
 
@@ -53,12 +67,33 @@ Public Class TillTests
                 Next
                 dlg.Close()
             End Sub)
-        Assert.Equal(New String() {AppTitle & ": Successfully Signed In", AppTitle & ": Successfully Signed Out"}, seen.ToArray())
-        Dim rows As DataTable = LoadDataTable("Select ClockedIn, ClockedOut, ClockedOutDateTime from User_ClockIn_ClockOut where UserCode='1001' order by ClockedInDateTime desc")
+        Dim title As String = Value("AppTitle")
+        Assert.Equal(New String() {title & ": Successfully Signed In", title & ": Successfully Signed Out"}, seen.ToArray())
+        Dim rows As DataTable = Run("LoadDataTable", "Select ClockedIn, ClockedOut, ClockedOutDateTime from User_ClockIn_ClockOut where UserCode='1001' order by ClockedInDateTime desc")
         Assert.Equal(rowsBefore + 1, rows.Rows.Count)
         Assert.True(CBool(rows.Rows(0)("ClockedIn")))
         Assert.True(CBool(rows.Rows(0)("ClockedOut")))
         Assert.False(IsDBNull(rows.Rows(0)("ClockedOutDateTime")))
+    End Sub
+
+    <Fact>
+    Public Sub LogOutReturnsToLogin()
+        Till.GetField("gUserID").SetValue(Nothing, "1001")
+        Dim loginShown As Boolean = False
+        Answering(Sub() CType(Value("NewMainScreen"), frmMain).mnuLogOut_Click(Nothing, Nothing),
+            Sub(dlg)
+                If TypeOf dlg Is frmLogin Then
+                    loginShown = True
+                    Ctl(dlg, "txtUserCode").Text = "1001"
+                    Ctl(dlg, "txtPasscode").Text = "1234"
+                    CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+                Else
+                    dlg.Close()
+                End If
+            End Sub)
+        Assert.True(loginShown)
+        Assert.Equal("1001", Value("gUserID"))
+        Assert.True(CInt(Scalar("Select count(*) from Login_History where User_Id='1001' and LogOut_DateTime is not null")) > 0)
     End Sub
 End Class
 
@@ -68,9 +103,10 @@ End Class
 ''' </summary>
 <Collection("Till")>
 Public Class LicencePathTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
     <Fact>
     Public Sub StartWithoutLicenceKeyStartsActivationAndEnds()
-        EnsureSqlStandIn()
         Dim root As String = Path.Combine(Path.GetTempPath(), "pelletro-" & Guid.NewGuid().ToString("N"))
         Dim app As String = Path.Combine(root, "Till")
         Dim activation As String = Path.Combine(root, "SOFTWARE ACTIVATION")
@@ -78,7 +114,7 @@ Public Class LicencePathTests
         Directory.CreateDirectory(activation)
         Dim here As String = AppDomain.CurrentDomain.BaseDirectory
         For Each f As String In Directory.GetFiles(here)
-            If f.EndsWith(".dll") OrElse Path.GetFileName(f).StartsWith("RetailTillV2.") Then File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
+            If f.EndsWith(".dll") OrElse Path.GetFileName(f).StartsWith("RetailTillV2.") Then File.Copy(f, Path.Combine(app, Path.GetFileName(f)), True)
         Next
         File.Copy(Path.Combine(here, "testhost.net48.exe.config"), Path.Combine(app, "RetailTillV2.exe.config"), True)
         Dim probe As String = Path.Combine(activation, "POSConfig.exe")

@@ -1,0 +1,63 @@
+Imports System.IO
+Imports System.Threading
+Imports PrivaVia
+Imports Xunit
+
+''' <summary>
+''' 013's YesPayChipAndPin reading the YesPay terminal stand-in's answers (C:\YESEFT landing in a new working
+''' folder): a declined and a cancelled sale are rejected, a sale with no answer stays undecided.
+''' </summary>
+<Collection("YESEFT")>
+Public Class ChipAndPinTests
+    Implements IDisposable
+
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "privavia-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly before As String = Environment.CurrentDirectory
+    Private ReadOnly terminal As YesPayTerminal.Terminal
+
+    Public Sub New()
+        Directory.CreateDirectory(folder)
+        Environment.CurrentDirectory = folder
+        terminal = New YesPayTerminal.Terminal(folder)
+    End Sub
+
+    ''' <summary>The finished callback's result and the receipt's outcome line, or "none" within 2 s.</summary>
+    Private Function Pay(ByVal amount As Single, ByVal answered As Boolean) As String
+        Dim card As New YesPayChipAndPin
+        Dim result As String = "none"
+        card.InitializeChipAndPin("C:\YESEFT", "input.txt", "C:\YESEFT\FILE", "output.txt", "C:\YESEFT", "MainReceipt.txt", "CustomerReceipt.txt", amount, YesPayChipAndPin.TransactionType.Sales, "CP1")
+        ' A window's loop for the class's Windows Forms timer, closed by the callback or after 2 s.
+        Dim host As New Form With {.ShowInTaskbar = False}
+        Dim stopper As New System.Windows.Forms.Timer With {.Interval = 2000}
+        AddHandler stopper.Tick, Sub() host.Close()
+        card.setCardTransactionFinished(Sub(r, c)
+                                            result = r.ToString() & " " & c.CustomerReceiptText.Split(Chr(10))(3)
+                                            host.Close()
+                                        End Sub)
+        AddHandler host.Shown, Sub()
+                                   card.ActivateChipAndPin()
+                                   If answered Then terminal.AnswerRequests()
+                                   stopper.Start()
+                               End Sub
+        host.ShowDialog()
+        stopper.Dispose()
+        card.KillFileSystemWatcher()
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub DeclinedAndCancelledAreRejectedAndNoReplyStaysOnHold()
+        Assert.Equal("Rejected DECLINED", Pay(12.05F, True))
+        Assert.Equal("Rejected CANCELLED", Pay(12.09F, True))
+        Assert.Equal("none", Pay(12.34F, False))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = before
+        Try
+            Directory.Delete(folder, True)
+        Catch ex As IOException
+            ' Under MONO_IOMAP the one-name folders ("C:\YESEFT") cannot be removed this way: left in the temp folder.
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,184 @@
+Imports NorteZa
+Imports Xunit
+
+''' <summary>
+''' Issue 10's jobs through the back office's sales, customers, payment, appointment and cash-up screens, against the
+''' SQL Server stand-in (database NorteZaTest; products P1001 at 0.80 and P1002 at 1.50 from 21_sales.sql).
+''' </summary>
+Public Class SalesCustomersTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    Private Sub Start()
+        If NewMainScreen IsNot Nothing Then Exit Sub
+        Answering(Sub()
+                      NewMainScreen = New frmMain
+                      NewMainScreen.Show()
+                  End Sub, Sub(dlg)
+                               Ctl(dlg, "txtUserCode").Text = "1001"
+                               Ctl(dlg, "txtPasscode").Text = "1234"
+                               CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+                           End Sub)
+    End Sub
+
+    Private Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Types Enter into a box, as a scanner does.</summary>
+    Private Sub Enter(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
+    End Sub
+
+    ''' <summary>Keys an amount into a number pad and presses OK.</summary>
+    Private Sub Pad(ByVal dlg As Form, ByVal amount As String)
+        Ctl(dlg, "txtDiscount").Text = amount
+        Click(dlg, "cmdOK")
+    End Sub
+
+    ''' <summary>Opens the sales screen with P1001 and P1002 rung up (2.30).</summary>
+    Private Function RingUpTwoProducts() As Form
+        Start()
+        NewMainScreen.mnuSales.PerformClick()
+        Dim frm As Form = NewSalesScreen
+        Enter(Ctl(frm, "txtProductCode"), "5000112548167")
+        Enter(Ctl(frm, "txtProductCode"), "P1002")
+        CType(Ctl(frm, "cmbTherapistLinkedToSales"), ComboBox).SelectedIndex = 0
+        Assert.Equal("2.30", Ctl(frm, "lblNettAmounttoPay").Text)
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub CustomerTypeAndCustomerAreAddedFoundAndEdited()
+        Start()
+        openForm(NewMainScreen, "CustomerTypesList")
+        Dim types As Form = NewCustomerTypeList
+        Dim name As String = "Trade" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Answering(Sub() Click(types, "cmdAdd"), Sub(dlg)
+                                                    Ctl(dlg, "txtCustomerType").Text = name
+                                                    Click(dlg, "cmdSave")
+                                                End Sub)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(types, "grdCustomerTypes")
+        Assert.Contains(name, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 1))))
+        Assert.Equal("N", Scalar("Select Is_Deleted from Customer_Types where Customer_Type='" & name & "'"))
+        types.Close()
+
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,CUSTOMER_Type) values (@p0,'Acme',(Select Customer_TypeID from Customer_Types where Customer_Type=@p1))", name, name)
+        Dim history As New frmCustomerHistory With {.CustomerAccNo = name}
+        history.Show()
+        Assert.Contains("Acme", Ctl(history, "lblCustomer").Text)
+        history.Close()
+        Assert.Equal(name, Scalar("Select Customer_Type from ViewCustomerList where CUSTOMER_ACNO='" & name & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub SaleOfTwoProductsPaidInCashGivesChangeAndShowsInSalesEnquiry()
+        Dim frm As Form = RingUpTwoProducts()
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
+                                                                                       If dlg.Name = "frmPaymentForm" Then
+                                                                                           Click(dlg, "cmdCash")
+                                                                                           Click(dlg, "cmdDone")
+                                                                                       Else
+                                                                                           Pad(dlg, "5")
+                                                                                       End If
+                                                                                   End Sub)
+        Dim ref As Integer = CInt(Scalar("Select max(Sales_OrderID) from Sales_Mst"))
+        Assert.Contains(AppTitle & ": Sales Order Reference is " & ref & vbCrLf & "Change: 2.70", seen)
+        Assert.Equal(2, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & ref)))
+        Assert.Equal(2.7, CDbl(Scalar("Select Change from Payment_Details where PaymentType='Cash' and Sales_OrderID=" & ref)))
+
+        Dim enquiry As New frmSalesEnquiry
+        enquiry.Show()
+        Ctl(enquiry, "ComboBox1").Text = Appinfo(4)
+        Ctl(enquiry, "cmbPaymentType").Text = "Cash"
+        Click(enquiry, "cmdSearch")
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(enquiry, "grdSales")
+        Assert.Contains(ref, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CInt(getDecimalValue(grid(r, 11)))))
+        enquiry.Close()
+    End Sub
+
+    <Fact>
+    Public Sub HeldSaleIsRecalled()
+        Dim frm As Form = RingUpTwoProducts()
+        Answering(Sub() Click(frm, "cmdHoldSales"))
+        Assert.Equal(1, CType(Ctl(frm, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid).Rows.Count)
+        Answering(Sub() Click(frm, "cmdUnHoldSales"), Sub(dlg)
+                                                         Dim held As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdSales")
+                                                         held.Row = held.Rows.Count - 1
+                                                         held.RowSel = held.Row
+                                                         Click(dlg, "cmdSelect")
+                                                     End Sub)
+        Assert.Equal(3, CType(Ctl(frm, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid).Rows.Count)
+        Assert.Equal("2.30", Ctl(frm, "lblNettAmounttoPay").Text)
+        Answering(Sub() Click(frm, "cmdNewSales"))
+    End Sub
+
+    <Fact>
+    Public Sub PaymentBelowTheAmountDueShowsTheFormsWarning()
+        Start()
+        Dim f As New frmPaymentForm With {.gPaymentCalledFrom = "Sales Payment", .gTotalBillAmt = 10D}
+        Dim seen As List(Of String) = Answering(Sub() f.ShowDialog(), Sub(dlg)
+                                                                          If dlg Is f Then
+                                                                              Click(f, "cmdCash")
+                                                                              Click(f, "cmdDone")
+                                                                              f.Close()
+                                                                          Else
+                                                                              Pad(dlg, "4")
+                                                                          End If
+                                                                      End Sub)
+        Assert.Equal(New String() {AppTitle & ": Please take the Balance Amount"}, seen.ToArray())
+        Assert.False(f.gDone)
+    End Sub
+
+    <Fact>
+    Public Sub PettyCashCashDrawerAndEndOfDayRecordTheirAmounts()
+        Start()
+        Dim petty As New frmPettyCash
+        petty.Show()
+        CType(Ctl(petty, "cmbReason"), ComboBox).SelectedIndex = 0
+        Ctl(petty, "txtAmount").Text = "3.50"
+        Click(petty, "cmdSave")
+        petty.Close()
+        Dim drawer As New frmCashDrawer
+        drawer.Show()
+        Ctl(drawer, "txtAmount").Text = "100"
+        Click(drawer, "cmdSave")
+        drawer.Close()
+
+        Dim eod As New frmEndOfDayBalancing
+        eod.Show()
+        Click(eod, "cmdCalculate")
+        Dim tillToday As String = " where TillNo='" & Appinfo(4) & "' and " 
+        Dim cash As Decimal = getDecimalValue(Scalar("Select isNull(sum(Payment_Amount-isNull(Change,0)),0) from Payment_Details" & tillToday & "PaymentType='Cash' and Payment_Date>='" & FormatDate(Today) & "'"))
+        Dim petties As Decimal = getDecimalValue(Scalar("Select isNull(sum(case when TransactionType='Paid In' then Amount else -Amount end),0) from PettyCash" & tillToday & "TransactionDateTime>='" & FormatDate(Today) & "'"))
+        Dim drawn As Decimal = getDecimalValue(Scalar("Select isNull(sum(Amount),0) from CashDrawer_BankedAmt" & tillToday & "TransactionDateTime>='" & FormatDate(Today) & "'"))
+        Assert.Equal(Format(cash + petties + drawn, "0.00"), Ctl(eod, "lblCashExpected").Text)
+        Assert.Equal(Format(getDecimalValue(Scalar("Select isNull(sum(TotalBillAmount),0) from Sales_Mst" & tillToday & "Sales_OrderDate>='" & FormatDate(Today) & "'")), "0.00"), Ctl(eod, "lblTotalSales").Text)
+        Dim seen As List(Of String) = Answering(Sub() Click(eod, "cmdSave"))
+        Dim id As Integer = CInt(Scalar("Select max(DailyBalancingId) from EndDay_BalancingMst"))
+        Assert.Contains(AppTitle & ": End Of Day Balancing saved, Reference " & id, seen)
+        Assert.Equal(CDbl(cash + petties + drawn), CDbl(Scalar("Select CashExpected from EndDay_BalancingMst where DailyBalancingId=" & id)))
+    End Sub
+
+    <Fact>
+    Public Sub AppointmentIsBookedForAServiceAndACustomer()
+        Start()
+        If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S10'").Rows.Count = 0 Then
+            ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S10','Facial',20,30,'S10BC',5,'N')")
+            ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S10',1,25,'N')")
+        End If
+        Dim frm As New frmNewAppointment
+        frm.Show()
+        Ctl(frm, "txtCustomerRef").Tag = "C0001"
+        Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
+        Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
+        Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))
+        Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Appointments_Sub_Detail where ServiceStatus='Booked' and Appointment_MasterID=" & id)))
+    End Sub
+End Class

@@ -1,0 +1,234 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Reflection
+Imports PelleTro
+Imports Xunit
+
+''' <summary>
+''' Taking payment (issue 14) through the till's own screens, against the SQL Server stand-in
+''' (database PelleTroTest) and the card terminal stand-ins in stubs/ (a card is declined when its
+''' pence are 05).
+''' </summary>
+<Collection("Till")>
+Public Class PaymentTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Public Sub New()
+        If Conn.State = 0 Then OpenConnection()
+        gUserID = "1001"
+        gBranchCode = "BR01"
+        ChipandPinActivated = False
+        PaymentGateway = ""
+        TerminalIP = "127.0.0.1"
+        HASGIFTCARDS = ""
+        HASVOUCHERS = ""
+    End Sub
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    ''' <summary>The payment screen for a bill, shown; the keypad is in pence (cash register on).</summary>
+    Private Function PaymentScreen(ByVal total As Decimal) As frmPaymentForm_1
+        Dim f As New frmPaymentForm_1
+        f.gPaymentCalledFrom = "Sales Payment"
+        f.gTotalBillAmt = total
+        f.Show()
+        Return f
+    End Function
+
+    Private Sub Pay(ByVal f As frmPaymentForm_1, ByVal pence As String, ByVal button As String)
+        Ctl(f, "txtNumPad").Text = pence
+        CType(Ctl(f, button), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Answers the till's own dialogs: the customer-present question and the voucher number.</summary>
+    Private Sub AnswerDialogs(ByVal dlg As Form, Optional ByVal voucher As String = "")
+        If TypeOf dlg Is frmdialogForm Then
+            CType(Ctl(dlg, "cmdYes"), Button).PerformClick()
+        ElseIf TypeOf dlg Is frmAlphaNumericPad Then
+            Ctl(dlg, "txtEntered").Text = voucher
+            CType(Ctl(dlg, "cmdEnter"), Button).PerformClick()
+        ElseIf TypeOf dlg Is frmPopUpMsg Then
+            popups.Add(Ctl(dlg, "lblMsg").Text)
+            dlg.Close()
+        Else
+            popups.Add(dlg.Name)
+            dlg.Close()
+        End If
+    End Sub
+    Private popups As New List(Of String)
+
+    <Fact>
+    Public Sub CashBelowDueDoesNotCloseThePayment()
+        Dim f As frmPaymentForm_1 = PaymentScreen(10D)
+        Pay(f, "500", "cmdCash")
+        Assert.False(f.gDone)
+        Assert.Equal("5.00", Ctl(f, "lblBalance").Text)
+        f.Close()
+        Assert.Equal("", f.gPaymentDetails)
+    End Sub
+
+    <Fact>
+    Public Sub SplitCashAndCardRecordsBoth()
+        Dim f As frmPaymentForm_1 = PaymentScreen(10D)
+        Pay(f, "400", "cmdCash")
+        Pay(f, "600", "cmdCard")
+        Assert.True(f.gDone)
+        Assert.Equal("~~~```Cash¬¬¬```¬¬¬```4.00¬¬¬```¬¬¬```0¬¬¬```0~~~```Card¬¬¬```¬¬¬```6.00¬¬¬```¬¬¬```0¬¬¬```0", f.gPaymentDetails)
+        Assert.Equal(10D, f.gTotalPaidAmt)
+    End Sub
+
+    <Theory>
+    <InlineData("COMMIDEA")>
+    <InlineData("SENTINEL")>
+    <InlineData("BARCLAYS")>
+    <InlineData("YESPAY")>
+    Public Sub CardPaidByEachGatewayRecordsItsAuthCode(ByVal gateway As String)
+        Using Terminal(gateway)
+            ChipandPinActivated = True
+            PaymentGateway = gateway
+            Dim f As frmPaymentForm_1 = PaymentScreen(12.34D)
+            Answering(Sub() Pay(f, "1234", "cmdCard"), Sub(dlg) AnswerDialogs(dlg))
+            Assert.True(f.gDone, gateway & ": " & String.Join(",", popups))
+            Assert.Matches("^~~~```Card¬¬¬```\d{6}¬¬¬```12\.34¬¬¬", f.gPaymentDetails)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeclinedCardLeavesTheSaleUnpaid()
+        Using Terminal("COMMIDEA")
+            ChipandPinActivated = True
+            PaymentGateway = "COMMIDEA"
+            Dim f As frmPaymentForm_1 = PaymentScreen(12.05D)
+            Answering(Sub() Pay(f, "1205", "cmdCard"), Sub(dlg) AnswerDialogs(dlg))
+            Assert.False(f.gDone)
+            Assert.Equal(New String() {"Payment Unsuccessful"}, popups.ToArray())
+            Assert.Equal("12.05", Ctl(f, "lblBalance").Text)
+            f.Close()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A sales screen holding two lines (Cola 2 x 0.80, Orange Juice 1 x 1.50: 3.10 to pay), printing
+    ''' its receipts on POSPrinter.
+    ''' </summary>
+    Private Function TwoLineSale() As frmSales_V1
+        DebugWatch.StartWatch()
+        Dim sales As New frmSales_V1
+        sales.grdSales.Rows.Count = 3
+        For Each line As Object() In New Object()() {New Object() {1, "P1001", "5000112548167", "Cola 330ml", 2D, 0.8D}, New Object() {2, "P1002", "5010029000078", "Orange Juice 1L", 1D, 1.5D}}
+            Dim r As Integer = line(0)
+            sales.grdSales(r, 0) = line(1)
+            sales.grdSales(r, 2) = line(2)
+            sales.grdSales(r, 3) = line(3)
+            sales.grdSales(r, 4) = "Each"
+            sales.grdSales(r, 5) = line(4)
+            sales.grdSales(r, 6) = line(5)
+            sales.grdSales(r, 9) = line(4) * line(5)
+        Next
+        sales.lblTillNo.Text = "Till01"
+        sales.lblProductsTotal.Text = "3.10"
+        sales.lblProductsNett.Text = "3.10"
+        sales.lblNettAmounttoPay.Text = "3.10"
+        sales.lblNumberOfItems.Text = "3"
+        For Each field As String() In New String()() {New String() {"PrintTo", "True"}, New String() {"SalesPrinter", "POSPrinter"}}
+            Dim fi As FieldInfo = GetType(frmSales_V1).GetField(field(0), BindingFlags.NonPublic Or BindingFlags.Instance)
+            fi.SetValue(sales, Convert.ChangeType(field(1), fi.FieldType))
+        Next
+        Return sales
+    End Function
+
+    ''' <summary>Presses Payment on the sales screen; payWith pays on the payment screen, the summary is read and closed.</summary>
+    Private Function TakePayment(ByVal sales As frmSales_V1, ByVal payWith As Action(Of frmPaymentForm_1)) As String
+        Dim change As String = Nothing
+        Dim take As MethodInfo = GetType(frmSales_V1).GetMethod("cmdTakePayment_Click", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim seen As List(Of String) = Answering(Sub() take.Invoke(sales, New Object() {sales, EventArgs.Empty}),
+            Sub(dlg)
+                If TypeOf dlg Is frmPaymentForm_1 Then
+                    payWith(CType(dlg, frmPaymentForm_1))
+                ElseIf TypeOf dlg Is frmPaymentSummary Then
+                    change = Ctl(dlg, "lblChange").Text
+                    dlg.Close()
+                Else
+                    AnswerDialogs(dlg, voucherNumber)
+                End If
+            End Sub)
+        Assert.Equal(New String() {}, seen.ToArray())
+        Return change
+    End Function
+    Private voucherNumber As String = ""
+
+    <Fact>
+    Public Sub CashSaleRecordsLinesAndPaymentPrintsReceiptAndOpensDrawer()
+        Dim drawerOpenings As Integer = Scalar("Select count(*) from CashDrawer_Log")
+        Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
+        Dim printed As Integer = If(Directory.Exists(spool), Directory.GetFiles(spool).Length, 0)
+
+        Dim change As String = TakePayment(TwoLineSale(), Sub(f) Pay(f, "500", "cmdCash"))
+
+        Assert.Equal("1.90", change)
+        Dim id As Integer = Scalar("Select max(Sales_OrderID) from Sales_Mst")
+        Assert.Equal(3.1D, CDec(Scalar("Select TotalBillAmount from Sales_Mst where Sales_OrderID=" & id)))
+        Assert.Equal(2, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & id)))
+        Dim pays As DataTable = LoadDataTable("Select PaymentType, Payment_Amount, Change from Payment_Details where Sales_OrderID=" & id)
+        Assert.Equal(1, pays.Rows.Count)
+        Assert.Equal("Cash", pays.Rows(0)("PaymentType"))
+        Assert.Equal(5D, CDec(pays.Rows(0)("Payment_Amount")))
+        Assert.Equal(1.9D, CDec(pays.Rows(0)("Change")))
+        Assert.Equal(drawerOpenings + 1, CInt(Scalar("Select count(*) from CashDrawer_Log")))
+        Dim receipts As String() = Directory.GetFiles(spool)
+        Array.Sort(receipts)
+        Assert.Equal(printed + 1, receipts.Length)
+        Dim receipt As String = File.ReadAllText(receipts(receipts.Length - 1))
+        Assert.Contains("Cola 330ml", receipt)
+        Assert.Contains("Orange Juice 1L", receipt)
+    End Sub
+
+    <Fact>
+    Public Sub VoucherPaysPartAndItsBalanceGoesDown()
+        HASGIFTCARDS = "Yes"
+        HASVOUCHERS = "Yes"
+        voucherNumber = "GV" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Assert.Equal("", Postgiftcard(voucherNumber, 10, 0, "Buying"))
+
+        TakePayment(TwoLineSale(), Sub(f)
+                                       Pay(f, "100", "cmdVoucher")
+                                       Pay(f, "210", "cmdCash")
+                                   End Sub)
+
+        Assert.Equal(9D, CDec(Scalar("Select Balance from GiftCardMaster where GiftCardRef='" & voucherNumber & "'")))
+        Dim id As Integer = Scalar("Select max(Sales_OrderID) from Sales_Mst")
+        Assert.Equal(1D, CDec(Scalar("Select Payment_Amount from Payment_Details where PaymentType='Voucher' and PaymentDetails='" & voucherNumber & "' and Sales_OrderID=" & id)))
+    End Sub
+
+    ''' <summary>
+    ''' The card terminal of a gateway: the terminal software on 127.0.0.1:25000 (COMMIDEA, SENTINEL),
+    ''' the ECR terminal on 5188 (BARCLAYS), or the YesPay terminal answering files in this folder.
+    ''' </summary>
+    Private Function Terminal(ByVal gateway As String) As IDisposable
+        Select Case gateway
+            Case "COMMIDEA", "SENTINEL"
+                GCommidealoginid = "TILL01"
+                GCommideapinid = "1234"
+                Return Serving(25000, "stubs/CommideaTerminal/bin/Debug/CommideaTerminal.exe", "25000")
+            Case "BARCLAYS"
+                Return Serving(5188, "stubs/ECRUtil/Terminal/bin/Debug/ECRTerminal.exe", "5188")
+            Case Else
+                DONOTASKFORCUSTOMERPRESENTORNOT_YESPAY = ""
+                Return New Running(Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/YesPayTerminal/bin/Debug/YesPayTerminal.exe") & """ --root """ & Directory.GetCurrentDirectory() & """") With {.UseShellExecute = False}))
+        End Select
+    End Function
+
+    Private Class Running
+        Implements IDisposable
+        Private ReadOnly p As Process
+        Public Sub New(ByVal p As Process)
+            Me.p = p
+            Threading.Thread.Sleep(1500)
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Not p.HasExited Then p.Kill()
+        End Sub
+    End Class
+End Class
