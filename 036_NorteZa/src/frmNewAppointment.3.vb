@@ -169,12 +169,12 @@ Partial Public Class frmNewAppointment
                         ' reason and the discounted price. A discount above zero always comes with
                         ' 'Customer Type Disc' as its reason, so it passes the reason check in
                         ' ValidateForm.
-                        FillGridAddFromRow("Select 0 as id,'' as srno,Service_BarCode,Service_Code,ServiceName,Price,NumberOfServices,Vat_Percentage,'' as RowSummary," & CustomerFlatDiscount & ",case when " & CustomerFlatDiscount & " >0 then 'Customer Type Disc' else '' end ,Price-(" & CustomerFlatDiscount & "* Price/100)  from View_Services_Pricing where Service_BarCode='" & FixQuotes(ServiceBarCode) & "'", RowSelected, grdMainService, True, "")
+                        FillGridAddFromRow("Select 0 as id,'' as srno,Service_BarCode,Service_Code,ServiceName,Price,NumberOfServices,Vat_Percentage,'' as RowSummary," & CustomerFlatDiscount & ",case when " & CustomerFlatDiscount & " >0 then 'Customer Type Disc' else '' end ,Price-(" & CustomerFlatDiscount & "* Price/100)  from View_Services_Pricing where Service_BarCode='" & FixQuotes(ServiceBarCode) & "'", RowSelected, grdMainService, True, False)
                     Else
 
                         ' This differs from the call above only in the flag passed, chosen by
                         ' whether column 3 of the row was already filled.
-                        FillGridAddFromRow("Select 0 as id,'' as srno,Service_BarCode,Service_Code,ServiceName,Price,NumberOfServices,Vat_Percentage,'' as RowSummary," & CustomerFlatDiscount & ",case when " & CustomerFlatDiscount & " >0 then 'Customer Type Disc' else '' end ,Price-(" & CustomerFlatDiscount & "* Price/100)   from View_Services_Pricing where Service_BarCode='" & FixQuotes(ServiceBarCode) & "'", RowSelected, grdMainService, False, "")
+                        FillGridAddFromRow("Select 0 as id,'' as srno,Service_BarCode,Service_Code,ServiceName,Price,NumberOfServices,Vat_Percentage,'' as RowSummary," & CustomerFlatDiscount & ",case when " & CustomerFlatDiscount & " >0 then 'Customer Type Disc' else '' end ,Price-(" & CustomerFlatDiscount & "* Price/100)   from View_Services_Pricing where Service_BarCode='" & FixQuotes(ServiceBarCode) & "'", RowSelected, grdMainService, False, False)
                     End If
 
                     ' Totals are refreshed only when the fill left a service in column 3.

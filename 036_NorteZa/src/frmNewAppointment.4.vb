@@ -65,7 +65,7 @@ Partial Public Class frmNewAppointment
                                                 "Main_Service_Code,AppointmentSlotTime,IndividualServiceValue,Appointment_SubDtlID from Appointments_Sub_Detail where Appointment_DtlID=@p0 order by Appointment_SubDtlID", r("Appointment_DtlID")).Rows
                 Dim Fields() As String = {getStringValue(s(0)), "", getStringValue(r("Main_Service_Name")), getStringValue(s(1)), getStringValue(s(2)), _
                                           FormatDateAlongTime(CDate(s(3))), EmployeeDisplay(getStringValue(s(4))), getStringValue(s(5)), _
-                                          IIf(getStringValue(s(6)) = "", "", EmployeeDisplay(getStringValue(s(6)))), CStr(getDecimalValue(s(7))), _
+                                          If(getStringValue(s(6)) = "", "", EmployeeDisplay(getStringValue(s(6)))), CStr(getDecimalValue(s(7))), _
                                           getStringValue(s(8)), getStringValue(s(9)), CStr(getDecimalValue(s(10))), CStr(getDecimalValue(s(11)))}
                 Packed &= IIf(Packed = "", "", "¬¬¬") & String.Join("~~~", Fields)
             Next
@@ -80,7 +80,7 @@ Partial Public Class frmNewAppointment
     ''' </summary>
     Private Function EmployeeDisplay(ByVal UserCode As String) As String
         Dim dt As DataTable = ParamTable("Select isNull(Usr_FName,'') + ' ' + isNull(Usr_LName,'') from User_Logins where Usr_Code=@p0", UserCode)
-        Return IIf(dt.Rows.Count > 0, Trim(getStringValue(dt.Rows(0)(0))), UserCode) & " - " & UserCode
+        Return If(dt.Rows.Count > 0, Trim(getStringValue(dt.Rows(0)(0))), UserCode) & " - " & UserCode
     End Function
 
     Private Sub GetCustomerDetails(ByVal CustomerAccNo As String)
@@ -277,7 +277,7 @@ Partial Public Class frmNewAppointment
                 Dim Minutes As Integer = CInt(getDecimalValue(p(2)))
                 If Minutes <= 0 Then Minutes = 60
                 Dim Fields() As String = {getStringValue(p(0)), "", getStringValue(grdMainService(SelectedRow, 4)), getStringValue(p(1)), "Booked", FormatDateAlongTime(StartAt), _
-                                          EmployeeDisplay(getStringValue(gUserID)), IIf(Room.Rows.Count > 0, getStringValue(Room.Rows(0)(0)), ""), "", CStr(getDecimalValue(p(3))), MainCode, _
+                                          EmployeeDisplay(getStringValue(gUserID)), If(Room.Rows.Count > 0, getStringValue(Room.Rows(0)(0)), ""), "", CStr(getDecimalValue(p(3))), MainCode, _
                                           (Minutes \ 60) & ":" & Format(Minutes Mod 60, "00"), CStr(Math.Round(getDecimalValue(grdMainService(SelectedRow, 11)) / Parts.Rows.Count, 2)), "0"}
                 Packed &= IIf(Packed = "", "", "¬¬¬") & String.Join("~~~", Fields)
                 StartAt = StartAt.AddMinutes(Minutes)

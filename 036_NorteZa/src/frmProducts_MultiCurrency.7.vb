@@ -157,7 +157,7 @@ Partial Public Class frmProducts_MultiCurrency
     End Sub
 
     Private Sub cmbVatPercentage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVatPercentage.SelectedIndexChanged
-        Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     Private Sub cmdCategory1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory1.Click
@@ -246,11 +246,11 @@ Partial Public Class frmProducts_MultiCurrency
     End Sub
 
     Private Sub txtCostPrice_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCostPrice.KeyUp
-        Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     Private Sub txtCostPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCostPrice.TextChanged
-        If IsNumeric(txtCostPrice.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     Private Sub txtCostPrice_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCostPrice.LostFocus
@@ -300,8 +300,8 @@ Partial Public Class frmProducts_MultiCurrency
     End Sub
 
     Private Sub grdProductPricing_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdProductPricing.AfterEdit
-        If e.Col = 5 Then Updatemargins(getDecimalValue(txtCostPrice.Text))
-        Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If e.Col = 5 And IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
         If e.Row = grdProductPricing.Rows.Count - 1 And Len(grdProductPricing(e.Row, 2)) > 0 Then
             grdProductPricing.Rows.Add()
             Fill_GridIndex(grdProductPricing)

@@ -159,7 +159,7 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub cmbVatPercentage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVatPercentage.SelectedIndexChanged
-        If IsNumeric(txtCostPrice.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     Private Sub cmdCategory1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory1.Click
@@ -244,12 +244,12 @@ Partial Public Class frmProducts_sizes
 
     ''' <summary>Cost or selling price typed: the margin follows.</summary>
     Private Sub txtCostPrice_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCostPrice.KeyUp, txtSellingPrice.KeyUp
-        If IsNumeric(txtCostPrice.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins1(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     ''' <summary>Margin typed: the selling price follows.</summary>
     Private Sub txtMargin_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMargin.KeyUp
-        If IsNumeric(txtCostPrice.Text) And IsNumeric(txtMargin.Text) Then Updatemargins(getDecimalValue(txtCostPrice.Text))
+        If IsNumeric(txtCostPrice.Text) And IsNumeric(txtMargin.Text) And IsNumeric(cmbVatPercentage.Text) Then Updatemargins(getDecimalValue(txtCostPrice.Text))
     End Sub
 
     Private Sub txtCostPrice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCostPrice.TextChanged

@@ -327,6 +327,10 @@ Partial Public Class frmSales
             Else
                 ExistingRowNum = GetEmptyRowNumber()
             End If
+            ' Sp_GetProductDetails_ProductCode gives the till's wider row: the columns past the grid's own are kept hidden.
+            While grdSales.Cols.Count < 23
+                grdSales.Cols.Add().Visible = False
+            End While
             FillGridAddFromRow(str, ExistingRowNum, grdSales, AddNewQty, False)
             RowNum = ExistingRowNum
             AddRow()

@@ -24,9 +24,9 @@ Partial Public Class frmSales
                 Dim cmd As New SqlCommand("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,DeliveryAmount,DeliveryAddressSameAsCustomerAddress," & _
                     "Delivery_Title,Delivery_FirstName,Delivery_LastName,Delivery_CompanyName,Delivery_AddressLine1,Delivery_Town,Delivery_County,Delivery_Postcode," & _
                     "Sales_Type,Cust_Id,DeliveryType,DeliveryDate,TotalBillAmount,PaidAmount,Change,AppointmentID,Products_OverallDiscountPercentage," & _
-                    "Products_ReasonForOverallDiscount,NumberOfItems,Gratuity,ActuallyPaidExcludingCredit,EmployeeLinkedToSales) values (@ID,getdate(),@TillNo,@UserID,@Delivery,@SameAddress," & _
+                    "Products_ReasonForOverallDiscount,NumberOfItems,Gratuity,ActuallyPaidExcludingCredit,EmployeeLinkedToSales,Deposit,Br_Code) values (@ID,getdate(),@TillNo,@UserID,@Delivery,@SameAddress," & _
                     "@Title,@FirstName,@LastName,@Company,@Address,@Town,@County,@PostCode,@SalesType,@CustId,@DeliveryType,@DeliveryDate,@Total,@Paid,@Change,@AppointmentID,@ProdDisc," & _
-                    "@ProdDiscReason,@Items,@Gratuity,@ExclCredit,@Employee)", con)
+                    "@ProdDiscReason,@Items,@Gratuity,@ExclCredit,@Employee,@Deposit,@BrCode)", con)
                 With cmd.Parameters
                     .AddWithValue("@ID", SalesOrderId)
                     .AddWithValue("@TillNo", lblTillNo.Text)
@@ -44,7 +44,7 @@ Partial Public Class frmSales
                     .AddWithValue("@SalesType", getStringValue(TypeOfCustomer, True))
                     .AddWithValue("@CustId", CustomerAccNo)
                     .AddWithValue("@DeliveryType", getStringValue(DeliveryType, True))
-                    .AddWithValue("@DeliveryDate", DeliveryDate)
+                    .AddWithValue("@DeliveryDate", If(DeliveryDate = Date.MinValue, CObj(DBNull.Value), DeliveryDate))
                     .AddWithValue("@Total", PayTotalBillAmt + getDecimalValue(lblDeposit.Text))
                     .AddWithValue("@Paid", PayPaidAmt + getDecimalValue(lblDeposit.Text))
                     .AddWithValue("@Change", PaymentChange)
@@ -55,6 +55,8 @@ Partial Public Class frmSales
                     .AddWithValue("@Gratuity", PreviousGratuity + Gratuity)
                     .AddWithValue("@ExclCredit", getDecimalValue(lblDeposit.Text) + gTotalExcludingCredit)
                     .AddWithValue("@Employee", cmbTherapistLinkedToSales.Text)
+                    .AddWithValue("@Deposit", getDecimalValue(lblDeposit.Text))
+                    .AddWithValue("@BrCode", getStringValue(gBranchCode, True))
                 End With
                 cmd.ExecuteNonQuery()
 

@@ -238,9 +238,9 @@ Partial Public Class frmSalesReturns_EV
             "UnitOfSale,Quantity, TotalCourseValue, PromtionalDisc, LineDiscTotal, LinePrice,0,round(LinePrice/quantity,3),0,RefundedQty,VATPERCENTAGE,case when WeightofItem>0 then round(CostPrice/(WeightofItem* quantity),3) else round(CostPrice/quantity,3) end ,WeightofItem FROM ViewSalesEnquiry where AppointmentID=" & SalesOrderRef
         End If
         If foundreconserver = True Then
-            FillGridAddFromRow(strsql, 1, grdSales, False, HODBSETTINGS)
+            FillGridAddFromRow(strsql, 1, grdSales, False, False)
         Else
-            FillGridAddFromRow(strsql, 1, grdSales, False, "")
+            FillGridAddFromRow(strsql, 1, grdSales, False, False)
         End If
     End Sub
 

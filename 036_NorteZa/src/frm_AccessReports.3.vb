@@ -21,7 +21,7 @@ Partial Public Class frm_AccessReports
     End Sub
 #End Region
 
-    Private Sub lstProductsMenu_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstProductsMenu.SelectedValueChanged
+    Private Sub lstProductsMenu_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstProductsMenu.SelectedValueChanged, lstProductsMenu.SelectedIndexChanged
 
         chk_Products_Exporttocsv.Visible = False
         pnl_Products_Email.Visible = True

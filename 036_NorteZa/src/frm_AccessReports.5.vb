@@ -35,7 +35,7 @@ Partial Public Class frm_AccessReports
     ''' what the chosen report needs. Moving the resets below it would leave filters from the
     ''' previous report on screen.
     ''' </summary>
-    Private Sub lst_Inventory_Menu_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst_Inventory_Menu.SelectedValueChanged
+    Private Sub lst_Inventory_Menu_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lst_Inventory_Menu.SelectedValueChanged, lst_Inventory_Menu.SelectedIndexChanged
         ' The e-mail list is refilled only when the log table is loaded. Otherwise the combo keeps
         ' its previous items.
         If dtPreviousemaillog IsNot Nothing Then

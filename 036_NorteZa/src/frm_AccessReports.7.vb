@@ -22,7 +22,7 @@ Partial Public Class frm_AccessReports
     ''' then each report's block changes only what it needs. Without the baseline, a control
     ''' disabled for one report would stay disabled for the next.
     ''' </summary>
-    Private Sub lst_Customers_Menu_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_Customers_Menu.SelectedValueChanged
+    Private Sub lst_Customers_Menu_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_Customers_Menu.SelectedValueChanged, lst_Customers_Menu.SelectedIndexChanged
         Dim j As Integer
         If Not dtPreviousemaillog Is Nothing Then
             ' The email combo gets only the earlier log rows whose reportname matches this report,
@@ -231,7 +231,7 @@ Partial Public Class frm_AccessReports
         onlyNumbers(s, e, False, False)
     End Sub
 
-    Private Sub lst_Sales_Menu_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_Sales_Menu.SelectedValueChanged
+    Private Sub lst_Sales_Menu_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lst_Sales_Menu.SelectedValueChanged, lst_Sales_Menu.SelectedIndexChanged
         If Not dtPreviousemaillog Is Nothing Then
             Dim dv As DataView = dtPreviousemaillog.DefaultView
             dv.Sort = "ToEmailAddresss"

@@ -39,7 +39,7 @@ Module modSalesCustomersSql
         grd.Rows.Count = dt.Rows.Count + 1
         grd.Cols(0).Visible = False
         For j As Integer = 1 To dt.Columns.Count - 1
-            grd.Cols(j).Caption = IIf(j - 1 <= UBound(captions), captions(j - 1), dt.Columns(j).ColumnName)
+            grd.Cols(j).Caption = If(j - 1 <= UBound(captions), captions(j - 1), dt.Columns(j).ColumnName)
             grd.Cols(j).Width = 110
         Next
         For i As Integer = 0 To dt.Rows.Count - 1

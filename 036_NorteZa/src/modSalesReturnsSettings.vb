@@ -20,7 +20,7 @@ Module modSalesReturnsSettings
         Get
             If _gBranchID < 0 Then
                 Dim dt As DataTable = LoadDataTable("Select Br_Id from Branch_Information")
-                _gBranchID = IIf(dt.Rows.Count > 0, CInt(getDecimalValue(dt.Rows(0)(0))), 0)
+                _gBranchID = If(dt.Rows.Count > 0, CInt(getDecimalValue(dt.Rows(0)(0))), 0)
             End If
             Return _gBranchID
         End Get

@@ -6,7 +6,7 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmCustomerDetails_New
     Inherits System.Windows.Forms.Form
 
-    Private Sub txtCreditLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCreditLimit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCreditLimit.Click
         Dim i As New frmNumPad
         i.DiscType = False
         i.CallingForm = "Credit Limit"
@@ -24,7 +24,7 @@ Partial Public Class frmCustomerDetails_New
     Private Sub cmdCategory2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub cmbActivity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbActivity_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbActivity.SelectedIndexChanged
         ' An empty activity leaves the previous sub-activity list in place.
         If cmbActivity.Text <> "" Then
             FillCombo(cmbSubActivity, "Select Sub_Activity_Name from Customer_Sub_Activities where Activity_ID=(Select Activity_Id from Customer_Activities where Activity_Name='" & FixQuotes(cmbActivity.Text) & "') order by Sub_Activity_Name")
@@ -68,7 +68,7 @@ Partial Public Class frmCustomerDetails_New
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim i As New Form1
         i.ShowDialog()
         ' Address fields are copied however the lookup dialog was closed.
@@ -87,7 +87,7 @@ Partial Public Class frmCustomerDetails_New
     End Sub
 
 
-    Private Sub txtyear_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub txtyear_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtyear.TextChanged
         ' Runs only once four characters are typed, so partial years do not produce an age.
         If Len(txtyear.Text) = 4 Then
             Dim time As DateTime = Convert.ToDateTime("01/01/" & txtyear.Text)
@@ -103,12 +103,12 @@ Partial Public Class frmCustomerDetails_New
 
     End Sub
 
-    Private Sub cmbDocname_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbDocname_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDocname.SelectionChangeCommitted
         ' SelectedValue is the ReasonID, because FillCMB sets it as the value member.
         txtdocno.Text = cmbDocname.SelectedValue
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Dim frmgr As New frmGeneralReasonList
         ' The list is reloaded after the dialog closes so entries added there show up.
         frmgr.TableLinked = "Doctors"
@@ -128,7 +128,7 @@ Partial Public Class frmCustomerDetails_New
         End With
     End Sub
 
-    Private Sub btnSpAdd_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnSpAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnSpAdd.Click
         Dim frmgr As New frmGeneralReasonList
         frmgr.TableLinked = "SPHERE"
         frmgr.ShowDialog()
@@ -142,7 +142,7 @@ Partial Public Class frmCustomerDetails_New
         FillCMB(cmbsphereR, dtR)
     End Sub
 
-    Private Sub btnCylinderAdd_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCylinderAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnCylinderAdd.Click
         Dim frmgr As New frmGeneralReasonList
         frmgr.TableLinked = "CYLINDER"
         frmgr.ShowDialog()
@@ -159,7 +159,7 @@ Partial Public Class frmCustomerDetails_New
 
     End Sub
 
-    Private Sub txtDepAge_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtDepAge_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtDepAge.KeyPress
         onlyNumbers(txtDepAge, e, False, False)
     End Sub
 

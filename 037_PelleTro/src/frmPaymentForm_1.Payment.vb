@@ -297,7 +297,7 @@ Partial Public Class frmPaymentForm_1
         Next
 
         gGratuity = Format(getDecimalValue(lblGratuity.Text), "0.00")
-        gTotalBillAmt = Format(getDecimalValue(lblBalanceToPay.Text) - IIf(HASMANUALCASHBACK = "Y", gCashBackValue, 0), "0.00")
+        gTotalBillAmt = Format(getDecimalValue(lblBalanceToPay.Text) - getDecimalValue(lblcashBackValue1.Text), "0.00")
         gTotalPaidAmt = Format(getDecimalValue(lblPaidAmt.Text) - getDecimalValue(lblChange.Text), "0.00")
         gChange = Format(getDecimalValue(lblChange.Text), "0.00")
         gDone = True

@@ -419,7 +419,7 @@ Partial Public Class frmSales
         dt.Dispose()
 
     End Sub
-    Private Sub cmdAppointments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAppointments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppointments.Click
 
     End Sub
 

@@ -268,8 +268,9 @@ Partial Public Class frmSales_V1
     End Sub
 
     Private Sub cmdDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteItem.Click
-        ' Row 0 is the header.
+        ' Row 0 is the header; service lines belong to their appointment and stay.
         If grdSales.Row > 0 Then
+            If IsAService(grdSales.Row) Then Exit Sub
             DeletedLines(grdSales.Row)
             grdSales.RemoveItem(grdSales.Row)
         End If
@@ -313,8 +314,8 @@ Partial Public Class frmSales_V1
                 If TypeOfCustomer <> "" Then .Fields("Sales_Type").Value = TypeOfCustomer
                 .Fields("OrderType").Value = "Till Order"
                 .Fields("AppointmentSubDtlID").Value = CDec(gAppointmentSubDtlID)
-                .Fields("AppointmentSubDtlID_Status").Value = gAppointmentSubDtlID_Status
-                .Fields("AppointmentSubDtl_ServedBy").Value = gAppointmentSubDtl_ServedBy
+                .Fields("AppointmentSubDtlID_Status").Value = getStringValue(gAppointmentSubDtlID_Status, True)
+                .Fields("AppointmentSubDtl_ServedBy").Value = getStringValue(gAppointmentSubDtl_ServedBy, True)
                 If cmbTables.Text <> "" Then .Fields("TableNo").Value = cmbTables.Text
                 .Fields("UserEntered_Services_OverallDisc").Value = IIf(UserEntered_Services_OverallDisc, 1, 0)
                 .Fields("UserEntered_Products_OverallDisc").Value = IIf(UserEntered_Products_OverallDisc, 1, 0)

@@ -24,7 +24,7 @@ CREATE TABLE Product_Categories_Level1 (Category_ID1 int, Category_Name1 nvarcha
     ForeColor nvarchar(30), Is_Deleted nvarchar(1));
 CREATE TABLE Product_Categories_Level2 (Category_ID2 int, Category_Name2 nvarchar(100), Category_ID1 int, BackColor nvarchar(30),
     ForeColor nvarchar(30), Is_Deleted nvarchar(1));
-CREATE TABLE SubCategories (Category_ID2 int, SubCategory_Name nvarchar(100), BackColor nvarchar(30), ForeColor nvarchar(30),
+CREATE TABLE SubCategories (Category_ID2 int, Category_Name2 nvarchar(50), Category_ID1 int, BackColor nvarchar(30), ForeColor nvarchar(30),
     Is_Deleted nvarchar(1));
 CREATE TABLE Till_Category_Linking (TillNo nvarchar(20), CategoryID int, display bit);
 CREATE TABLE Products_mixedProducts (MainCode nvarchar(50), Sub_CentralProductCode nvarchar(50), PercentageOfUOS decimal(18,2));
@@ -166,6 +166,8 @@ INSERT INTO Product_Categories_Level1 (Category_ID1, Category_Name1, IsProduct, 
 INSERT INTO Product_Categories_Level1 (Category_ID1, Category_Name1, IsProduct, Is_Deleted) VALUES (2, 'Fresh Produce', 1, 'N');
 INSERT INTO Product_Categories_Level2 (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (1, 'Drinks', 1, 'N');
 INSERT INTO Product_Categories_Level2 (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (2, 'Fruit', 2, 'N');
+INSERT INTO SubCategories (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (1, 'Drinks', 1, 'N');
+INSERT INTO SubCategories (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (2, 'Fruit', 2, 'N');
 
 INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
     VALUES ('9999', 'Miscellaneous', 'Miscellaneous', 'Each', 0, 0, 0, 0, 20, 'N');
@@ -177,12 +179,12 @@ INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Descript
     VALUES ('22222222', 'Pay point', 'Pay point', 'Each', 0, 0, 0, 0, 0, 'N');
 INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
     VALUES ('33333333', 'Pay zone', 'Pay zone', 'Each', 0, 0, 0, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('P1001', '5000112548167', 'Cola 330ml', 'Cola 330ml', 'Each', 1, 1, 1, 0, 20, 'N');
-INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('P1002', '5010029000078', 'Orange Juice 1L', 'Orange Juice 1L', 'Each', 1, 1, 1, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('W2001', 'Apples', 'Apples', 'Kg', 2, 2, 0, 1, 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
+    VALUES ('P1001', '5000112548167', 'Cola 330ml', 'Cola 330ml', 'Each', 1, 1, 1, 1, 0, 20, 'N');
+INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
+    VALUES ('P1002', '5010029000078', 'Orange Juice 1L', 'Orange Juice 1L', 'Each', 1, 1, 1, 1, 0, 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
+    VALUES ('W2001', 'Apples', 'Apples', 'Kg', 2, 2, 2, 0, 1, 0, 'N');
 
 INSERT INTO Product_Supplier_BarCodes (CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES ('P1001', '5000112548167', 1, 'N');
 INSERT INTO Product_Supplier_BarCodes (CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES ('P1002', '5010029000078', 1, 'N');

@@ -4,24 +4,6 @@
 -- unset default to the value the lists filter on (Is_Deleted 'N').
 
 -- Tables 21_sales.sql creates first for the till: the columns the back office's screens add to them.
-ALTER TABLE Product_Categories_Level1 ADD COLUMN Description1 nvarchar(255);
-ALTER TABLE Product_Categories_Level1 ADD COLUMN DoNotApplyDiscount bit DEFAULT 0;
-ALTER TABLE Product_Categories_Level1 ADD COLUMN PopUpMsg nvarchar(255);
-ALTER TABLE Product_Categories_Level1 ADD COLUMN CreatedBy nvarchar(50);
-ALTER TABLE Product_Categories_Level1 ADD COLUMN CreatedDateTime datetime;
-ALTER TABLE Product_Categories_Level1 ADD COLUMN ModifiedBy nvarchar(50);
-ALTER TABLE Product_Categories_Level1 ADD COLUMN ModifiedDateTime datetime;
-ALTER TABLE Product_Categories_Level1 ADD COLUMN Br_Code nvarchar(20);
-
--- Level 2 are the brands, each under a category.
-ALTER TABLE Product_Categories_Level2 ADD COLUMN Description2 nvarchar(255);
-ALTER TABLE Product_Categories_Level2 ADD COLUMN CommPerc decimal(18,2);
-ALTER TABLE Product_Categories_Level2 ADD COLUMN CreatedBy nvarchar(50);
-ALTER TABLE Product_Categories_Level2 ADD COLUMN CreatedDateTime datetime;
-ALTER TABLE Product_Categories_Level2 ADD COLUMN ModifiedBy nvarchar(50);
-ALTER TABLE Product_Categories_Level2 ADD COLUMN ModifiedDateTime datetime;
-ALTER TABLE Product_Categories_Level2 ADD COLUMN Br_Code nvarchar(20);
-
 -- Sub categories, each under a category; level 3 (sub sub categories) hang under them.
 ALTER TABLE SubCategories ADD COLUMN Category_Name2 nvarchar(50);
 ALTER TABLE SubCategories ADD COLUMN Description2 nvarchar(255);
@@ -77,8 +59,24 @@ ALTER TABLE Promotions_Master ADD COLUMN ModifiedBy nvarchar(50);
 ALTER TABLE Promotions_Master ADD COLUMN ModifiedDateTime datetime;
 ALTER TABLE Promotions_Master ADD COLUMN Br_Code nvarchar(20);
 
--- Rows the back office's screens add without an id, and later change or delete by it, need ids the database
--- gives: these tables are made again with an IDENTITY id, keeping the rows and columns 21_sales.sql gave them.
+-- Rows the back office's screens add without an id (or without Is_Deleted), and later change or delete by it, need
+-- ids and defaults the database gives: these tables are made again with them, keeping the rows and columns
+-- 21_sales.sql gave them.
+CREATE TABLE Product_Categories_Level1_New (
+    Category_ID1 int, Category_Name1 nvarchar(100), Description1 nvarchar(255), IsProduct bit DEFAULT 1, BackColor nvarchar(30),
+    ForeColor nvarchar(30), DoNotApplyDiscount bit DEFAULT 0, PopUpMsg nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Product_Categories_Level1_New (Category_ID1, Category_Name1, IsProduct, BackColor, ForeColor, Is_Deleted)
+    SELECT Category_ID1, Category_Name1, IsProduct, BackColor, ForeColor, Is_Deleted FROM Product_Categories_Level1;
+
+-- Level 2 are the brands, each under a category.
+CREATE TABLE Product_Categories_Level2_New (
+    Category_ID2 int, Category_Name2 nvarchar(100), Description2 nvarchar(255), Category_ID1 int, BackColor nvarchar(30),
+    ForeColor nvarchar(30), CommPerc decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50),
+    CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+INSERT INTO Product_Categories_Level2_New (Category_ID2, Category_Name2, Category_ID1, BackColor, ForeColor, Is_Deleted)
+    SELECT Category_ID2, Category_Name2, Category_ID1, BackColor, ForeColor, Is_Deleted FROM Product_Categories_Level2;
+
 CREATE TABLE Product_Qty_PriceList_New (
     Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items int, Price money,
     Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
@@ -112,6 +110,10 @@ INSERT INTO Promotions_Detail_New (Promotion_DetailId, Promotion_ID, Promotion_M
 
 -- The old tables go and the new take their names; views naming them read the new ones.
 PRAGMA legacy_alter_table = ON;
+DROP TABLE Product_Categories_Level1;
+ALTER TABLE Product_Categories_Level1_New RENAME TO Product_Categories_Level1;
+DROP TABLE Product_Categories_Level2;
+ALTER TABLE Product_Categories_Level2_New RENAME TO Product_Categories_Level2;
 DROP TABLE Product_Qty_PriceList;
 ALTER TABLE Product_Qty_PriceList_New RENAME TO Product_Qty_PriceList;
 DROP TABLE Product_Supplier_BarCodes;
@@ -137,7 +139,7 @@ CREATE TABLE Supplier_Details (
     Supplier_Code nvarchar(20), Supplier_Name nvarchar(100), Supplier_Description nvarchar(255), AddressLine1 nvarchar(100),
     AddressLine2 nvarchar(100), Town nvarchar(50), County nvarchar(50), Country nvarchar(50), PostCode nvarchar(20),
     PhoneNumber1 nvarchar(30), PhoneNumber2 nvarchar(30), Mobile nvarchar(30), Fax nvarchar(30), Email nvarchar(100),
-    ContactPerson nvarchar(100), Condition_Of_Purchase nvarchar(255), LeadTime int, CreditLimit decimal(18,2),
+    ContactPerson nvarchar(100), Condition_Of_Purchase nvarchar(255), LeadTime nvarchar(50), CreditLimit decimal(18,2),
     BankName nvarchar(100), AccountNumber nvarchar(30), SortCode nvarchar(20), CurrencyType nvarchar(20),
     PopUpNotes nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
     ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
@@ -242,9 +244,10 @@ LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4;
 
 CREATE VIEW ViewProductsLinktoPricing AS
 SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Vat_Percentage, p.Cost_Price, p.Category_Id1,
-    c1.Category_Name1, p.Catalogue_PageNumber, q.Product_Qty_Id, q.Number_Of_Items, q.Price
+    c1.Category_Name1, p.Catalogue_PageNumber, q.Product_Qty_Id, q.Number_Of_Items, q.Price, u.Unit_Name AS UnitName
 FROM Product_Master p INNER JOIN Product_Qty_PriceList q ON q.CentralProductCode = p.Central_Product_Code AND q.Is_Deleted = 'N'
 LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_Id1
+LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale
 WHERE p.Is_Deleted = 'N';
 
 CREATE VIEW View_ProductSizes_Details AS

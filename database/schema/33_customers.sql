@@ -186,3 +186,11 @@ INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('R
 
 -- Refunds are taken within this many days of the sale (the returns screen reads it).
 UPDATE Branch_Information SET Refund_Days = 30 WHERE Refund_Days IS NULL;
+
+-- The back office sales screen asks whether a product is in a running promotion before it works the promotion out.
+CREATE PROCEDURE Sp_CheckPromotionExists @Code nvarchar(50) AS
+select d.Promotion_DetailID, d.Promotion_ID
+from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_ID
+where m.Is_Deleted = 'N' and getdate() between m.StartDate and m.EndDate
+and (charindex(@Code, d.Buying_CentralProductCode) > 0 or charindex(@Code, d.Getting_CentralProductCode) > 0);
+GO

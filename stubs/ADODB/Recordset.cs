@@ -42,7 +42,8 @@ namespace ADODB
             }
             else
             {
-                var conn = ActiveConnection as Connection;
+                // As in ADO, a recordset that was open before keeps its connection after Close.
+                var conn = ActiveConnection as Connection ?? connection;
                 if (conn == null) throw new InvalidOperationException("The connection cannot be used to perform this operation. It is either closed or invalid in this context.");
                 Load(conn.CreateCommand((string)Source), (string)Source, conn);
             }

@@ -24,7 +24,7 @@ namespace Softgroup.NetResize
         readonly Dictionary<TextBox, bool> textBoxMultiline = new Dictionary<TextBox, bool>();
         Control parent;
         Size baseSize;
-        bool initializing;
+        bool loaded, initializing;
         bool resizing;
 
         /// <summary>Raised before a control is given its new bounds and font.</summary>
@@ -49,6 +49,10 @@ namespace Softgroup.NetResize
                 if (parent != null)
                 {
                     parent.Resize += ParentResize;
+                    // A form is scaled by its own AutoScale while it loads: its sizes count from Load on.
+                    Form form = parent as Form;
+                    loaded = form == null;
+                    if (form != null) form.Load += delegate { loaded = true; Capture(); };
                     if (!initializing) Capture();
                 }
             }
@@ -85,7 +89,7 @@ namespace Softgroup.NetResize
         /// the parent's present size.</summary>
         public void Refresh()
         {
-            if (parent == null) return;
+            if (parent == null || !loaded) return;
             if (originals.Count == 0) Capture();
             else AddNew(parent, CurrentRatio());
             Scale();
@@ -128,7 +132,7 @@ namespace Softgroup.NetResize
 
         void ParentResize(object sender, EventArgs e)
         {
-            if (initializing || originals.Count == 0) return;
+            if (initializing || !loaded || originals.Count == 0) return;
             if (parent is Form && ((Form)parent).WindowState == FormWindowState.Minimized) return;
             Scale();
         }

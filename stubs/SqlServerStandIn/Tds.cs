@@ -194,7 +194,9 @@ namespace SqlServerStandIn
                     case T.VarBinary: W.Write((byte)0xA5); W.Write((ushort)8000); break;
                     case T.VarBinaryMax: W.Write((byte)0xA5); W.Write((ushort)0xFFFF); break;
                 }
-                BVarchar(W, cols[i].Name ?? "");
+                // SQLite names an unnamed expression by its text; SQL Server names are at most 128 characters.
+                string name = cols[i].Name ?? "";
+                BVarchar(W, name.Length > 128 ? "" : name);
             }
             foreach (var r in rows)
             {

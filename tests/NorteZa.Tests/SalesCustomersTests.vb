@@ -1,12 +1,21 @@
 Imports NorteZa
 Imports Xunit
 
+' The screens share the main screen and WinForms' one UI thread: the test classes run one after the other.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Issue 10's jobs through the back office's sales, customers, payment, appointment and cash-up screens, against the
 ''' SQL Server stand-in (database NorteZaTest; products P1001 at 0.80 and P1002 at 1.50 from 21_sales.sql).
 ''' </summary>
 Public Class SalesCustomersTests
-    Implements IClassFixture(Of SqlStandInFixture)
+    Implements IClassFixture(Of SqlStandInFixture), IDisposable
+
+    ''' <summary>Each test ends logged out with the main screen closed, as the back office starts.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
+        gUserID = ""
+    End Sub
 
     Private Function Scalar(ByVal sql As String) As Object
         Return LoadDataTable(sql).Rows(0)(0)
@@ -43,10 +52,14 @@ Public Class SalesCustomersTests
     ''' <summary>Opens the sales screen with P1001 and P1002 rung up (2.30).</summary>
     Private Function RingUpTwoProducts() As Form
         Start()
+        ' The product screen saves a product's pop-up notes as '' (the sales screen trims them); the seeded products have none.
+        ParamExecute("Update Product_Master set PopUpNotes='' where PopUpNotes is null")
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
-        Enter(Ctl(frm, "txtProductCode"), "5000112548167")
-        Enter(Ctl(frm, "txtProductCode"), "P1002")
+        Assert.Empty(Answering(Sub()
+                                   Enter(Ctl(frm, "txtProductCode"), "5000112548167")
+                                   Enter(Ctl(frm, "txtProductCode"), "P1002")
+                               End Sub))
         CType(Ctl(frm, "cmbTherapistLinkedToSales"), ComboBox).SelectedIndex = 0
         Assert.Equal("2.30", Ctl(frm, "lblNettAmounttoPay").Text)
         Return frm
@@ -118,6 +131,42 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub RefundOfAReturnedItemIsRecorded()
+        Dim frm As Form = RingUpTwoProducts()
+        Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
+                                                         If dlg.Name = "frmPaymentForm" Then
+                                                             Click(dlg, "cmdCash")
+                                                             Click(dlg, "cmdDone")
+                                                         Else
+                                                             Pad(dlg, "2.30")
+                                                         End If
+                                                     End Sub)
+        Dim ref As Integer = CInt(Scalar("Select max(Sales_OrderID) from Sales_Mst"))
+        Dim stock As Decimal = getDecimalValue(Scalar("Select Physical_Qty from Product_Master where Central_Product_Code='P1002'"))
+        Dim returns As New frmSalesReturns
+        returns.Show()
+        ' The receipt's reference starts with the branch id.
+        Enter(Ctl(returns, "txtSalesRef"), gBranchID & ref)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(returns, "grdSales")
+        grid.Row = Enumerable.Range(1, grid.Rows.Count - 1).First(Function(r) CStr(grid(r, 2)) = "P1002")
+        grid.Col = 10
+        Answering(Sub() grid.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty}), Sub(dlg) Pad(dlg, "1"))
+        Dim seen As List(Of String) = Answering(Sub() Click(returns, "cmdRefund"), Sub(dlg)
+                                                                                      If dlg.Name = "frmPaymentForm" Then
+                                                                                          Click(dlg, "cmdCash")
+                                                                                          Click(dlg, "cmdDone")
+                                                                                      Else
+                                                                                          Pad(dlg, "1.50")
+                                                                                      End If
+                                                                                  End Sub)
+        Dim refund As Integer = CInt(Scalar("Select max(RefundID) from Refund_Mst"))
+        Assert.Contains(AppTitle & ": Refund Reference is " & refund, seen)
+        Assert.Equal(1.5, CDbl(Scalar("Select RefundAmount from Refund_Mst where Sales_OrderID=" & ref)))
+        Assert.Equal(1, CInt(Scalar("Select RefundedQty from ViewSalesEnquiry where Main_Service_Code='P1002' and SalesID=" & ref)))
+        Assert.Equal(stock + 1, getDecimalValue(Scalar("Select Physical_Qty from Product_Master where Central_Product_Code='P1002'")))
+    End Sub
+
+    <Fact>
     Public Sub PaymentBelowTheAmountDueShowsTheFormsWarning()
         Start()
         Dim f As New frmPaymentForm With {.gPaymentCalledFrom = "Sales Payment", .gTotalBillAmt = 10D}
@@ -173,8 +222,10 @@ Public Class SalesCustomersTests
         End If
         Dim frm As New frmNewAppointment
         frm.Show()
+        Ctl(frm, "txtCustomerRef").Text = "Jane Walker"
         Ctl(frm, "txtCustomerRef").Tag = "C0001"
-        Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")
+        Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")))
+        CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
         Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
         Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))

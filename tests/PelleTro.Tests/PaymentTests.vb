@@ -15,6 +15,7 @@ Public Class PaymentTests
 
     Public Sub New()
         If Conn.State = 0 Then OpenConnection()
+        PrcModeSetcolours()
         gUserID = "1001"
         gBranchCode = "BR01"
         ChipandPinActivated = False
@@ -51,9 +52,6 @@ Public Class PaymentTests
             CType(Ctl(dlg, "cmdEnter"), Button).PerformClick()
         ElseIf TypeOf dlg Is frmPopUpMsg Then
             popups.Add(Ctl(dlg, "lblMsg").Text)
-            dlg.Close()
-        Else
-            popups.Add(dlg.Name)
             dlg.Close()
         End If
     End Sub
@@ -114,7 +112,6 @@ Public Class PaymentTests
     ''' its receipts on POSPrinter.
     ''' </summary>
     Private Function TwoLineSale() As frmSales_V1
-        DebugWatch.StartWatch()
         Dim sales As New frmSales_V1
         sales.grdSales.Rows.Count = 3
         For Each line As Object() In New Object()() {New Object() {1, "P1001", "5000112548167", "Cola 330ml", 2D, 0.8D}, New Object() {2, "P1002", "5010029000078", "Orange Juice 1L", 1D, 1.5D}}
@@ -159,9 +156,17 @@ Public Class PaymentTests
     End Function
     Private voucherNumber As String = ""
 
+    ''' <summary>Openings the cash drawer stand-in (stubs/Devices) has logged.</summary>
+    Private Function LoggedDrawerOpenings() As Integer
+        Dim log As String = If(Environment.GetEnvironmentVariable("DEVICES_LOG"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "devices.log"))
+        If Not File.Exists(log) Then Return 0
+        Return File.ReadAllLines(log).Count(Function(l) l.EndsWith(" OpenDrawer"))
+    End Function
+
     <Fact>
     Public Sub CashSaleRecordsLinesAndPaymentPrintsReceiptAndOpensDrawer()
         Dim drawerOpenings As Integer = Scalar("Select count(*) from CashDrawer_Log")
+        Dim drawerOpened As Integer = LoggedDrawerOpenings()
         Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
         Dim printed As Integer = If(Directory.Exists(spool), Directory.GetFiles(spool).Length, 0)
 
@@ -177,6 +182,7 @@ Public Class PaymentTests
         Assert.Equal(5D, CDec(pays.Rows(0)("Payment_Amount")))
         Assert.Equal(1.9D, CDec(pays.Rows(0)("Change")))
         Assert.Equal(drawerOpenings + 1, CInt(Scalar("Select count(*) from CashDrawer_Log")))
+        Assert.Equal(drawerOpened + 1, LoggedDrawerOpenings())
         Dim receipts As String() = Directory.GetFiles(spool)
         Array.Sort(receipts)
         Assert.Equal(printed + 1, receipts.Length)
@@ -215,19 +221,25 @@ Public Class PaymentTests
             Case "BARCLAYS"
                 Return Serving(5188, "stubs/ECRUtil/Terminal/bin/Debug/ECRTerminal.exe", "5188")
             Case Else
+                ' C:\YESEFT lands in the working folder: a fresh one for this test.
                 DONOTASKFORCUSTOMERPRESENTORNOT_YESPAY = ""
-                Return New Running(Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/YesPayTerminal/bin/Debug/YesPayTerminal.exe") & """ --root """ & Directory.GetCurrentDirectory() & """") With {.UseShellExecute = False}))
+                Dim folder As String = Path.Combine(Path.GetTempPath(), "yespay-" & Guid.NewGuid().ToString("N"))
+                Directory.CreateDirectory(folder)
+                Return New Running(folder, Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/YesPayTerminal/bin/Debug/YesPayTerminal.exe") & """ --root """ & folder & """") With {.UseShellExecute = False}))
         End Select
     End Function
 
     Private Class Running
         Implements IDisposable
         Private ReadOnly p As Process
-        Public Sub New(ByVal p As Process)
+        Private ReadOnly before As String = Directory.GetCurrentDirectory()
+        Public Sub New(ByVal folder As String, ByVal p As Process)
             Me.p = p
+            Directory.SetCurrentDirectory(folder)
             Threading.Thread.Sleep(1500)
         End Sub
         Public Sub Dispose() Implements IDisposable.Dispose
+            Directory.SetCurrentDirectory(before)
             If Not p.HasExited Then p.Kill()
         End Sub
     End Class

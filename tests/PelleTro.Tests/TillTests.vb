@@ -11,31 +11,18 @@ Imports Xunit
 Public Class TillTests
     Implements IClassFixture(Of SqlStandInFixture)
 
-    ''' <summary>The till's module (Friend in the till's assembly), reached by name.</summary>
-    Private Shared ReadOnly Till As Type = GetType(frmMain).Assembly.GetType("PelleTro.modTeldeNia")
-
-    Private Shared Function Value(ByVal name As String) As Object
-        Dim f As Reflection.FieldInfo = Till.GetField(name)
-        If f IsNot Nothing Then Return f.GetValue(Nothing)
-        Return Till.GetProperty(name).GetValue(Nothing)
-    End Function
-
-    Private Shared Function Run(ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return Till.GetMethod(name).Invoke(Nothing, args)
-    End Function
-
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        Return CType(Run("LoadDataTable", sql), DataTable).Rows(0)(0)
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
     End Function
 
     Public Sub New()
-        If Value("Conn").State = 0 Then Run("OpenConnection")
-        If Value("NewMainScreen") Is Nothing Then Till.GetField("NewMainScreen").SetValue(Nothing, New frmMain)
+        If Conn.State = 0 Then OpenConnection()
+        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
     End Sub
 
     <Fact>
     Public Sub LoginRefusesWrongPasscodeAndAcceptsSeededUser()
-        Till.GetField("gUserID").SetValue(Nothing, "")
+        gUserID = ""
         Dim loginsBefore As Integer = Scalar("Select count(*) from Login_History where User_Id='1001'")
         Dim refusedUser As Object = Nothing
         Dim seen As List(Of String) = Answering(Sub() Call New frmLogin().ShowDialog(),
@@ -43,14 +30,14 @@ Public Class TillTests
                 Ctl(dlg, "txtUserCode").Text = "1001"
                 Ctl(dlg, "txtPasscode").Text = "9999"
                 CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                refusedUser = Value("gUserID")
+                refusedUser = gUserID
                 Ctl(dlg, "txtPasscode").Text = "1234"
                 CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
             End Sub)
-        Assert.Equal(New String() {Value("AppTitle") & ": Not a Valid User"}, seen.ToArray())
+        Assert.Equal(New String() {AppTitle & ": Not a Valid User"}, seen.ToArray())
         Assert.Equal("", refusedUser)
-        Assert.Equal("1001", Value("gUserID"))
-        Assert.True(Value("gSalesModule_Sales"))
+        Assert.Equal("1001", gUserID)
+        Assert.True(gSalesModule_Sales)
         Assert.Equal(loginsBefore + 1, CInt(Scalar("Select count(*) from Login_History where User_Id='1001'")))
     End Sub
 
@@ -67,9 +54,9 @@ Public Class TillTests
                 Next
                 dlg.Close()
             End Sub)
-        Dim title As String = Value("AppTitle")
+        Dim title As String = AppTitle
         Assert.Equal(New String() {title & ": Successfully Signed In", title & ": Successfully Signed Out"}, seen.ToArray())
-        Dim rows As DataTable = Run("LoadDataTable", "Select ClockedIn, ClockedOut, ClockedOutDateTime from User_ClockIn_ClockOut where UserCode='1001' order by ClockedInDateTime desc")
+        Dim rows As DataTable = LoadDataTable("Select ClockedIn, ClockedOut, ClockedOutDateTime from User_ClockIn_ClockOut where UserCode='1001' order by ClockedInDateTime desc")
         Assert.Equal(rowsBefore + 1, rows.Rows.Count)
         Assert.True(CBool(rows.Rows(0)("ClockedIn")))
         Assert.True(CBool(rows.Rows(0)("ClockedOut")))
@@ -78,9 +65,9 @@ Public Class TillTests
 
     <Fact>
     Public Sub LogOutReturnsToLogin()
-        Till.GetField("gUserID").SetValue(Nothing, "1001")
+        gUserID = "1001"
         Dim loginShown As Boolean = False
-        Answering(Sub() CType(Value("NewMainScreen"), frmMain).mnuLogOut_Click(Nothing, Nothing),
+        Answering(Sub() NewMainScreen.mnuLogOut_Click(Nothing, Nothing),
             Sub(dlg)
                 If TypeOf dlg Is frmLogin Then
                     loginShown = True
@@ -92,7 +79,7 @@ Public Class TillTests
                 End If
             End Sub)
         Assert.True(loginShown)
-        Assert.Equal("1001", Value("gUserID"))
+        Assert.Equal("1001", gUserID)
         Assert.True(CInt(Scalar("Select count(*) from Login_History where User_Id='1001' and LogOut_DateTime is not null")) > 0)
     End Sub
 End Class

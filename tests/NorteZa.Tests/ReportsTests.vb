@@ -1,0 +1,170 @@
+Imports System.IO
+Imports NorteZa
+Imports Xunit
+
+''' <summary>
+''' Issue 11's jobs through the back office's report screen (frm_AccessReports) and its report grid, against the
+''' SQL Server stand-in (database NorteZaTest). Printed reports land in the Crystal stand-in's spool folder.
+''' </summary>
+Public Class ReportsTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Private ReadOnly Spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
+
+    ''' <summary>Logs in to the back office (unless it is running) and opens Reporting from its menu.</summary>
+    Private Function OpenReports() As frm_AccessReports
+        If NewMainScreen Is Nothing Then
+            Answering(Sub()
+                          NewMainScreen = New frmMain
+                          NewMainScreen.Show()
+                      End Sub, Sub(dlg)
+                                   Ctl(dlg, "txtUserCode").Text = "1001"
+                                   Ctl(dlg, "txtPasscode").Text = "1234"
+                                   CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+                               End Sub)
+        End If
+        NewMainScreen.mnuReportModule.PerformClick()
+        Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+    End Function
+
+    ''' <summary>Presses a Show/Email button; in the report grid that opens, reads its rows and presses Print.</summary>
+    Private Function ShowAndPrint(ByVal button As Control, ByRef gridRows As Integer) As List(Of String)
+        Dim rows As Integer
+        Dim seen As List(Of String) = Answering(Sub() CType(button, Button).PerformClick(),
+            Sub(dlg)
+                Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdReport")
+                rows = Enumerable.Range(1, grid.Rows.Count - 1).Count(Function(r) CStr(grid(r, 0)) <> "")
+                CType(Ctl(dlg, "cmdPrint"), Button).PerformClick()
+                dlg.Close()
+            End Sub)
+        gridRows = rows
+        Return seen
+    End Function
+
+    Private Function NewestSpool(ByVal since As DateTime) As String
+        Dim files = New DirectoryInfo(Spool).GetFiles("*.txt").Where(Function(f) f.LastWriteTime >= since).OrderBy(Function(f) f.Name)
+        Return File.ReadAllText(files.Last().FullName)
+    End Function
+
+    <Fact>
+    Public Sub ProductsListPrintsEveryProductToTheSpool()
+        Dim frm As frm_AccessReports = OpenReports()
+        frm.lstProductsMenu.SelectedItem = "Products List"
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim rows As Integer
+        Assert.Empty(ShowAndPrint(frm.cmdPrintProductReports, rows))
+        Dim products As Integer = LoadDataTable("Select count(*) from Product_Master where Is_Deleted='N'").Rows(0)(0)
+        Assert.Equal(products, rows)
+        Assert.Contains("crptProductsList", NewestSpool(since))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalesReportForARangeListsTheProductsSoldInIt()
+        Dim frm As frm_AccessReports = OpenReports()
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990001")
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990001")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,TotalBillAmount) values (990001,'2020-06-15 10:00:00','Till01',1.60)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price,Vat_Percentage,CostPrice) values (990001,'P1001','Sold in June',2,0.80,20,0.50)")
+        frm.rdSales.Checked = True
+        frm.lst_Sales_Menu.SelectedItem = "Sold Items Summary List"
+        frm.dtp_Sales_FromDate.Value = New Date(2020, 6, 1)
+        frm.dtp_Sales_ToDate.Value = New Date(2020, 6, 30)
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim rows As Integer
+        Assert.Empty(ShowAndPrint(frm.cmd_Print_Sales, rows))
+        Assert.Equal(1, rows)
+        Assert.Contains("Sold in June", NewestSpool(since))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockHistoryForOneProductCodePrintsItsMovements()
+        Dim frm As frm_AccessReports = OpenReports()
+        ExcuteQry_SqlConn_Scalar("Delete from Stock_Transactions where Reference='Report test'")
+        ExcuteQry_SqlConn_Scalar("Insert into Stock_Transactions(CentralProductCode,TransactionDate,TransactionType,Qty,Reference) values ('P1002','2020-06-15 09:00:00','Adjustment',5,'Report test')")
+        ExcuteQry_SqlConn_Scalar("Insert into Stock_Transactions(CentralProductCode,TransactionDate,TransactionType,Qty,Reference) values ('P1001','2020-06-15 09:00:00','Adjustment',7,'Report test')")
+        frm.rdStockMaintainance.Checked = True
+        frm.lst_Inventory_Menu.SelectedItem = "Stock History"
+        frm.txt_Inventory_StockMovement_ProductCode.Text = "P1002"
+        frm.dtp_Inventory_StockMovement_FromDate.Value = New Date(2020, 6, 1)
+        frm.dtp_Inventory_StockMovement_ToDate.Value = New Date(2020, 6, 30)
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim rows As Integer
+        Assert.Empty(ShowAndPrint(frm.cmd_Print_Inventory, rows))
+        Assert.Equal(1, rows)
+        Dim printed As String = NewestSpool(since)
+        Assert.Contains("P1002", printed)
+        Assert.DoesNotContain("P1001", printed)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomersAndSuppliersListsPrintTheirRows()
+        Dim frm As frm_AccessReports = OpenReports()
+        ExcuteQry_SqlConn_Scalar("Delete from Supplier_Details where Supplier_Code='SRPT1'")
+        ExcuteQry_SqlConn_Scalar("Insert into Supplier_Details(Supplier_Code,Supplier_Name,Town,Is_Deleted) values ('SRPT1','Report Test Supplies','Sampleton','N')")
+        frm.rdCustomers.Checked = True
+        frm.dtp_CustomersList_FromDate.Checked = False
+        frm.dtp_CustomersList_ToDate.Checked = False
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim rows As Integer
+        Assert.Empty(ShowAndPrint(frm.cmd_Print_Customers, rows))
+        Assert.Equal(CInt(LoadDataTable("Select count(*) from Customers where Is_Deleted='N'").Rows(0)(0)), rows)
+        Assert.Contains("crptCustomerList", NewestSpool(since))
+        frm.rdSuppliers.Checked = True
+        since = DateTime.Now.AddSeconds(-1)
+        Assert.Empty(ShowAndPrint(frm.cmd_Print_Suppliers, rows))
+        Assert.Equal(CInt(LoadDataTable("Select count(*) from Supplier_Details where Is_Deleted='N'").Rows(0)(0)), rows)
+        Assert.Contains("Report Test Supplies", NewestSpool(since))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalesReportForARangeWithNoSalesIsEmptyNotAnError()
+        Dim frm As frm_AccessReports = OpenReports()
+        frm.rdSales.Checked = True
+        frm.lst_Sales_Menu.SelectedItem = "Sold Items Summary List"
+        frm.dtp_Sales_FromDate.Value = New Date(2001, 1, 1)
+        frm.dtp_Sales_ToDate.Value = New Date(2001, 1, 31)
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Dim rows As Integer = -1
+        Assert.Empty(ShowAndPrint(frm.cmd_Print_Sales, rows))
+        Assert.Equal(0, rows)
+        Assert.Contains("crptSoldItemsSummary", NewestSpool(since))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ShelfEdgeLabelsComeFromThePrintQueue()
+        Dim frm As frm_AccessReports = OpenReports()
+        ExcuteQry_SqlConn_Scalar("Update ShelfEdge_ProductsList set printedref=1 where isNull(printedref,0)=0")
+        ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList(ProductCode) values ('P1001')")
+        ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList(ProductCode) values ('P1002')")
+        frm.lstProductsMenu.SelectedItem = "Shelf Edge Tickets"
+        frm.cmdImportfromPrintqueue.PerformClick()
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = frm.grd_Products_Labels
+        Dim codes = Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 2))).Where(Function(c) c <> "").ToArray()
+        Assert.Equal(New String() {"P1001", "P1002"}, codes.OrderBy(Function(c) c).ToArray())
+        Assert.Equal("2", frm.lblTotalLabels.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SummaryEmailedReachesTheSmtpStandIn()
+        Dim mail As String = Path.Combine(Path.GetTempPath(), "NorteZaMail" & DateTime.Now.Ticks)
+        Using Serving(2525, "stubs/SmtpStandIn/bin/Debug/SmtpStandIn.exe", "2525 " & mail)
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdSummary.Checked = True
+            frm.lst_Summary_Menu.SelectedItem = "Products Summary"
+            frm.cmb_Summary_Email.Text = "manager@example.com"
+            Dim seen As List(Of String) = Answering(Sub() frm.cmd_Summary_Email.PerformClick(), Sub(dlg) dlg.Close())
+            Assert.Equal(New String() {AppTitle & ": Email sent Successfully"}, seen.ToArray())
+            Dim eml As String = File.ReadAllText(Directory.GetFiles(mail, "*.eml").Single())
+            Assert.Contains("manager@example.com", eml)
+            Assert.Contains("Products Summary", eml)
+            Assert.Contains(".pdf", eml)
+            frm.Close()
+        End Using
+    End Sub
+End Class
