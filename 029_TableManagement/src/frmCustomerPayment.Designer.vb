@@ -265,7 +265,7 @@ Partial Class frmCustomerPayment
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(115, 22)
         Me.txtTotal.TabIndex = 70
-        Me.txtTotal.Text = ""
+        Me.txtTotal.Text = "0.00"
         '
         'GroupBox1
         '

@@ -89,7 +89,7 @@ Public Class frmCustomerSalesPayments
         ' Grid columns are 0 document id, 3 date, 7 bill total, 8 paid, 9 balance, 10 tick, 11
         ' amount to pay, 12 source table, 13 key column. Posting reads 12 and 13, so keep this
         ' column order. Only rows with a non-zero balance load, negative ones included.
-        FillGrid("Select Sales_OrderID,'' as SrNo,Sales_OrderID,Sales_OrderDate,Type,0,0,TotalBillAmount,ActuallyPaidExcludingCredit,TotalBillAmount-ActuallyPaidExcludingCredit as Balance,0,0,TableName,PrimaryColumn from View_Customer_Sales_History where Cust_ID='" & FixQuotes(txtCustomerRef.Text) & "' and TotalBillAmount-ActuallyPaidExcludingCredit<>0", Me.grdRemmits, True, False)
+        FillGrid("Select Sales_OrderID,'' as SrNo,Sales_OrderID,Sales_OrderDate,Type,0,0,TotalBillAmount,ActuallyPaidExcludingCredit,TotalBillAmount-ActuallyPaidExcludingCredit as Balance,0,0,TableName,PrimaryColumn from View_Customer_Sales_History where Cust_ID='" & FixQuotes(txtCustomerRef.Text) & "' and TotalBillAmount-ActuallyPaidExcludingCredit<>0", Me.grdRemmits)
     End Sub
     ''' <summary>
     ''' This opens the screen already loaded for a customer, with the same steps as picking one
@@ -397,17 +397,17 @@ Public Class frmCustomerSalesPayments
     End Sub
 
     ''' <summary>
-    ''' This fits the form to the main screen's panel area and then resizes the controls and grid
+    ''' This fits the form to the main screen's client area and then resizes the controls and grid
     ''' columns.
     ''' </summary>
     Private Sub resizerefresh()
 
         KeyPreview = True
-        Width = NewMainScreen.Panel1.Width
-        Height = NewMainScreen.Height - NewMainScreen.Panel1.Height - AdminMenuHeight
+        Width = NewMainScreen.ClientSize.Width
+        Height = NewMainScreen.ClientSize.Height - AdminMenuHeight
 
-        Top = NewMainScreen.Panel1.Height + NewMainScreen.Panel1.Top
-        Left = NewMainScreen.Panel1.Left
+        Top = 0
+        Left = 0
 
         Me.NetResize1.Refresh()
         Call ResizeColumnsWidth()

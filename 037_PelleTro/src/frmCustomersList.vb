@@ -69,7 +69,7 @@ Public Class frmCustomersList
         IntializeGrids()
         prcSetColours(Me)
         str = "SELECT top 100 Cust_Id, '' AS srno, CUSTOMER_ACNO,CompanyName,CompanyName,CUSTOMER_ADDRESS, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_TEL, CUSTOMER_FAX,Customer_Type FROM ViewCustomerList Order by Customer_FirstName"
-        FillGrid(str, grdCustomers, True, False)
+        FillGrid(str, grdCustomers)
     End Sub
 
     
@@ -87,7 +87,7 @@ Public Class frmCustomersList
             objCustomerDet.mode = "Add"
             objCustomerDet.ShowDialog()
             IntializeGrids()
-            FillGrid(str, grdCustomers, True, False)
+            FillGrid(str, grdCustomers)
             Exit Sub
 
         ElseIf Action = "Modify" And Len(grdCustomers(grdCustomers.Row, 0)) > 0 Then
@@ -99,7 +99,7 @@ Public Class frmCustomersList
                 objCustomerDet.SelectedID = grdCustomers(grdCustomers.Row, 0)
                 objCustomerDet.ShowDialog()
                 IntializeGrids()
-                FillGrid(str, grdCustomers, True, False)
+                FillGrid(str, grdCustomers)
                 Exit Sub
             Else
                 MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
@@ -131,7 +131,7 @@ Public Class frmCustomersList
 
                         MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
                         IntializeGrids()
-                        FillGrid(str, grdCustomers, True, False)
+                        FillGrid(str, grdCustomers)
                     Else
                         MsgBox("Empty row cannot be deleted", MsgBoxStyle.Information, AppTitle)
                     End If
@@ -158,7 +158,7 @@ Public Class frmCustomersList
             objCustomerDet.SelectedID = grdCustomers(grdCustomers.Row, 0)
             objCustomerDet.ShowDialog()
             IntializeGrids()
-            FillGrid(str, grdCustomers, True, False)
+            FillGrid(str, grdCustomers)
         Else
             MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
         End If
@@ -176,7 +176,7 @@ Public Class frmCustomersList
         If Not objSearch.searchstr = "" Then
             IntializeGrids()
             str = "SELECT CUST_ID, '' AS srno, CUSTOMER_ACNO, CompanyName,CompanyName,CUSTOMER_ADDRESS, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_TEL, CUSTOMER_FAX,Customer_Type FROM ViewCustomerList where Cust_ID in (" & objSearch.searchstr & " ) Order by Customer_FirstName"
-            FillGrid(str, grdCustomers, True, False)
+            FillGrid(str, grdCustomers)
         End If
 
     End Sub
@@ -186,7 +186,7 @@ Public Class frmCustomersList
         Dim str As String
         IntializeGrids()
         str = "SELECT CUST_ID, '' AS srno, CUSTOMER_ACNO,CompanyName,CompanyName,CUSTOMER_ADDRESS, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_TEL, CUSTOMER_FAX,Customer_Type FROM ViewCustomerList Order by Customer_FirstName"
-        FillGrid(str, grdCustomers, True, False)
+        FillGrid(str, grdCustomers)
     End Sub
 
     Private Sub grdCustomers_SelChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCustomers.SelChange
@@ -205,7 +205,7 @@ Public Class frmCustomersList
         objCustomerDet.mode = "Add"
         objCustomerDet.ShowDialog()
         IntializeGrids()
-        FillGrid(str, grdCustomers, True, False)
+        FillGrid(str, grdCustomers)
         Exit Sub
     End Sub
 
@@ -216,7 +216,7 @@ Public Class frmCustomersList
             objCustomerDet.SelectedID = grdCustomers(grdCustomers.Row, 0)
             objCustomerDet.ShowDialog()
             IntializeGrids()
-            FillGrid(str, grdCustomers, True, False)
+            FillGrid(str, grdCustomers)
             Exit Sub
         Else
             MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
@@ -243,7 +243,7 @@ Public Class frmCustomersList
                     Conn.Execute("Delete from Customers where Cust_ID=" & grdCustomers(grdCustomers.Row, 0) & "")
                     MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
                     IntializeGrids()
-                    FillGrid(str, grdCustomers, True, False)
+                    FillGrid(str, grdCustomers)
                 Else
                     MsgBox("Empty row cannot be deleted", MsgBoxStyle.Information, AppTitle)
                 End If
@@ -273,12 +273,12 @@ Public Class frmCustomersList
     Private Sub resizerefresh()
 
         Me.KeyPreview = True
-        Me.Width = NewMainScreen.Panel1.Width
+        Me.Width = NewMainScreen.ClientSize.Width
 
-        Me.Height = NewMainScreen.Height - NewMainScreen.Panel1.Height - AdminMenuHeight
+        Me.Height = NewMainScreen.ClientSize.Height - AdminMenuHeight
 
-        Me.Top = NewMainScreen.Panel1.Height + NewMainScreen.Panel1.Top
-        Me.Left = NewMainScreen.Panel1.Left
+        Me.Top = 0
+        Me.Left = 0
 
         NetResize1.Refresh()
         ResizeGrids()

@@ -64,7 +64,7 @@ Partial Public Class frmNewAppointment
 
 
             ' Every save adds PreviouslyTotalPaid to the PaidAmount already stored in the row.
-            Lrec("PaidAmount").Value = Lrec("PaidAmount").Value + PreviouslyTotalPaid
+            Lrec("PaidAmount").Value = getDecimalValue(Lrec("PaidAmount").Value) + PreviouslyTotalPaid
             Lrec("Appointments_LineDiscountValue").Value = lblPreDefinedDiscountValue.Text
             ' Overall discount is the pre-discount total less the final services total, e.g. 50.00
             ' - 45.00 = 5.00.

@@ -26,6 +26,10 @@ Public Class frmPettyCash
         End If
         ParamExecute("Insert into PettyCash(TransactionDateTime,ReasonForTransaction,TransactionType,Amount,Notes,TillNo,UserID,Br_Code) values (getdate(),@p0,@p1,@p2,@p3,@p4,@p5,@p6)", _
                      Trim(cmbReason.Text), cmbTransactionType.Text, CDec(txtAmount.Text), txtNotes.Text, Appinfo(4), getStringValue(gUserID), getStringValue(gBranchCode))
+        ' The till prints the entry (rptPettyCash) on its receipt printer (TillSettings.Sales).
+        Dim PettyCashID As Long = CLng(getDecimalValue(ParamTable("Select max(PettyCashID) from PettyCash where TillNo=@p0", Appinfo(4)).Rows(0)(0)))
+        Dim Printer As DataTable = ParamTable("Select Sales from TillSettings where TillNo=@p0", Appinfo(4))
+        If Printer.Rows.Count > 0 Then PrintReporttoPrinter("Select * from PettyCash where PettyCashID=" & PettyCashID, "..\rptPettyCash.rpt", getStringValue(Printer.Rows(0)(0), True))
         txtAmount.Text = ""
         txtNotes.Text = ""
         dtpDate.Value = Today

@@ -14,7 +14,7 @@ Public Class frmProductCategoriesList1
         ' key, the empty SrNo fills column 1 so Name, Description and IsProduct land in columns 2
         ' to 4. Only rows with Is_Deleted='N' are listed, sorted by name.
         str = "SELECT Category_Id1,'' as SrNo, Category_Name1, Description1, IsProduct FROM  Product_Categories_Level1 where Is_Deleted='N' Order By Category_Name1"
-        FillGrid(str, grdCategoriesList1, True, False)
+        FillGrid(str, grdCategoriesList1)
     End Sub
     Private Sub IntializeGrids()
         Dim row As Integer
@@ -71,7 +71,7 @@ Public Class frmProductCategoriesList1
             ' The grid is cleared and re-laid out before refilling so no rows or serial numbers
             ' from the previous load remain.
             IntializeGrids()
-            FillGrid(str, grdCategoriesList1, True, False)
+            FillGrid(str, grdCategoriesList1)
 
         ElseIf Action = "Modify" And Len(grdCategoriesList1(grdCategoriesList1.Row, 0)) > 0 Then
 
@@ -84,7 +84,7 @@ Public Class frmProductCategoriesList1
                 frmProductCategories.SelectedCategoryCode = grdCategoriesList1(grdCategoriesList1.Row, 0)
                 frmProductCategories.ShowDialog()
                 IntializeGrids()
-                FillGrid(str, grdCategoriesList1, True, False)
+                FillGrid(str, grdCategoriesList1)
             Else
                 MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
@@ -139,7 +139,7 @@ Public Class frmProductCategoriesList1
                         Conn.Execute("Update Product_Categories_Level1 set Is_Deleted='Y',ModifiedBy='" & Replace(CStr(gUserID), "'", "''") & "', ModifiedDateTime=getdate() where Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "")
                         MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
                         IntializeGrids()
-                        FillGrid(str, grdCategoriesList1, True, False)
+                        FillGrid(str, grdCategoriesList1)
                     Else
                         MsgBox("Empty row cannot be deleted", MsgBoxStyle.Information, AppTitle)
                         Exit Sub
@@ -164,7 +164,7 @@ Public Class frmProductCategoriesList1
             frmProductCategories.SelectedCategoryCode = grdCategoriesList1(grdCategoriesList1.Row, 0)
             frmProductCategories.ShowDialog()
             IntializeGrids()
-            FillGrid(str, grdCategoriesList1, True, False)
+            FillGrid(str, grdCategoriesList1)
         Else
             MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
             Exit Sub
@@ -179,7 +179,7 @@ Public Class frmProductCategoriesList1
         frmProductCategories.Mode = "Add"
         frmProductCategories.ShowDialog()
         IntializeGrids()
-        FillGrid(str, grdCategoriesList1, True, False)
+        FillGrid(str, grdCategoriesList1)
     End Sub
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If grdCategoriesList1.RowSel > 0 And Len(grdCategoriesList1(grdCategoriesList1.Row, 0)) > 0 Then
@@ -188,7 +188,7 @@ Public Class frmProductCategoriesList1
             frmProductCategories.SelectedCategoryCode = grdCategoriesList1(grdCategoriesList1.Row, 0)
             frmProductCategories.ShowDialog()
             IntializeGrids()
-            FillGrid(str, grdCategoriesList1, True, False)
+            FillGrid(str, grdCategoriesList1)
         Else
             MsgBox("Please Select a row to Modify", MsgBoxStyle.Information, AppTitle)
             Exit Sub
@@ -230,7 +230,7 @@ Public Class frmProductCategoriesList1
                     Conn.Execute("Update Product_Categories_Level1 set Is_Deleted='Y',ModifiedBy='" & Replace(CStr(gUserID), "'", "''") & "', ModifiedDateTime=getdate() where Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "")
                     MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
                     IntializeGrids()
-                    FillGrid(str, grdCategoriesList1, True, False)
+                    FillGrid(str, grdCategoriesList1)
                 Else
                     MsgBox("Empty row cannot be deleted", MsgBoxStyle.Information, AppTitle)
                     Exit Sub
@@ -252,7 +252,7 @@ Public Class frmProductCategoriesList1
         frmProductCategories.Mode = "Add"
         frmProductCategories.ShowDialog()
         IntializeGrids()
-        FillGrid(str, grdCategoriesList1, True, False)
+        FillGrid(str, grdCategoriesList1)
     End Sub
 
     Private Sub btnModify_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
@@ -299,7 +299,7 @@ Public Class frmProductCategoriesList1
                     Conn.Execute("Update Product_Categories_Level1 set Is_Deleted='Y',ModifiedBy='" & Replace(CStr(gUserID), "'", "''") & "', ModifiedDateTime=getdate() where Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "")
                     MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
                     IntializeGrids()
-                    FillGrid(str, grdCategoriesList1, True, False)
+                    FillGrid(str, grdCategoriesList1)
                 Else
                     MsgBox("Empty row cannot be deleted", MsgBoxStyle.Information, AppTitle)
                     Exit Sub
@@ -328,12 +328,11 @@ Public Class frmProductCategoriesList1
     End Sub
     Private Sub resizerefresh()
         Me.KeyPreview = True
-        Me.Width = NewMainScreen.Panel1.Width
-        ' The form fills the space below Panel1 minus AdminMenuHeight. For example, a 900 px main
-        ' screen with a 100 px panel and a 40 px menu gives 760 px.
-        Me.Height = NewMainScreen.Height - NewMainScreen.Panel1.Height - AdminMenuHeight
-        Me.Top = NewMainScreen.Panel1.Height + NewMainScreen.Panel1.Top
-        Me.Left = NewMainScreen.Panel1.Left
+        Me.Width = NewMainScreen.ClientSize.Width
+        ' The form fills the main screen's client area minus AdminMenuHeight.
+        Me.Height = NewMainScreen.ClientSize.Height - AdminMenuHeight
+        Me.Top = 0
+        Me.Left = 0
         ' NetResize scales the grid first, so ResizeGrids then reads the new grid width for the
         ' column widths.
         NetResize1.Refresh()

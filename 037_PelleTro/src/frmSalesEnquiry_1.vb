@@ -66,7 +66,7 @@ Public Class frmSalesEnquiry_1
             str = str & " and Cust_ID='" & FixQuotes(txtAccountRef.Tag) & "'"
         End If
 
-        FillGrid(str & " Order by Sales_OrderDate Desc", grdSales, True, False)
+        FillGrid(str & " Order by Sales_OrderDate Desc", grdSales)
         UpdateTotals()
         ' The Order Detail Grid is filled from the Grid's click event
 
@@ -283,7 +283,7 @@ Public Class frmSalesEnquiry_1
                 If rsCheck.Fields(0).Value = 0 Then
                     PrintReporttoPrinterSubReport("Select * from View_RefundReceipt where Refund_MstID=" & grdSales.Item(grdSales.Row, 10), "..\crpt_ReceiptSize_RefundReceipt.rpt", rsPrinterName.Fields(0).Value, 1, "BranchDetails", "Select * from Branch_Information", "PaymentDetails", "Select * from View_RefundPaymentDetails where RefundID=" & grdSales.Item(grdSales.Row, 10))
                 Else
-                    DisplayReportwithSubReport("Select * from View_RefundBranchInformation where RefundID=" & grdSales.Item(grdSales.Row, 10), "..\crptA4RefundReceipt.rpt", "", "Select * from Payment_Details where RefundID=" & grdSales.Item(grdSales.Row, 10), "", "", "", 0, False, "", "", "")
+                    DisplayReportwithSubReport("Select * from View_RefundBranchInformation where RefundID=" & grdSales.Item(grdSales.Row, 10), "..\crptA4RefundReceipt.rpt", "", "Select * from Payment_Details where RefundID=" & grdSales.Item(grdSales.Row, 10), "", "", "", 0, False)
                 End If
                 rsCheck.Close()
                 rsPrinterName.Close()
@@ -319,9 +319,9 @@ Public Class frmSalesEnquiry_1
             rsBranchDetails = FetchRs("Select Sales from TillSettings where TillNo='" & Appinfo(4) & "'")
             If Not rsBranchDetails.EOF = True Then
                 If ReportPaperSize = "A5" Then
-                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1, "")
+                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
                 ElseIf ReportPaperSize = "A4" Then
-                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1, "")
+                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
                 End If
                 MsgBox("Report Printed", MsgBoxStyle.Information, AppTitle)
             Else
@@ -342,7 +342,7 @@ Public Class frmSalesEnquiry_1
             Dim rs As New ADODB.Recordset
             rs = FetchRs("Select Card from TillSettings where TillNo='" & Appinfo(4) & "'")
             If Not rs.EOF = True Then
-                PrintReporttoPrinter("Select * from sALES_mST where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptSales_DeliveryAddressLabel.rpt", rs.Fields(0).Value, 1, "")
+                PrintReporttoPrinter("Select * from sALES_mST where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptSales_DeliveryAddressLabel.rpt", rs.Fields(0).Value, 1)
             Else
                 MsgBox("Please set the customer Label Printer", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
@@ -355,7 +355,7 @@ Public Class frmSalesEnquiry_1
         Dim rs As New ADODB.Recordset
         rs = FetchRs("Select Picking from TillSettings where TillNo='" & FixQuotes(Appinfo(4)) & "'")
         If Not rs.EOF = True Then
-            PrintReporttoPrinter("Select * from View_PickingList where SalesOrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crpt_PickingList.rpt", rs.Fields(0).Value, 1, "")
+            PrintReporttoPrinter("Select * from View_PickingList where SalesOrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crpt_PickingList.rpt", rs.Fields(0).Value, 1)
         Else
             MsgBox("Please Set the Printer for the Mail Order Picking", MsgBoxStyle.Information, AppTitle)
             Exit Sub
@@ -461,14 +461,14 @@ Public Class frmSalesEnquiry_1
                             conncnt = New SqlConnection(constr)
                             conncnt.Open()
 
-                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from Sales_Payment_Details where Sales_Ref=" & grdSales.Item(i, 11), conncnt)
-                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from Payment_Details where Sales_OrderID=" & grdSales.Item(i, 11), conncnt)
+                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from Sales_Payment_Details where Sales_Ref=" & grdSales.Item(i, 11), constr)
+                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from Payment_Details where Sales_OrderID=" & grdSales.Item(i, 11), constr)
 
 
-                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  sales_dtl where Sales_OrderID=" & grdSales.Item(i, 11), conncnt)
+                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  sales_dtl where Sales_OrderID=" & grdSales.Item(i, 11), constr)
 
-                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  Stock_Transactions where (TransactionType='Sales' or TransactionType='SalesAdjustedQty') and   SalesRef=" & grdSales.Item(i, 11), conncnt)
-                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  sales_mst where Sales_OrderID=" & grdSales.Item(i, 11), conncnt)
+                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  Stock_Transactions where (TransactionType='Sales' or TransactionType='SalesAdjustedQty') and   SalesRef=" & grdSales.Item(i, 11), constr)
+                            ExcuteQry_SqlConn_Scalar_OtherDb("Delete from  sales_mst where Sales_OrderID=" & grdSales.Item(i, 11), constr)
 
                         End If
                     End If

@@ -15,7 +15,7 @@ Public Class frmSubCategoriesList
         FillCombo1(cmbCategoryLevel1, "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1")
         IntializeGrids()
         str = "SELECT SubCategories.Category_ID2,'' as SrNo,SubCategories.Category_Name2,SubCategories.Description2,Product_Categories_Level1.Category_Name1 FROM SubCategories INNER JOIN Product_Categories_Level1 ON Product_Categories_Level1.Category_Id1=SubCategories.Category_ID1 where SubCategories.Is_Deleted='N' Order By Category_Name1,Category_Name2"
-        FillGrid(str, grdSubCategoriesList, True, False)
+        FillGrid(str, grdSubCategoriesList)
     End Sub
 
     Private Sub IntializeGrids()
@@ -85,7 +85,7 @@ Public Class frmSubCategoriesList
         ExecuteParameterised(cmd)
         MsgBox(RecordAdded, MsgBoxStyle.Information, AppTitle)
         IntializeGrids()
-        FillGrid(str, grdSubCategoriesList, True, False)
+        FillGrid(str, grdSubCategoriesList)
     End Sub
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
@@ -105,7 +105,7 @@ Public Class frmSubCategoriesList
         ExecuteParameterised(cmd)
         MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
         IntializeGrids()
-        FillGrid(str, grdSubCategoriesList, True, False)
+        FillGrid(str, grdSubCategoriesList)
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
@@ -126,7 +126,7 @@ Public Class frmSubCategoriesList
             ExecuteParameterised(cmd)
             MsgBox(RecordDeleted, MsgBoxStyle.Information, AppTitle)
             IntializeGrids()
-            FillGrid(str, grdSubCategoriesList, True, False)
+            FillGrid(str, grdSubCategoriesList)
         End If
     End Sub
 

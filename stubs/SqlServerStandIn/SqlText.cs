@@ -112,17 +112,21 @@ namespace SqlServerStandIn
             foreach (var chunk in Regex.Split(batch, @"^\s*GO\s*;?\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
             {
                 var t = Tokenize(chunk);
-                int f = Next(t, -1);
-                if (f < t.Count && (t[f].Is("create") || t[f].Is("alter")) && (At(t, Next(t, f), "procedure") || At(t, Next(t, f), "proc")))
-                {
-                    res.Add(chunk.Trim());
-                    continue;
-                }
                 var sb = new StringBuilder();
-                foreach (var x in t)
+                for (int i = 0; i < t.Count; i++)
                 {
-                    if (x.Is(";")) { if (sb.ToString().Trim().Length > 0) res.Add(sb.ToString().Trim()); sb.Clear(); }
-                    else sb.Append(x.T);
+                    // A procedure runs to the end of its GO block, whatever statements stand before it.
+                    if (sb.ToString().Trim().Length == 0)
+                    {
+                        int f = Next(t, i - 1);
+                        if (f < t.Count && (t[f].Is("create") || t[f].Is("alter")) && (At(t, Next(t, f), "procedure") || At(t, Next(t, f), "proc")))
+                        {
+                            for (int j = i; j < t.Count; j++) sb.Append(t[j].T);
+                            break;
+                        }
+                    }
+                    if (t[i].Is(";")) { if (sb.ToString().Trim().Length > 0) res.Add(sb.ToString().Trim()); sb.Clear(); }
+                    else sb.Append(t[i].T);
                 }
                 if (sb.ToString().Trim().Length > 0) res.Add(sb.ToString().Trim());
             }

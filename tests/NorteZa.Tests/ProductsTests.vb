@@ -87,26 +87,27 @@ Public Class ProductsTests
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                   If f.GetType().Name = "MessageBoxForm" Then
-                                       If handled.Add(f) Then
-                                           seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                           f.DialogResult = DialogResult.Yes
-                                       End If
-                                   ElseIf f.Modal AndAlso f.IsHandleCreated AndAlso onDialog IsNot Nothing AndAlso handled.Add(f) Then
-                                       Dim dlg As Form = f
-                                       dlg.BeginInvoke(Sub()
-                                                           Try
-                                                               onDialog(dlg)
-                                                           Catch ex As Exception
-                                                               seen.Add(ex.ToString())
-                                                           End Try
-                                                           If dlg.Visible Then dlg.Close()
-                                                       End Sub)
-                                   End If
-                               Next
-                           End Sub
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        If handled.Add(f) Then
+                            seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                            f.DialogResult = DialogResult.Yes
+                        End If
+                    ElseIf f.Modal AndAlso f.IsHandleCreated AndAlso onDialog IsNot Nothing AndAlso handled.Add(f) Then
+                        Dim dlg As Form = f
+                        dlg.BeginInvoke(Sub()
+                                            Try
+                                                onDialog(dlg)
+                                            Catch ex As Exception
+                                                seen.Add(ex.ToString())
+                                            End Try
+                                            If dlg.Visible Then dlg.Close()
+                                        End Sub)
+                    End If
+                Next
+            End Sub
         t.Start()
         Try
             action()
@@ -139,20 +140,20 @@ Public Class ProductsTests
     Public Sub CategoryAndBrandAreAdded()
         NewMainScreen.mnuProductCategory1.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewProductCastegoriesLevel1List, "btnAdd"), Sub(dlg)
-                                                                                                                 Ctl(dlg, "txtCategoryName").Text = "Cat" & Run
-                                                                                                                 CType(Ctl(dlg, "chkProductBased"), CheckBox).Checked = True
-                                                                                                                 Press(dlg, "cmdSave")
-                                                                                                             End Sub)
+                Ctl(dlg, "txtCategoryName").Text = "Cat" & Run
+                CType(Ctl(dlg, "chkProductBased"), CheckBox).Checked = True
+                Press(dlg, "cmdSave")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.True(RowOf(NewProductCastegoriesLevel1List, "grdCategoriesList1", 2, "Cat" & Run) > 0)
 
         NewMainScreen.mnuProductCategory2.PerformClick()
         Dim brands As Form = NewProductCastegoriesLevel2List
         seen = AnsweringYes(Sub() Press(brands, "btnAdd"), Sub(dlg)
-                                                               Ctl(dlg, "cmbCategoryLevel1").Text = "Cat" & Run
-                                                               Ctl(dlg, "txtCategoryName").Text = "Brand" & Run
-                                                               Press(dlg, "cmdSave")
-                                                           End Sub)
+                Ctl(dlg, "cmbCategoryLevel1").Text = "Cat" & Run
+                Ctl(dlg, "txtCategoryName").Text = "Brand" & Run
+                Press(dlg, "cmdSave")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.True(RowOf(brands, "grdCategoriesList2", 2, "Brand" & Run) > 0)
         Assert.Equal("Cat" & Run, Cell(brands, "grdCategoriesList2", RowOf(brands, "grdCategoriesList2", 2, "Brand" & Run), 4))
@@ -162,14 +163,14 @@ Public Class ProductsTests
     Public Sub SupplierIsAdded()
         NewMainScreen.mnuSuppliers.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewSuppliersList, "btnAdd"), Sub(dlg)
-                                                                                               Ctl(dlg, "txtSupplierCode").Text = "S" & Run
-                                                                                               Ctl(dlg, "txtSupplierName").Text = "Supplier" & Run
-                                                                                               Ctl(dlg, "txtSupplierAddress").Text = "1 Mill Road"
-                                                                                               Ctl(dlg, "txtTown").Text = "Leeds"
-                                                                                               Ctl(dlg, "txtCounty").Text = "Yorkshire"
-                                                                                               Ctl(dlg, "txtPostCode").Text = "LS1 1AA"
-                                                                                               Press(dlg, "cmdSave")
-                                                                                           End Sub)
+                Ctl(dlg, "txtSupplierCode").Text = "S" & Run
+                Ctl(dlg, "txtSupplierName").Text = "Supplier" & Run
+                Ctl(dlg, "txtSupplierAddress").Text = "1 Mill Road"
+                Ctl(dlg, "txtTown").Text = "Leeds"
+                Ctl(dlg, "txtCounty").Text = "Yorkshire"
+                Ctl(dlg, "txtPostCode").Text = "LS1 1AA"
+                Press(dlg, "cmdSave")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.True(RowOf(NewSuppliersList, "grdSuppliersList", 0, "S" & Run) > 0)
     End Sub
@@ -178,10 +179,10 @@ Public Class ProductsTests
     Public Sub UnitOfMeasureIsAdded()
         NewMainScreen.mnuUnitOfMeasure.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewUnitOfMeasureList, "btnAdd"), Sub(dlg)
-                                                                                                   Ctl(dlg, "txtUnitName").Text = "Crate" & Run
-                                                                                                   Ctl(dlg, "txtDescription").Text = "Crate of 24"
-                                                                                                   Press(dlg, "cmdSave")
-                                                                                               End Sub)
+                Ctl(dlg, "txtUnitName").Text = "Crate" & Run
+                Ctl(dlg, "txtDescription").Text = "Crate of 24"
+                Press(dlg, "cmdSave")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.True(RowOf(NewUnitOfMeasureList, "grdUnitOfMeasureList", 2, "Crate" & Run) > 0)
     End Sub
@@ -192,10 +193,10 @@ Public Class ProductsTests
         Dim list As Form = NewProductsList
         Dim margin As Object = Nothing
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(list, "btnAdd"), Sub(dlg)
-                                                                                    FillProduct(dlg, "T" & Run, "5099" & Run, "0.50", 1D)
-                                                                                    margin = Cell(dlg, "grdProductPricing", 1, 5)
-                                                                                    Press(dlg, "Button2")
-                                                                                End Sub)
+                FillProduct(dlg, "T" & Run, "5099" & Run, "0.50", 1D)
+                margin = Cell(dlg, "grdProductPricing", 1, 5)
+                Press(dlg, "Button2")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         ' The margin is on the cost with VAT: (1.00 - 0.60) / 1.00.
         Assert.Equal(40D, CDec(margin))
@@ -204,9 +205,9 @@ Public Class ProductsTests
 
         SelectRow(list, "grdProductsList", RowOf(list, "grdProductsList", 0, "T" & Run))
         seen = AnsweringYes(Sub() Press(list, "btnModify"), Sub(dlg)
-                                                                Ctl(dlg, "txtProductName").Text = "Cola Zero"
-                                                                Press(dlg, "Button2")
-                                                            End Sub)
+                Ctl(dlg, "txtProductName").Text = "Cola Zero"
+                Press(dlg, "Button2")
+            End Sub)
         Assert.Equal(New String() {RecordUpdated}, seen.ToArray())
         Assert.Equal("Cola Zero", Cell(list, "grdProductsList", RowOf(list, "grdProductsList", 0, "T" & Run), 3))
 
@@ -223,9 +224,9 @@ Public Class ProductsTests
     Public Sub ProductWithNoNameShowsTheFormsWarning()
         NewMainScreen.mnuProducts.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewProductsList, "btnAdd"), Sub(dlg)
-                                                                                              Ctl(dlg, "txtCentralProductCode").Text = "U" & Run
-                                                                                              Press(dlg, "Button2")
-                                                                                          End Sub)
+                Ctl(dlg, "txtCentralProductCode").Text = "U" & Run
+                Press(dlg, "Button2")
+            End Sub)
         Assert.Equal(New String() {"Product Name cannot be Empty "}, seen.ToArray())
         Assert.Equal(0, Count("Product_Master where Central_Product_Code='U" & Run & "'"))
     End Sub
@@ -236,10 +237,10 @@ Public Class ProductsTests
         gMultiCurrency = True
         Try
             Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewProductsList, "btnAdd"), Sub(dlg)
-                                                                                                  Assert.IsType(Of frmProducts_MultiCurrency)(dlg)
-                                                                                                  FillProduct(dlg, "M" & Run, "5098" & Run, "1.20", 2.5D)
-                                                                                                  Press(dlg, "Button2")
-                                                                                              End Sub)
+                Assert.IsType(Of frmProducts_MultiCurrency)(dlg)
+                FillProduct(dlg, "M" & Run, "5098" & Run, "1.20", 2.5D)
+                Press(dlg, "Button2")
+            End Sub)
             Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Finally
             gMultiCurrency = False
@@ -254,24 +255,24 @@ Public Class ProductsTests
         ExcuteQry_SqlConn_Scalar("Insert into Supplier_Details (Supplier_Code,Supplier_Name,Is_Deleted) values ('Z" & Run & "','Sizes" & Run & "','N')")
         NewMainScreen.mnuClotingProducts.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewClothingProductsList, "btnAdd"), Sub(dlg)
-                                                                                                      Ctl(dlg, "txtCentralProductCode").Text = "C" & Run
-                                                                                                      Ctl(dlg, "txtProductName").Text = "T-Shirt"
-                                                                                                      Ctl(dlg, "txtDescription").Text = "Cotton T-Shirt"
-                                                                                                      Ctl(dlg, "cmbCategoryLevel1").Text = Category
-                                                                                                      Ctl(dlg, "cmbUnitOfSale").Text = "Each"
-                                                                                                      Dim supplier As ComboBox = Ctl(dlg, "cmbSupplier")
-                                                                                                      supplier.SelectedIndex = supplier.FindStringExact("Z" & Run & "-Sizes" & Run)
-                                                                                                      Ctl(dlg, "txtCostPrice").Text = "5"
-                                                                                                      Ctl(dlg, "txtSellingPrice").Text = "12"
-                                                                                                      Dim sizes As Object = Ctl(dlg, "grdProductSizesList")
-                                                                                                      sizes(1, 2) = "M"
-                                                                                                      sizes(1, 3) = "Red"
-                                                                                                      sizes(1, 8) = "5097" & Run
-                                                                                                      Edited(dlg, "grdProductSizesList", 1, 2)
-                                                                                                      sizes(2, 2) = "L"
-                                                                                                      Edited(dlg, "grdProductSizesList", 2, 2)
-                                                                                                      Press(dlg, "Button2")
-                                                                                                  End Sub)
+                Ctl(dlg, "txtCentralProductCode").Text = "C" & Run
+                Ctl(dlg, "txtProductName").Text = "T-Shirt"
+                Ctl(dlg, "txtDescription").Text = "Cotton T-Shirt"
+                Ctl(dlg, "cmbCategoryLevel1").Text = Category
+                Ctl(dlg, "cmbUnitOfSale").Text = "Each"
+                Dim supplier As ComboBox = Ctl(dlg, "cmbSupplier")
+                supplier.SelectedIndex = supplier.FindStringExact("Z" & Run & "-Sizes" & Run)
+                Ctl(dlg, "txtCostPrice").Text = "5"
+                Ctl(dlg, "txtSellingPrice").Text = "12"
+                Dim sizes As Object = Ctl(dlg, "grdProductSizesList")
+                sizes(1, 2) = "M"
+                sizes(1, 3) = "Red"
+                sizes(1, 8) = "5097" & Run
+                Edited(dlg, "grdProductSizesList", 1, 2)
+                sizes(2, 2) = "L"
+                Edited(dlg, "grdProductSizesList", 2, 2)
+                Press(dlg, "Button2")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.Equal(2, Count("Product_Master where MainProductCode='C" & Run & "' and Supplier_Code='Z" & Run & "' and Is_Deleted='N'"))
         Assert.Equal(2, Count("Product_Qty_PriceList where CentralProductCode like 'C" & Run & "-%' and Price=12"))
@@ -286,18 +287,18 @@ Public Class ProductsTests
         NewMainScreen.mnuPromotions.PerformClick()
         Dim list As Form = NewPromotionsList
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(list, "btnAddDiscount"), Sub(dlg)
-                                                                                            If TypeOf dlg Is frmProductSearch Then
-                                                                                                CType(dlg, frmProductSearch).SearchStr = "'R" & Run & "'"
-                                                                                                Exit Sub
-                                                                                            End If
-                                                                                            Ctl(dlg, "txtPromotionName").Text = "Juice offer " & Run
-                                                                                            ' Picking the product adds its price column and a quantity / discount pair.
-                                                                                            Edited(dlg, "grdPromotionGrid", 1, 2, "_DoubleClick")
-                                                                                            Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
-                                                                                            grid(1, 4) = 1
-                                                                                            grid(1, 5) = 10
-                                                                                            Press(dlg, "cmdSave")
-                                                                                        End Sub)
+                If TypeOf dlg Is frmProductSearch Then
+                    CType(dlg, frmProductSearch).SearchStr = "'R" & Run & "'"
+                    Exit Sub
+                End If
+                Ctl(dlg, "txtPromotionName").Text = "Juice offer " & Run
+                ' Picking the product adds its price column and a quantity / discount pair.
+                Edited(dlg, "grdPromotionGrid", 1, 2, "_DoubleClick")
+                Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
+                grid(1, 4) = 1
+                grid(1, 5) = 10
+                Press(dlg, "cmdSave")
+            End Sub)
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
         Assert.True(RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run) > 0)

@@ -1,21 +1,20 @@
 Imports NorteZa
 Imports Xunit
 
-' The screens share the main screen and WinForms' one UI thread: the test classes run one after the other.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Issue 10's jobs through the back office's sales, customers, payment, appointment and cash-up screens, against the
 ''' SQL Server stand-in (database NorteZaTest; products P1001 at 0.80 and P1002 at 1.50 from 21_sales.sql).
 ''' </summary>
 Public Class SalesCustomersTests
-    Implements IClassFixture(Of SqlStandInFixture), IDisposable
+    Implements IClassFixture(Of SqlStandInFixture), IClassFixture(Of NoUserAfterwards)
 
-    ''' <summary>Each test ends logged out with the main screen closed, as the back office starts.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        gUserID = ""
-    End Sub
+    ''' <summary>After the class: no user recorded, as at the back office's start (a refused login then leaves none).</summary>
+    Public Class NoUserAfterwards
+        Implements IDisposable
+        Public Sub Dispose() Implements IDisposable.Dispose
+            gUserID = ""
+        End Sub
+    End Class
 
     Private Function Scalar(ByVal sql As String) As Object
         Return LoadDataTable(sql).Rows(0)(0)

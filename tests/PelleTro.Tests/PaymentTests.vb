@@ -16,6 +16,9 @@ Public Class PaymentTests
     Public Sub New()
         If Conn.State = 0 Then OpenConnection()
         PrcModeSetcolours()
+        GetBranchCodeDefined()
+        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
+        DisableCashRegister = False
         gUserID = "1001"
         gBranchCode = "BR01"
         ChipandPinActivated = False
@@ -108,39 +111,21 @@ Public Class PaymentTests
     End Sub
 
     ''' <summary>
-    ''' A sales screen holding two lines (Cola 2 x 0.80, Orange Juice 1 x 1.50: 3.10 to pay), printing
-    ''' its receipts on POSPrinter.
+    ''' Rings up Cola (barcode, 0.80) and Orange Juice (1.50) on the sales screen, 2.30 to pay, presses Payment;
+    ''' payWith pays on the payment screen; the summary's change is read and the summary closed.
     ''' </summary>
-    Private Function TwoLineSale() As frmSales_V1
-        Dim sales As New frmSales_V1
-        sales.grdSales.Rows.Count = 3
-        For Each line As Object() In New Object()() {New Object() {1, "P1001", "5000112548167", "Cola 330ml", 2D, 0.8D}, New Object() {2, "P1002", "5010029000078", "Orange Juice 1L", 1D, 1.5D}}
-            Dim r As Integer = line(0)
-            sales.grdSales(r, 0) = line(1)
-            sales.grdSales(r, 2) = line(2)
-            sales.grdSales(r, 3) = line(3)
-            sales.grdSales(r, 4) = "Each"
-            sales.grdSales(r, 5) = line(4)
-            sales.grdSales(r, 6) = line(5)
-            sales.grdSales(r, 9) = line(4) * line(5)
-        Next
-        sales.lblTillNo.Text = "Till01"
-        sales.lblProductsTotal.Text = "3.10"
-        sales.lblProductsNett.Text = "3.10"
-        sales.lblNettAmounttoPay.Text = "3.10"
-        sales.lblNumberOfItems.Text = "3"
-        For Each field As String() In New String()() {New String() {"PrintTo", "True"}, New String() {"SalesPrinter", "POSPrinter"}}
-            Dim fi As FieldInfo = GetType(frmSales_V1).GetField(field(0), BindingFlags.NonPublic Or BindingFlags.Instance)
-            fi.SetValue(sales, Convert.ChangeType(field(1), fi.FieldType))
-        Next
-        Return sales
-    End Function
-
-    ''' <summary>Presses Payment on the sales screen; payWith pays on the payment screen, the summary is read and closed.</summary>
-    Private Function TakePayment(ByVal sales As frmSales_V1, ByVal payWith As Action(Of frmPaymentForm_1)) As String
+    Private Function SellTwoLinesAndPay(ByVal payWith As Action(Of frmPaymentForm_1)) As String
         Dim change As String = Nothing
-        Dim take As MethodInfo = GetType(frmSales_V1).GetMethod("cmdTakePayment_Click", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim seen As List(Of String) = Answering(Sub() take.Invoke(sales, New Object() {sales, EventArgs.Empty}),
+        Dim sales As New frmSales_V1
+        Dim seen As List(Of String) = Answering(Sub()
+                                                    sales.Show()
+                                                    For Each code As String In New String() {"5000112548167", "5010029000078"}
+                                                        sales.txtProductCode.Text = code
+                                                        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sales.txtProductCode, New Object() {New KeyPressEventArgs(Chr(13))})
+                                                    Next
+                                                    Assert.Equal("2.30", sales.lblNettAmounttoPay.Text)
+                                                    sales.cmdTakePayment.PerformClick()
+                                                End Sub,
             Sub(dlg)
                 If TypeOf dlg Is frmPaymentForm_1 Then
                     payWith(CType(dlg, frmPaymentForm_1))
@@ -151,12 +136,13 @@ Public Class PaymentTests
                     AnswerDialogs(dlg, voucherNumber)
                 End If
             End Sub)
+        sales.Dispose()
         Assert.Equal(New String() {}, seen.ToArray())
         Return change
     End Function
     Private voucherNumber As String = ""
 
-    ''' <summary>Openings the cash drawer stand-in (stubs/Devices) has logged.</summary>
+    ''' <summary>How often the cash drawer stand-in (stubs/Devices) has logged an opening.</summary>
     Private Function LoggedDrawerOpenings() As Integer
         Dim log As String = If(Environment.GetEnvironmentVariable("DEVICES_LOG"), Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "devices.log"))
         If Not File.Exists(log) Then Return 0
@@ -170,17 +156,17 @@ Public Class PaymentTests
         Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
         Dim printed As Integer = If(Directory.Exists(spool), Directory.GetFiles(spool).Length, 0)
 
-        Dim change As String = TakePayment(TwoLineSale(), Sub(f) Pay(f, "500", "cmdCash"))
+        Dim change As String = SellTwoLinesAndPay(Sub(f) Pay(f, "500", "cmdCash"))
 
-        Assert.Equal("1.90", change)
-        Dim id As Integer = Scalar("Select max(Sales_OrderID) from Sales_Mst")
-        Assert.Equal(3.1D, CDec(Scalar("Select TotalBillAmount from Sales_Mst where Sales_OrderID=" & id)))
+        Assert.Equal("2.70", change)
+        Dim id As Decimal = gLastTransactionId
+        Assert.Equal(2.3D, CDec(Scalar("Select TotalBillAmount from Sales_Mst where Sales_OrderID=" & id)))
         Assert.Equal(2, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & id)))
         Dim pays As DataTable = LoadDataTable("Select PaymentType, Payment_Amount, Change from Payment_Details where Sales_OrderID=" & id)
         Assert.Equal(1, pays.Rows.Count)
         Assert.Equal("Cash", pays.Rows(0)("PaymentType"))
         Assert.Equal(5D, CDec(pays.Rows(0)("Payment_Amount")))
-        Assert.Equal(1.9D, CDec(pays.Rows(0)("Change")))
+        Assert.Equal(2.7D, CDec(pays.Rows(0)("Change")))
         Assert.Equal(drawerOpenings + 1, CInt(Scalar("Select count(*) from CashDrawer_Log")))
         Assert.Equal(drawerOpened + 1, LoggedDrawerOpenings())
         Dim receipts As String() = Directory.GetFiles(spool)
@@ -198,19 +184,19 @@ Public Class PaymentTests
         voucherNumber = "GV" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Assert.Equal("", Postgiftcard(voucherNumber, 10, 0, "Buying"))
 
-        TakePayment(TwoLineSale(), Sub(f)
-                                       Pay(f, "100", "cmdVoucher")
-                                       Pay(f, "210", "cmdCash")
-                                   End Sub)
+        SellTwoLinesAndPay(Sub(f)
+                               Pay(f, "100", "cmdVoucher")
+                               Pay(f, "130", "cmdCash")
+                           End Sub)
 
         Assert.Equal(9D, CDec(Scalar("Select Balance from GiftCardMaster where GiftCardRef='" & voucherNumber & "'")))
-        Dim id As Integer = Scalar("Select max(Sales_OrderID) from Sales_Mst")
+        Dim id As Decimal = gLastTransactionId
         Assert.Equal(1D, CDec(Scalar("Select Payment_Amount from Payment_Details where PaymentType='Voucher' and PaymentDetails='" & voucherNumber & "' and Sales_OrderID=" & id)))
     End Sub
 
     ''' <summary>
     ''' The card terminal of a gateway: the terminal software on 127.0.0.1:25000 (COMMIDEA, SENTINEL),
-    ''' the ECR terminal on 5188 (BARCLAYS), or the YesPay terminal answering files in this folder.
+    ''' the ECR terminal on 5188 (BARCLAYS), or the YesPay terminal answering files in a fresh working folder.
     ''' </summary>
     Private Function Terminal(ByVal gateway As String) As IDisposable
         Select Case gateway

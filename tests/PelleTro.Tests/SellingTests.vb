@@ -1,0 +1,313 @@
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports PelleTro
+Imports Xunit
+
+''' <summary>
+''' Selling on the till's three sales screens (frmSales, frmSales_V1, frmSales_V1_EV), each job on each screen,
+''' against the SQL Server stand-in (database PelleTroTest) with the rows of database/schema/21_sales.sql: barcode
+''' 5000112548167 = P1001 at 0.80, hot-key product P1002 at 1.50, weighed W2001 at 2.40/kg, customer C0001.
+''' </summary>
+<Collection("Till")>
+Public Class SellingTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Public Sub New()
+        If Conn.State = 0 Then OpenConnection()
+        ModColorSchemes.PrcModeSetcolours()
+        ' The till's settings, read once as the screens' Load reads them; the arrow images that sit beside the
+        ' till's exe are not beside the test host, so the screens take them from the repository.
+        GetBranchCodeDefined()
+        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
+        gUserID = "1001"
+        gSalesModule_AddMiscellaneous = True
+        gSalesModule_Discount = True
+        ' Prices are keyed in pence (the cash register is on).
+        DisableCashRegister = False
+    End Sub
+
+    ''' <summary>Opens the screen, runs steps on it (other dialogs go to onDialog) and returns the texts of the till's pop-ups.</summary>
+    Private Function OnScreen(ByVal screen As String, ByVal steps As Action(Of Form), Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+        Dim popups As New List(Of String)
+        popups.AddRange(Answering(Sub()
+                                      frm.Show()
+                                      steps(frm)
+                                  End Sub,
+                                  Sub(dlg)
+                                      If TypeOf dlg Is frmPopUpMsg Then
+                                          popups.Add(CType(dlg, frmPopUpMsg).lblMsg.Text)
+                                          dlg.Close()
+                                      ElseIf onDialog IsNot Nothing Then
+                                          onDialog(dlg)
+                                      Else
+                                          dlg.Close()
+                                      End If
+                                  End Sub))
+        frm.Dispose()
+        Return popups
+    End Function
+
+    Private Shared Function Grid(ByVal frm As Form) As C1.Win.C1FlexGrid.C1FlexGrid
+        Return CType(Ctl(frm, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid)
+    End Function
+
+    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
+    End Sub
+
+    ''' <summary>Types a code into the screen's product box and presses Enter.</summary>
+    Private Shared Sub Scan(ByVal frm As Form, ByVal code As String)
+        Ctl(frm, "txtProductCode").Text = code
+        Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    ''' <summary>Clicks the sale grid's cell (row, col).</summary>
+    Private Shared Sub ClickCell(ByVal frm As Form, ByVal row As Integer, ByVal col As Integer)
+        Grid(frm).Row = row
+        Grid(frm).Col = col
+        Raise(Grid(frm), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Enters value on a number pad dialog (frmNumPad / frmNumPadWithDiscount) and presses OK.</summary>
+    Private Shared Sub Pad(ByVal dlg As Form, ByVal value As String)
+        Ctl(dlg, "txtDiscount").Text = value
+        Dim reasons As Control() = dlg.Controls.Find("lstDiscountReason", True)
+        If reasons.Length > 0 Then CType(reasons(0), ListBox).SelectedIndex = 0
+        CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Nett(ByVal frm As Form) As String
+        Return Ctl(frm, "lblNettAmounttoPay").Text
+    End Function
+
+    Private Shared Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub ScannedBarcodeBecomesALine(ByVal screen As String)
+        Dim lines As Integer, code As String = "", total As String = ""
+        OnScreen(screen, Sub(frm)
+                             Scan(frm, "5000112548167")
+                             Scan(frm, "5000112548167")
+                             lines = Grid(frm).Rows.Count - 1
+                             code = CStr(Grid(frm)(1, 0))
+                             total = Nett(frm)
+                         End Sub)
+        Assert.Equal(1, lines)
+        Assert.Equal("P1001", code)
+        Assert.Equal("1.60", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub ProductButtonAddsItsLine(ByVal screen As String)
+        Dim code As String = "", total As String = ""
+        OnScreen(screen, Sub(frm)
+                             Dim btn As Button = Ctl(frm, "pnl_Products2").Controls.OfType(Of Button)().First(Function(b) CStr(b.Tag) = "P1002")
+                             btn.PerformClick()
+                             code = CStr(Grid(frm)(1, 0))
+                             total = Nett(frm)
+                         End Sub)
+        Assert.Equal("P1002", code)
+        Assert.Equal("1.50", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub QuantityOfALineIsChanged(ByVal screen As String)
+        Dim lines As Integer, qty As Decimal, total As String = ""
+        OnScreen(screen, Sub(frm)
+                             Scan(frm, "5000112548167")
+                             Ctl(frm, "txtQty").Text = "5"
+                             Scan(frm, "5000112548167")
+                             lines = Grid(frm).Rows.Count - 1
+                             qty = CDec(Grid(frm)(1, 5))
+                             total = Nett(frm)
+                         End Sub)
+        ' Five more on the line make six, which take the quantity price of 0.70.
+        Assert.Equal(1, lines)
+        Assert.Equal(6D, qty)
+        Assert.Equal("4.20", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub DeletedLineIsLogged(ByVal screen As String)
+        Dim logged As Integer = Scalar("Select count(*) from DeletedLines where ProductCode='P1002'")
+        Dim lines As Integer = -1
+        OnScreen(screen, Sub(frm)
+                             Scan(frm, "5000112548167")
+                             Scan(frm, "5010029000078")
+                             Grid(frm).Row = 2
+                             Click(frm, "cmdDeleteItem")
+                             lines = Grid(frm).Rows.Count - 1
+                         End Sub)
+        Assert.Equal(1, lines)
+        Assert.Equal(logged + 1, CInt(Scalar("Select count(*) from DeletedLines where ProductCode='P1002'")))
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub LineAndOverallDiscountsLowerTheTotal(ByVal screen As String)
+        Dim afterLine As String = "", afterOverall As String = ""
+        OnScreen(screen, Sub(frm)
+                             Scan(frm, "5010029000078")
+                             ClickCell(frm, 1, 8)
+                             afterLine = Nett(frm)
+                             Raise(Ctl(frm, "lblProducts_OverallDiscount"), "OnClick", EventArgs.Empty)
+                             afterOverall = Nett(frm)
+                         End Sub, Sub(pad) Me.Pad(pad, "10"))
+        ' 1.50 less 10% on the line is 1.35; 10% off the products overall takes 0.14 more.
+        Assert.Equal("1.35", afterLine)
+        Assert.Equal("1.21", afterOverall)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub HeldSaleIsRecalled(ByVal screen As String)
+        Dim afterHold As Integer = -1, codes As String = "", total As String = ""
+        Dim popups As List(Of String) = OnScreen(screen, Sub(frm)
+                                                             Scan(frm, "5000112548167")
+                                                             Scan(frm, "5010029000078")
+                                                             Click(frm, "cmdHoldSales")
+                                                             afterHold = Grid(frm).Rows.Count - 1
+                                                             Click(frm, "cmdUnHoldSales")
+                                                             codes = CStr(Grid(frm)(1, 0)) & "," & CStr(Grid(frm)(2, 0))
+                                                             total = Nett(frm)
+                                                         End Sub,
+                                                         Sub(dlg)
+                                                             ' The held orders list: pick the one just held (the newest reference).
+                                                             Dim held As C1.Win.C1FlexGrid.C1FlexGrid = CType(Ctl(dlg, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid)
+                                                             held.RowSel = Enumerable.Range(1, held.Rows.Count - 1).OrderByDescending(Function(r) CInt(held(r, 0))).First()
+                                                             CType(Ctl(dlg, "cmdSelect"), Button).PerformClick()
+                                                         End Sub)
+        Assert.Contains(popups, Function(p) p.StartsWith("Your Holding Sales Order Reference is "))
+        Assert.Equal(0, afterHold)
+        Assert.Equal("P1001,P1002", codes)
+        Assert.Equal("2.30", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub RefundLineTakesANegativeQuantity(ByVal screen As String)
+        Dim qty As Decimal, total As String = "", refundStillTicked As Boolean = True
+        OnScreen(screen, Sub(frm)
+                             CType(Ctl(frm, "chkSalesRefund"), CheckBox).Checked = True
+                             Scan(frm, "5000112548167")
+                             qty = CDec(Grid(frm)(1, 5))
+                             total = Nett(frm)
+                             refundStillTicked = CType(Ctl(frm, "chkSalesRefund"), CheckBox).Checked
+                         End Sub)
+        Assert.Equal(-1D, qty)
+        Assert.Equal("-0.80", total)
+        Assert.False(refundStillTicked)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub CustomerIsFoundAndAttached(ByVal screen As String)
+        Dim name As String = "", account As String = ""
+        OnScreen(screen, Sub(frm)
+                             Click(frm, "cmdCustomer")
+                             name = Ctl(frm, "lblCustomerName").Text
+                             account = CStr(Ctl(frm, "lblAddress").Tag)
+                         End Sub,
+                         Sub(search)
+                             Ctl(search, "txtAccNo").Text = "C0001"
+                             CType(Ctl(search, "cmdSearch"), Button).PerformClick()
+                             CType(Ctl(search, "grdCustomerSearch"), C1.Win.C1FlexGrid.C1FlexGrid).RowSel = 1
+                             CType(Ctl(search, "cmdSelect"), Button).PerformClick()
+                         End Sub)
+        Assert.Equal("Jane Walker", name)
+        Assert.Equal("C0001", account)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub MiscItemAndPayOutAreAdded(ByVal screen As String)
+        Dim codes As String = "", total As String = ""
+        ShowPayOutButton = True
+        Try
+            OnScreen(screen, Sub(frm)
+                                 Dim misc As MiscCtrl = CType(Ctl(frm, "MiscCtrl1"), MiscCtrl)
+                                 Click(frm, "cmdMisc")
+                                 misc.txtDescription.Text = "Gift wrap"
+                                 misc.txtPrice.Text = "250"
+                                 misc.cmdEnter.PerformClick()
+                                 Click(frm, "cmdPayOut")
+                                 misc.txtDescription.Text = "Window cleaner"
+                                 misc.txtPrice.Text = "1000"
+                                 misc.cmdEnter.PerformClick()
+                                 codes = CStr(Grid(frm)(1, 0)) & "," & CStr(Grid(frm)(2, 0))
+                                 total = Nett(frm)
+                             End Sub)
+        Finally
+            ShowPayOutButton = False
+        End Try
+        ' Prices are keyed in pence: 2.50 for the misc item, 10.00 paid out.
+        Assert.Equal("9999,1111", codes)
+        Assert.Equal("-7.50", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub WeighedItemTakesTheScalesWeight(ByVal screen As String)
+        ' The test stands in for the scale program, which writes its reading to this file; the screen polls it
+        ' while weighing.
+        Directory.CreateDirectory(Path.Combine(Environment.CurrentDirectory, "C:", "obsatiaWeighScale"))
+        File.WriteAllText("C:\obsatiaWeighScale\ObsatiaWeighScale.txt", "0.500")
+        File.WriteAllText("C:\obsatiaWeighScale\ObsatiaError.txt", "OPOS_SUCCESS" & vbCrLf)
+        gHasScaleWeight = "HasScaleWeight"
+        Dim code As String = "", description As String = "", total As String = ""
+        Try
+            OnScreen(screen, Sub(frm)
+                                 Click(frm, "btnWeightProducts")
+                                 Ctl(frm, "pnl_Products2").Controls.OfType(Of Button)().First(Function(b) CStr(b.Tag) = "W2001").PerformClick()
+                                 Dim waited As Date = Now
+                                 While Ctl(frm, "lblWeightItemWeight").Text <> "0.500" And Now < waited.AddSeconds(5)
+                                     Application.DoEvents()
+                                     Threading.Thread.Sleep(50)
+                                 End While
+                                 Click(frm, "cmdConfirmWeighingScale")
+                                 code = CStr(Grid(frm)(1, 0))
+                                 description = CStr(Grid(frm)(1, 3))
+                                 total = Nett(frm)
+                             End Sub)
+        Finally
+            gHasScaleWeight = ""
+        End Try
+        Assert.Equal("W2001", code)
+        Assert.Equal("Apples (0.500kg @ " & ChrW(163) & "2.40/kg)", description)
+        Assert.Equal("1.20", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub CustomerDisplayShowsTheLastLine(ByVal screen As String)
+        Dim log As String = Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("DEVICES_LOG", log)
+        Appinfo(5) = "Toshiba"
+        Appinfo(6) = "LineDisplay1"
+        Try
+            OnScreen(screen, Sub(frm)
+                                 Scan(frm, "5000112548167")
+                                 Scan(frm, "5010029000078")
+                             End Sub)
+        Finally
+            Appinfo(5) = ""
+            Environment.SetEnvironmentVariable("DEVICES_LOG", Nothing)
+        End Try
+        Dim shown As String = File.ReadAllLines(log).Last(Function(l) l.Contains("DisplayText"))
+        ' The pole shows the last line (quantity*description, cut to fit its price) and the sale total.
+        Assert.Contains("LineDisplay LineDisplay1 DisplayText 1*Orange Juice", shown)
+        Assert.EndsWith("Total           2.30", shown)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub UnknownBarcodeShowsTheScreensMessage(ByVal screen As String)
+        Dim lines As Integer = -1
+        Dim popups As List(Of String) = OnScreen(screen, Sub(frm)
+                                                             Scan(frm, "123")
+                                                             lines = Grid(frm).Rows.Count - 1
+                                                         End Sub)
+        Assert.Equal(0, lines)
+        Assert.Contains("Product doesn't exist", popups)
+    End Sub
+End Class

@@ -1,0 +1,215 @@
+Imports System.IO
+Imports System.Reflection
+Imports PelleTro
+Imports Xunit
+
+''' <summary>
+''' The till's other screens (issue 15): appointments, petty cash, cash drawer and end of day, X and Z readings, sales
+''' enquiry, till settings, barcode linking and the password change, against the SQL Server stand-in (PelleTroTest).
+''' </summary>
+<Collection("Till")>
+Public Class TillScreensTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Public Sub New()
+        If Conn.State = 0 Then OpenConnection()
+        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
+        GetBranchCodeDefined()
+        gUserID = "1001"
+    End Sub
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Types text into a box and presses Enter, as a scanner does.</summary>
+    Private Shared Sub Enter(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
+    End Sub
+
+    ''' <summary>The spool files the Crystal stand-in has printed, oldest first.</summary>
+    Private Shared Function Printed() As String()
+        Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
+        If Not Directory.Exists(spool) Then Return New String() {}
+        Dim files As String() = Directory.GetFiles(spool)
+        Array.Sort(files)
+        Return files
+    End Function
+
+    <Fact>
+    Public Sub AppointmentIsBookedTakesADepositAndIsCancelled()
+        If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S10'").Rows.Count = 0 Then
+            ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S10','Facial',20,30,'S10BC',5,'N')")
+            ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S10',1,25,'N')")
+        End If
+        Dim frm As New frmNewAppointment
+        frm.Show()
+        Ctl(frm, "txtCustomerRef").Text = "Jane Walker"
+        Ctl(frm, "txtCustomerRef").Tag = "C0001"
+        Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")))
+        CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdDeposit"), Sub(dlg)
+                                                                                    Ctl(dlg, "txtNumPad").Text = "1000"
+                                                                                    Click(dlg, "cmdCash")
+                                                                                End Sub)
+        Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))
+        Assert.Contains(AppTitle & ": Deposit of 10.00 taken", seen)
+        Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
+        Assert.Equal(10D, CDec(Scalar("Select Deposit from Appointments_Master where AppointmentID=" & id)))
+        Assert.Equal(10D, CDec(Scalar("Select sum(Payment_Amount) from Payment_Details where PaymentFor='Appointment Deposit' and AppointmentID=" & id)))
+        frm.Dispose()
+
+        Dim reopened As New frmNewAppointment With {.SelectedAppointmentID = id}
+        reopened.Show()
+        Assert.Equal("15.00", Ctl(reopened, "lblBalance").Text)
+        Ctl(reopened, "txtCancellationReason").Text = "Customer ill"
+        Answering(Sub() Click(reopened, "cmdCancelWholeAppointment"))
+        reopened.Dispose()
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Appointments_Sub_Detail where ServiceStatus<>'Cancelled' and Appointment_MasterID=" & id)))
+        Assert.Equal("Cancelled", Scalar("Select AppointmentStatus from Appointments_Master where AppointmentID=" & id))
+    End Sub
+
+    <Fact>
+    Public Sub PettyCashPaidOutIsRecordedAndPrinted()
+        Dim before As Integer = Printed().Length
+        Dim petty As New frmPettyCash
+        petty.Show()
+        CType(Ctl(petty, "cmbReason"), ComboBox).Text = "Cleaning"
+        Ctl(petty, "txtAmount").Text = "3.50"
+        Assert.Empty(Answering(Sub() Click(petty, "cmdSave")))
+        petty.Dispose()
+        Dim row As DataTable = LoadDataTable("Select TransactionType,Amount,ReasonForTransaction from PettyCash where PettyCashID=(Select max(PettyCashID) from PettyCash)")
+        Assert.Equal("Paid Out", row.Rows(0)(0))
+        Assert.Equal(3.5D, CDec(row.Rows(0)(1)))
+        Dim files As String() = Printed()
+        Assert.Equal(before + 1, files.Length)
+        Assert.Contains("Cleaning", File.ReadAllText(files(files.Length - 1)))
+    End Sub
+
+    <Fact>
+    Public Sub CashDrawerAndEndOfDayRecordCountedDenominationsMatchingTheDay()
+        Dim drawer As New frmCashDrawer
+        drawer.Show()
+        Ctl(drawer, "txtAmount").Text = "100"
+        Click(drawer, "cmdSave")
+        drawer.Dispose()
+
+        Dim eod As New frmEndOfDayBalancing
+        eod.Show()
+        Click(eod, "cmdCalculate")
+        Dim day As Date = Today
+        Dim cash As Decimal = getDecimalValue(ParamTable("Select sum(Payment_Amount-isNull(Change,0)) from Payment_Details where TillNo=@p0 and PaymentType='Cash' and Payment_Date>=@p1", Appinfo(4), day).Rows(0)(0))
+        Dim petty As Decimal = getDecimalValue(ParamTable("Select sum(case when TransactionType='Paid In' then Amount else -Amount end) from PettyCash where TillNo=@p0 and TransactionDateTime>=@p1", Appinfo(4), day).Rows(0)(0))
+        Dim drawn As Decimal = getDecimalValue(ParamTable("Select sum(case when TransactionType in ('Float','Cash In') then Amount else -Amount end) from CashDrawer_BankedAmt where TillNo=@p0 and TransactionDateTime>=@p1", Appinfo(4), day).Rows(0)(0))
+        Assert.Equal(Format(cash + petty + drawn, "0.00"), Ctl(eod, "lblCashExpected").Text)
+        Assert.Equal(Format(getDecimalValue(ParamTable("Select sum(TotalBillAmount) from Sales_Mst where TillNo=@p0 and Sales_OrderDate>=@p1", Appinfo(4), day).Rows(0)(0)), "0.00"), Ctl(eod, "lblTotalSales").Text)
+
+        ' Two 50s counted.
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(eod, "grdDenominations")
+        grid(1, 3) = 2
+        GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("OnAfterEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New C1.Win.C1FlexGrid.RowColEventArgs(1, 3)})
+        Assert.Equal("100.00", Ctl(eod, "lblCashCounted").Text)
+        Dim seen As List(Of String) = Answering(Sub() Click(eod, "cmdSave"))
+        Dim id As Integer = CInt(Scalar("Select max(DailyBalancingId) from EndDay_BalancingMst"))
+        Assert.Contains(AppTitle & ": End Of Day Balancing saved, Reference " & id, seen)
+        Assert.Equal(CDbl(cash + petty + drawn), CDbl(Scalar("Select CashExpected from EndDay_BalancingMst where DailyBalancingId=" & id)))
+        Assert.Equal(100D, CDec(Scalar("Select sum(Amount) from EndDay_BalancingDtl where LineType='Denomination' and DailyBalancingId=" & id)))
+    End Sub
+
+    <Fact>
+    Public Sub XReadingPrintsTheTakingsAndZReadingStartsANewPeriod()
+        Dim before As Integer = Printed().Length
+        Dim admin As New frmAdmin
+        admin.Show()
+        Assert.Empty(Answering(Sub() Click(admin, "cmdXReading")))
+        Answering(Sub() Click(admin, "cmdZReading"))
+        admin.Dispose()
+        Dim files As String() = Printed()
+        Assert.Equal(before + 2, files.Length)
+        Assert.Contains("X Reading", File.ReadAllText(files(files.Length - 2)))
+        Assert.Contains("Z Reading", File.ReadAllText(files(files.Length - 1)))
+        Assert.False(IsDBNull(Scalar("Select LastZReading from TillSettings where TillNo='" & Appinfo(4) & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub SalesEnquiryFindsTodaysSaleByNumber()
+        Dim ref As Integer = CInt(getDecimalValue(Scalar("Select isNull(max(Sales_OrderID),0) from Sales_Mst"))) + 1
+        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,TotalBillAmount,PaidAmount,Change,Cust_Id) values (@p0,getdate(),@p1,'1001',2.3,5,2.7,'')", ref, Appinfo(4))
+        ParamExecute("Insert into Payment_Details(Sales_OrderID,PaymentType,Payment_Amount,Payment_Date,TillNo,PaymentFor,Change) values (@p0,'Cash',5,getdate(),@p1,'Sales',2.7)", ref, Appinfo(4))
+        Dim enquiry As New frmSalesEnquiry
+        enquiry.Show()
+        Ctl(enquiry, "ComboBox1").Text = Appinfo(4)
+        Ctl(enquiry, "cmbPaymentType").Text = "Cash"
+        Ctl(enquiry, "txtOrderRef").Text = CStr(ref)
+        Click(enquiry, "cmdSearch")
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(enquiry, "grdSales")
+        enquiry.Dispose()
+        Assert.Equal(2, grid.Rows.Count)
+        Assert.Equal(ref, CInt(getDecimalValue(grid(1, 11))))
+    End Sub
+
+    <Fact>
+    Public Sub TillSettingsChangeTheReceiptPrinter()
+        Dim settings As New frmPrinterSettings
+        settings.Show()
+        Ctl(settings, "cmbSales").Text = "ReceiptPrinter2"
+        Dim seen As List(Of String) = Answering(Sub() Click(settings, "cmdSave"))
+        settings.Dispose()
+        Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
+        Try
+            Dim petty As New frmPettyCash
+            petty.Show()
+            CType(Ctl(petty, "cmbReason"), ComboBox).Text = "Stationery"
+            Ctl(petty, "txtAmount").Text = "1.00"
+            Answering(Sub() Click(petty, "cmdSave"))
+            petty.Dispose()
+            Dim files As String() = Printed()
+            Assert.StartsWith("Printer: ReceiptPrinter2", File.ReadAllText(files(files.Length - 1)))
+        Finally
+            ParamExecute("Update TillSettings set Sales='POSPrinter' where TillNo=@p0", Appinfo(4))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LinkedBarcodeSellsItsProduct()
+        ParamExecute("Delete from Product_Supplier_BarCodes where Supplier_Product_Code='5012345678900'")
+        Dim link As New frmLinkBarCodetoProduct
+        link.Show()
+        Ctl(link, "txtBarCode").Text = "5012345678900"
+        Ctl(link, "txtProductCode").Text = "P1002"
+        Ctl(link, "txtNumberOfItems").Text = "1"
+        Answering(Sub() Click(link, "cmdUpdate"), Sub(dlg) dlg.Close())
+        link.Dispose()
+        Assert.Equal("P1002", Scalar("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='5012345678900' and Is_Deleted='N'"))
+
+        ModColorSchemes.PrcModeSetcolours()
+        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
+        Dim sales As New frmSales
+        Answering(Sub()
+                      sales.Show()
+                      Enter(Ctl(sales, "txtProductCode"), "5012345678900")
+                  End Sub, Sub(dlg) dlg.Close())
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(sales, "grdSales")
+        Dim code As Object = grid(1, 0)
+        sales.Dispose()
+        Assert.Equal("P1002", code)
+    End Sub
+
+    <Fact>
+    Public Sub ChangePasswordRefusesAWrongOldPassword()
+        Dim change As New frmChangePassword
+        change.Show()
+        Ctl(change, "txtOldPassword").Text = "9999"
+        Ctl(change, "txtNewPassword").Text = "4321"
+        Ctl(change, "txtConfirmPassword").Text = "4321"
+        Dim seen As List(Of String) = Answering(Sub() Click(change, "cmdSave"))
+        change.Dispose()
+        Assert.Equal(New String() {AppTitle & ": Not a valid password,please verify"}, seen.ToArray())
+        Assert.Equal("1234", Scalar("Select Usr_Password from User_Logins where Usr_Code='1001'"))
+    End Sub
+End Class
