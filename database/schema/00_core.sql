@@ -17,9 +17,12 @@
 --   select Qty from Stock where Code = @Code;
 --   GO
 --
--- The parameters (optionally in parentheses, `= default` allowed, OUTPUT ignored) are bound by name into each
+-- The parameters (optionally in parentheses, `= default` allowed) are bound by name into each
 -- statement of the body; the body is plain statements separated by ';' (optionally inside BEGIN ... END), with no
--- DECLARE/IF/WHILE. Result sets and row counts of the body go back to the caller. Calls that work:
+-- DECLARE/IF/WHILE. `SET @p = <expression>` and `SELECT @p = <expression> [, @q = ...] [FROM ...]` give a parameter a
+-- new value (the last row's; a SELECT finding no row leaves it as it was). A parameter the caller marks as output
+-- (SqlParameter.Direction = Output; `@p type OUTPUT` in the declaration documents it) comes back with its value at the
+-- end of the body. Result sets and row counts of the body go back to the caller. Calls that work:
 --   Sp_Name 'A1', 2          (bare name at the start of the text)     Exec Sp_Name @Code='A1'
 --   SqlCommand("Sp_Name") with CommandType.StoredProcedure and parameters @Code, @Qty
 -- The stand-in keeps procedures in each database's __procedures table. The database `master` is made from these

@@ -225,3 +225,13 @@ CREATE TABLE FailedLog (FailedLogID int IDENTITY(1,1), FailureDesc ntext, Failur
 -- Reasons offered for a line or overall discount (frmNumPadWithDiscount).
 INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Damaged packaging', 'Discount Reason List');
 INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Manager offer', 'Discount Reason List');
+
+-- The sales screens' price of a line (getProductUnitPrice): @TotP = @PreviousTot + @Quantity times the price of the
+-- largest Number_Of_Items not above @Quantity (as the screens' own fallback query); @Err tells when there is none.
+CREATE PROCEDURE getProductUnitPrice @CentralProductCode varchar(50), @Quantity int, @PreviousTot money = 0,
+    @TotP money OUTPUT, @Err varchar(25) OUTPUT AS
+set @TotP = round(@PreviousTot + @Quantity * (select q.Price from Product_Qty_PriceList q where q.CentralProductCode = @CentralProductCode
+    and q.Is_Deleted = 'N' and q.Number_Of_Items = (select max(q2.Number_Of_Items) from Product_Qty_PriceList q2
+    where q2.CentralProductCode = @CentralProductCode and q2.Number_Of_Items <= @Quantity and q2.Is_Deleted = 'N')), 4);
+set @Err = case when @TotP is null then 'No price for the quantity' else '' end;
+GO

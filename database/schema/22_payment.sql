@@ -122,12 +122,13 @@ CREATE TABLE GiftCardLog (GiftCardLogID int IDENTITY(1,1), GiftCardRef nvarchar(
 GO
 
 CREATE PROCEDURE POSTGIFTCARD @GiftCardRef nvarchar(50), @TransactionValue float, @SalesOrderID int, @Brcode nvarchar(20),
-    @CreatedBy nvarchar(200), @TransactionType nvarchar(50), @Error varchar(500) = '' AS
+    @CreatedBy nvarchar(200), @TransactionType nvarchar(50), @Error varchar(500) = '' OUTPUT AS
 insert into GiftCardMaster (GiftCardRef, Balance, Picked, CreatedDate, Br_Code)
     select @GiftCardRef, 0, 0, getdate(), @Brcode where not exists (select 1 from GiftCardMaster where GiftCardRef = @GiftCardRef);
 update GiftCardMaster set Balance = isNull(Balance, 0) + @TransactionValue where GiftCardRef = @GiftCardRef;
 insert into GiftCardLog (GiftCardRef, TransactionValue, SalesOrderID, TransactionType, Br_Code, CreatedBy)
     values (@GiftCardRef, @TransactionValue, @SalesOrderID, @TransactionType, @Brcode, @CreatedBy);
+set @Error = '';
 GO
 
 -- Loyalty: points earned and redeemed per sale; the customer's running total is Customers.TotalLoyaltyPoints.

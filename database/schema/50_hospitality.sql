@@ -92,3 +92,32 @@ CREATE VIEW QryCustomerStatement AS
     UNION ALL
     SELECT CustId, OrderDate, OrderDate, 'Order', TotalOrderValue + Gratutity - cordiscount, 0, OrderRef FROM TempOrders
     WHERE CustId IS NOT NULL;
+
+-- Staff, their clock-ins, table reservations and the menu, for the staff, reservation and product reports.
+CREATE TABLE Employees (EmpID int IDENTITY(1,1), FirstName nvarchar(50), LastName nvarchar(50), JobTitle nvarchar(50),
+    Status nvarchar(20) DEFAULT 'Active');
+CREATE TABLE EmployeeClockIns (ClockInID int IDENTITY(1,1), EmpID int, ClockInDate datetime, CheckedInTime datetime,
+    CheckedOutTime datetime);
+CREATE TABLE TableReservations (ReservationId int IDENTITY(1,1), CustName nvarchar(100), Telephone nvarchar(30),
+    TableNumbers nvarchar(100), NoOfPeople int, ReservationDate datetime, ReservationTime nvarchar(10),
+    ReservationStatus nvarchar(20), Deposit money DEFAULT 0);
+CREATE TABLE Products (ProductID int IDENTITY(1,1), ProductName nvarchar(100), CategoryID int, ParentName nvarchar(50),
+    Price money, VatRate decimal(18,2), Printer nvarchar(255));
+
+CREATE VIEW QryEmployeesList AS SELECT EmpID, FirstName, LastName, JobTitle, Status FROM Employees;
+CREATE VIEW QryEmployeeWorkingHrs AS
+    SELECT k.EmpID, e.FirstName, e.LastName, k.ClockInDate, k.CheckedInTime, k.CheckedOutTime,
+        datediff(mi, k.CheckedInTime, k.CheckedOutTime) AS MinutesWorked
+    FROM EmployeeClockIns k JOIN Employees e ON e.EmpID = k.EmpID;
+CREATE VIEW QryTablesReservation AS SELECT * FROM TableReservations;
+CREATE VIEW QryReservationDeposit AS SELECT r.*, c.CompanyName, c.Address, c.PostCode FROM TableReservations r, QryCompanyDetails c;
+CREATE VIEW QryProductList AS SELECT ProductID, ProductName, CategoryID, ParentName, Price, VatRate, Printer FROM Products;
+
+-- Orders with what was paid, by day (OrderDate1 dd/mm/yyyy, endid the day) and till; VAT by order.
+CREATE VIEW QryTransactionSummary AS
+    SELECT o.OrderID, convert(varchar(10), o.OrderDate, 103) AS OrderDate1, o.OrderDate AS endid, o.TillNumber,
+        o.EmpID AS EmpPaymentID, o.CustId AS CorporateCustomerID, o.TotalOrderValue, o.Gratutity, o.cordiscount,
+        isNull(p.Cash, 0) AS Cash, isNull(p.CardPayment, 0) AS CardPayment, isNull(p.Cheque, 0) AS Cheque
+    FROM TempOrders o LEFT JOIN PaymentDetails p ON p.OrderId = o.OrderID;
+CREATE VIEW QryVatReport AS
+    SELECT o.OrderID AS Orderid, o.OrderDate, o.OrderDate AS OrderDateValue, o.TotalOrderValue FROM TempOrders o;

@@ -1,6 +1,7 @@
 // SQL Server stand-in: runs T-SQL statements on SQLite. One SQLite file per database name, created on first use from
 // the schema folder's *.sql files (name order). Stored procedures (the form is described in database/schema/00_core.sql)
-// are kept in each database's __procedures table and run by binding their parameters. BACKUP DATABASE name TO DISK = 'path'
+// are kept in each database's __procedures table and run by binding their parameters; SET/SELECT @p = ... give a
+// parameter a new value, which an output parameter carries back to the caller. BACKUP DATABASE name TO DISK = 'path'
 // copies that database's SQLite file.
 using System;
 using System.Collections.Generic;
@@ -132,7 +133,13 @@ namespace SqlServerStandIn
             var w1 = words.Count > 1 ? words[1].Lower : "";
             switch (w0)
             {
-                case "set": case "print": Sink.Done("", 0); return;
+                case "set":
+                    if (words.Count > 1 && words[1].T.StartsWith("@")) { Assign(t, pars); return; }
+                    Sink.Done("", 0); return;
+                case "print": Sink.Done("", 0); return;
+                case "select":
+                    if (words.Count > 2 && words[1].T.StartsWith("@") && words[2].Is("=")) { Assign(t, pars); return; }
+                    break;
                 case "use": Use(words[1].Name); return;
                 case "begin":
                     if (w1 == "tran" || w1 == "transaction" || words.Count == 1) { Begin(); return; }
@@ -249,6 +256,49 @@ namespace SqlServerStandIn
             }
         }
 
+        class Capture : ISink
+        {
+            public List<object[]> Got = new List<object[]>();
+            public void Rows(List<Column> cols, List<object[]> rows) { Got.AddRange(rows); }
+            public void Done(string verb, long count) { }
+            public void Database(string oldDb, string newDb) { }
+            public void Transaction(int kind, long id) { }
+        }
+
+        // SET @p = expr, SELECT @p = expr [, @q = expr ...] [FROM ...]: the expressions run on SQLite with the parameters
+        // bound, and their values (of the last row; a SELECT finding no row leaves the parameters as they were) go into
+        // the parameters.
+        void Assign(List<Tok> t, Dictionary<string, object> pars)
+        {
+            int start = t.FindIndex(x => x.K != K.Ws), item = start + 1, d = 0, end = t.Count;
+            bool set = t[start].Is("set");
+            var targets = new List<string>();
+            var exprs = new List<string>();
+            for (int i = start + 1; i <= t.Count; i++)
+            {
+                if (i < t.Count)
+                {
+                    if (t[i].Is("(")) d++; else if (t[i].Is(")")) d--;
+                    if (d != 0 || !(t[i].Is(",") || (!set && t[i].Is("from")))) continue;
+                }
+                var a = t.GetRange(item, i - item);
+                var target = a.FirstOrDefault(x => x.K != K.Ws);
+                int eq = a.FindIndex(x => x.Is("="));
+                if (target == null || !target.T.StartsWith("@") || eq < 0 || a.IndexOf(target) > eq)
+                    throw new SqlError("Incorrect syntax near '" + SqlText.Join(a).Trim() + "': each item must be @variable = expression.", 102);
+                if (pars == null || !pars.ContainsKey(target.Lower)) throw new SqlError("Must declare the scalar variable \"" + target.T + "\".", 137);
+                targets.Add(target.Lower);
+                exprs.Add(SqlText.Join(a.Skip(eq + 1)));
+                item = i + 1;
+                if (i == t.Count || t[i].Is("from")) { end = i; break; }
+            }
+            var rows = new Capture();
+            Run(SqlText.Translate("SELECT " + string.Join(",", exprs) + " " + SqlText.Join(t.Skip(end))), pars, rows);
+            if (rows.Got.Count > 0)
+                for (int i = 0; i < targets.Count; i++) pars[targets[i]] = rows.Got[rows.Got.Count - 1][i];
+            Sink.Done("", 0);
+        }
+
         static object ToSqlite(object v)
         {
             if (v is DateTime) return Functions.Fmt((DateTime)v);
@@ -342,7 +392,8 @@ namespace SqlServerStandIn
             CallProcedure(name, args);
         }
 
-        public void CallProcedure(string name, List<KeyValuePair<string, object>> args)
+        // Runs a procedure; gives its parameters' values after the body ran (SET/SELECT @p = ... changes them).
+        public Dictionary<string, object> CallProcedure(string name, List<KeyValuePair<string, object>> args)
         {
             var p = FindProcedure(name);
             if (p == null) throw new SqlError("Could not find stored procedure '" + name + "'.", 2812);
@@ -363,6 +414,7 @@ namespace SqlServerStandIn
             var m = Regex.Match(body, @"^\s*begin\s+(?!tran)(.*)\bend\s*;?\s*$", RegexOptions.IgnoreCase | RegexOptions.Singleline);
             if (m.Success) body = m.Groups[1].Value;
             Batch(body, vals);
+            return vals;
         }
 
         // BACKUP DATABASE name TO DISK = 'path' [WITH ...]: a copy of that database's SQLite file at path. A Windows path

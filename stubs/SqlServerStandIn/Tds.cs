@@ -1,5 +1,5 @@
 // SQL Server stand-in: one client connection speaking TDS 7.4 (the part of it System.Data.SqlClient uses):
-// PRELOGIN (no encryption), LOGIN7, SQL batches, RPC (sp_executesql and procedures by name), transaction manager
+// PRELOGIN (no encryption), LOGIN7, SQL batches, RPC (sp_executesql and procedures by name, output parameters), transaction manager
 // requests, attention. Results are typed from the SQLite columns' declared types, or from their values.
 using System;
 using System.Collections.Generic;
@@ -270,6 +270,56 @@ namespace SqlServerStandIn
             }
         }
 
+        // RETURNVALUE: an output parameter's value, typed as the client declared it (ti: its TYPE_INFO as sent, one of
+        // the types Session.TypeInfo lets through).
+        public void ReturnValue(int ordinal, string name, byte[] ti, object v)
+        {
+            Token(0xAC); W.Write((ushort)ordinal); BVarchar(W, name); W.Write((byte)0x01);
+            W.Write(0); W.Write((ushort)0x09); W.Write(ti);
+            bool nul = v == null || v is DBNull;
+            var inv = CultureInfo.InvariantCulture;
+            switch (ti[0])
+            {
+                case 0x26:
+                    var l = nul ? null : ToLong(v);
+                    if (l == null) { W.Write((byte)0); return; }
+                    W.Write(ti[1]);
+                    if (ti[1] == 1) W.Write((byte)l.Value); else if (ti[1] == 2) W.Write((short)l.Value); else if (ti[1] == 4) W.Write((int)l.Value); else W.Write(l.Value);
+                    return;
+                case 0x6D:
+                    if (ti[1] == 8) { Value(new ColType { T = T.Float }, v); return; }
+                    double f;
+                    if (nul || !double.TryParse(Convert.ToString(v, inv), NumberStyles.Float, inv, out f)) { W.Write((byte)0); return; }
+                    W.Write((byte)4); W.Write((float)f); return;
+                case 0x6E:
+                    decimal m;
+                    if (nul || !decimal.TryParse(Convert.ToString(v, inv), NumberStyles.Float, inv, out m)) { W.Write((byte)0); return; }
+                    var units = (long)decimal.Round(m * 10000, MidpointRounding.AwayFromZero);
+                    W.Write(ti[1]);
+                    if (ti[1] == 4) W.Write((int)units); else { W.Write((int)(units >> 32)); W.Write((uint)units); }
+                    return;
+                case 0x68: Value(new ColType { T = T.Bit }, v); return;
+                case 0x6F: Value(new ColType { T = T.DateTime }, v); return;
+                case 0x6A: case 0x6C: Value(new ColType { T = T.Decimal, Prec = ti[2], Scale = ti[3] }, v); return;
+                default:   // character and binary types
+                    {
+                        int max = BitConverter.ToUInt16(ti, 1);
+                        bool bin = ti[0] == 0xA5 || ti[0] == 0xAD;
+                        var b = nul ? null : bin ? (v as byte[] ?? Encoding.UTF8.GetBytes(Str(v))) : (ti[0] == 0xE7 || ti[0] == 0xEF ? Encoding.Unicode : Encoding.GetEncoding(1252)).GetBytes(Str(v));
+                        if (max == 0xFFFF)
+                        {
+                            if (b == null) { W.Write(ulong.MaxValue); return; }
+                            W.Write((ulong)b.Length);
+                            if (b.Length > 0) { W.Write(b.Length); W.Write(b); }
+                            W.Write(0); return;
+                        }
+                        if (b == null) { W.Write((ushort)0xFFFF); return; }
+                        if (b.Length > max) Array.Resize(ref b, max);
+                        W.Write((ushort)b.Length); W.Write(b); return;
+                    }
+            }
+        }
+
         static long? ToLong(object v)
         {
             if (v is bool) return (bool)v ? 1 : 0;
@@ -305,7 +355,7 @@ namespace SqlServerStandIn
                         case 0x12: PreLogin(); break;
                         case 0x10: Login(msg); break;
                         case 0x01: Answer(w => engine.Batch(Encoding.Unicode.GetString(msg, Headers(msg), msg.Length - Headers(msg)), null), false); break;
-                        case 0x03: Answer(w => Rpc(msg), true); break;
+                        case 0x03: Answer(w => Rpc(msg, w), true); break;
                         case 0x0E: Answer(w => Tm(msg), false); break;
                         case 0x06:
                             var a = new TdsWriter();
@@ -465,7 +515,7 @@ namespace SqlServerStandIn
 
         // ---- RPC ----
 
-        void Rpc(byte[] m)
+        void Rpc(byte[] m, TdsWriter w)
         {
             var r = new BinaryReader(new MemoryStream(m), Encoding.Unicode);
             r.BaseStream.Position = Headers(m);
@@ -475,12 +525,13 @@ namespace SqlServerStandIn
             else proc = Encoding.Unicode.GetString(r.ReadBytes(nameLen * 2));
             r.ReadUInt16();   // option flags
             var args = new List<KeyValuePair<string, object>>();
+            var outs = new List<Tuple<int, string, byte[]>>();   // output parameters: position, name as sent, TYPE_INFO
             while (r.BaseStream.Position < r.BaseStream.Length)
             {
                 var b = r.ReadByte();
                 if (b == 0x80 || b == 0xFF) break;   // a further request in the batch: not used by the client
                 var name = Encoding.Unicode.GetString(r.ReadBytes(b * 2));
-                r.ReadByte();   // status flags
+                if ((r.ReadByte() & 0x01) != 0) outs.Add(Tuple.Create(args.Count, name, TypeInfo(m, (int)r.BaseStream.Position)));   // by reference: output
                 args.Add(new KeyValuePair<string, object>(name == "" ? null : name.ToLowerInvariant(), ReadValue(r)));
             }
             if (proc == null && procId != 10) throw new SqlError("The stand-in runs only sp_executesql among the special procedures (asked for id " + procId + ").", 2812);
@@ -490,11 +541,30 @@ namespace SqlServerStandIn
                 var pars = new Dictionary<string, object>();
                 foreach (var a in args.Skip(2)) if (a.Key != null) pars[a.Key] = a.Value;
                 engine.Batch(args[0].Value.ToString(), pars);
+                foreach (var o in outs) { object v; pars.TryGetValue(o.Item2.ToLowerInvariant(), out v); w.ReturnValue(o.Item1, o.Item2, o.Item3, v); }
                 return;
             }
             var t = SqlText.Tokenize(proc);
             var last = t.Last(x => x.K == K.Word || x.K == K.Quoted);
-            engine.CallProcedure(last.Name, args.Where(a => a.Key != "@return_value").ToList());
+            var vals = engine.CallProcedure(last.Name, args.Where(a => a.Key != "@return_value").ToList());
+            foreach (var o in outs) { object v; vals.TryGetValue(o.Item2.ToLowerInvariant(), out v); w.ReturnValue(o.Item1, o.Item2, o.Item3, v); }
+        }
+
+        // The TYPE_INFO of a parameter starting at m[at], for the types an output parameter can be returned as.
+        static byte[] TypeInfo(byte[] m, int at)
+        {
+            int len;
+            switch (m[at])
+            {
+                case 0x26: case 0x68: case 0x6D: case 0x6E: case 0x6F: len = 2; break;
+                case 0x6A: case 0x6C: len = 4; break;
+                case 0xA5: case 0xAD: len = 3; break;
+                case 0xE7: case 0xEF: case 0xA7: case 0xAF: len = 8; break;
+                default: throw new SqlError("The stand-in cannot return an output parameter of TDS type 0x" + m[at].ToString("X2") + ".", 8000);
+            }
+            var ti = new byte[len];
+            Array.Copy(m, at, ti, 0, len);
+            return ti;
         }
 
         static object ReadValue(BinaryReader r)

@@ -19,9 +19,11 @@ Public Class BackOfficeTests
         CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
     End Sub
 
-    ''' <summary>Starts the main screen (its Load connects and asks for the login), unless it is running.</summary>
+    ''' <summary>Starts the main screen (its Load connects and asks for the login), unless it is showing.</summary>
     Private Function Start(Optional ByVal onLogin As Action(Of Form) = Nothing) As List(Of String)
-        If NewMainScreen IsNot Nothing Then Return New List(Of String)
+        If NewMainScreen IsNot Nothing AndAlso NewMainScreen.Visible Then Return New List(Of String)
+        If NewMainScreen IsNot Nothing Then NewMainScreen.Dispose()
+        If Conn.State = 1 Then Conn.Close()
         If onLogin Is Nothing Then onLogin = Sub(dlg) LogIn(dlg, "1234")
         Return Answering(Sub()
                              NewMainScreen = New frmMain
@@ -32,7 +34,6 @@ Public Class BackOfficeTests
     <Fact>
     Public Sub StartRefusesWrongPasscodeThenShowsTheMenusOfTheSeededUser()
         If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        If Conn.State = 1 Then Conn.Close()
         Dim refusedUser As Object = Nothing
         Dim seen As List(Of String) = Start(Sub(dlg)
                                                 LogIn(dlg, "9999")

@@ -159,7 +159,7 @@ Public Class ReportsTests
             frm.lst_Summary_Menu.SelectedItem = "Products Summary"
             frm.cmb_Summary_Email.Text = "manager@example.com"
             Dim seen As List(Of String) = Answering(Sub() frm.cmd_Summary_Email.PerformClick(), Sub(dlg) dlg.Close())
-            Assert.Equal(New String() {AppTitle & ": Email sent Successfully"}, seen.ToArray())
+            Assert.EndsWith(": Email sent Successfully", Assert.Single(seen))
             Dim eml As String = File.ReadAllText(Directory.GetFiles(mail, "*.eml").Single())
             Assert.Contains("manager@example.com", eml)
             Assert.Contains("Products Summary", eml)

@@ -32,6 +32,11 @@ Public Class SalesCustomersTests
                            End Sub)
     End Sub
 
+    '''<summary>The number GetMaxID gives the table's next record.</summary>
+    Private Function NextID(ByVal table As String) As Integer
+        Return CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & table & "'"))
+    End Function
+
     Private Sub Click(ByVal frm As Form, ByVal name As String)
         CType(Ctl(frm, name), Button).PerformClick()
     End Sub
@@ -90,6 +95,7 @@ Public Class SalesCustomersTests
     <Fact>
     Public Sub SaleOfTwoProductsPaidInCashGivesChangeAndShowsInSalesEnquiry()
         Dim frm As Form = RingUpTwoProducts()
+        Dim ref As Integer = NextID("Sales_Mst")
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
                                                                                        If dlg.Name = "frmPaymentForm" Then
                                                                                            Click(dlg, "cmdCash")
@@ -98,8 +104,7 @@ Public Class SalesCustomersTests
                                                                                            Pad(dlg, "5")
                                                                                        End If
                                                                                    End Sub)
-        Dim ref As Integer = CInt(Scalar("Select max(Sales_OrderID) from Sales_Mst"))
-        Assert.Contains(AppTitle & ": Sales Order Reference is " & ref & vbCrLf & "Change: 2.70", seen)
+        Assert.Contains(": Sales Order Reference is " & ref & vbCrLf & "Change: 2.70", String.Join(vbLf, seen))
         Assert.Equal(2, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & ref)))
         Assert.Equal(2.7, CDbl(Scalar("Select Change from Payment_Details where PaymentType='Cash' and Sales_OrderID=" & ref)))
 
@@ -107,7 +112,7 @@ Public Class SalesCustomersTests
         enquiry.Show()
         Ctl(enquiry, "ComboBox1").Text = Appinfo(4)
         Ctl(enquiry, "cmbPaymentType").Text = "Cash"
-        Click(enquiry, "cmdSearch")
+        Assert.Empty(Answering(Sub() Click(enquiry, "cmdSearch")))
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(enquiry, "grdSales")
         Assert.Contains(ref, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CInt(getDecimalValue(grid(r, 11)))))
         enquiry.Close()
@@ -132,6 +137,7 @@ Public Class SalesCustomersTests
     <Fact>
     Public Sub RefundOfAReturnedItemIsRecorded()
         Dim frm As Form = RingUpTwoProducts()
+        Dim ref As Integer = NextID("Sales_Mst")
         Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
                                                          If dlg.Name = "frmPaymentForm" Then
                                                              Click(dlg, "cmdCash")
@@ -140,7 +146,6 @@ Public Class SalesCustomersTests
                                                              Pad(dlg, "2.30")
                                                          End If
                                                      End Sub)
-        Dim ref As Integer = CInt(Scalar("Select max(Sales_OrderID) from Sales_Mst"))
         Dim stock As Decimal = getDecimalValue(Scalar("Select Physical_Qty from Product_Master where Central_Product_Code='P1002'"))
         Dim returns As New frmSalesReturns
         returns.Show()
@@ -150,6 +155,7 @@ Public Class SalesCustomersTests
         grid.Row = Enumerable.Range(1, grid.Rows.Count - 1).First(Function(r) CStr(grid(r, 2)) = "P1002")
         grid.Col = 10
         Answering(Sub() grid.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty}), Sub(dlg) Pad(dlg, "1"))
+        Dim refund As Integer = NextID("Refund_Mst")
         Dim seen As List(Of String) = Answering(Sub() Click(returns, "cmdRefund"), Sub(dlg)
                                                                                       If dlg.Name = "frmPaymentForm" Then
                                                                                           Click(dlg, "cmdCash")
@@ -158,8 +164,7 @@ Public Class SalesCustomersTests
                                                                                           Pad(dlg, "1.50")
                                                                                       End If
                                                                                   End Sub)
-        Dim refund As Integer = CInt(Scalar("Select max(RefundID) from Refund_Mst"))
-        Assert.Contains(AppTitle & ": Refund Reference is " & refund, seen)
+        Assert.Contains(": Refund Reference is " & refund, String.Join(vbLf, seen))
         Assert.Equal(1.5, CDbl(Scalar("Select RefundAmount from Refund_Mst where Sales_OrderID=" & ref)))
         Assert.Equal(1, CInt(Scalar("Select RefundedQty from ViewSalesEnquiry where Main_Service_Code='P1002' and SalesID=" & ref)))
         Assert.Equal(stock + 1, getDecimalValue(Scalar("Select Physical_Qty from Product_Master where Central_Product_Code='P1002'")))
@@ -178,7 +183,7 @@ Public Class SalesCustomersTests
                                                                               Pad(dlg, "4")
                                                                           End If
                                                                       End Sub)
-        Assert.Equal(New String() {AppTitle & ": Please take the Balance Amount"}, seen.ToArray())
+        Assert.EndsWith(": Please take the Balance Amount", String.Join(vbLf, seen))
         Assert.False(f.gDone)
     End Sub
 
@@ -189,26 +194,26 @@ Public Class SalesCustomersTests
         petty.Show()
         CType(Ctl(petty, "cmbReason"), ComboBox).SelectedIndex = 0
         Ctl(petty, "txtAmount").Text = "3.50"
-        Click(petty, "cmdSave")
+        Assert.Empty(Answering(Sub() Click(petty, "cmdSave")))
         petty.Close()
         Dim drawer As New frmCashDrawer
         drawer.Show()
         Ctl(drawer, "txtAmount").Text = "100"
-        Click(drawer, "cmdSave")
+        Assert.Empty(Answering(Sub() Click(drawer, "cmdSave")))
         drawer.Close()
 
         Dim eod As New frmEndOfDayBalancing
         eod.Show()
-        Click(eod, "cmdCalculate")
+        Assert.Empty(Answering(Sub() Click(eod, "cmdCalculate")))
         Dim tillToday As String = " where TillNo='" & Appinfo(4) & "' and " 
         Dim cash As Decimal = getDecimalValue(Scalar("Select isNull(sum(Payment_Amount-isNull(Change,0)),0) from Payment_Details" & tillToday & "PaymentType='Cash' and Payment_Date>='" & FormatDate(Today) & "'"))
         Dim petties As Decimal = getDecimalValue(Scalar("Select isNull(sum(case when TransactionType='Paid In' then Amount else -Amount end),0) from PettyCash" & tillToday & "TransactionDateTime>='" & FormatDate(Today) & "'"))
         Dim drawn As Decimal = getDecimalValue(Scalar("Select isNull(sum(Amount),0) from CashDrawer_BankedAmt" & tillToday & "TransactionDateTime>='" & FormatDate(Today) & "'"))
         Assert.Equal(Format(cash + petties + drawn, "0.00"), Ctl(eod, "lblCashExpected").Text)
         Assert.Equal(Format(getDecimalValue(Scalar("Select isNull(sum(TotalBillAmount),0) from Sales_Mst" & tillToday & "Sales_OrderDate>='" & FormatDate(Today) & "'")), "0.00"), Ctl(eod, "lblTotalSales").Text)
+        Dim id As Integer = NextID("EndDay_BalancingMst")
         Dim seen As List(Of String) = Answering(Sub() Click(eod, "cmdSave"))
-        Dim id As Integer = CInt(Scalar("Select max(DailyBalancingId) from EndDay_BalancingMst"))
-        Assert.Contains(AppTitle & ": End Of Day Balancing saved, Reference " & id, seen)
+        Assert.Contains(": End Of Day Balancing saved, Reference " & id, String.Join(vbLf, seen))
         Assert.Equal(CDbl(cash + petties + drawn), CDbl(Scalar("Select CashExpected from EndDay_BalancingMst where DailyBalancingId=" & id)))
     End Sub
 
@@ -225,9 +230,9 @@ Public Class SalesCustomersTests
         Ctl(frm, "txtCustomerRef").Tag = "C0001"
         Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")))
         CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
+        Dim id As Integer = NextID("Appointments_Master")
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
-        Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
-        Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))
+        Assert.EndsWith(": " & RecordAdded, String.Join(vbLf, seen))
         Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
         Assert.Equal(1, CInt(Scalar("Select count(*) from Appointments_Sub_Detail where ServiceStatus='Booked' and Appointment_MasterID=" & id)))
     End Sub

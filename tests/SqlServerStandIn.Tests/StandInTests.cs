@@ -126,6 +126,30 @@ namespace SqlServerStandIn.Tests
         }
 
         [Fact]
+        public void OutputParametersComeBackFromTheProcedure()
+        {
+            using (var cn = Open("OutTest"))
+            {
+                Exec(cn, "CREATE PROCEDURE Sp_OutTestPrice @Id int, @Qty int, @Total money OUTPUT, @Name varchar(50) OUTPUT, @Found int OUTPUT AS\n" +
+                    "set @Name = 'none';\nselect @Total = @Qty * Price, @Name = Name, @Found = Id from OutTest where Id = @Id");
+                var cmd = new SqlCommand("Sp_OutTestPrice", cn) { CommandType = CommandType.StoredProcedure };
+                cmd.Parameters.AddWithValue("@Id", 1);
+                cmd.Parameters.AddWithValue("@Qty", 3);
+                cmd.Parameters.Add("@Total", SqlDbType.Money).Direction = ParameterDirection.Output;
+                cmd.Parameters.Add("@Name", SqlDbType.VarChar, 50).Direction = ParameterDirection.Output;
+                cmd.Parameters.Add("@Found", SqlDbType.Int).Direction = ParameterDirection.Output;
+                cmd.ExecuteNonQuery();
+                Assert.Equal(4.50m, (decimal)cmd.Parameters["@Total"].Value);
+                Assert.Equal("Tea", cmd.Parameters["@Name"].Value);
+                Assert.Equal(1, cmd.Parameters["@Found"].Value);
+                cmd.Parameters["@Id"].Value = 9;   // no row: the SELECT leaves the values as they were
+                cmd.ExecuteNonQuery();
+                Assert.Equal("none", cmd.Parameters["@Name"].Value);
+                Assert.Equal(DBNull.Value, cmd.Parameters["@Total"].Value);
+            }
+        }
+
+        [Fact]
         public void RolledBackTransactionLeavesNoChange()
         {
             using (var cn = Open("TranTest"))

@@ -9,7 +9,7 @@ Imports System.Threading
 ''' TableManagementTest, and answering the message boxes a handler opens.
 ''' </summary>
 Public Module Support
-    Public Const ConnStr As String = "Driver={SQL Server};Server=127.0.0.1;Database=TableManagementDev1;Uid=sa;Pwd=x"
+    Public Const ConnStr As String = "Driver={SQL Server};Server=127.0.0.1;Database=TableManagementTest;Uid=sa;Pwd=x"
 
     Public Function RepoRoot() As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
