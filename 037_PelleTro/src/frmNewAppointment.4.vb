@@ -443,13 +443,20 @@ Partial Public Class frmNewAppointment
         AddOrUpdateRecord(True)
         If SelectedAppointmentID = 0 Then Exit Sub
         Mode = "Modify"
+        ' The till's payment screen takes a whole amount: the deposit is keyed first.
+        Dim pad As New frmNumPad
+        pad.CallingForm = "Deposit Amount"
+        pad.DisplayDiscountType = False
+        pad.ShowDialog()
+        If pad.ClickedClose Or pad.EnteredDiscount <= 0 Then Exit Sub
         Dim f As New frmPaymentForm_1
         f.gPaymentCalledFrom = "Customer Payments"
-        f.gTotalBillAmt = getDecimalValue(lblBalance.Text)
+        f.gTotalBillAmt = pad.EnteredDiscount
         f.gCustomerAccNo = getStringValue(txtCustomerRef.Tag)
         f.ShowDialog()
         If Not f.gDone Then Exit Sub
-        Dim Paid As Decimal = f.gTotalPaidAmt - f.gChange
+        ' The till's screen gives what was paid less the change.
+        Dim Paid As Decimal = f.gTotalPaidAmt
         For Each Line As String In Split(f.gPaymentDetails, "~~~```")
             If Len(Line) > 0 Then
                 Dim Cells() As String = Split(Line, "¬¬¬```")

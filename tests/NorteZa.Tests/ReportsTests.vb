@@ -74,7 +74,10 @@ Public Class ReportsTests
         Dim rows As Integer
         Assert.Empty(ShowAndPrint(frm.cmd_Print_Sales, rows))
         Assert.Equal(1, rows)
-        Assert.Contains("Sold in June", NewestSpool(since))
+        Dim printed As String = NewestSpool(since)
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990001")
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990001")
+        Assert.Contains("Sold in June", printed)
         frm.Close()
     End Sub
 
@@ -94,6 +97,7 @@ Public Class ReportsTests
         Assert.Empty(ShowAndPrint(frm.cmd_Print_Inventory, rows))
         Assert.Equal(1, rows)
         Dim printed As String = NewestSpool(since)
+        ExcuteQry_SqlConn_Scalar("Delete from Stock_Transactions where Reference='Report test'")
         Assert.Contains("P1002", printed)
         Assert.DoesNotContain("P1001", printed)
         frm.Close()

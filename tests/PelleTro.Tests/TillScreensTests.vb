@@ -14,7 +14,9 @@ Public Class TillScreensTests
     Public Sub New()
         If Conn.State = 0 Then OpenConnection()
         If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
+        ModColorSchemes.PrcModeSetcolours()
         GetBranchCodeDefined()
+        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
         gUserID = "1001"
     End Sub
 
@@ -53,11 +55,22 @@ Public Class TillScreensTests
         Ctl(frm, "txtCustomerRef").Tag = "C0001"
         Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")))
         CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
+        Assert.Equal("25.00", Ctl(frm, "lblBalance").Text)
+        Dim dbg As String = ""
+        ' A deposit of 10.00, paid with a 20.00 note.
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdDeposit"), Sub(dlg)
-                                                                                    Ctl(dlg, "txtNumPad").Text = "1000"
-                                                                                    Click(dlg, "cmdCash")
+                                                                                    If TypeOf dlg Is frmNumPad Then
+                                                                                        Ctl(dlg, "txtDiscount").Text = "10"
+                                                                                        Click(dlg, "cmdOK")
+                                                                                    Else
+                                                                                        Ctl(dlg, "txtNumPad").Text = "2000"
+                                                                                        Click(dlg, "cmdCash")
+                                                                                        Dim pf As frmPaymentForm_1 = dlg
+                                                                                        dbg = pf.gDone & " " & pf.gTotalPaidAmt & " " & pf.gChange & " " & pf.gTotalBillAmt & " " & Ctl(dlg, "lblPaidAmt").Text & " " & Ctl(dlg, "lblChange").Text & " " & Ctl(dlg, "lblBalanceToPay").Text
+                                                                                    End If
                                                                                 End Sub)
         Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))
+        Assert.Equal("", dbg)
         Assert.Contains(AppTitle & ": Deposit of 10.00 taken", seen)
         Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
         Assert.Equal(10D, CDec(Scalar("Select Deposit from Appointments_Master where AppointmentID=" & id)))
@@ -121,26 +134,47 @@ Public Class TillScreensTests
         Assert.Equal(100D, CDec(Scalar("Select sum(Amount) from EndDay_BalancingDtl where LineType='Denomination' and DailyBalancingId=" & id)))
     End Sub
 
+    ''' <summary>Records a cash sale of 2.30 on this till now (paid 5.00, change 2.70) and returns its number.</summary>
+    Private Function CashSale() As Integer
+        Dim ref As Integer = CInt(getDecimalValue(Scalar("Select isNull(max(Sales_OrderID),0) from Sales_Mst"))) + 1
+        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,TotalBillAmount,PaidAmount,Change,Cust_Id) values (@p0,getdate(),@p1,'1001',2.3,5,2.7,'')", ref, Appinfo(4))
+        ParamExecute("Insert into Payment_Details(Sales_OrderID,PaymentType,Payment_Amount,Payment_Date,TillNo,PaymentFor,Change) values (@p0,'Cash',5,getdate(),@p1,'Sales',2.7)", ref, Appinfo(4))
+        Return ref
+    End Function
+
     <Fact>
-    Public Sub XReadingPrintsTheTakingsAndZReadingStartsANewPeriod()
-        Dim before As Integer = Printed().Length
+    Public Sub XAndZReadingsPrintTheTakingsSinceTheLastZReading()
         Dim admin As New frmAdmin
         admin.Show()
+        ' A Z reading closes what went before; then one sale of 2.30 in cash.
+        Answering(Sub() Click(admin, "cmdZReading"))
+        Threading.Thread.Sleep(1100)
+        CashSale()
+        Dim before As Integer = Printed().Length
         Assert.Empty(Answering(Sub() Click(admin, "cmdXReading")))
         Answering(Sub() Click(admin, "cmdZReading"))
         admin.Dispose()
         Dim files As String() = Printed()
         Assert.Equal(before + 2, files.Length)
-        Assert.Contains("X Reading", File.ReadAllText(files(files.Length - 2)))
-        Assert.Contains("Z Reading", File.ReadAllText(files(files.Length - 1)))
-        Assert.False(IsDBNull(Scalar("Select LastZReading from TillSettings where TillNo='" & Appinfo(4) & "'")))
+        Dim x As String = File.ReadAllText(files(files.Length - 2)), z As String = File.ReadAllText(files(files.Length - 1))
+        Assert.Contains("X Reading", x)
+        Assert.Contains("Z Reading", z)
+        For Each reading As String In New String() {x, z}
+            Assert.Matches("Reading +\| " & Appinfo(4) & " +\| [^|]+\| 1 +\| 2\.3", reading)
+            Assert.Matches("Cash +\| 2\.3", reading)
+        Next
+        ' The next X reading starts after this Z reading.
+        admin = New frmAdmin
+        admin.Show()
+        Answering(Sub() Click(admin, "cmdXReading"))
+        admin.Dispose()
+        files = Printed()
+        Assert.Matches("X Reading +\| " & Appinfo(4) & " +\| [^|]+\| 0 ", File.ReadAllText(files(files.Length - 1)))
     End Sub
 
     <Fact>
     Public Sub SalesEnquiryFindsTodaysSaleByNumber()
-        Dim ref As Integer = CInt(getDecimalValue(Scalar("Select isNull(max(Sales_OrderID),0) from Sales_Mst"))) + 1
-        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,TotalBillAmount,PaidAmount,Change,Cust_Id) values (@p0,getdate(),@p1,'1001',2.3,5,2.7,'')", ref, Appinfo(4))
-        ParamExecute("Insert into Payment_Details(Sales_OrderID,PaymentType,Payment_Amount,Payment_Date,TillNo,PaymentFor,Change) values (@p0,'Cash',5,getdate(),@p1,'Sales',2.7)", ref, Appinfo(4))
+        Dim ref As Integer = CashSale()
         Dim enquiry As New frmSalesEnquiry
         enquiry.Show()
         Ctl(enquiry, "ComboBox1").Text = Appinfo(4)
@@ -155,24 +189,25 @@ Public Class TillScreensTests
 
     <Fact>
     Public Sub TillSettingsChangeTheReceiptPrinter()
+        ' The till starts with no receipt printer set; POSPrinter is the printer this machine has.
+        ParamExecute("Update TillSettings set Sales='' where TillNo=@p0", Appinfo(4))
         Dim settings As New frmPrinterSettings
         settings.Show()
-        Ctl(settings, "cmbSales").Text = "ReceiptPrinter2"
+        Assert.Equal("", Ctl(settings, "cmbSales").Text)
+        Ctl(settings, "cmbSales").Text = "POSPrinter"
         Dim seen As List(Of String) = Answering(Sub() Click(settings, "cmdSave"))
         settings.Dispose()
         Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
-        Try
-            Dim petty As New frmPettyCash
-            petty.Show()
-            CType(Ctl(petty, "cmbReason"), ComboBox).Text = "Stationery"
-            Ctl(petty, "txtAmount").Text = "1.00"
-            Answering(Sub() Click(petty, "cmdSave"))
-            petty.Dispose()
-            Dim files As String() = Printed()
-            Assert.StartsWith("Printer: ReceiptPrinter2", File.ReadAllText(files(files.Length - 1)))
-        Finally
-            ParamExecute("Update TillSettings set Sales='POSPrinter' where TillNo=@p0", Appinfo(4))
-        End Try
+        Assert.Equal("POSPrinter", Scalar("Select Sales from TillSettings where TillNo='" & Appinfo(4) & "'"))
+
+        Dim petty As New frmPettyCash
+        petty.Show()
+        CType(Ctl(petty, "cmbReason"), ComboBox).Text = "Stationery"
+        Ctl(petty, "txtAmount").Text = "1.00"
+        Answering(Sub() Click(petty, "cmdSave"))
+        petty.Dispose()
+        Dim files As String() = Printed()
+        Assert.StartsWith("Printer: POSPrinter", File.ReadAllText(files(files.Length - 1)))
     End Sub
 
     <Fact>
@@ -187,8 +222,6 @@ Public Class TillScreensTests
         link.Dispose()
         Assert.Equal("P1002", Scalar("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='5012345678900' and Is_Deleted='N'"))
 
-        ModColorSchemes.PrcModeSetcolours()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
         Dim sales As New frmSales
         Answering(Sub()
                       sales.Show()
