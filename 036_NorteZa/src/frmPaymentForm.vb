@@ -1,4 +1,4 @@
-Public Class frmPaymentForm
+﻿Public Class frmPaymentForm
 
     ''' <summary>
     ''' The caller sets the mode, account, sales ref and bill total before showing the form. It
@@ -175,6 +175,18 @@ Public Class frmPaymentForm
         ' ClickedClose means the pad was cancelled, and nothing is changed.
         If frmNumPadObj.ClickedClose = True Then Exit Sub
 
+        ' With the branch's swipe feature, a card amount is taken through the card terminal first
+        ' (frmTakePaymentCardPresent); only a completed one is added, its auth code as the details.
+        Dim CardAuthCode As String = ""
+        If PaymentButton Is cmdCard And gHasSwipeFeature And frmNumPadObj.EnteredDiscount > 0 Then
+            Dim CardScreen As New frmTakePaymentCardPresent
+            CardScreen.PayAmount = frmNumPadObj.EnteredDiscount
+            CardScreen.TransactionTypeForValidating = IIf(gPaymentCalledFrom = "Refund", "Refund", "Sales")
+            CardScreen.ShowDialog()
+            If Not CardScreen.SuccessFullTransaction Then Exit Sub
+            frmNumPadObj.EnteredDiscount = CardScreen.PayAmount
+            CardAuthCode = CardScreen.AutorizationCode
+        End If
 
         ' This compares against the raw caption, mnemonic included. Only a cheque is capped at the
         ' balance; other types may overpay, and the excess shows as change.
@@ -206,7 +218,7 @@ Public Class frmPaymentForm
             If PrevRow = 0 Then
                 grdPayment.Rows.Add()
                 grdPayment.Item(grdPayment.Rows.Count - 1, 2) = Replace(PaymentButton.Text, "&", "")
-                grdPayment.Item(grdPayment.Rows.Count - 1, 3) = ""
+                grdPayment.Item(grdPayment.Rows.Count - 1, 3) = CardAuthCode
                 grdPayment.Item(grdPayment.Rows.Count - 1, 4) = Format(frmNumPadObj.EnteredDiscount, "0.00")
                 PrevRow = grdPayment.Rows.Count - 1
             Else

@@ -64,7 +64,7 @@ CREATE TABLE TillSettings (
 CREATE TABLE User_Logins (
     Usr_Code nvarchar(20), Usr_Password nvarchar(50), Usr_Title nvarchar(10), Usr_FName nvarchar(50), Usr_MName nvarchar(50),
     Usr_LName nvarchar(50), Usr_PostCode nvarchar(20), Usr_PhoneNo nvarchar(30), Usr_MobileNo nvarchar(30),
-    Is_Deleted nvarchar(1), AccessGroup nvarchar(50), SwipeID nvarchar(50), ExternalEmployee bit, Amount money,
+    Is_Deleted nvarchar(1) DEFAULT 'N', AccessGroup nvarchar(50), SwipeID nvarchar(50), ExternalEmployee bit, Amount money,
     SalaryType nvarchar(20), UserBiometric1 ntext, UserBiometric2 ntext, ModifiedBy nvarchar(20), ModifiedDateTime datetime);
 
 CREATE TABLE AccessRights_Employees (AccessRightID int IDENTITY(1,1), User_Code nvarchar(50), AccessRightScreen nvarchar(100), AccessTrue bit);

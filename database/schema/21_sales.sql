@@ -12,18 +12,34 @@ CREATE TABLE Product_Master (
     NonStockableItem nvarchar(1), FamilyGroupName nvarchar(50), HasNoDiscount bit, PopUpNotes nvarchar(255),
     BackColor nvarchar(30), ForeColor nvarchar(30), Prod_Image image, Is_Deleted nvarchar(1));
 
-CREATE TABLE Product_Supplier_BarCodes (BarCodeID int IDENTITY(1,1), CentralProductCode nvarchar(50),
-    Supplier_Product_Code nvarchar(50), NumberOfItems int, Is_Deleted nvarchar(1));
+-- A product's barcodes and supplier codes; the back office (036) keeps each by its Product_Supplier_Id.
+CREATE TABLE Product_Supplier_BarCodes (
+    Product_Supplier_Id int IDENTITY(1,1), BarCodeID int, SrNo int, CentralProductCode nvarchar(50), Supplier_Product_Code nvarchar(50),
+    Supplier_Code nvarchar(20), Supplier_Description nvarchar(255), Purchase_Price money, Vat_Percentage decimal(18,2),
+    LeadTime int, Unit_Of_Purchase int, Unit_Of_Sale_Equivalent decimal(18,3) DEFAULT 1, Availabilty_Indicator nvarchar(1) DEFAULT 'Y',
+    SupplierCostPrice money, Recommended_RetailPrice money, Suppliers_Catalogue_PageNumber nvarchar(50),
+    NumberOfItems int, Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
+    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 
 -- The selling price: the row with the largest Number_Of_Items not above the quantity sold.
-CREATE TABLE Product_Qty_PriceList (CentralProductCode nvarchar(50), Number_Of_Items int, Price money, Is_Deleted nvarchar(1));
+CREATE TABLE Product_Qty_PriceList (
+    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items int, Price money,
+    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
+    ModifiedDateTime datetime, Br_Code nvarchar(20));
 
-CREATE TABLE Unit_Of_Measure (Unit_Id int, Unit_Name nvarchar(20));
+CREATE TABLE Unit_Of_Measure (
+    Unit_Id int IDENTITY(1,1), Unit_Name nvarchar(50), Description nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 
-CREATE TABLE Product_Categories_Level1 (Category_ID1 int, Category_Name1 nvarchar(100), IsProduct bit, BackColor nvarchar(30),
-    ForeColor nvarchar(30), Is_Deleted nvarchar(1));
-CREATE TABLE Product_Categories_Level2 (Category_ID2 int, Category_Name2 nvarchar(100), Category_ID1 int, BackColor nvarchar(30),
-    ForeColor nvarchar(30), Is_Deleted nvarchar(1));
+CREATE TABLE Product_Categories_Level1 (
+    Category_ID1 int, Category_Name1 nvarchar(100), Description1 nvarchar(255), IsProduct bit DEFAULT 1, BackColor nvarchar(30),
+    ForeColor nvarchar(30), DoNotApplyDiscount bit DEFAULT 0, PopUpMsg nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
+-- Level 2 are the brands, each under a category.
+CREATE TABLE Product_Categories_Level2 (
+    Category_ID2 int, Category_Name2 nvarchar(100), Description2 nvarchar(255), Category_ID1 int, BackColor nvarchar(30),
+    ForeColor nvarchar(30), CommPerc decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50),
+    CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 CREATE TABLE SubCategories (Category_ID2 int, Category_Name2 nvarchar(50), Category_ID1 int, BackColor nvarchar(30), ForeColor nvarchar(30),
     Is_Deleted nvarchar(1));
 CREATE TABLE Till_Category_Linking (TillNo nvarchar(20), CategoryID int, display bit);
@@ -34,20 +50,23 @@ CREATE VIEW View_QuickMenus AS
     SELECT q.Central_product_code, p.Product_Description AS Product_name, q.BackColor, q.ForeColor, p.Prod_Image, q.DisplayOrder
     FROM QuickMenus q INNER JOIN Product_Master p ON p.Central_Product_Code = q.Central_product_code;
 
-CREATE TABLE Customer_Types (Customer_TypeID int, Customer_Type nvarchar(50), RegistrationRequired nvarchar(1),
-    CustomerFlatDisc decimal(18,2), Is_Deleted nvarchar(1));
+-- Customer types and customers: the back office (036) adds them without an ID or Is_Deleted, which the database gives.
+CREATE TABLE Customer_Types (Customer_TypeID int IDENTITY(1,1), Customer_Type nvarchar(50), RegistrationRequired nvarchar(1),
+    CustomerFlatDisc decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', Credit_Available nvarchar(1), Flat_Discount decimal(18,2),
+    CreatedBy nvarchar(20), CreatedDateTime datetime, ModifiedBy nvarchar(20), ModifiedDateTime datetime, Br_Code nvarchar(20));
 CREATE TABLE CustomerType_Product_Qty_PriceList (CentralProductCode nvarchar(50), CustomerType int, Number_Of_Items int,
     Discount_Percentage decimal(18,2));
 
 CREATE TABLE Customers (
-    Cust_ID int, CUSTOMER_ACNO nvarchar(20), CompanyName nvarchar(100), Customer_FirstName nvarchar(50), Customer_LastName nvarchar(50),
-    CUSTOMER_ADDRESS nvarchar(255), Customer_AddressLine2 nvarchar(255), Customer_Town nvarchar(50), Customer_County nvarchar(50),
-    CUSTOMER_POSTCODE nvarchar(20), CUSTOMER_COUNTRY nvarchar(50), CUSTOMER_TEL nvarchar(30), Customer_Mob nvarchar(30),
-    Customer_WorkTel nvarchar(30), CUSTOMER_FAX nvarchar(30), CUSTOMER_EMAIL nvarchar(100), Customer_DOB datetime,
-    CUSTOMER_Type nvarchar(50), CREDIT_LIMIT money, LoyaltyBarcode nvarchar(50), PopUpNotes nvarchar(255), Gender nvarchar(10),
-    Hear_AboutUs nvarchar(100), Epliation_Results nvarchar(255), Which_Treatment_You_Require nvarchar(255),
-    Branch_Code_CreatedAt nvarchar(20), CreatedBy nvarchar(20), CreatedDateTime datetime, ModifiedBy nvarchar(20),
-    ModifiedDateTime datetime, DoNotDisplayOnReceipt bit);
+    Cust_ID int IDENTITY(1,1), CUSTOMER_ACNO nvarchar(20), CompanyName nvarchar(100), Customer_Title nvarchar(10),
+    Customer_FirstName nvarchar(50), Customer_LastName nvarchar(50), CUSTOMER_ADDRESS nvarchar(255), Customer_AddressLine2 nvarchar(255),
+    Customer_Town nvarchar(50), Customer_County nvarchar(50), CUSTOMER_POSTCODE nvarchar(20), CUSTOMER_COUNTRY nvarchar(50),
+    CUSTOMER_TEL nvarchar(30), Customer_Mob nvarchar(30), Customer_WorkTel nvarchar(30), CUSTOMER_FAX nvarchar(30),
+    CUSTOMER_EMAIL nvarchar(100), Customer_DOB datetime, CUSTOMER_Type nvarchar(50), CREDIT_LIMIT money, LoyaltyBarcode nvarchar(50),
+    PopUpNotes nvarchar(255), Gender nvarchar(10), Hear_AboutUs nvarchar(100), Epliation_Results nvarchar(255),
+    Which_Treatment_You_Require nvarchar(255), Branch_Code_CreatedAt nvarchar(20), CreatedBy nvarchar(20), CreatedDateTime datetime,
+    ModifiedBy nvarchar(20), ModifiedDateTime datetime, DoNotDisplayOnReceipt bit, TotalLoyaltyPoints decimal(18,2),
+    Is_Deleted nvarchar(1) DEFAULT 'N');
 
 CREATE VIEW ViewGetCustomerDetails AS SELECT * FROM Customers;
 
@@ -100,8 +119,11 @@ CREATE TABLE Log_Detail (Log_MasterID int, ColumnName nvarchar(100), PreviousVal
 CREATE TABLE Promotions_Master (Promotion_ID int, Promotion_Name nvarchar(100), StartDate datetime, EndDate datetime,
     SpentAmount money, OverallDiscountPercentage decimal(18,2), MarketingImagePath nvarchar(255), MarketingDescription nvarchar(255),
     Is_Deleted nvarchar(1));
-CREATE TABLE Promotions_Detail (Promotion_DetailID int, Promotion_ID int, Buying_CentralProductCode nvarchar(255), Buying_Qty int,
-    Getting_CentralProductCode nvarchar(255), Getting_Qty int, Discount_Percentage decimal(18,2));
+-- The back office (036) files its detail rows under Promotion_MasterID.
+CREATE TABLE Promotions_Detail (
+    Promotion_DetailId int IDENTITY(1,1), Promotion_ID int, Promotion_MasterID int, Buying_CentralProductCode nvarchar(255),
+    Buying_Qty int, Getting_CentralProductCode nvarchar(255), Getting_Qty int, Discount_Percentage decimal(18,4), Price money,
+    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
 
 CREATE PROCEDURE Sp_GetProductDetails_ProductCode @Code nvarchar(50), @Qty decimal(18,3) = 1, @SupplierCode nvarchar(50) = '' AS
 select p.Central_Product_Code as Code, '' as SrNo, isNull(p.SupplierProductCode, '') as SupplierCode, p.Product_Description as ProductDescription,
@@ -186,16 +208,16 @@ INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_N
 INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
     VALUES ('W2001', 'Apples', 'Apples', 'Kg', 2, 2, 2, 0, 1, 0, 'N');
 
-INSERT INTO Product_Supplier_BarCodes (CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES ('P1001', '5000112548167', 1, 'N');
-INSERT INTO Product_Supplier_BarCodes (CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES ('P1002', '5010029000078', 1, 'N');
-INSERT INTO Product_Supplier_BarCodes (CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES ('W2001', 'W2001', 1, 'N');
+INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (1, 'P1001', '5000112548167', 1, 'N');
+INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (2, 'P1002', '5010029000078', 1, 'N');
+INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (3, 'W2001', 'W2001', 1, 'N');
 
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('P1001', 1, 0.80, 'N');
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('P1001', 6, 0.70, 'N');
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('P1002', 1, 1.50, 'N');
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('W2001', 1, 2.40, 'N');
 
-INSERT INTO Customer_Types (Customer_TypeID, Customer_Type, RegistrationRequired, CustomerFlatDisc, Is_Deleted) VALUES (1, 'Staff', 'N', 10, 'N');
+INSERT INTO Customer_Types (Customer_TypeID, Customer_Type, RegistrationRequired, CustomerFlatDisc, Is_Deleted, Credit_Available, Flat_Discount) VALUES (1, 'Staff', 'N', 10, 'N', 'N', 10);
 INSERT INTO Customers (Cust_ID, CUSTOMER_ACNO, CompanyName, CUSTOMER_ADDRESS, Customer_AddressLine2, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_Type, CREDIT_LIMIT)
     VALUES (1, 'C0001', 'Jane Walker', '12 High Street', '', 'Leeds', 'West Yorkshire', 'LS1 4AB', '', 500);
 

@@ -59,70 +59,6 @@ ALTER TABLE Promotions_Master ADD COLUMN ModifiedBy nvarchar(50);
 ALTER TABLE Promotions_Master ADD COLUMN ModifiedDateTime datetime;
 ALTER TABLE Promotions_Master ADD COLUMN Br_Code nvarchar(20);
 
--- Rows the back office's screens add without an id (or without Is_Deleted), and later change or delete by it, need
--- ids and defaults the database gives: these tables are made again with them, keeping the rows and columns
--- 21_sales.sql gave them.
-CREATE TABLE Product_Categories_Level1_New (
-    Category_ID1 int, Category_Name1 nvarchar(100), Description1 nvarchar(255), IsProduct bit DEFAULT 1, BackColor nvarchar(30),
-    ForeColor nvarchar(30), DoNotApplyDiscount bit DEFAULT 0, PopUpMsg nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
-    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Product_Categories_Level1_New (Category_ID1, Category_Name1, IsProduct, BackColor, ForeColor, Is_Deleted)
-    SELECT Category_ID1, Category_Name1, IsProduct, BackColor, ForeColor, Is_Deleted FROM Product_Categories_Level1;
-
--- Level 2 are the brands, each under a category.
-CREATE TABLE Product_Categories_Level2_New (
-    Category_ID2 int, Category_Name2 nvarchar(100), Description2 nvarchar(255), Category_ID1 int, BackColor nvarchar(30),
-    ForeColor nvarchar(30), CommPerc decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50),
-    CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Product_Categories_Level2_New (Category_ID2, Category_Name2, Category_ID1, BackColor, ForeColor, Is_Deleted)
-    SELECT Category_ID2, Category_Name2, Category_ID1, BackColor, ForeColor, Is_Deleted FROM Product_Categories_Level2;
-
-CREATE TABLE Product_Qty_PriceList_New (
-    Product_Qty_Id int IDENTITY(1,1), CentralProductCode nvarchar(50), Number_Of_Items int, Price money,
-    Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50),
-    ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Product_Qty_PriceList_New (CentralProductCode, Number_Of_Items, Price, Is_Deleted)
-    SELECT CentralProductCode, Number_Of_Items, Price, Is_Deleted FROM Product_Qty_PriceList;
-
-CREATE TABLE Product_Supplier_BarCodes_New (
-    Product_Supplier_Id int IDENTITY(1,1), BarCodeID int, SrNo int, CentralProductCode nvarchar(50), Supplier_Product_Code nvarchar(50),
-    Supplier_Code nvarchar(20), Supplier_Description nvarchar(255), Purchase_Price money, Vat_Percentage decimal(18,2),
-    LeadTime int, Unit_Of_Purchase int, Unit_Of_Sale_Equivalent decimal(18,3) DEFAULT 1, Availabilty_Indicator nvarchar(1) DEFAULT 'Y',
-    SupplierCostPrice money, Recommended_RetailPrice money, Suppliers_Catalogue_PageNumber nvarchar(50),
-    NumberOfItems int, Is_Deleted nvarchar(1) DEFAULT 'N', CreatedBy nvarchar(50), CreatedDateTime datetime,
-    ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Product_Supplier_BarCodes_New (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted)
-    SELECT BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted FROM Product_Supplier_BarCodes;
-
-CREATE TABLE Unit_Of_Measure_New (
-    Unit_Id int IDENTITY(1,1), Unit_Name nvarchar(50), Description nvarchar(255), Is_Deleted nvarchar(1) DEFAULT 'N',
-    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Unit_Of_Measure_New (Unit_Id, Unit_Name) SELECT Unit_Id, Unit_Name FROM Unit_Of_Measure;
-
-CREATE TABLE Promotions_Detail_New (
-    Promotion_DetailId int IDENTITY(1,1), Promotion_ID int, Promotion_MasterID int, Buying_CentralProductCode nvarchar(255),
-    Buying_Qty int, Getting_CentralProductCode nvarchar(255), Getting_Qty int, Discount_Percentage decimal(18,4), Price money,
-    CreatedBy nvarchar(50), CreatedDateTime datetime, ModifiedBy nvarchar(50), ModifiedDateTime datetime, Br_Code nvarchar(20));
-INSERT INTO Promotions_Detail_New (Promotion_DetailId, Promotion_ID, Promotion_MasterID, Buying_CentralProductCode, Buying_Qty,
-    Getting_CentralProductCode, Getting_Qty, Discount_Percentage)
-    SELECT Promotion_DetailID, Promotion_ID, Promotion_ID, Buying_CentralProductCode, Buying_Qty, Getting_CentralProductCode, Getting_Qty,
-    Discount_Percentage FROM Promotions_Detail;
-
--- The old tables go and the new take their names; views naming them read the new ones.
-PRAGMA legacy_alter_table = ON;
-DROP TABLE Product_Categories_Level1;
-ALTER TABLE Product_Categories_Level1_New RENAME TO Product_Categories_Level1;
-DROP TABLE Product_Categories_Level2;
-ALTER TABLE Product_Categories_Level2_New RENAME TO Product_Categories_Level2;
-DROP TABLE Product_Qty_PriceList;
-ALTER TABLE Product_Qty_PriceList_New RENAME TO Product_Qty_PriceList;
-DROP TABLE Product_Supplier_BarCodes;
-ALTER TABLE Product_Supplier_BarCodes_New RENAME TO Product_Supplier_BarCodes;
-DROP TABLE Unit_Of_Measure;
-ALTER TABLE Unit_Of_Measure_New RENAME TO Unit_Of_Measure;
-DROP TABLE Promotions_Detail;
-ALTER TABLE Promotions_Detail_New RENAME TO Promotions_Detail;
-PRAGMA legacy_alter_table = OFF;
 INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Each', 'Single item', 'N');
 
 CREATE TABLE Product_Categories_Level3 (
@@ -244,7 +180,8 @@ LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4;
 
 CREATE VIEW ViewProductsLinktoPricing AS
 SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Vat_Percentage, p.Cost_Price, p.Category_Id1,
-    c1.Category_Name1, p.Catalogue_PageNumber, q.Product_Qty_Id, q.Number_Of_Items, q.Price, u.Unit_Name AS UnitName
+    c1.Category_Name1, p.Catalogue_PageNumber, q.Product_Qty_Id, q.Number_Of_Items, q.Price, u.Unit_Name AS UnitName,
+    p.ProductUnitMeasure, p.ProductUnitSize, p.Catalogue_Description
 FROM Product_Master p INNER JOIN Product_Qty_PriceList q ON q.CentralProductCode = p.Central_Product_Code AND q.Is_Deleted = 'N'
 LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_Id1
 LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale

@@ -109,3 +109,205 @@ select s.CentralProductCode, p.Product_Description, s.Location_Code, s.Quantity,
 from Product_StockList s inner join Product_Master p on p.Central_Product_Code = s.CentralProductCode
 where p.Is_Deleted = 'N';
 GO
+
+-- Sales summary (weekly sales sheet): the range the report screen writes before it runs.
+CREATE TABLE DateListing (FromDate datetime, ToDate datetime);
+
+-- Sales summary: each product sold in DateListing's range with its category, quantity and takings.
+CREATE VIEW View_Sales_GroupingSummary AS
+SELECT c1.Category_Name1, d.CentralProductCode, MAX(d.ProductDescription) AS ProductDescription, SUM(d.Qty) AS Qty,
+    SUM(d.Qty * d.Selling_Price) AS TotalSales, SUM(d.Qty * COALESCE(d.CostPrice, 0)) AS CostPrice, SUM(COALESCE(d.VatAmount, 0)) AS VatAmount
+FROM Sales_Dtl d INNER JOIN Sales_Mst m ON m.Sales_OrderID = d.Sales_OrderID
+LEFT JOIN Product_Master p ON p.Central_Product_Code = d.CentralProductCode
+LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+WHERE m.Sales_OrderDate >= (SELECT MAX(FromDate) FROM DateListing) AND m.Sales_OrderDate < (SELECT MAX(ToDate) FROM DateListing)
+GROUP BY c1.Category_Name1, d.CentralProductCode;
+
+-- Transactions summary: every payment taken with who took it; petty cash paid out of the till comes in as
+-- PaymentFor 'Petty Cash' with its reason in PaymentDetails.
+CREATE VIEW View_rpt_Transactions_Summary_1 AS
+SELECT p.PaymentID, p.Sales_OrderID, p.PaymentType, p.Payment_Amount, p.PaymentDetails, p.Payment_Date, p.TillNo,
+    p.Payment_UserId, COALESCE(u.Usr_FName, p.Payment_UserId) AS UserName, p.PaymentFor, p.Customer_AccNo, p.Br_Code, p.Change
+FROM Payment_Details p LEFT JOIN User_Logins u ON u.Usr_Code = p.Payment_UserId
+UNION ALL
+SELECT NULL, NULL, c.TransactionType, c.Amount, c.ReasonForTransaction, c.TransactionDateTime, c.TillNo,
+    c.UserID, COALESCE(u.Usr_FName, c.UserID), 'Petty Cash', NULL, c.Br_Code, 0
+FROM PettyCash c LEFT JOIN User_Logins u ON u.Usr_Code = c.UserID;
+
+-- The same for a site with Resilience (no difference in the data here).
+CREATE VIEW View_rpt_Transactions_Summary_Resilience AS SELECT * FROM View_rpt_Transactions_Summary_1;
+
+-- Sales master: each sold line with the cash or card payment of its sale.
+CREATE VIEW view_rptsalesmaster_1 AS
+SELECT p.TillNo, p.Payment_Date, COALESCE(u.Usr_FName, p.Payment_UserId) AS UserName, p.PaymentFor, p.Sales_OrderID,
+    d.ProductDescription AS Description, d.Selling_Price AS UnitPrice, d.CostPrice, d.Qty * d.Selling_Price AS TotalAmt, p.PaymentType,
+    CASE WHEN p.PaymentType = 'Cash' THEN p.Payment_Amount ELSE 0 END AS Cash,
+    CASE WHEN p.PaymentType = 'Card' THEN p.Payment_Amount ELSE 0 END AS [Card],
+    COALESCE(d.LineDiscount, 0) AS DiscVal, d.LineDiscountText AS DiscType
+FROM Payment_Details p INNER JOIN Sales_Dtl d ON d.Sales_OrderID = p.Sales_OrderID
+LEFT JOIN User_Logins u ON u.Usr_Code = p.Payment_UserId;
+
+-- Cash drawer openings (No Sale etc.) with the user who opened it.
+CREATE VIEW View_CashDrawerLog AS
+SELECT l.CashDrawerLogID, l.CashDrawerDateTime, l.OpenedBy, l.OpenedScreen, l.TillNo, u.Usr_FName, u.Usr_LName
+FROM CashDrawer_Log l LEFT JOIN User_Logins u ON u.Usr_Code = l.OpenedBy;
+
+-- Products at or below their re-order level, with their categories and first supplier.
+CREATE VIEW View_rpt_ReorderItems AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, COALESCE(p.Physical_Qty, 0) AS Physical_Qty,
+    COALESCE(p.BackOrder_Qty, 0) AS BackOrder_Qty, COALESCE(p.ReOrder_Level, 0) AS ReOrder_Level, COALESCE(p.Stock_Max_Level, 0) AS Stock_Max_Level,
+    c1.Category_Name1, c2.Category_Name2,
+    (SELECT TOP 1 s.Supplier_Name FROM Product_Supplier_BarCodes b INNER JOIN Supplier_Details s ON s.Supplier_Code = b.Supplier_Code
+        WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Supplier_Name
+FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+WHERE p.Is_Deleted = 'N' AND COALESCE(p.Physical_Qty, 0) <= COALESCE(p.ReOrder_Level, 0);
+
+-- Stock valuation: every product with its categories, barcode, first supplier and lowest price, for this branch.
+CREATE VIEW View_StockValuation AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Cost_Price, p.Vat_Percentage, p.Physical_Qty,
+    p.ReOrder_Level, p.Stock_Max_Level, p.Supplier_Code, c1.Category_Name1, c1.IsProduct, c2.Category_Name2,
+    (SELECT TOP 1 b.Supplier_Product_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS barcode,
+    (SELECT TOP 1 s.Supplier_Name FROM Product_Supplier_BarCodes b INNER JOIN Supplier_Details s ON s.Supplier_Code = b.Supplier_Code
+        WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Supplier_Name,
+    (SELECT MIN(q.Price) FROM Product_Qty_PriceList q WHERE q.CentralProductCode = p.Central_Product_Code AND q.Is_Deleted = 'N') AS MinPrice,
+    c3.Category_Name3 AS SubCATEGORY, c4.Category_Name4 AS SUBSUBCATEGORY, b.Br_Code
+FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+LEFT JOIN Product_Categories_Level3 c3 ON c3.Category_Id3 = p.Category_Id3
+LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4
+CROSS JOIN Branch_Information b
+WHERE p.Is_Deleted = 'N';
+
+-- The stock valuation rows the report screen fills per branch.
+CREATE TABLE StockValuation (Central_Product_Code nvarchar(50), ProductDescription nvarchar(255), MinPrice money, Cost_Price money,
+    Vat_Percentage decimal(18,2), Br_Code nvarchar(20), Physical_Qty decimal(18,3));
+
+-- Customers list (THYRGON): customers with their type's name.
+CREATE VIEW Rpt_GetCustomerList AS
+SELECT c.CUSTOMER_ACNO AS Customer_AcNo, c.CompanyName, c.CUSTOMER_ADDRESS AS Customer_Address, c.Customer_AddressLine2,
+    c.Customer_Town, c.CUSTOMER_POSTCODE AS Customer_PostCode,
+    COALESCE((SELECT t.Customer_Type FROM Customer_Types t WHERE CAST(t.Customer_TypeID AS nvarchar(20)) = c.CUSTOMER_Type), c.CUSTOMER_Type) AS [Customer Type],
+    c.Is_Deleted
+FROM Customers c;
+
+-- Product stock levels by date: per product and day, the stock before the range (Opening) and each kind of movement,
+-- filled by GetProductStockHistory for the user who runs the report.
+ALTER TABLE Stock_Transactions ADD COLUMN ExStock bit;
+CREATE TABLE ProductStockHistory (UserID nvarchar(20), CentralProductCode nvarchar(50), TransactionDate datetime, Opening decimal(18,3),
+    StockUpload decimal(18,3), Sales decimal(18,3), Refund decimal(18,3), StockAdjQty decimal(18,3), GrnQty decimal(18,3),
+    StockMovQty decimal(18,3), ExtStockMovQty decimal(18,3));
+GO
+
+CREATE PROCEDURE GetProductStockHistory @UserID nvarchar(20), @Code nvarchar(50), @FromDate datetime, @ToDate datetime AS
+delete from ProductStockHistory where UserID = @UserID and CentralProductCode = @Code;
+insert into ProductStockHistory (UserID, CentralProductCode, TransactionDate, Opening, StockUpload, Sales, Refund, StockAdjQty, GrnQty, StockMovQty, ExtStockMovQty)
+select @UserID, @Code, DATEADD(dd, 0, DATEDIFF(dd, 0, t.TransactionDate)),
+    (select COALESCE(SUM(o.Qty), 0) from Stock_Transactions o where o.CentralProductCode = @Code and o.TransactionDate < @FromDate),
+    SUM(CASE WHEN t.TransactionType IN ('Stock In', 'Stock Take') THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType = 'Sales' THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType = 'Refund' THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType IN ('Adjustment', 'SalesAdjustedQty') THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType IN ('Purchase', 'GRV') THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType = 'Movement' THEN t.Qty ELSE 0 END),
+    SUM(CASE WHEN t.TransactionType = 'Stock Request' THEN t.Qty ELSE 0 END)
+from Stock_Transactions t
+where t.CentralProductCode = @Code and t.TransactionDate >= @FromDate and t.TransactionDate < @ToDate
+group by DATEADD(dd, 0, DATEDIFF(dd, 0, t.TransactionDate));
+GO
+
+CREATE VIEW View_Rpt_ProductStockValutionWithDetail AS
+SELECT h.CentralProductCode AS PLU, p.Central_Product_Code, p.Product_Name, p.Product_Description, p.Physical_Qty, h.Opening, h.StockUpload,
+    h.Sales, h.Refund, h.StockAdjQty, h.GrnQty, h.StockMovQty, h.ExtStockMovQty, p.Category_ID1, p.Category_ID2, p.Category_Id3 AS Category_ID3,
+    p.Category_Id4 AS Category_ID4, p.SubCategoryID, c1.Category_Name1, c2.Category_Name2, c3.Category_Name3, c4.Category_Name4,
+    g.Category_Name2 AS SubCategoryName,
+    (SELECT TOP 1 b.Supplier_Product_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Supplier_Product_Code,
+    p.Cost_Price, u.Unit_Name, h.TransactionDate, h.UserID
+FROM ProductStockHistory h INNER JOIN Product_Master p ON p.Central_Product_Code = h.CentralProductCode
+LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+LEFT JOIN Product_Categories_Level3 c3 ON c3.Category_Id3 = p.Category_Id3
+LEFT JOIN Product_Categories_Level4 c4 ON c4.Category_Id4 = p.Category_Id4
+LEFT JOIN SubCategories g ON g.Category_ID1 = p.SubCategoryID
+LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale;
+
+-- Suggested order for one supplier: each of its products with what sold in the last @SalesDays days, the stock,
+-- and the quantity to order to cover @OrderDays days of such sales (never below 0).
+CREATE TABLE ReorderingSuggested (ReorderingRequestID int, Supplier_Code nvarchar(20), CentralProductCode nvarchar(50),
+    Product_Description nvarchar(255), Physical_Qty decimal(18,3), SoldQty decimal(18,3), SuggestedQty decimal(18,3),
+    CreatedBy nvarchar(20), CreatedDateTime datetime);
+GO
+
+CREATE PROCEDURE GetOrderingStocks_Reporting @SupplierCode nvarchar(20), @OrderDays decimal(18,3), @SalesDays decimal(18,3),
+    @UserID nvarchar(20), @RequestID int AS
+insert into ReorderingSuggested (ReorderingRequestID, Supplier_Code, CentralProductCode, Product_Description, Physical_Qty, SoldQty, SuggestedQty, CreatedBy, CreatedDateTime)
+select @RequestID, @SupplierCode, x.Code, x.Product_Description, x.Physical_Qty, x.SoldQty,
+    CASE WHEN x.SoldQty * @OrderDays / @SalesDays > x.Physical_Qty THEN x.SoldQty * @OrderDays / @SalesDays - x.Physical_Qty ELSE 0 END,
+    @UserID, getdate()
+from (select p.Central_Product_Code AS Code, p.Product_Description, COALESCE(p.Physical_Qty, 0) AS Physical_Qty,
+        (select COALESCE(SUM(d.Qty), 0) from Sales_Dtl d inner join Sales_Mst m on m.Sales_OrderID = d.Sales_OrderID
+         where d.CentralProductCode = p.Central_Product_Code and m.Sales_OrderDate >= DATEADD(dd, -@SalesDays, getdate())) AS SoldQty
+    from Product_Master p
+    where p.Is_Deleted = 'N' and p.Central_Product_Code in (select b.CentralProductCode from Product_Supplier_BarCodes b where b.Supplier_Code = @SupplierCode and b.Is_Deleted = 'N')) x;
+GO
+
+CREATE VIEW View_reordering_Suggested AS
+SELECT r.*, s.Supplier_Name FROM ReorderingSuggested r LEFT JOIN Supplier_Details s ON s.Supplier_Code = r.Supplier_Code;
+
+-- Back order list: products with their prices, categories, supplier and the quantity still on order.
+CREATE VIEW View_BackOrderList AS
+SELECT r.*, p.Category_ID1, p.Category_ID2, COALESCE(p.BackOrder_Qty, 0) AS BackOrder_Qty
+FROM View_rptPricingReport r INNER JOIN Product_Master p ON p.Central_Product_Code = r.Central_Product_Code;
+
+-- Products list (unsold products): every product with its categories and stock levels.
+CREATE VIEW view_rpt_ProductsList AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, c1.Category_Name1, c2.Category_Name2, p.Physical_Qty,
+    p.Stock_Max_Level, p.ReOrder_Level AS Reorder_Level, p.Cost_Price, p.Vat_Percentage
+FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+WHERE p.Is_Deleted = 'N';
+
+-- Sold items by supplier: the sold lines with their product's first supplier.
+CREATE VIEW View_Rpt_SoldItemSummaryBySuppliers AS
+SELECT v.*, (SELECT TOP 1 b.Supplier_Code FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = v.CentralProductCode AND b.Is_Deleted = 'N') AS Supplier_Code
+FROM View_rpt_ProductServicesSales v;
+
+-- Category sales by sub category.
+CREATE VIEW View_rpt_ProductSales_SubCategories AS
+SELECT v.*, g.Category_Name2 AS SubCategoryName
+FROM View_rpt_ProductServicesSales v LEFT JOIN Product_Master p ON p.Central_Product_Code = v.CentralProductCode
+LEFT JOIN SubCategories g ON g.Category_ID1 = p.SubCategoryID;
+
+-- VAT summary: each sale's totals.
+CREATE VIEW View_rpt_VATSummary AS
+SELECT Sales_OrderID, Sales_OrderDate, TillNo, TotalBillAmount, COALESCE(VatTotal, 0) AS VATTotal, ActuallyPaidExcludingCredit, Br_Code
+FROM Sales_Mst;
+
+-- Stock by location, and the stock by expiry date (per branch), from the product stock list.
+CREATE VIEW View_StockList_LocationsWise AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, c1.Category_Name1, c2.Category_Name2, s.Location_Code, s.Quantity,
+    s.Expiry_Date, s.br_code,
+    (SELECT TOP 1 d.Supplier_Name FROM Product_Supplier_BarCodes b INNER JOIN Supplier_Details d ON d.Supplier_Code = b.Supplier_Code
+        WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Supplier_Name
+FROM Product_StockList s INNER JOIN Product_Master p ON p.Central_Product_Code = s.CentralProductCode
+LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+WHERE p.Is_Deleted = 'N';
+CREATE VIEW VIEWSTOCKBYEXPIRYDATE AS
+SELECT Central_Product_Code, Product_Description AS ProductDESCRIPTION, Category_Name1, Category_Name2, Supplier_Name, Location_Code,
+    Quantity, Expiry_Date, COALESCE(br_code, (SELECT TOP 1 Br_Code FROM Branch_Information)) AS br_code
+FROM View_StockList_LocationsWise;
+
+-- Expiring products: stock with an expiry date.
+CREATE VIEW View_ExpiringProducts AS
+SELECT Central_Product_Code, Product_Name, Product_Description, Category_Name1, Location_Code, Quantity, Expiry_Date
+FROM View_StockList_LocationsWise WHERE Expiry_Date IS NOT NULL;
+CREATE VIEW View_ExpiringProducts_New AS SELECT * FROM View_ExpiringProducts;
+
+-- Stock adjustments with the reason given (the transaction's reference) and who made them.
+CREATE VIEW View_StockAdjustmentByReasons AS
+SELECT t.TransID AS ConversionID, t.TransactionType, COALESCE(u.Usr_FName, t.UserID) AS UserName, t.Cost_Price AS CostPrice,
+    t.Qty AS Quantity, t.PickedLocation, t.TransactionDate, p.Product_Description, t.CentralProductCode, t.Reference AS ReasonforAdjustment
+FROM Stock_Transactions t LEFT JOIN Product_Master p ON p.Central_Product_Code = t.CentralProductCode
+LEFT JOIN User_Logins u ON u.Usr_Code = t.UserID
+WHERE t.TransactionType = 'Adjustment';

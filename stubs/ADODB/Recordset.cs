@@ -240,13 +240,15 @@ namespace ADODB
             Changed.Clear();
         }
 
-        // Exact-valued columns locate the row; dates and floating point only when the row has no
-        // exact column; long text and binary never.
+        // Exact-valued columns locate the row; dates, floating point and money/decimal (a value may be
+        // stored with more places than the server sends back) only when the row has no such column;
+        // long text and binary never.
         bool Comparable(int i, bool exactOnly)
         {
             switch (SqlTypes[i])
             {
                 case "datetime": case "smalldatetime": case "date": case "datetime2": case "float": case "real":
+                case "money": case "smallmoney": case "decimal": case "numeric":
                     return !exactOnly;
                 case "text": case "ntext": case "image": case "varbinary": case "binary": case "timestamp":
                     return false;

@@ -36,6 +36,7 @@ namespace SqlServerStandIn
         {
             if (v == null || v is DBNull) return null;
             if (v is DateTime) return (DateTime)v;
+            if (v is long || v is double) return new DateTime(1900, 1, 1).AddDays(System.Convert.ToDouble(v));   // a number is days since 1900-01-01
             var s = v.ToString().Trim();
             DateTime d;
             if (style == 103 || style == 3) { if (DateTime.TryParseExact(s.Split(' ')[0], new[] { "dd/MM/yyyy", "d/M/yyyy", "dd/MM/yy" }, CultureInfo.InvariantCulture, DateTimeStyles.None, out d)) return d.Add(TimeOfDay(s)); }
@@ -258,5 +259,37 @@ namespace SqlServerStandIn
 
         [SqliteFunction(Name = "floor", Arguments = 1, FuncType = FunctionType.Scalar)]
         public class FloorF : SqliteFunction { public override object Invoke(object[] a) { return a[0] is DBNull ? (object)DBNull.Value : Math.Floor(System.Convert.ToDouble(a[0], CultureInfo.InvariantCulture)); } }
+
+        // dbo.ToBaseUnitConversion(measure) and dbo.ToBaseUnitPrice(price, measure, size): the database's own scalar
+        // functions behind the shelf-edge labels' unit price. A product sold as `size` of `measure` (ml, gms, l, kg, pack)
+        // gets its price per base unit: ml and l per litre, gms and kg per kg, pack per item ("each"); any other
+        // measure has no base unit ('' and 0).
+        static string BaseUnit(object m, out double perBase)
+        {
+            switch ((m is DBNull || m == null ? "" : m.ToString().Trim().ToLowerInvariant()))
+            {
+                case "ml": perBase = 1000; return "litre";
+                case "l": case "ltr": case "litre": perBase = 1; return "litre";
+                case "g": case "gm": case "gms": perBase = 1000; return "kg";
+                case "kg": perBase = 1; return "kg";
+                case "pack": perBase = 1; return "each";
+                default: perBase = 0; return "";
+            }
+        }
+
+        [SqliteFunction(Name = "ToBaseUnitConversion", Arguments = 1, FuncType = FunctionType.Scalar)]
+        public class ToBaseUnitConversionF : SqliteFunction { public override object Invoke(object[] a) { double f; return BaseUnit(a[0], out f); } }
+
+        [SqliteFunction(Name = "ToBaseUnitPrice", Arguments = 3, FuncType = FunctionType.Scalar)]
+        public class ToBaseUnitPriceF : SqliteFunction
+        {
+            public override object Invoke(object[] a)
+            {
+                double f; BaseUnit(a[1], out f);
+                if (a[0] is DBNull || a[2] is DBNull) return 0.0;
+                var size = System.Convert.ToDouble(a[2], CultureInfo.InvariantCulture);
+                return f == 0 || size == 0 ? 0.0 : Math.Round(System.Convert.ToDouble(a[0], CultureInfo.InvariantCulture) * f / size, 2, MidpointRounding.AwayFromZero);
+            }
+        }
     }
 }

@@ -155,6 +155,30 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub ShelfEdgeLabelsFromThePrintQueuePrintToTheBarcodePrinter()
+        Dim frm As frm_AccessReports = OpenReports()
+        ExcuteQry_SqlConn_Scalar("Update TillSettings set BarCodePrinter='POSPrinter' where TillNo='Till01'")
+        ExcuteQry_SqlConn_Scalar("Update Product_Master set ProductUnitMeasure='ml',ProductUnitSize=500 where Central_Product_Code='P1001'")
+        ExcuteQry_SqlConn_Scalar("Update ShelfEdge_ProductsList set printedref=1 where isNull(printedref,0)=0")
+        ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList(ProductCode) values ('P1001')")
+        ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList(ProductCode) values ('P1002')")
+        frm.lstProductsMenu.SelectedItem = "Shelf Edge Tickets"
+        frm.chk_Products_Labels.Checked = True
+        frm.cmdImportfromPrintqueue.PerformClick()
+        frm.cmb_Products_Labels.Text = "Shelf Edge Tickets 70 * 30"
+        Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+        Assert.Empty(Answering(Sub() frm.cmdPrintProductReports.PerformClick()))
+        For Each viewer As frmReportViewer In Application.OpenForms.OfType(Of frmReportViewer)().ToArray()
+            viewer.Close()
+        Next
+        Dim printed As String = NewestSpool(since)
+        Assert.Contains("ShelfEdge7030", printed)
+        Assert.Contains("P1002", printed)
+        Assert.Contains("1.6  per litre", printed)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub SummaryEmailedReachesTheSmtpStandIn()
         Dim mail As String = Path.Combine(Path.GetTempPath(), "NorteZaMail" & DateTime.Now.Ticks)
         Using Serving(2525, "stubs/SmtpStandIn/bin/Debug/SmtpStandIn.exe", "2525 " & mail)

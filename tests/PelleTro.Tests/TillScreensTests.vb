@@ -18,6 +18,8 @@ Public Class TillScreensTests
         GetBranchCodeDefined()
         ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
         gUserID = "1001"
+        ' Set by the till's Main before any screen opens (modTeldeNia.2.vb).
+        gCustomer_DetailsQuery = "Select Customers.CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
     End Sub
 
     Private Function Scalar(ByVal sql As String) As Object
@@ -45,18 +47,17 @@ Public Class TillScreensTests
 
     <Fact>
     Public Sub AppointmentIsBookedTakesADepositAndIsCancelled()
-        If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S10'").Rows.Count = 0 Then
-            ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S10','Facial',20,30,'S10BC',5,'N')")
-            ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S10',1,25,'N')")
+        If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S15'").Rows.Count = 0 Then
+            ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S15','Massage',20,30,'S15BC',5,'N')")
+            ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S15',1,30,'N')")
         End If
         Dim frm As New frmNewAppointment
         frm.Show()
         Ctl(frm, "txtCustomerRef").Text = "Jane Walker"
         Ctl(frm, "txtCustomerRef").Tag = "C0001"
-        Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S10BC")))
+        Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtServiceBarCode"), "S15BC")))
         CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
-        Assert.Equal("25.00", Ctl(frm, "lblBalance").Text)
-        Dim dbg As String = ""
+        Assert.Equal("30.00", Ctl(frm, "lblBalance").Text)
         ' A deposit of 10.00, paid with a 20.00 note.
         Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdDeposit"), Sub(dlg)
                                                                                     If TypeOf dlg Is frmNumPad Then
@@ -65,26 +66,24 @@ Public Class TillScreensTests
                                                                                     Else
                                                                                         Ctl(dlg, "txtNumPad").Text = "2000"
                                                                                         Click(dlg, "cmdCash")
-                                                                                        Dim pf As frmPaymentForm_1 = dlg
-                                                                                        dbg = pf.gDone & " " & pf.gTotalPaidAmt & " " & pf.gChange & " " & pf.gTotalBillAmt & " " & Ctl(dlg, "lblPaidAmt").Text & " " & Ctl(dlg, "lblChange").Text & " " & Ctl(dlg, "lblBalanceToPay").Text
                                                                                     End If
                                                                                 End Sub)
         Dim id As Integer = CInt(Scalar("Select max(AppointmentID) from Appointments_Master"))
-        Assert.Equal("", dbg)
         Assert.Contains(AppTitle & ": Deposit of 10.00 taken", seen)
         Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
         Assert.Equal(10D, CDec(Scalar("Select Deposit from Appointments_Master where AppointmentID=" & id)))
-        Assert.Equal(10D, CDec(Scalar("Select sum(Payment_Amount) from Payment_Details where PaymentFor='Appointment Deposit' and AppointmentID=" & id)))
+        Assert.Equal(10D, CDec(Scalar("Select sum(Payment_Amount-Change) from Payment_Details where PaymentFor='Appointment Deposit' and AppointmentID=" & id)))
         frm.Dispose()
 
         Dim reopened As New frmNewAppointment With {.SelectedAppointmentID = id}
         reopened.Show()
-        Assert.Equal("15.00", Ctl(reopened, "lblBalance").Text)
+        Assert.Equal("20.00", Ctl(reopened, "lblBalance").Text)
         Ctl(reopened, "txtCancellationReason").Text = "Customer ill"
-        Answering(Sub() Click(reopened, "cmdCancelWholeAppointment"))
+        Dim cancelSeen As List(Of String) = Answering(Sub() Click(reopened, "cmdCancelWholeAppointment"))
+        Assert.Equal(New String() {AppTitle & ": Are you sure you want to Cancel the whole Appointment?", AppTitle & ": " & RecordUpdated}, cancelSeen.ToArray())
         reopened.Dispose()
         Assert.Equal(0, CInt(Scalar("Select count(*) from Appointments_Sub_Detail where ServiceStatus<>'Cancelled' and Appointment_MasterID=" & id)))
-        Assert.Equal("Cancelled", Scalar("Select AppointmentStatus from Appointments_Master where AppointmentID=" & id))
+        Assert.Equal("Cancelled", Scalar("Select FinalStatus from Appointments_Master where AppointmentID=" & id))
     End Sub
 
     <Fact>
@@ -124,8 +123,9 @@ Public Class TillScreensTests
 
         ' Two 50s counted.
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(eod, "grdDenominations")
-        grid(1, 3) = 2
-        GetType(C1.Win.C1FlexGrid.C1FlexGrid).GetMethod("OnAfterEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New C1.Win.C1FlexGrid.RowColEventArgs(1, 3)})
+        Assert.True(grid.StartEditing(1, 3))
+        grid.Editor.Text = "2"
+        grid.FinishEditing(False)
         Assert.Equal("100.00", Ctl(eod, "lblCashCounted").Text)
         Dim seen As List(Of String) = Answering(Sub() Click(eod, "cmdSave"))
         Dim id As Integer = CInt(Scalar("Select max(DailyBalancingId) from EndDay_BalancingMst"))
@@ -136,7 +136,8 @@ Public Class TillScreensTests
 
     ''' <summary>Records a cash sale of 2.30 on this till now (paid 5.00, change 2.70) and returns its number.</summary>
     Private Function CashSale() As Integer
-        Dim ref As Integer = CInt(getDecimalValue(Scalar("Select isNull(max(Sales_OrderID),0) from Sales_Mst"))) + 1
+        ' The sale number is taken as the sales screens take it.
+        Dim ref As Integer = CInt(GetMaxID("Sales_Mst"))
         ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,TotalBillAmount,PaidAmount,Change,Cust_Id) values (@p0,getdate(),@p1,'1001',2.3,5,2.7,'')", ref, Appinfo(4))
         ParamExecute("Insert into Payment_Details(Sales_OrderID,PaymentType,Payment_Amount,Payment_Date,TillNo,PaymentFor,Change) values (@p0,'Cash',5,getdate(),@p1,'Sales',2.7)", ref, Appinfo(4))
         Return ref
@@ -144,6 +145,8 @@ Public Class TillScreensTests
 
     <Fact>
     Public Sub XAndZReadingsPrintTheTakingsSinceTheLastZReading()
+        ' A user without the Disable X Reading right (the seeded 1001 has it, set at login).
+        gsalesModule_DisableXReading = False
         Dim admin As New frmAdmin
         admin.Show()
         ' A Z reading closes what went before; then one sale of 2.30 in cash.

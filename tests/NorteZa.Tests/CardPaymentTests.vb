@@ -1,0 +1,156 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports NorteZa
+Imports Xunit
+
+''' <summary>
+''' Issue 10's card payment (the payment screen's Card through frmTakePaymentCardPresent and 010's CommServer, against
+''' the terminal stand-in stubs/CommServerTerminal, started here on its own folder) and a customer's account pay-off, against the
+''' SQL Server stand-in (database NorteZaTest).
+''' </summary>
+Public Class CardPaymentTests
+    Implements IClassFixture(Of SqlStandInFixture), IDisposable
+
+    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "commserver-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly terminal As Process
+
+    Public Sub New()
+        If NewMainScreen Is Nothing Then
+            Answering(Sub()
+                          NewMainScreen = New frmMain
+                          NewMainScreen.Show()
+                      End Sub, Sub(dlg)
+                                   Ctl(dlg, "txtUserCode").Text = "1001"
+                                   Ctl(dlg, "txtPasscode").Text = "1234"
+                                   CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
+                               End Sub)
+        End If
+        ' As Sub Main sets it (the tests start at frmMain).
+        gCustomer_DetailsQuery = "Select CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
+        ' The branch's swipe feature, loaded as the start loads it, and the terminal's request folder.
+        ParamExecute("Update Branch_Information set HasSwipeFeature=1")
+        GetBranchCodeDefined()
+        Directory.CreateDirectory(folder)
+        Appinfo(5) = folder
+        Appinfo(6) = "M123"
+        Appinfo(7) = "0001"
+        terminal = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/CommServerTerminal/bin/Debug/CommServerTerminal.exe") & """ --folder """ & folder & """") With {.UseShellExecute = False})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ParamExecute("Update Branch_Information set HasSwipeFeature=0")
+        GetBranchCodeDefined()
+        terminal.Kill()
+        Appinfo(5) = ""
+        Directory.Delete(folder, True)
+    End Sub
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    Private Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    Private Sub Enter(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
+    End Sub
+
+    ''' <summary>
+    ''' Holding this thread, waits for the message box the card screen's status handler opens on CommServer's worker,
+    ''' answers Yes where it asks (else closes it) and returns it as "caption: text".
+    ''' </summary>
+    Private Function WorkerBox() As String
+        For i As Integer = 1 To 400
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Dim box As Form = f
+                    Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    box.BeginInvoke(Sub() If yes IsNot Nothing Then yes.PerformClick() Else box.Close())
+                    Return box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                End If
+            Next
+            Threading.Thread.Sleep(50)
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages.</summary>
+    Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String) As List(Of String)
+        ParamExecute("Update Product_Master set PopUpNotes='' where PopUpNotes is null")
+        NewMainScreen.mnuSales.PerformClick()
+        Dim frm As Form = NewSalesScreen
+        Answering(Sub() Enter(Ctl(frm, "txtProductCode"), "P1002"))
+        CType(Ctl(frm, "cmbTherapistLinkedToSales"), ComboBox).SelectedIndex = 0
+        Dim said As String = ""
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
+                                                                                       If dlg.Name = "frmPaymentForm" Then
+                                                                                           Click(dlg, "cmdCard")
+                                                                                           Click(dlg, "cmdDone")
+                                                                                           If dlg.Visible Then dlg.Close()
+                                                                                       ElseIf dlg.Name = "frmTakePaymentCardPresent" Then
+                                                                                           Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
+                                                                                           said = WorkerBox()
+                                                                                           If said.Contains("declined") Then dlg.Close()
+                                                                                       Else
+                                                                                           Ctl(dlg, "txtDiscount").Text = amount
+                                                                                           Click(dlg, "cmdOK")
+                                                                                       End If
+                                                                                   End Sub)
+        workerSaid = said
+        Answering(Sub() Click(frm, "cmdNewSales"))
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub SalePaidByCardThroughCommServerRecordsTheAuthCode()
+        Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
+        Dim said As String = ""
+        Dim seen As List(Of String) = SaleByCard("1.50", said)
+        Assert.StartsWith("Authrisation: Transaction authorised", said)
+        Assert.Contains("Authrisation: Transaction successfull", seen)
+        Dim auth As String = CStr(Scalar("Select PaymentDetails from Payment_Details where PaymentType='Card' and Sales_OrderID=" & ref))
+        Assert.Matches("^\d{6}$", auth)
+    End Sub
+
+    <Fact>
+    Public Sub DeclinedCardLeavesTheSaleUnpaid()
+        Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
+        Dim said As String = ""
+        Dim seen As List(Of String) = SaleByCard("1.05", said)
+        Assert.True(said = "Authrisation: Transaction declined. Error: DECLINED", said & "|" & String.Join(vbLf, seen))
+        Assert.Contains(": Please take the Balance Amount", String.Join(vbLf, seen))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Mst where Sales_OrderID=" & ref)))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerPaysOffAnAccountBalance()
+        Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'')", acc)
+        Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
+        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Cust_Id,TotalBillAmount,ActuallyPaidExcludingCredit,AppointmentID) values (@p0,@p1,@p2,12.5,0,0)", sale, Now, acc)
+        NewMainScreen.mnuCustomerPayments.PerformClick()
+        Dim frm As frmCustomerSalesPayments = Application.OpenForms.OfType(Of frmCustomerSalesPayments)().Last()
+        frm.FillInvoiceDetails("Acme", acc)
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(frm, "grdRemmits")
+        Assert.Equal("12.50", Ctl(frm, "lblBalance").Text)
+        grid(1, 10) = True
+        grid(1, 11) = grid(1, 9)
+        Ctl(frm, "lblToPay").Text = "12.50"
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdPaymentDetails"), Sub(dlg)
+                                                                                          If dlg.Name = "frmPaymentForm" Then
+                                                                                              Click(dlg, "cmdCash")
+                                                                                              Click(dlg, "cmdDone")
+                                                                                          Else
+                                                                                              Ctl(dlg, "txtDiscount").Text = "12.50"
+                                                                                              Click(dlg, "cmdOK")
+                                                                                          End If
+                                                                                      End Sub)
+        Assert.Contains(": Payments Successfully Posted", String.Join(vbLf, seen))
+        Assert.Equal(12.5, CDbl(Scalar("Select ActuallyPaidExcludingCredit from Sales_Mst where Sales_OrderID=" & sale)))
+        Assert.Equal(12.5, CDbl(Scalar("Select Payment_Amount from Payment_Details where PaymentFor='Customer Payments' and Customer_AccNo='" & acc & "'")))
+        frm.Close()
+    End Sub
+End Class
