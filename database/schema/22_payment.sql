@@ -164,9 +164,3 @@ INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('S
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('CreditCard_Details', 1);
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Sales_Payment_Master', 1);
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Voucher', 1);
-
--- The till prints its receipts on the printer queue POSPrinter, and card terminals are reached on this machine.
-UPDATE TillSettings SET Sales = 'POSPrinter' WHERE TillNo = 'Till01' AND Sales IS NULL;
-UPDATE TillSettings SET Cardreceipt = 'POSPrinter' WHERE TillNo = 'Till01' AND Cardreceipt IS NULL;
-UPDATE TillSettings SET TerminalIP = '127.0.0.1' WHERE TillNo = 'Till01' AND TerminalIP IS NULL;
-UPDATE TillSettings SET PrintTo = 1 WHERE TillNo = 'Till01';

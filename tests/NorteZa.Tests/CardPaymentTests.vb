@@ -128,7 +128,7 @@ Public Class CardPaymentTests
     <Fact>
     Public Sub CustomerPaysOffAnAccountBalance()
         Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
-        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'')", acc)
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1)", acc)
         Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
         ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Cust_Id,TotalBillAmount,ActuallyPaidExcludingCredit,AppointmentID) values (@p0,@p1,@p2,12.5,0,0)", sale, Now, acc)
         NewMainScreen.mnuCustomerPayments.PerformClick()
