@@ -1,5 +1,6 @@
 // SQL Server stand-in (stubs/SqlServerStandIn): Microsoft SQL Server cannot run here, so this small TDS server on
-// 127.0.0.1 lets the project's SqlClient and ADODB code reach a database: it runs each statement on SQLite
+// 127.0.0.1 (and on this machine's own addresses, for code that names the server by Dns.GetHostName) lets the
+// project's SqlClient and ADODB code reach a database: it runs each statement on SQLite
 // (Mono.Data.Sqlite), one file per database name, created from database/schema/*.sql on first use.
 // Run: mono SqlServerStandIn.exe [--port N] [--data folder] [--schema folder] [--log] [--browser-port N]
 // Settings (App.config): Port, DataFolder, SchemaFolder, Log, BrowserPort (UDP port answering named-instance look-ups,
@@ -43,10 +44,33 @@ namespace SqlServerStandIn
             Directory.CreateDirectory(data);
             Functions.Register();
 
-            var listener = new TcpListener(IPAddress.Loopback, port);
-            listener.Start();
             Console.WriteLine("SqlServerStandIn listening on 127.0.0.1:{0} (data {1}, schema {2})", port, data, schema);
-            if (browserPort > 0) Browser(browserPort, port);
+            foreach (var address in Addresses())
+            {
+                var listener = new TcpListener(address, port);
+                listener.Start();
+                if (browserPort > 0) Browser(address, browserPort, port);
+                new Thread(() => Accept(listener)) { IsBackground = true }.Start();
+            }
+            Thread.Sleep(Timeout.Infinite);
+            return 0;
+        }
+
+        // Loopback, and the addresses this machine's host name stands for (Mono gives the interfaces' addresses).
+        static System.Collections.Generic.List<IPAddress> Addresses()
+        {
+            var list = new System.Collections.Generic.List<IPAddress> { IPAddress.Loopback };
+            try
+            {
+                foreach (var a in Dns.GetHostAddresses(Dns.GetHostName()))
+                    if (a.AddressFamily == AddressFamily.InterNetwork && !list.Contains(a)) list.Add(a);
+            }
+            catch (SocketException) { }
+            return list;
+        }
+
+        static void Accept(TcpListener listener)
+        {
             while (true)
             {
                 var c = listener.AcceptTcpClient();
@@ -57,10 +81,10 @@ namespace SqlServerStandIn
 
         // SQL Server Browser (UDP): a client given a named instance ("(local)\\NAME") asks here for its TCP port; every
         // instance name is answered with this server's port.
-        static void Browser(int udpPort, int tcpPort)
+        static void Browser(IPAddress address, int udpPort, int tcpPort)
         {
             UdpClient udp;
-            try { udp = new UdpClient(new IPEndPoint(IPAddress.Loopback, udpPort)); }
+            try { udp = new UdpClient(new IPEndPoint(address, udpPort)); }
             catch (SocketException e) { Console.Error.WriteLine("Browser port {0} not served: {1}", udpPort, e.Message); return; }
             new Thread(() =>
             {

@@ -57,9 +57,7 @@ Public Class WizardTests
 
     <Fact>
     Public Sub TypedKeyIsHandedToTheKeyDialogAndRefused()
-        ' The wizard names this host's QUARIREN instance; the key dialog uses the licence connection
-        ' already open, here the stand-in's database POSConfigTest.
-        If GeneratorKeyClient.modGenareteClient.conn.State = 0 Then GeneratorKeyClient.modGenareteClient.conn.Open("Driver={SQL Server};Server=127.0.0.1;Database=POSConfigTest;Uid=sa;Pwd=x")
+        ' The wizard names this host's QUARIREN instance, which the stand-in serves.
         Dim frm As frmPosConfigv2 = NewWizard()
         Ctl(frm, "txtkey6").Text = "RBCDE"
         Dim handedKey As String = ""
