@@ -377,47 +377,8 @@ Partial Public Class frmSales
     End Sub
 
 
-    '***************************************************************************************
-    ' Procedure Name: UpdateMultipleProducts
-    ' Purpose: 
-    ' Parameters: 
-    ' Comments:
-    '***************************************************************************************
     Private Sub UpdateMultipleProducts(ByVal CentralCode As String, ByVal Qty As Decimal, ByVal salesID As Decimal)
-        Dim rs_Batchno As New ADODB.Recordset
-        Dim rs_uncost As New ADODB.Recordset
-        Dim uncost_ As Decimal
-        Dim Qty_ As Decimal
-        Dim str_ As String
-
-        ' A code with no mixed-product rows runs no updates.
-        Dim dt As DataTable = LoadDataTable("select * from Products_mixedProducts where MainCode='" & FixQuotes(CentralCode) & "'")
-
-        For i As Integer = 0 To dt.Rows.Count - 1
-            ' Each component gets its share of the sold quantity, e.g. selling 2 of a mix whose
-            ' component is 25% moves 0.5 of that component.
-            Qty_ = Qty * (dt.Rows(i)("PercentageOfUOS") / 100)
-
-            uncost_ = 0
-
-            ' The two stored procedures take user and location in a different argument order, so
-            ' each string must keep its own order.
-            If ManageExpiryDates = "Yes" Then
-                str_ = "UpdateProduct_StockList_new_Batchno '" & FixQuotes(dt.Rows(i)("Sub_CentralProductCode")) & "'," & Qty_ & ",'" & FixQuotes(ShopLocation) & "','" & _
-                    gUserID & "','" & gBranchCode & "'," & salesID & ",'Sales Linked Stock','" & FixQuotes(CentralCode) & "'"
-            Else
-                str_ = "UpdateSales_MultipleProducts '" & FixQuotes(dt.Rows(i)("Sub_CentralProductCode")) & "'," & Qty_ & ",'" & _
-                    gUserID & "','" & FixQuotes(ShopLocation) & "'," & salesID & "," & uncost_
-
-            End If
-
-
-            ExcuteQry_SqlConn_Scalar(str_)
-
-        Next
-
-        dt.Dispose()
-
+        modSalesScreenSteps.UpdateMultipleProducts(CentralCode, Qty, salesID, ShopLocation)
     End Sub
     Private Sub cmdAppointments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAppointments.Click
 

@@ -22,7 +22,7 @@ Partial Public Class frmSales_V1
             dt = LoadSalesTable("Select Top 1 CentralProductCode,(Select PopUpNotes from Product_Master where Central_Product_Code=CentralProductCode) AS PopUp " & _
                                 " from Product_Supplier_BarCodes where Is_Deleted='N' and (Supplier_Product_Code=@p0 or CentralProductCode=@p0)", Trim(txtProductCode.Text))
             If dt.Rows.Count = 0 Then
-                OkMsg("Product doesn't exist")
+                ProductNotFound(Trim(txtProductCode.Text))
                 txtProductCode.Text = ""
                 txtProductCode.Focus()
                 Exit Sub
@@ -144,26 +144,8 @@ Partial Public Class frmSales_V1
         txtProductCode.Focus()
     End Sub
 
-    ''' <summary>
-    ''' Logs a line taken off the sale (delete, new sale, log out) for the deleted lines report.
-    ''' </summary>
     Private Sub DeletedLines(ByVal RowNumber As Integer)
-        If RowNumber < 1 Or RowNumber > grdSales.Rows.Count - 1 Then Exit Sub
-        If getStringValue(grdSales(RowNumber, 0), True) = "" Then Exit Sub
-        Try
-            Call Open_SqlConnection1()
-            Dim cmd As New SqlCommand("Insert into DeletedLines(DeletedOn,UserCode,TillNo,ProductCode,Description,Qty,UnitPrice) values (getdate(),@UserCode,@TillNo,@ProductCode,@Description,@Qty,@UnitPrice)", conn_sql)
-            cmd.Parameters.AddWithValue("@UserCode", getStringValue(gUserID, True))
-            cmd.Parameters.AddWithValue("@TillNo", lblTillNo.Text)
-            cmd.Parameters.AddWithValue("@ProductCode", getStringValue(grdSales(RowNumber, 0), True))
-            cmd.Parameters.AddWithValue("@Description", getStringValue(grdSales(RowNumber, 3), True))
-            cmd.Parameters.AddWithValue("@Qty", getDecimalValue(grdSales(RowNumber, 5)))
-            cmd.Parameters.AddWithValue("@UnitPrice", getDecimalValue(grdSales(RowNumber, 6)))
-            cmd.ExecuteNonQuery()
-            cmd.Dispose()
-        Catch ex As Exception
-            CaptureFailedLog(ex.Message, "DeletedLines-" & Me.Name)
-        End Try
+        modSalesScreenSteps.DeletedLines(grdSales, RowNumber, lblTillNo.Text, Me.Name)
     End Sub
 
     Private Sub IntialiseNewOrder()
@@ -300,7 +282,6 @@ Partial Public Class frmSales_V1
                 Exit Sub
             End If
             Dim lSalesOrderId As Long = CLng(LoadDataTable("Select isNull(max(Sales_OrderID)+1,1) from HoldSales_Mst").Rows(0)(0))
-            Dim lCount As Integer
             Dim rs As New ADODB.Recordset
             With rs
                 .Open("Select * from HoldSales_Mst", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -326,39 +307,8 @@ Partial Public Class frmSales_V1
                 .Fields("Deposit").Value = getDecimalValue(lblDeposit.Text)
                 .Update()
                 .Close()
-
-                .Open("Select * from HoldSales_Dtl", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-                For lCount = 1 To grdSales.Rows.Count - 1
-                    ' Columns as the unhold query reads them back.
-                    If getStringValue(grdSales.Item(lCount, 0), True) <> "" Then
-                        .AddNew()
-                        .Fields("Sales_OrderID").Value = lSalesOrderId
-                        .Fields("CentralProductCode").Value = grdSales.Item(lCount, 0)
-                        .Fields("SupplierCode").Value = getStringValue(grdSales.Item(lCount, 2), True)
-                        .Fields("ProductDescription").Value = getStringValue(grdSales.Item(lCount, 3), True)
-                        .Fields("UnitOfSale").Value = getStringValue(grdSales.Item(lCount, 4), True)
-                        .Fields("Qty").Value = getDecimalValue(grdSales.Item(lCount, 5))
-                        .Fields("UnitPrice").Value = getDecimalValue(grdSales.Item(lCount, 6))
-                        .Fields("PromotionColumn").Value = getStringValue(grdSales.Item(lCount, 7), True)
-                        .Fields("DiscountValue").Value = getStringValue(grdSales.Item(lCount, 8), True)
-                        .Fields("TotalPrice").Value = getDecimalValue(grdSales.Item(lCount, 9))
-                        .Fields("TempQty").Value = getDecimalValue(grdSales.Item(lCount, 11))
-                        .Fields("ReasonForDiscount").Value = getStringValue(grdSales.Item(lCount, 12), True)
-                        .Fields("FamilyGroupName").Value = getStringValue(grdSales.Item(lCount, 13), True)
-                        .Fields("IsinPromotion").Value = getStringValue(grdSales.Item(lCount, 14), True)
-                        .Fields("PromotionID").Value = getDecimalValue(grdSales.Item(lCount, 15))
-                        .Fields("BuyingQty").Value = getDecimalValue(grdSales.Item(lCount, 16))
-                        .Fields("PromotionQty").Value = getDecimalValue(grdSales.Item(lCount, 17))
-                        .Fields("PriceOverride").Value = IIf(GetBooleanValue(grdSales.Item(lCount, 18)), 1, 0)
-                        .Fields("WeightofItem").Value = getDecimalValue(grdSales.Item(lCount, 19))
-                        .Fields("actualsalesprice").Value = getDecimalValue(grdSales.Item(lCount, 20))
-                        .Fields("HASVATRELIEF").Value = IIf(GetBooleanValue(grdSales.Item(lCount, 21)), 1, 0)
-                        .Fields("HasNoDiscount").Value = IIf(GetBooleanValue(grdSales.Item(lCount, 22)), 1, 0)
-                        .Update()
-                    End If
-                Next
-                .Close()
             End With
+            SaveHoldSalesLines(grdSales, lSalesOrderId)
             OkMsg("Your Holding Sales Order Reference is " & lSalesOrderId)
             IntialiseNewOrder()
             Intailise_AppointmentDetails()
@@ -367,29 +317,9 @@ Partial Public Class frmSales_V1
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Returns True when the sale breaks the till's line quantity or order total limit.
-    ''' </summary>
     Private Function Checkfor_HALO() As Boolean
-        Dim i As Integer
-        If MaxQtyVal > 0 Then
-            For i = 1 To grdSales.Rows.Count - 1
-                If getDecimalValue(grdSales.Item(i, 5)) > MaxQtyVal Then
-                    DialogScreen("Qty in order line is restricted to " & MaxQtyVal)
-                    grdSales.Row = i
-                    txtProductCode.Focus()
-                    Return True
-                End If
-            Next
-        End If
-        If MaxPriceVal > 0 Then
-            If getDecimalValue(lblNettAmounttoPay.Text) > MaxPriceVal Then
-                DialogScreen("Order Total is restricted to " & MaxPriceVal)
-                txtProductCode.Focus()
-                Return True
-            End If
-        End If
-        Return False
+        Checkfor_HALO = modSalesScreenSteps.Checkfor_HALO(grdSales, getDecimalValue(lblNettAmounttoPay.Text))
+        If Checkfor_HALO Then txtProductCode.Focus()
     End Function
 #End Region
 End Class

@@ -214,26 +214,43 @@ Public Class TillScreensTests
     End Sub
 
     <Fact>
-    Public Sub LinkedBarcodeSellsItsProduct()
+    Public Sub UnknownBarcodeIsLinkedFromTheSalesScreenAndThenSellsItsProduct()
         ParamExecute("Delete from Product_Supplier_BarCodes where Supplier_Product_Code='5012345678900'")
-        Dim link As New frmLinkBarCodetoProduct
-        link.Show()
-        Ctl(link, "txtBarCode").Text = "5012345678900"
-        Ctl(link, "txtProductCode").Text = "P1002"
-        Ctl(link, "txtNumberOfItems").Text = "1"
-        Answering(Sub() Click(link, "cmdUpdate"), Sub(dlg) dlg.Close())
-        link.Dispose()
-        Assert.Equal("P1002", Scalar("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='5012345678900' and Is_Deleted='N'"))
-
+        LinkBarcodefromTill = "Yes"
         Dim sales As New frmSales
-        Answering(Sub()
-                      sales.Show()
-                      Enter(Ctl(sales, "txtProductCode"), "5012345678900")
-                  End Sub, Sub(dlg) dlg.Close())
-        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(sales, "grdSales")
-        Dim code As Object = grid(1, 0)
-        sales.Dispose()
-        Assert.Equal("P1002", code)
+        Dim seen As New List(Of String)
+        Try
+            ' The scan opens the link screen on the barcode; its Load opens the product search, which picks P1002; once
+            ' the search has closed the link is saved.
+            Dim answer As Action(Of Form) = Nothing
+            answer = Sub(dlg)
+                         If TypeOf dlg Is frmProductSalesSearch Then
+                             CType(dlg, frmProductSalesSearch).searchstr = "P1002¬~"
+                             dlg.Close()
+                         ElseIf TypeOf dlg Is frmLinkBarCodetoProduct AndAlso Ctl(dlg, "txtProductCode").Text = "" Then
+                             dlg.BeginInvoke(Sub() answer(dlg))
+                         ElseIf TypeOf dlg Is frmLinkBarCodetoProduct Then
+                             seen.Add(Ctl(dlg, "txtBarCode").Text & " " & Ctl(dlg, "txtProductCode").Text)
+                             Ctl(dlg, "txtNumberOfItems").Text = "1"
+                             Click(dlg, "cmdUpdate")
+                         Else
+                             If TypeOf dlg Is frmPopUpMsg Then seen.Add(CType(dlg, frmPopUpMsg).lblMsg.Text)
+                             dlg.Close()
+                         End If
+                     End Sub
+            Answering(Sub()
+                          sales.Show()
+                          Enter(Ctl(sales, "txtProductCode"), "5012345678900")
+                      End Sub, answer)
+            Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(sales, "grdSales")
+            Assert.Equal(1, grid.Rows.Count)
+            Answering(Sub() Enter(Ctl(sales, "txtProductCode"), "5012345678900"), Sub(dlg) dlg.Close())
+            Assert.Equal(New String() {"5012345678900 P1002", "Linked Barcode to product successfully"}, seen.ToArray())
+            Assert.Equal("P1002", grid(1, 0))
+        Finally
+            LinkBarcodefromTill = ""
+            sales.Dispose()
+        End Try
     End Sub
 
     <Fact>
