@@ -11,27 +11,6 @@ Partial Public Class frmProducts
     ''' <summary>The cell value before an edit of the supplier codes grid began.</summary>
     Private PrevSupplierCellValue As Object
 
-#Region "Look-ups"
-
-    ''' <summary>
-    ''' First cell of sql, whose values are @V0, @V1... in the order given; Nothing when no row.
-    ''' </summary>
-    Private Function LookupValue(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Dim cmd As New SqlCommand(sql)
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@V" & i, values(i))
-        Next
-        Dim dt As DataTable = LoadDataTableParameterised(cmd)
-        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return Nothing
-        Return dt.Rows(0)(0)
-    End Function
-
-    Private Function YesNo(ByVal value As Boolean) As String
-        Return IIf(value, "Y", "N")
-    End Function
-
-#End Region
-
 #Region "Load and Save"
 
     Private Sub FillRecord()
@@ -64,7 +43,7 @@ Partial Public Class frmProducts
         name = LookupValue("Select Category_Name2 from SubCategories where Is_Deleted='N' and Category_ID2=@V0", r("SubCategoryID"))
         If name IsNot Nothing Then
             cmbSubCategory.Text = name
-            FillCombo(cmbCategoryLevel3, "Select Category_Name3 from ViewCategories123 where Category_Name2='" & FixQuotes(cmbSubCategory.Text) & "' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' order by Category_Name3")
+            FillCategoryLevel3(cmbCategoryLevel1, cmbSubCategory, cmbCategoryLevel3)
         End If
         name = LookupValue("Select Category_Name3 from Product_Categories_Level3 where Is_Deleted='N' and Category_Id3=@V0", r("Category_Id3"))
         If name IsNot Nothing Then
@@ -148,17 +127,7 @@ Partial Public Class frmProducts
     End Sub
 
     Private Function ValidateForm() As Boolean
-        If Vldn_CheckNotNull(txtCentralProductCode, "Product Code") = False Then Return False
-        If Vldn_CheckNotNull(txtProductName, "Product Name") = False Then Return False
-        If Vldn_CheckNotNull(txtDescription, "Product Description") = False Then Return False
-        If Vldn_CheckNotNull(cmbCategoryLevel1, "Category") = False Then Return False
-        If Vldn_CheckNotNull(cmbUnitOfSale, "Unit Of Sale") = False Then Return False
-        If Vldn_CheckNotNull(cmbVatPercentage, "VAT Percentage") = False Then Return False
-        If LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@V0", cmbCategoryLevel1.Text) Is Nothing Then
-            MsgBox("Please select a Category from the list", MsgBoxStyle.Information, AppTitle)
-            cmbCategoryLevel1.Focus()
-            Return False
-        End If
+        If ProductNamesEntered(txtCentralProductCode, txtProductName, txtDescription, cmbCategoryLevel1, cmbUnitOfSale, cmbVatPercentage, True) = False Then Return False
         If Mode = "Add" Then
             If LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
                 MsgBox("Product Code already exists, please enter a different Product Code", MsgBoxStyle.Information, AppTitle)
@@ -184,27 +153,8 @@ Partial Public Class frmProducts
 
     ''' <summary>The Product_Master columns this screen sets, with their values.</summary>
     Private Function ProductValues() As Dictionary(Of String, Object)
-        Dim v As New Dictionary(Of String, Object)
-        v("Central_Product_Code") = Trim(txtCentralProductCode.Text)
-        v("Product_Name") = txtProductName.Text
-        v("Product_Description") = txtDescription.Text
-        v("Category_Id1") = LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@V0", cmbCategoryLevel1.Text)
-        v("Category_Id2") = LookupValue("Select Category_Id2 from ViewCategories12 where Category_Name2=@V0 and Category_Name1=@V1", cmbCategoryLevel2.Text, cmbCategoryLevel1.Text)
-        v("SubCategoryID") = LookupValue("Select Category_ID2 from ViewCategoriessubcategories where Category_Name2=@V0 and Category_Name1=@V1", cmbSubCategory.Text, cmbCategoryLevel1.Text)
-        v("Category_Id3") = LookupValue("Select Category_Id3 from ViewCategories123 where Category_Name3=@V0 and Category_Name1=@V1", cmbCategoryLevel3.Text, cmbCategoryLevel1.Text)
-        v("Category_Id4") = LookupValue("Select Category_Id4 from ViewCategories1234 where Category_Name4=@V0 and Category_Name3=@V1", cmbCategoryLevel4.Text, cmbCategoryLevel3.Text)
-        v("UnitOfSale") = LookupValue("Select Unit_Id from Unit_Of_Measure where Is_Deleted='N' and Unit_Name=@V0", cmbUnitOfSale.Text)
+        Dim v As Dictionary(Of String, Object) = ProductMasterValues(Me)
         v("Supplier_Code") = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", cmbSupplier.Text)
-        v("Vat_Percentage") = getDecimalValue(cmbVatPercentage.Text)
-        v("Cost_Price") = getDecimalValue(txtCostPrice.Text)
-        v("Weight") = getDecimalValue(txtWeight.Text)
-        v("Dimension") = txtDimension.Text
-        v("ReOrder_Level") = getDecimalValue(txtReorderLevel.Text)
-        v("Stock_Max_Level") = getDecimalValue(txtMaxLevel.Text)
-        v("NonStockableItem") = YesNo(chkNonStockableItem.Checked)
-        v("NotToReOrdered") = YesNo(chkNottobeReordered.Checked)
-        v("HasExpiry") = YesNo(chkHasExpiry.Checked)
-        v("HotProduct") = chkHotProduct.Checked
         v("WeighProduct") = chkWeightProduct.Checked
         v("PriceLast4Digits") = chkPriceLast4Digits.Checked
         v("HasNoDiscount") = chkDoNotApplyOverallDiscount.Checked
@@ -220,17 +170,12 @@ Partial Public Class frmProducts
         v("ProductUnitSize") = getDecimalValue(txtproductUnit.Text)
         v("ProductUnitMeasure") = cmbProductUnitMeasure.Text
         v("Catalogue_PageNumber") = IIf(CataloguePageNo_Aisle = "Yes", cmbAisleLocation.Text, txtCataloguePageNo.Text)
-        v("Catalogue_Description") = txtCatalogueDescription.Text
-        v("PopUpNotes") = txtPopUpNotes.Text
         ' The picture is kept in the product row itself (the till's buttons show it).
         If PicProduct.Image Is Nothing Then
             v("Prod_Image") = DBNull.Value
         ElseIf lblImagePath.Text <> "" AndAlso System.IO.File.Exists(lblImagePath.Text) Then
             v("Prod_Image") = System.IO.File.ReadAllBytes(lblImagePath.Text)
         End If
-        v("ModifiedBy") = CStr(gUserID)
-        v("ModifiedDateTime") = Now
-        v("Br_Code") = CStr(gBranchCode)
         Return v
     End Function
 
@@ -238,26 +183,10 @@ Partial Public Class frmProducts
     Private Sub SaveProductRow(ByVal Insert As Boolean)
         Dim v As Dictionary(Of String, Object) = ProductValues()
         If Insert Then
-            v("CreatedBy") = CStr(gUserID)
-            v("CreatedDateTime") = Now
-            v("Is_Deleted") = "N"
             v("Physical_Qty") = 0
             v("BackOrder_Qty") = 0
         End If
-        Dim cols As String = "", vals As String = "", sets As String = ""
-        Dim cmd As New SqlCommand
-        For Each k As String In v.Keys
-            cols &= IIf(cols = "", "", ",") & k
-            vals &= IIf(vals = "", "", ",") & "@" & k
-            sets &= IIf(sets = "", "", ",") & k & "=@" & k
-            cmd.Parameters.AddWithValue("@" & k, IIf(v(k) Is Nothing, DBNull.Value, v(k)))
-        Next
-        If Insert Then
-            cmd.CommandText = "Insert into Product_Master (" & cols & ") values (" & vals & ")"
-        Else
-            cmd.CommandText = "Update Product_Master set " & sets & " where Central_Product_Code=@Central_Product_Code"
-        End If
-        ExecuteParameterised(cmd)
+        SaveProductMaster(v, Insert)
     End Sub
 
     ''' <summary>Writes the rows of the parts grid (a product made of other products).</summary>
@@ -279,6 +208,11 @@ Partial Public Class frmProducts
                 ExecuteParameterised(cmd)
             End If
         Next
+    End Sub
+
+    Private Sub UpdateLogMaster(ByVal TaskDone As String, ByVal TableName As String, ByVal ColumnName As String, ByVal ColumnValue As String)
+        ' Every call writes a new Log_Master row and moves lMaxLogId to it.
+        WriteLogMaster(GetMaxLogID(), GetBranchCode(), TaskDone, TableName, ColumnName, ColumnValue)
     End Sub
 
     Private Sub AddNewRecord()
@@ -308,24 +242,6 @@ Partial Public Class frmProducts
         End If
         MsgBox(IIf(Added, RecordAdded, RecordUpdated), MsgBoxStyle.Information, AppTitle)
         Me.Close()
-    End Sub
-
-    Private Sub UpdateLogMaster(ByVal TaskDone As String, ByVal TableName As String, ByVal ColumnName As String, ByVal ColumnValue As String)
-        ' Every call writes a new Log_Master row and moves lMaxLogId to it.
-        Dim LogMasterId As Decimal = GetMaxLogID()
-        Dim rs As New ADODB.Recordset
-        rs.Open("Select Top 1 * from Log_Master", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-        rs.AddNew()
-        rs.Fields("LogMaster_Id").Value = LogMasterId
-        rs.Fields("TableChanged").Value = TableName
-        rs.Fields("PrimaryKeyCoulumnName").Value = ColumnName
-        rs.Fields("PrimaryKeyValue").Value = ColumnValue
-        rs.Fields("ModifiedDateTime").Value = Date.Now()
-        rs.Fields("ModifiedBranch").Value = GetBranchCode()
-        rs.Fields("ModifiedBy").Value = gUserID
-        rs.Fields("TaskDone").Value = TaskDone
-        rs.Update()
-        rs.Close()
     End Sub
 
 #End Region
@@ -376,8 +292,7 @@ Partial Public Class frmProducts
 
     ''' <summary>Refills the brand and sub category lists for the chosen category.</summary>
     Private Sub FillCategoryLists()
-        FillCombo(cmbCategoryLevel2, "Select Category_Name2 from ViewCategories12 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and IsProduct=1 order by Category_Name2")
-        FillCombo(cmbSubCategory, "SELECT Category_Name2 FROM Product_Categories_Level1 INNER JOIN SubCategories ON Product_Categories_Level1.Category_Id1 = SubCategories.Category_ID1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and IsProduct=1 and SubCategories.Is_Deleted='N' order by Category_Name2")
+        FillProductCategoryLists(cmbCategoryLevel1, cmbCategoryLevel2, cmbSubCategory)
     End Sub
 
     Private Sub cmbCategoryLevel1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCategoryLevel1.SelectedIndexChanged
@@ -387,11 +302,11 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub cmbCategoryLevel2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCategoryLevel2.SelectedIndexChanged
-        FillCombo(cmbCategoryLevel3, "Select Category_Name3 from ViewCategories123 where Category_Name2='" & FixQuotes(cmbCategoryLevel2.Text) & "' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' order by Category_Name3")
+        FillCategoryLevel3(cmbCategoryLevel1, cmbCategoryLevel2, cmbCategoryLevel3)
     End Sub
 
     Private Sub cmbSubCategory_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSubCategory.SelectedIndexChanged
-        FillCombo(cmbCategoryLevel3, "Select Category_Name3 from ViewCategories123 where Category_Name2='" & FixQuotes(cmbSubCategory.Text) & "' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' order by Category_Name3")
+        FillCategoryLevel3(cmbCategoryLevel1, cmbSubCategory, cmbCategoryLevel3)
         cmbCategoryLevel4.Items.Clear()
     End Sub
 
@@ -433,17 +348,11 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub cmdCategory1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory1.Click
-        Dim frm As New frmProductCategories1
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCombo1(cmbCategoryLevel1, "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1")
-        If frm.LastAdded <> "" Then cmbCategoryLevel1.Text = frm.LastAdded
+        NewProductCategory1(cmbCategoryLevel1)
     End Sub
 
     Private Sub cmdSubCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSubCategory.Click
-        Dim frm As New frmSubCategoriesList
-        frm.ShowDialog()
-        FillCategoryLists()
+        NewProductSubCategory(AddressOf FillCategoryLists)
     End Sub
 
     Private Sub cmdNewSubSubCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewSubSubCategory.Click
@@ -455,19 +364,11 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub cmdCategory2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory2.Click
-        Dim frm As New frmProductCategories2
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCategoryLists()
-        If frm.LastAdded <> "" Then cmbCategoryLevel2.Text = frm.LastAdded
+        NewProductCategory2(cmbCategoryLevel2, AddressOf FillCategoryLists)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim frm As New frmUnitOfMeasure
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCombo1(cmbUnitOfSale, "Select Distinct(Unit_Name) from Unit_Of_Measure where Is_Deleted='N'")
-        If frm.LastAdded <> "" Then cmbUnitOfSale.Text = frm.LastAdded
+        NewUnitOfSale(cmbUnitOfSale)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -484,12 +385,7 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub cmdSelectImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectImage.Click
-        Dim dlg As New OpenFileDialog
-        dlg.Filter = "Images|*.jpg;*.jpeg;*.bmp;*.gif;*.png"
-        If dlg.ShowDialog() = DialogResult.OK Then
-            lblImagePath.Text = dlg.FileName
-            PicProduct.Image = Image.FromFile(dlg.FileName)
-        End If
+        SelectProductImage(lblImagePath, PicProduct)
     End Sub
 
     Private Sub cmdCreateCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateCode.Click
@@ -503,23 +399,7 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub cmdGenerateBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGenerateBarCode.Click
-        ' The product code becomes the bar code of the first row that has none.
-        If Trim(txtCentralProductCode.Text) = "" Then
-            MsgBox("Product Code cannot be Empty ", MsgBoxStyle.Information, AppTitle)
-            Exit Sub
-        End If
-        For i As Integer = 1 To grdSupplierCodes.Rows.Count - 1
-            If CStr(grdSupplierCodes(i, 2)) = Trim(txtCentralProductCode.Text) Then Exit Sub
-        Next
-        For i As Integer = 1 To grdSupplierCodes.Rows.Count - 1
-            If Len(grdSupplierCodes(i, 2)) = 0 Then
-                grdSupplierCodes(i, 2) = Trim(txtCentralProductCode.Text)
-                If Len(grdSupplierCodes(i, 10)) = 0 Then grdSupplierCodes(i, 10) = 1
-                If i = grdSupplierCodes.Rows.Count - 1 Then grdSupplierCodes.Rows.Add()
-                Fill_GridIndex(grdSupplierCodes)
-                Exit Sub
-            End If
-        Next
+        GenerateBarCode(grdSupplierCodes, Trim(txtCentralProductCode.Text), True)
     End Sub
 
     Private Sub cmdAddtoQueue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddtoQueue.Click
@@ -632,18 +512,7 @@ Partial Public Class frmProducts
 
     Private Sub grdSupplierCodes_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSupplierCodes.KeyUp
         ' Delete removes the bar code row; a saved one is marked deleted (see Deleted Bar Codes).
-        If e.KeyCode <> Keys.Delete Or grdSupplierCodes.Row < 1 Then Exit Sub
-        If Len(grdSupplierCodes(grdSupplierCodes.Row, 2)) = 0 Then Exit Sub
-        If MsgBox(DeleteRecordText, MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) <> MsgBoxResult.Yes Then Exit Sub
-        If Len(grdSupplierCodes(grdSupplierCodes.Row, 0)) > 0 Then
-            Dim cmd As New SqlCommand("Update Product_Supplier_BarCodes set Is_Deleted='Y',ModifiedBy=@User,ModifiedDateTime=getdate() where Product_Supplier_Id=@ID")
-            cmd.Parameters.AddWithValue("@User", CStr(gUserID))
-            cmd.Parameters.AddWithValue("@ID", CLng(grdSupplierCodes(grdSupplierCodes.Row, 0)))
-            ExecuteParameterised(cmd)
-        End If
-        grdSupplierCodes.RemoveItem(grdSupplierCodes.Row)
-        If grdSupplierCodes.Rows.Count < 2 Then grdSupplierCodes.Rows.Add()
-        Fill_GridIndex(grdSupplierCodes)
+        DeleteProductGridRow(grdSupplierCodes, e, "Update Product_Supplier_BarCodes set Is_Deleted='Y',ModifiedBy=@User,ModifiedDateTime=getdate() where Product_Supplier_Id=@ID", True)
     End Sub
 
     Private Sub grdProductPricing_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdProductPricing.AfterEdit
@@ -665,18 +534,7 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub grdProductPricing_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdProductPricing.KeyUp
-        If e.KeyCode <> Keys.Delete Or grdProductPricing.Row < 1 Then Exit Sub
-        If Len(grdProductPricing(grdProductPricing.Row, 2)) = 0 Then Exit Sub
-        If MsgBox(DeleteRecordText, MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) <> MsgBoxResult.Yes Then Exit Sub
-        If Len(grdProductPricing(grdProductPricing.Row, 0)) > 0 Then
-            Dim cmd As New SqlCommand("Update Product_Qty_PriceList set Is_Deleted='Y',ModifiedBy=@User,ModifiedDateTime=getdate() where Product_Qty_Id=@ID")
-            cmd.Parameters.AddWithValue("@User", CStr(gUserID))
-            cmd.Parameters.AddWithValue("@ID", CLng(grdProductPricing(grdProductPricing.Row, 0)))
-            ExecuteParameterised(cmd)
-        End If
-        grdProductPricing.RemoveItem(grdProductPricing.Row)
-        If grdProductPricing.Rows.Count < 2 Then grdProductPricing.Rows.Add()
-        Fill_GridIndex(grdProductPricing)
+        DeleteProductGridRow(grdProductPricing, e, "Update Product_Qty_PriceList set Is_Deleted='Y',ModifiedBy=@User,ModifiedDateTime=getdate() where Product_Qty_Id=@ID", True)
     End Sub
 
     Private Sub grdBranchwisePricing_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdBranchwisePricing.Click
@@ -697,43 +555,15 @@ Partial Public Class frmProducts
     End Sub
 
     Private Sub grdMultipleProducts_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdMultipleProducts.AfterEdit
-        ' A part is entered by its code; its description and unit come from the product.
-        If e.Col = 2 And Len(grdMultipleProducts(e.Row, 2)) > 0 Then
-            Dim cmd As New SqlCommand("Select Product_Description,(Select Unit_Name from Unit_Of_Measure where Unit_Id=UnitOfSale) from Product_Master where Is_Deleted='N' and Central_Product_Code=@Code")
-            cmd.Parameters.AddWithValue("@Code", CStr(grdMultipleProducts(e.Row, 2)))
-            Dim dt As DataTable = LoadDataTableParameterised(cmd)
-            If dt.Rows.Count = 0 Then
-                MsgBox("Product not found", MsgBoxStyle.Information, AppTitle)
-                grdMultipleProducts(e.Row, 2) = ""
-                Exit Sub
-            End If
-            grdMultipleProducts(e.Row, 3) = dt.Rows(0)(0)
-            grdMultipleProducts(e.Row, 6) = dt.Rows(0)(1)
-            If e.Row = grdMultipleProducts.Rows.Count - 1 Then grdMultipleProducts.Rows.Add()
-            Fill_GridIndex(grdMultipleProducts)
-        End If
+        MixedProductEdited(grdMultipleProducts, e)
     End Sub
 
     Private Sub grdMultipleProducts_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdMultipleProducts.DoubleClick
-        Dim frm As New frmProductSearch
-        frm.SelectSingleValue = True
-        frm.ShowDialog()
-        If Len(frm.SearchStr) > 0 And grdMultipleProducts.Row > 0 Then
-            grdMultipleProducts(grdMultipleProducts.Row, 2) = Split(Replace(frm.SearchStr, "'", ""), ",")(0)
-            grdMultipleProducts_AfterEdit(sender, New C1.Win.C1FlexGrid.RowColEventArgs(grdMultipleProducts.Row, 2))
-        End If
+        PickMixedProduct(grdMultipleProducts)
     End Sub
 
     Private Sub grdMultipleProducts_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdMultipleProducts.KeyUp
-        If e.KeyCode <> Keys.Delete Or grdMultipleProducts.Row < 1 Then Exit Sub
-        If Len(grdMultipleProducts(grdMultipleProducts.Row, 0)) > 0 Then
-            Dim cmd As New SqlCommand("Delete from Product_MixedProducts where Product_MixedID=@ID")
-            cmd.Parameters.AddWithValue("@ID", CLng(grdMultipleProducts(grdMultipleProducts.Row, 0)))
-            ExecuteParameterised(cmd)
-        End If
-        grdMultipleProducts.RemoveItem(grdMultipleProducts.Row)
-        If grdMultipleProducts.Rows.Count < 2 Then grdMultipleProducts.Rows.Add()
-        Fill_GridIndex(grdMultipleProducts)
+        DeleteProductGridRow(grdMultipleProducts, e, "Delete from Product_MixedProducts where Product_MixedID=@ID", False)
     End Sub
 
 #End Region

@@ -10,23 +10,8 @@ Imports C1.Win.C1FlexGrid
 Partial Public Class frmProducts_sizes
     Inherits System.Windows.Forms.Form
 
-    Private Function LookupValue(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Dim cmd As New SqlCommand(sql)
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@V" & i, values(i))
-        Next
-        Dim dt As DataTable = LoadDataTableParameterised(cmd)
-        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return Nothing
-        Return dt.Rows(0)(0)
-    End Function
-
     Private Function ValidateForm() As Boolean
-        If Vldn_CheckNotNull(txtCentralProductCode, "Product Code") = False Then Return False
-        If Vldn_CheckNotNull(txtProductName, "Product Name") = False Then Return False
-        If Vldn_CheckNotNull(txtDescription, "Product Description") = False Then Return False
-        If Vldn_CheckNotNull(cmbCategoryLevel1, "Category") = False Then Return False
-        If Vldn_CheckNotNull(cmbUnitOfSale, "Unit Of Sale") = False Then Return False
-        If Vldn_CheckNotNull(cmbVatPercentage, "VAT Percentage") = False Then Return False
+        If ProductNamesEntered(txtCentralProductCode, txtProductName, txtDescription, cmbCategoryLevel1, cmbUnitOfSale, cmbVatPercentage, False) = False Then Return False
         If Mode = "Add" And LookupValue("Select Central_Product_Code from Product_Master where MainProductCode=@V0 or Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
             MsgBox("Product Code already exists, please enter a different Product Code", MsgBoxStyle.Information, AppTitle)
             txtCentralProductCode.Focus()
@@ -65,34 +50,13 @@ Partial Public Class frmProducts_sizes
             v("PopUpNotes") = CStr(grdProductSizesList(i, 9))
             v("Catalogue_PageNumber") = CStr(grdProductSizesList(i, 10))
             v("Catalogue_Description") = CStr(grdProductSizesList(i, 11))
-            v("Category_Id1") = LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@V0", cmbCategoryLevel1.Text)
-            v("Category_Id2") = LookupValue("Select Category_Id2 from ViewCategories12 where Category_Name2=@V0 and Category_Name1=@V1", cmbCategoryLevel2.Text, cmbCategoryLevel1.Text)
-            v("SubCategoryID") = LookupValue("Select Category_ID2 from ViewCategoriessubcategories where Category_Name2=@V0 and Category_Name1=@V1", cmbSubCategory.Text, cmbCategoryLevel1.Text)
-            v("Category_Id3") = LookupValue("Select Category_Id3 from ViewCategories123 where Category_Name3=@V0 and Category_Name1=@V1", cmbCategoryLevel3.Text, cmbCategoryLevel1.Text)
-            v("UnitOfSale") = LookupValue("Select Unit_Id from Unit_Of_Measure where Is_Deleted='N' and Unit_Name=@V0", cmbUnitOfSale.Text)
+            AddProductCategoryIds(Me, v, False)
             v("Supplier_Code") = Supplier
             v("Vat_Percentage") = getDecimalValue(cmbVatPercentage.Text)
             v("Cost_Price") = getDecimalValue(txtCostPrice.Text)
             v("NonStockableItem") = IIf(chkNonStockableItem1.Checked, "Y", "N")
-                v("ModifiedBy") = CStr(gUserID)
-            v("ModifiedDateTime") = Now
-            v("Br_Code") = CStr(gBranchCode)
-            If Insert Then
-                v("CreatedBy") = CStr(gUserID)
-                v("CreatedDateTime") = Now
-                v("Is_Deleted") = "N"
-                v("Physical_Qty") = getDecimalValue(grdProductSizesList(i, 7))
-            End If
-            Dim cols As String = "", vals As String = "", sets As String = ""
-            Dim cmd As New SqlCommand
-            For Each k As String In v.Keys
-                cols &= IIf(cols = "", "", ",") & k
-                vals &= IIf(vals = "", "", ",") & "@" & k
-                sets &= IIf(sets = "", "", ",") & k & "=@" & k
-                cmd.Parameters.AddWithValue("@" & k, IIf(v(k) Is Nothing, DBNull.Value, v(k)))
-            Next
-            cmd.CommandText = IIf(Insert, "Insert into Product_Master (" & cols & ") values (" & vals & ")", "Update Product_Master set " & sets & " where Central_Product_Code=@Central_Product_Code")
-            ExecuteParameterised(cmd)
+            If Insert Then v("Physical_Qty") = getDecimalValue(grdProductSizesList(i, 7))
+            SaveProductMaster(v, Insert)
             SaveSizePrice(Code)
             If Len(grdProductSizesList(i, 8)) > 0 Then SaveSizeBarCode(Code, CStr(grdProductSizesList(i, 8)), Supplier)
             grdProductSizesList(i, 0) = Code
@@ -144,8 +108,7 @@ Partial Public Class frmProducts_sizes
 #Region "Buttons and lists"
 
     Private Sub FillCategoryLists()
-        FillCombo(cmbCategoryLevel2, "Select Category_Name2 from ViewCategories12 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and IsProduct=1 order by Category_Name2")
-        FillCombo(cmbSubCategory, "SELECT Category_Name2 FROM Product_Categories_Level1 INNER JOIN SubCategories ON Product_Categories_Level1.Category_Id1 = SubCategories.Category_ID1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and IsProduct=1 and SubCategories.Is_Deleted='N' order by Category_Name2")
+        FillProductCategoryLists(cmbCategoryLevel1, cmbCategoryLevel2, cmbSubCategory)
     End Sub
 
     Private Sub cmbCategoryLevel1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCategoryLevel1.SelectedIndexChanged
@@ -155,7 +118,7 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub cmbCategoryLevel2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCategoryLevel2.SelectedIndexChanged
-        FillCombo(cmbCategoryLevel3, "Select Category_Name3 from ViewCategories123 where Category_Name2='" & FixQuotes(cmbCategoryLevel2.Text) & "' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' order by Category_Name3")
+        FillCategoryLevel3(cmbCategoryLevel1, cmbCategoryLevel2, cmbCategoryLevel3)
     End Sub
 
     Private Sub cmbVatPercentage_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVatPercentage.SelectedIndexChanged
@@ -163,33 +126,19 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub cmdCategory1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory1.Click
-        Dim frm As New frmProductCategories1
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCombo1(cmbCategoryLevel1, "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1")
-        If frm.LastAdded <> "" Then cmbCategoryLevel1.Text = frm.LastAdded
+        NewProductCategory1(cmbCategoryLevel1)
     End Sub
 
     Private Sub cmdSubCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSubCategory.Click
-        Dim frm As New frmSubCategoriesList
-        frm.ShowDialog()
-        FillCategoryLists()
+        NewProductSubCategory(AddressOf FillCategoryLists)
     End Sub
 
     Private Sub cmdCategory2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCategory2.Click
-        Dim frm As New frmProductCategories2
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCategoryLists()
-        If frm.LastAdded <> "" Then cmbCategoryLevel2.Text = frm.LastAdded
+        NewProductCategory2(cmbCategoryLevel2, AddressOf FillCategoryLists)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim frm As New frmUnitOfMeasure
-        frm.Mode = "Add"
-        frm.ShowDialog()
-        FillCombo1(cmbUnitOfSale, "Select Distinct(Unit_Name) from Unit_Of_Measure where Is_Deleted='N'")
-        If frm.LastAdded <> "" Then cmbUnitOfSale.Text = frm.LastAdded
+        NewUnitOfSale(cmbUnitOfSale)
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -200,12 +149,7 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub cmdSelectImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectImage.Click
-        Dim dlg As New OpenFileDialog
-        dlg.Filter = "Images|*.jpg;*.jpeg;*.bmp;*.gif;*.png"
-        If dlg.ShowDialog() = DialogResult.OK Then
-            lblImagePath.Text = dlg.FileName
-            PicProduct.Image = Image.FromFile(dlg.FileName)
-        End If
+        SelectProductImage(lblImagePath, PicProduct)
     End Sub
 
     Private Sub cmdGenerateBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGenerateBarCode.Click

@@ -1,11 +1,7 @@
-Imports ADODB
-
 Partial Public Class frmPurchaseOrderincSuggested
     Inherits System.Windows.Forms.Form
 
-    ' Order lines as on frmPurchaseOrder: 2 product code, 3 description, 7 unit of purchase, 8 cost per UOP,
-    ' 9 qty in UOP, 10 line value, 11 VAT %, 12 line inc VAT, 13 qty in UOS, 14 received, 15 UOS per UOP,
-    ' 22 branch split, 23 branch UOS total.
+    ' Order lines as on frmPurchaseOrder: see modPurchaseOrders.
     Private BranchName As String
     Private SelectedRowNum As Integer
     Private SelectedProductCode As String
@@ -13,41 +9,10 @@ Partial Public Class frmPurchaseOrderincSuggested
 
     Private Sub frmPurchaseOrderincSuggested_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormColors(Me)
-        grdPurchaseOrderList.Cols(11).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER", True)
-        grdIndividualBranches.Cols(2).ComboList = FetchColumnValue("Select distinct(BRANCHCODE) FROM Br_Purchase_Orders", True)
-        grdIndividualBranches.Cols(2).AllowEditing = True
-        Dim RsBr As New ADODB.Recordset
-        RsBr = FetchRs("Select BR_Name,BranchPurchaseFromHeadOffice,Br_Code from Branch_Information")
-        If RsBr.EOF = False Then
-            BranchName = RsBr.Fields(0).Value & ""
-            HOBranchCode = RsBr.Fields("Br_Code").Value & ""
-            BranchPurchaseFromHeadOffice = getBooleanValue(RsBr.Fields("BranchPurchaseFromHeadOffice").Value)
-        End If
-        RsBr.Close()
-        grdIndividualBranches.Visible = BranchPurchaseFromHeadOffice
-        lblBranchLinesText.Visible = BranchPurchaseFromHeadOffice
-        lblActualUOSTotal.Visible = BranchPurchaseFromHeadOffice
-        lblNewUOSTotal.Visible = BranchPurchaseFromHeadOffice
-        lblTotalUOSBranchSummary.Visible = BranchPurchaseFromHeadOffice
+        LoadOrderBranch(Me, BranchName, HOBranchCode, BranchPurchaseFromHeadOffice)
         GroupBox2.Visible = chkShowProductsSummary.Checked
-        IntialiseNewOrder()
-        OrderDetailsInvisible()
-    End Sub
-
-    Private Sub OrderDetailsInvisible()
-        lblOrderRefCaption.Visible = False
-        lblOrderStatusCaption.Visible = False
-        lblOrderDateCaption.Visible = False
-        lblOrderDate.Visible = False
-        lblOrderRef.Visible = False
-        lblOrderStatus.Visible = False
-    End Sub
-
-    Private Sub IntialiseNewOrder()
-        FillCombo(cmbSupplierList, "Select distinct(Supplier_Code) + '-' + Supplier_Name as Supplier FROM Supplier_Details where Is_Deleted='N' ORDER BY Supplier")
-        dtpDeliveryDate.Value = DateAdd(DateInterval.Day, 7, Today.Date)
-        grdPurchaseOrderList.Rows.Count = 2
-        Fill_GridIndex(grdPurchaseOrderList)
+        IntialiseNewOrder(Me)
+        ShowOrderDetails(Me, False)
     End Sub
 
     Private Sub cmbSupplierList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSupplierList.SelectedIndexChanged
@@ -57,23 +22,8 @@ Partial Public Class frmPurchaseOrderincSuggested
     End Sub
 
     Private Sub GetReorderProducts_Branch(Optional ByVal AllProducts As Boolean = False)
-        Dim strsupp As Object
-        Dim Str As String
         Try
-            grdPurchaseOrderList.Rows.Count = 1
-            grdPurchaseOrderList.Rows.Count = 2
-            strsupp = Split(cmbSupplierList.Text, "-")
-            Str = "SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price, QtyinUOP,(QtyinUOP * Purchase_Price) AS LinePrice, Vat_percentage as VATPerc, (QtyinUOP * Purchase_Price) + ((Vat_percentage) * ((QtyinUOP * Purchase_Price)/100)) as LineTotalIncVAT,case when Unit_Of_Sale_Equivalent=0 then QtyInUOS else QtyinUOP*Unit_Of_Sale_Equivalent end, Qtyreceived,Unit_Of_Sale_Equivalent,'','','',Reorder_Level,Stock_Max_Level,AvailableStock " & _
-                  " FROM View_OrderItems where Supplier_Code=@p0"
-            If AllProducts = False Then
-                Str = Str & " and Physical_Qty+BackOrder_Qty<=Reorder_Level and Reorder_Level>0"
-            End If
-            ParamFillGrid(Str & " order by Category_ID1", grdPurchaseOrderList, strsupp(0))
-            If Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.Rows.Count - 1, 2)) > 0 Then
-                grdPurchaseOrderList.Rows.Add()
-                Fill_GridIndex(grdPurchaseOrderList)
-            End If
-            RemoveDuplicateRows()
+            FillOrderItems(grdPurchaseOrderList, cmbSupplierList.Text, AllProducts)
             Update_CostPrices()
             SuggestOrderQtys()
             grdPurchaseOrderList_RowColChange(Me, Nothing)
@@ -108,28 +58,8 @@ Partial Public Class frmPurchaseOrderincSuggested
         UpdateTotals()
     End Sub
 
-    ''' <summary>
-    ''' Later rows holding a product code already listed above are removed, and the lines renumbered.
-    ''' </summary>
     Private Sub RemoveDuplicateRows()
-        Dim i As Integer = 2
-        Do While i <= grdPurchaseOrderList.Rows.Count - 1
-            Dim Found As Boolean = False
-            If Len(grdPurchaseOrderList.Item(i, 2)) > 0 Then
-                For j As Integer = 1 To i - 1
-                    If StrComp(grdPurchaseOrderList.Item(j, 2) & "", grdPurchaseOrderList.Item(i, 2) & "", CompareMethod.Text) = 0 Then
-                        Found = True
-                        Exit For
-                    End If
-                Next
-            End If
-            If Found Then
-                grdPurchaseOrderList.RemoveItem(i)
-            Else
-                i = i + 1
-            End If
-        Loop
-        Fill_GridIndex(grdPurchaseOrderList)
+        RemoveDuplicateOrderLines(grdPurchaseOrderList)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -137,39 +67,7 @@ Partial Public Class frmPurchaseOrderincSuggested
     End Sub
 
     Private Function ValidateForm() As Boolean
-        Dim i As Integer
-        ValidateForm = True
-        If dtpDeliveryDate.Value < Today.Date Then
-            MsgBox("You are having a back date as delivery date", MsgBoxStyle.Information, AppTitle)
-            Return False
-        End If
-        If cmbSupplierList.Text = "" Then
-            MsgBox("Please select the Supplier for raising the Purchase Order", MsgBoxStyle.Information, AppTitle)
-            Return False
-        End If
-        If grdPurchaseOrderList.Rows.Count = 1 OrElse Len(grdPurchaseOrderList.Item(1, 2)) = 0 Then
-            MsgBox("Please add products to raise Purchase Order", MsgBoxStyle.Information, AppTitle)
-            Return False
-        End If
-        For i = 1 To grdPurchaseOrderList.Rows.Count - 1
-            If Len(grdPurchaseOrderList.Item(i, 2)) > 0 Then
-                If Len(grdPurchaseOrderList.Item(i, 9)) = 0 OrElse (ALLOW0QTYSINPO <> "Yes" And getDecimalValue(grdPurchaseOrderList.Item(i, 9)) = 0) Then
-                    MsgBox("Please enter the Qty in UOP", MsgBoxStyle.Information, AppTitle)
-                    grdPurchaseOrderList.Row = i
-                    Return False
-                End If
-                If Len(grdPurchaseOrderList.Item(i, 8)) = 0 Then
-                    MsgBox("Please enter the Cost Price for the product", MsgBoxStyle.Information, AppTitle)
-                    grdPurchaseOrderList.Row = i
-                    Return False
-                End If
-                If Len(grdPurchaseOrderList.Item(i, 11)) = 0 Then
-                    MsgBox("Please enter the VAT Percentage for the product", MsgBoxStyle.Information, AppTitle)
-                    grdPurchaseOrderList.Row = i
-                    Return False
-                End If
-            End If
-        Next
+        Return ValidateOrder(Me, True)
     End Function
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
@@ -177,98 +75,19 @@ Partial Public Class frmPurchaseOrderincSuggested
     End Sub
 
     Private Sub UpdateTotals()
-        Dim iCnt As Integer
-        Dim TotalValue As Decimal
-        Dim TotalIncVATValue As Decimal
-        For iCnt = 1 To grdPurchaseOrderList.Rows.Count - 1
-            If Len(grdPurchaseOrderList.Item(iCnt, 2)) > 0 Then
-                grdPurchaseOrderList.Item(iCnt, 10) = getDecimalValue(grdPurchaseOrderList.Item(iCnt, 8)) * getDecimalValue(grdPurchaseOrderList.Item(iCnt, 9))
-                grdPurchaseOrderList.Item(iCnt, 12) = Format(grdPurchaseOrderList.Item(iCnt, 10) + (getDecimalValue(grdPurchaseOrderList.Item(iCnt, 11)) / 100 * grdPurchaseOrderList.Item(iCnt, 10)), "0.00")
-                TotalValue = TotalValue + grdPurchaseOrderList.Item(iCnt, 10)
-                TotalIncVATValue = TotalIncVATValue + CDec(grdPurchaseOrderList.Item(iCnt, 12))
-            End If
-        Next iCnt
-        lblOrderValue.Text = Format(IIf(TotalValue > 0, TotalValue, 0), "0.00")
-        lblVATTotal.Text = Format(IIf(TotalIncVATValue > 0, TotalIncVATValue - TotalValue, 0), "0.00")
-        lblTotalIncVAT.Text = Format(IIf(TotalIncVATValue > 0, TotalIncVATValue, 0), "0.00")
+        OrderTotals(Me)
     End Sub
 
-    ''' <summary>
-    ''' Unless DoNotGetPreviousPOValues is Yes, each line takes the unit, cost and VAT of the last order
-    ''' line for this product and supplier when that line is newer than the supplier's product record;
-    ''' then the totals are worked out again.
-    ''' </summary>
     Private Sub Update_CostPrices()
-        Try
-            If DoNotGetPreviousPOValues <> "Yes" Then
-                Dim tempArr As Object = Split(cmbSupplierList.Text, "-")
-                Dim rsTemp As DataTable
-                Dim PODID As Long
-                Dim QtyIn_UOP As Decimal
-                For Cnt As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
-                    If Len(grdPurchaseOrderList.Item(Cnt, 2)) > 0 And grdPurchaseOrderList.Item(Cnt, 16) & "" <> "Y" Then
-                        PODID = 0
-                        PODID = getDecimalValue(ParamScalar("Select max(POD_ID) from Purchase_Order_Details,Purchase_orders where QTY_IN_UOP>0 and Purchase_orders.Pur_Order_Code=Purchase_Order_Details.Pur_Order_Code and CentralProductCode=@p0 and SUPPLIER_CODE=@p1 and Is_Deleted='N'", grdPurchaseOrderList.Item(Cnt, 2), tempArr(0)))
-                        If PODID > 0 Then
-                            rsTemp = ParamTable("Select (Select Unit_Name from Unit_Of_Measure where Unit_ID=UOP_ID) as UOPName,COST_PER_UOP,QTY_IN_UOS,QTY_IN_UOP,Vat_Percentage,ModifiedDate,isNull((Select Top 1 isNull(ModifiedDateTime,'01/01/1900') from Product_Supplier_BarCodes where supplier_code=@p0 and CentralProductCode=Purchase_Order_details.CentralProductCode),'01/01/1900') as Productmodifiedtime from Purchase_Order_details where POD_ID=@p1", tempArr(0), PODID)
-                            Dim Last As DataRow = rsTemp.Rows(0)
-                            If CDate(Last("Productmodifiedtime")) < CDate(Last("ModifiedDate")) Then
-                                QtyIn_UOP = Last("QTY_IN_UOS") / Last("QTY_IN_UOP")
-                                grdPurchaseOrderList.Item(Cnt, 7) = Last("UOPName")
-                                grdPurchaseOrderList.Item(Cnt, 8) = Last("COST_PER_UOP")
-                                grdPurchaseOrderList.Item(Cnt, 9) = Math.Ceiling(getDecimalValue(grdPurchaseOrderList.Item(Cnt, 13)) / QtyIn_UOP)
-                                grdPurchaseOrderList.Item(Cnt, 11) = Last("Vat_Percentage")
-                                grdPurchaseOrderList.Item(Cnt, 13) = grdPurchaseOrderList.Item(Cnt, 9) * QtyIn_UOP
-                                grdPurchaseOrderList.Item(Cnt, 15) = QtyIn_UOP
-                                grdPurchaseOrderList.Item(Cnt, 17) = QtyIn_UOP
-                                grdPurchaseOrderList.Item(Cnt, 16) = "Y"
-                            End If
-                            rsTemp.Dispose()
-                        End If
-                    End If
-                Next Cnt
-            End If
-            UpdateTotals()
-        Catch ex As Exception
-            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-        End Try
+        TakeLastOrderCosts(grdPurchaseOrderList, cmbSupplierList.Text, AddressOf UpdateTotals)
     End Sub
 
     Private Function GetEquivalentQty(ByVal ProductCode As String) As Decimal
-        Dim vDes As Object = Split(cmbSupplierList.Text, "-")
-        Dim vPOD_ID As Long = getDecimalValue(ParamScalar("Select max(POD_ID) from Purchase_Order_Details,Purchase_orders where Purchase_orders.Pur_Order_Code=Purchase_Order_Details.Pur_Order_Code and CentralProductCode=@p0 and SUPPLIER_CODE=@p1 and Is_Deleted='N' and isNull(QTY_IN_UOP,0)>0", ProductCode, vDes(0)))
-        If vPOD_ID > 0 Then
-            Dim rsCheck As DataTable = ParamTable("Select QTY_IN_UOS,QTY_IN_UOP from Purchase_Order_details where POD_ID=@p0", vPOD_ID)
-            GetEquivalentQty = rsCheck.Rows(0)("QTY_IN_UOS") / rsCheck.Rows(0)("QTY_IN_UOP")
-            rsCheck.Dispose()
-        End If
-        Return GetEquivalentQty
+        Return LastOrderEquivalentQty(cmbSupplierList.Text, ProductCode)
     End Function
 
     Private Sub LoadBarcodeInfo1()
-        If cmbSupplierList.Text = "" Then
-            MsgBox("Please select the Supplier", MsgBoxStyle.Information, AppTitle)
-            cmbSupplierList.Focus()
-            Exit Sub
-        End If
-        If Len(Trim(txtSupplierRef.Text)) = 0 Then Exit Sub
-        Dim vDes As Object = Split(cmbSupplierList.Text, "-")
-        Dim dt As DataTable
-        dt = ParamTable("Select Top 1 Central_Product_code,Product_Description,(Select Top 1 Unit_Of_Sale_Equivalent from product_supplier_barcodes where is_deleted='N' and  Supplier_Code=@p0  and product_supplier_barcodes.centralProductCode=Product_Master.central_Product_Code)  as UnitofSaleequivalent from Product_Master where Central_Product_Code=(Select Top 1 CentralProductCode from  Product_Supplier_BarCodes where Is_Deleted='N'  and (SUPPLIER_PRODUCT_CODE=@p1 OR  CentralProductCode =@p1))", vDes(0), txtSupplierRef.Text)
-        If dt.Rows.Count > 0 Then
-            lblProductDescription.Text = dt.Rows(0)("Product_Description") & ""
-            lblCaseQty.Text = IIf(getDecimalValue(dt.Rows(0)("UnitofSaleequivalent")) = 0, 1, getDecimalValue(dt.Rows(0)("UnitofSaleequivalent")))
-            Dim df As Decimal = GetEquivalentQty(dt.Rows(0)("Central_Product_code"))
-            If df > 0 Then lblCaseQty.Text = df
-            If ImportfromPDA = False Then txtQty.Focus()
-        Else
-            lblProductDescription.Text = ""
-            If ImportfromPDA = False Then
-                MsgBox("Product Code doesn't exists against the selected supplier", MsgBoxStyle.Information, AppTitle)
-                txtSupplierRef.Focus()
-            End If
-        End If
-        dt.Dispose()
+        LoadOrderBarcode(Me, ImportfromPDA)
     End Sub
 
     Private Sub txtSupplierRef_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSupplierRef.KeyPress
@@ -287,26 +106,7 @@ Partial Public Class frmPurchaseOrderincSuggested
     End Sub
 
     Private Sub cmdDeletefromqueue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeletefromqueue.Click
-        Try
-            If grdPurchaseOrderList.Row < 1 OrElse Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 2)) = 0 Then Exit Sub
-            If lblOrderStatus.Text = "Full Order Received" Or getDecimalValue(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 14)) > 0 Then
-                MsgBox("Cannot delete a product already received", MsgBoxStyle.Information, AppTitle)
-                Exit Sub
-            End If
-            If Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 0)) > 0 Then
-                ' A saved line goes from the order at once and takes its back order with it.
-                ParamExecute("Update Product_Master set BackOrder_Qty=isNull(BackOrder_Qty,0)-(Select QTY_IN_UOS from Purchase_Order_Details where POD_ID=@p0) where Central_Product_Code=@p1", CLng(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 0)), grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 2))
-                ParamExecute("Delete from Purchase_Order_Details where POD_ID=@p0", CLng(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 0)))
-            End If
-            grdPurchaseOrderList.RemoveItem(grdPurchaseOrderList.Row)
-            If grdPurchaseOrderList.Rows.Count = 1 OrElse Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.Rows.Count - 1, 2)) > 0 Then grdPurchaseOrderList.Rows.Add()
-            Fill_GridIndex(grdPurchaseOrderList)
-            SelectedRowNum = 0
-            grdPurchaseOrderList_RowColChange(Me, e)
-            UpdateTotals()
-        Catch ex As Exception
-            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-        End Try
+        DeleteOrderLine(Me, True, SelectedRowNum, Sub() grdPurchaseOrderList_RowColChange(Me, e), AddressOf UpdateTotals)
     End Sub
 
     Private Sub cmdGetReorderProducts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGetReorderProducts.Click
@@ -318,239 +118,38 @@ Partial Public Class frmPurchaseOrderincSuggested
     End Sub
 
     Private Sub cmdSelectProduct_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSelectProduct.Click
-        Try
-            Dim SearchFrm As frmPurchaseProductSearch
-            Dim Codes As New List(Of String)
-            If cmbSupplierList.Text = "" Then
-                MsgBox("Please select the supplier than click select Product", MsgBoxStyle.Information, AppTitle)
-                Return
-            End If
-            Dim tempArr As Object = Split(cmbSupplierList.Text, "-")
-            SearchFrm = New frmPurchaseProductSearch
-            SearchFrm.SelectedSupplier = cmbSupplierList.Text
-            SearchFrm.ShowDialog()
-            If SearchFrm.SearchStr <> "" Then
-                For Each Code As String In Split(SearchFrm.SearchStr, ",")
-                    Code = Replace(Code, "'", "")
-                    Dim Added As Boolean = False
-                    For rcnt As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
-                        If StrComp(Code, grdPurchaseOrderList.Item(rcnt, 2) & "", CompareMethod.Text) = 0 Then Added = True
-                    Next rcnt
-                    If Added = False Then Codes.Add(Code)
-                Next
-            End If
-            If Codes.Count > 0 Then
-                For Each Code As String In Codes
-                    ParamFillGridAddFromRow("SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price, QtyinUOP,(QtyinUOP * Purchase_Price) AS LinePrice, Vat_percentage as VATPerc, (QtyinUOP * Purchase_Price) + ((Vat_percentage) * ((QtyinUOP * Purchase_Price)/100)) as LineTotalIncVAT,case when Unit_Of_Sale_Equivalent=0 then QtyInUOS else QtyinUOP*Unit_Of_Sale_Equivalent end, Qtyreceived,Unit_Of_Sale_Equivalent,'','','',Reorder_Level,Stock_Max_Level,AvailableStock FROM View_OrderItems where Supplier_Code=@p0 and Central_Product_Code=@p1", grdPurchaseOrderList.Rows.Count - 1, grdPurchaseOrderList, tempArr(0), Code)
-                Next
-                RemoveDuplicateRows()
-                Update_CostPrices()
-            End If
-            grdPurchaseOrderList_RowColChange(Me, e)
-        Catch ex As Exception
-            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-        End Try
+        SelectOrderProducts(grdPurchaseOrderList, cmbSupplierList.Text, AddressOf Update_CostPrices, Sub() grdPurchaseOrderList_RowColChange(Me, e))
     End Sub
 
     Private Sub cmdSelectSupplier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSelectSupplier.Click
-        Dim nfrm As New frmSearchList
-        nfrm.ComboQuery = "Select Supplier_Name as Name,Supplier_Code as Code,AddressLine1 as Address,Town,County,PostCode,ContactPerson from Supplier_Details where IS_Deleted='N'"
-        nfrm.TableLink1 = "Suppliers"
-        nfrm.SearchQuery = "Select Supplier_Code as Code ,'' as [Sr.No],Supplier_Code as Code,Supplier_Name as Name,AddressLine1 as Address,Town,County,PostCode,ContactPerson as Contact from Supplier_Details where IS_Deleted='N'"
-        nfrm.DisplayColumn = 3
-        nfrm.NewButtonDisplay = True
-        nfrm.NewButtonForm = "Suppliers"
-        nfrm.WhereExists = True
-        nfrm.ShowDialog()
-        If Len(nfrm.SelectedID) > 0 Then
-            For j As Integer = 0 To cmbSupplierList.Items.Count - 1
-                If nfrm.SelectedID = Trim(Split(cmbSupplierList.Items.Item(j), "-")(0)) Then cmbSupplierList.SelectedIndex = j
-            Next
-        End If
+        SelectOrderSupplier(cmbSupplierList)
     End Sub
 
     Private Sub cmdAddProduct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddProduct.Click
-        If gProducts_Services_Products = False Then
-            MsgBox(gAccessRights_Command, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
-            Exit Sub
-        End If
-        If lAppType = "DisplayOnRetail" Then
-            Dim nfrm As New frmProducts
-            nfrm.Mode = "Add"
-            nfrm.ShowDialog()
-        End If
-        If lAppType = "DisplayOnSizes" Then
-            Dim nfrm As New frmProducts_sizes
-            nfrm.Mode = "Add"
-            nfrm.ShowDialog()
-        End If
+        AddOrderProduct()
     End Sub
 
     Private Sub cmdUpdatePrices_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUpdatePrices.Click
-        If gProducts_Services_Products = False Then
-            MsgBox(gAccessRights_Command, MsgBoxStyle.Information, AppTitle)
-            Exit Sub
-        End If
-        If grdPurchaseOrderList.RowSel < 1 OrElse Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2)) = 0 Then Exit Sub
-        If lAppType = "DisplayOnSizes" Then
-            Dim MainCode As Object = ParamScalar("Select MainProductCode from Product_Master where Central_Product_Code=@p0", grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2))
-            If MainCode IsNot Nothing Then
-                Dim ProductsFrm As New frmProducts_sizes
-                ProductsFrm.Mode = "Modify"
-                ProductsFrm.SelectedProductCode = MainCode & ""
-                ProductsFrm.ShowDialog()
-            End If
-        Else
-            Dim ProductsFrm As New frmProducts
-            ProductsFrm.Mode = "Modify"
-            ProductsFrm.SelectedProductCode = grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2)
-            ProductsFrm.ShowDialog()
-        End If
-        ' The line takes the supplier's cost price as the product screen left it.
-        Dim dt As DataTable = ParamTable("Select Purchase_Price from Product_Supplier_BarCodes where Is_Deleted='N' and CentralProductCode=@p0 and Supplier_Code=@p1", grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 2), SupplierCodeOf(cmbSupplierList.Text))
-        If dt.Rows.Count > 0 Then grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 8) = dt.Rows(0)(0)
-        dt.Dispose()
-        UpdateTotals()
+        UpdateOrderLinePrice(grdPurchaseOrderList, cmbSupplierList.Text, AddressOf UpdateTotals)
     End Sub
 
     Private Sub cmdViewCurrentStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewCurrentStock.Click, cmdViewBackOrders.Click
-        If SelectedProductCode = "" Then Exit Sub
-        If sender Is cmdViewCurrentStock Then
-            If gInventory_StockAdjustment = False Then
-                MsgBox(gAccessRights_Command, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
-                Exit Sub
-            End If
-            Dim nfrm As New frmStockAdjsutmentLocations
-            nfrm.CallingForm = "Purchase"
-            nfrm.SelectedCode = SelectedProductCode
-            nfrm.Description = SelectedProductDescription
-            nfrm.ShowDialog()
-        Else
-            Dim nfrm As New frmBackOrderStock
-            nfrm.GBackOrderProduct = SelectedProductCode
-            nfrm.GBackOrderProductDescription = SelectedProductDescription
-            nfrm.ShowDialog()
-        End If
+        ViewOrderProductStock(sender Is cmdViewCurrentStock, SelectedProductCode, SelectedProductDescription)
     End Sub
 
     Private Sub grdPurchaseOrderList_StartEdit(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdPurchaseOrderList.StartEdit
-        If lblOrderStatus.Text = "Full Order Received" Then
-            MsgBox("Cannot Modify products for Full Order Received Status", MsgBoxStyle.Information, AppTitle)
-            e.Cancel = True
-        End If
+        OrderLineStartEdit(lblOrderStatus.Text, e)
     End Sub
 
     Private Sub grdPurchaseOrderList_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdPurchaseOrderList.AfterEdit
-        Try
-            Dim Row As Integer = grdPurchaseOrderList.RowSel
-            If grdPurchaseOrderList.ColSel = 11 Then
-                If ParamTable("Select * from Vat_Master where Is_Deleted='N' and Vat_Percentage=@p0", getDecimalValue(grdPurchaseOrderList(Row, 11))).Rows.Count = 0 Then
-                    MsgBox("You cannot key in your own VAT Percentages", MsgBoxStyle.Information, AppTitle)
-                    grdPurchaseOrderList(Row, 11) = 0
-                End If
-            End If
-            ' Units of sale follow the packs ordered.
-            If grdPurchaseOrderList.ColSel = 9 And getDecimalValue(grdPurchaseOrderList(Row, 15)) > 0 Then
-                grdPurchaseOrderList(Row, 13) = getDecimalValue(grdPurchaseOrderList(Row, 9)) * getDecimalValue(grdPurchaseOrderList(Row, 15))
-            End If
-            UpdateTotals()
-        Catch ex As Exception
-            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-        End Try
+        OrderLineEdited(grdPurchaseOrderList, AddressOf UpdateTotals)
     End Sub
 
     Private Sub grdPurchaseOrderList_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdPurchaseOrderList.RowColChange
-        If grdPurchaseOrderList.Row < 1 Then Exit Sub
-        If Len(grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 2)) = 0 Then Exit Sub
-        If SelectedRowNum = grdPurchaseOrderList.Row And SelectedProductCode = grdPurchaseOrderList.Item(grdPurchaseOrderList.Row, 2) & "" Then Exit Sub
-        SelectedRowNum = grdPurchaseOrderList.Row
-        SelectedProductCode = grdPurchaseOrderList.Item(SelectedRowNum, 2) & ""
-        SelectedProductDescription = grdPurchaseOrderList.Item(SelectedRowNum, 3) & ""
-        If BranchPurchaseFromHeadOffice Then
-            ' Branch lines of the selected product: id^^branch^^UOS^^new UOS^^received^^branch order, rows split by ``.
-            grdIndividualBranches.Rows.Count = 1
-            For Each BrLine As String In Split(grdPurchaseOrderList.Item(SelectedRowNum, 22) & "", "``")
-                If BrLine <> "" Then
-                    Dim f As Object = Split(BrLine, "^^")
-                    grdIndividualBranches.Rows.Add()
-                    For c As Integer = 0 To Math.Min(UBound(f), 5)
-                        grdIndividualBranches.Item(grdIndividualBranches.Rows.Count - 1, IIf(c = 0, 0, c + 1)) = f(c)
-                    Next
-                End If
-            Next
-            grdIndividualBranches.Rows.Add()
-            Fill_GridIndex(grdIndividualBranches)
-            lblActualUOSTotal.Text = grdPurchaseOrderList.Item(SelectedRowNum, 13) & ""
-            lblNewUOSTotal.Text = grdPurchaseOrderList.Item(SelectedRowNum, 23) & ""
-        End If
-        If GroupBox2.Visible Then ShowProductSummary(SelectedProductCode)
-    End Sub
-
-    ''' <summary>
-    ''' Current stock, back order, the last purchase from the selected and from any supplier, and the
-    ''' units sold in each of the last four weeks.
-    ''' </summary>
-    Private Sub ShowProductSummary(ByVal ProductCode As String)
-        Try
-            Dim SuppCode As String = Split(cmbSupplierList.Text, "-")(0)
-            Dim dt As DataTable = ParamTable("Select isNull(Physical_Qty,0),isNull(BackOrder_Qty,0) from Product_Master where Central_Product_Code=@p0", ProductCode)
-            If dt.Rows.Count > 0 Then
-                lblCurrentStock.Text = Format(getDecimalValue(dt.Rows(0)(0)), "0.00")
-                lblBackOrder.Text = Format(getDecimalValue(dt.Rows(0)(1)), "0.00")
-            End If
-            dt.Dispose()
-            Dim LastSql As String = "Select Top 1 Purchase_Orders.ORDER_DATE,COST_PER_UOP,QTY_IN_UOP,Purchase_Orders.SUPPLIER_CODE from Purchase_Order_Details,Purchase_Orders where Purchase_Orders.PUR_ORDER_CODE=Purchase_Order_Details.PUR_ORDER_CODE and Purchase_Orders.IS_DELETED='N' and CentralProductCode=@p0"
-            dt = ParamTable(LastSql & " and Purchase_Orders.SUPPLIER_CODE=@p1 Order By POD_ID desc", ProductCode, SuppCode)
-            lblSelectedSupplier_PurchasedDate.Text = "" : lblSelectedSupplier_CostPrice.Text = "0.00" : lblSelectedSupplier_LastOrderQuantity.Text = "0.00"
-            If dt.Rows.Count > 0 Then
-                lblSelectedSupplier_PurchasedDate.Text = Format(CDate(dt.Rows(0)(0)), "dd/MM/yyyy")
-                lblSelectedSupplier_CostPrice.Text = Format(getDecimalValue(dt.Rows(0)(1)), "0.00")
-                lblSelectedSupplier_LastOrderQuantity.Text = Format(getDecimalValue(dt.Rows(0)(2)), "0.00")
-            End If
-            dt.Dispose()
-            dt = ParamTable(LastSql & " Order By POD_ID desc", ProductCode)
-            lblLastPurchasedSupplier_PurchaseDate.Text = "" : lblLastPurchasedSupplier_CostPrice.Text = "0.00" : lblLastPurchasedSupplier_LastOrderQuantity.Text = "0.00"
-            If dt.Rows.Count > 0 Then
-                lblLastSupplier.Text = "Last Purchased From " & dt.Rows(0)(3)
-                lblLastPurchasedSupplier_PurchaseDate.Text = Format(CDate(dt.Rows(0)(0)), "dd/MM/yyyy")
-                lblLastPurchasedSupplier_CostPrice.Text = Format(getDecimalValue(dt.Rows(0)(1)), "0.00")
-                lblLastPurchasedSupplier_LastOrderQuantity.Text = Format(getDecimalValue(dt.Rows(0)(2)), "0.00")
-            End If
-            dt.Dispose()
-            Dim Weeks() As Label = {lblSalesWeek1, lblSalesWeek2, lblSalesWeek3, lblSalesWeek4}
-            Dim Total As Decimal = 0
-            For w As Integer = 0 To 3
-                dt = ParamTable("Select isNull(sum(Qty),0) from Sales_Dtl where CentralProductCode=@p0 and Sales_OrderID in (Select Sales_OrderID from Sales_Mst where Sales_OrderDate>=@p1 and Sales_OrderDate<@p2)", ProductCode, Today.AddDays(-7 * (w + 1)), Today.AddDays(-7 * w + 1))
-                Dim Qty As Decimal = 0
-                If dt.Rows.Count > 0 Then Qty = getDecimalValue(dt.Rows(0)(0))
-                dt.Dispose()
-                Weeks(w).Text = Format(Qty, "0.00")
-                Total = Total + Qty
-            Next
-            lblTotal4Weeks.Text = Format(Total / 4, "0.00")
-        Catch ex As Exception
-        End Try
+        ShowOrderLine(Me, BranchPurchaseFromHeadOffice, SelectedRowNum, SelectedProductCode, SelectedProductDescription)
     End Sub
 
     Private Sub grdIndividualBranches_AfterEdit(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles grdIndividualBranches.AfterEdit
-        Dim CurrVal As Decimal
-        Dim DisStr As String = ""
-        If grdIndividualBranches.ColSel <> 4 Then Exit Sub
-        If getDecimalValue(grdIndividualBranches.Item(grdIndividualBranches.RowSel, 4)) < getDecimalValue(grdIndividualBranches.Item(grdIndividualBranches.RowSel, 5)) Then
-            MsgBox("New UOS Quantity cannot be less than Already Received Quantity", MsgBoxStyle.Information, AppTitle)
-            grdIndividualBranches.Item(grdIndividualBranches.RowSel, 4) = grdIndividualBranches.Item(grdIndividualBranches.RowSel, 3)
-            Exit Sub
-        End If
-        For Cnt As Integer = 1 To grdIndividualBranches.Rows.Count - 1
-            If Len(grdIndividualBranches.Item(Cnt, 2)) > 0 And Len(grdIndividualBranches.Item(Cnt, 4)) > 0 Then
-                CurrVal = CurrVal + grdIndividualBranches.Item(Cnt, 4)
-                DisStr = DisStr & IIf(DisStr = "", "", "``") & grdIndividualBranches.Item(Cnt, 0) & "^^" & grdIndividualBranches.Item(Cnt, 2) & "^^" & grdIndividualBranches.Item(Cnt, 3) & "^^" & grdIndividualBranches.Item(Cnt, 4) & "^^" & grdIndividualBranches.Item(Cnt, 5) & "^^" & grdIndividualBranches.Item(Cnt, 6)
-            End If
-        Next Cnt
-        grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 22) = DisStr
-        grdPurchaseOrderList.Item(grdPurchaseOrderList.RowSel, 23) = CurrVal
-        lblNewUOSTotal.Text = CurrVal
-        If grdIndividualBranches.Rows.Count - 1 = grdIndividualBranches.RowSel Then grdIndividualBranches.Rows.Add()
-        Fill_GridIndex(grdIndividualBranches)
+        BranchLineEdited(Me)
     End Sub
 End Class
