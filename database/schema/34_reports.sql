@@ -15,13 +15,14 @@ FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 
 LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
 WHERE p.Is_Deleted = 'N';
 
--- Sold lines with their sale, product and customer: the sales and summary reports.
+-- Sold lines with their sale, product and customer: the sales and summary reports. The tills write a line's total
+-- (quantity times price, less its discounts) as its Selling_Price.
 CREATE VIEW View_rpt_ProductServicesSales AS
-SELECT m.Sales_OrderID, m.Sales_OrderDate, m.TillNo, d.CentralProductCode, d.ProductDescription, p.Product_Name,
-    d.Qty, d.Qty * d.Selling_Price AS TotalLinePrice, COALESCE(d.Vat_Percentage, 0) AS VatPercentage, d.Qty * COALESCE(d.CostPrice, 0) AS CostPrice,
+SELECT m.Sales_OrderID, m.Sales_OrderDate, m.TillNo, d.Sales_DtlID, d.UserID, m.PricingType, d.CentralProductCode, d.ProductDescription, p.Product_Name,
+    d.Qty, d.Selling_Price AS TotalLinePrice, COALESCE(d.LineDiscount, 0) AS LineDiscountTotal, COALESCE(d.VatAmount, 0) AS VatAmt, COALESCE(d.Vat_Percentage, 0) AS VatPercentage, d.Qty * COALESCE(d.CostPrice, 0) AS CostPrice,
     c1.Category_Name1, c2.Category_Name2, COALESCE(c1.IsProduct, 1) AS IsProduct,
     CASE WHEN COALESCE(c1.IsProduct, 1) = 1 THEN 'Product' ELSE 'Service' END AS Type,
-    c.CUSTOMER_ACNO AS Customer_AcNo, c.CUSTOMER_POSTCODE AS Customer_PostCode, c.Gender,
+    c.CUSTOMER_ACNO AS Customer_AcNo, c.Customer_FirstName, c.CUSTOMER_POSTCODE AS Customer_PostCode, c.Gender,
     CASE WHEN c.Customer_DOB IS NULL THEN 0 ELSE datediff(year, c.Customer_DOB, m.Sales_OrderDate) END AS Age
 FROM Sales_Dtl d INNER JOIN Sales_Mst m ON m.Sales_OrderID = d.Sales_OrderID
 LEFT JOIN Product_Master p ON p.Central_Product_Code = d.CentralProductCode
@@ -116,7 +117,7 @@ CREATE TABLE DateListing (FromDate datetime, ToDate datetime);
 -- Sales summary: each product sold in DateListing's range with its category, quantity and takings.
 CREATE VIEW View_Sales_GroupingSummary AS
 SELECT c1.Category_Name1, d.CentralProductCode, MAX(d.ProductDescription) AS ProductDescription, SUM(d.Qty) AS Qty,
-    SUM(d.Qty * d.Selling_Price) AS TotalSales, SUM(d.Qty * COALESCE(d.CostPrice, 0)) AS CostPrice, SUM(COALESCE(d.VatAmount, 0)) AS VatAmount
+    SUM(d.Selling_Price) AS TotalSales, SUM(d.Qty * COALESCE(d.CostPrice, 0)) AS CostPrice, SUM(COALESCE(d.VatAmount, 0)) AS VatAmount
 FROM Sales_Dtl d INNER JOIN Sales_Mst m ON m.Sales_OrderID = d.Sales_OrderID
 LEFT JOIN Product_Master p ON p.Central_Product_Code = d.CentralProductCode
 LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
@@ -140,7 +141,7 @@ CREATE VIEW View_rpt_Transactions_Summary_Resilience AS SELECT * FROM View_rpt_T
 -- Sales master: each sold line with the cash or card payment of its sale.
 CREATE VIEW view_rptsalesmaster_1 AS
 SELECT p.TillNo, p.Payment_Date, COALESCE(u.Usr_FName, p.Payment_UserId) AS UserName, p.PaymentFor, p.Sales_OrderID,
-    d.ProductDescription AS Description, d.Selling_Price AS UnitPrice, d.CostPrice, d.Qty * d.Selling_Price AS TotalAmt, p.PaymentType,
+    d.ProductDescription AS Description, d.UnitPrice, d.CostPrice, d.Selling_Price AS TotalAmt, p.PaymentType,
     CASE WHEN p.PaymentType = 'Cash' THEN p.Payment_Amount ELSE 0 END AS Cash,
     CASE WHEN p.PaymentType = 'Card' THEN p.Payment_Amount ELSE 0 END AS [Card],
     COALESCE(d.LineDiscount, 0) AS DiscVal, d.LineDiscountText AS DiscType
@@ -274,7 +275,7 @@ FROM View_rpt_ProductServicesSales v;
 
 -- Category sales by sub category.
 CREATE VIEW View_rpt_ProductSales_SubCategories AS
-SELECT v.*, g.Category_Name2 AS SubCategoryName
+SELECT v.*, p.SubCategoryID, g.Category_Name2 AS SubCategoryName
 FROM View_rpt_ProductServicesSales v LEFT JOIN Product_Master p ON p.Central_Product_Code = v.CentralProductCode
 LEFT JOIN SubCategories g ON g.Category_ID1 = p.SubCategoryID;
 
@@ -286,10 +287,11 @@ FROM Sales_Mst;
 -- Stock by location, and the stock by expiry date (per branch), from the product stock list.
 CREATE VIEW View_StockList_LocationsWise AS
 SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, c1.Category_Name1, c2.Category_Name2, s.Location_Code, s.Quantity,
-    s.Expiry_Date, s.br_code,
+    s.Expiry_Date, s.br_code, COALESCE(l.ExternalBranch, 0) AS ExternalBranch, COALESCE(l.ServiceLocation, 0) AS ServiceLocation,
     (SELECT TOP 1 d.Supplier_Name FROM Product_Supplier_BarCodes b INNER JOIN Supplier_Details d ON d.Supplier_Code = b.Supplier_Code
         WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Supplier_Name
 FROM Product_StockList s INNER JOIN Product_Master p ON p.Central_Product_Code = s.CentralProductCode
+LEFT JOIN Locations_Master l ON l.Location_Code = s.Location_Code
 LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
 LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
 WHERE p.Is_Deleted = 'N';
@@ -311,3 +313,127 @@ SELECT t.TransID AS ConversionID, t.TransactionType, COALESCE(u.Usr_FName, t.Use
 FROM Stock_Transactions t LEFT JOIN Product_Master p ON p.Central_Product_Code = t.CentralProductCode
 LEFT JOIN User_Logins u ON u.Usr_Code = t.UserID
 WHERE t.TransactionType = 'Adjustment';
+
+-- Stock take variance: each line a stock take changed (frmStockTakeNew writes the counted difference as a
+-- 'Stock Take' transaction), with its product, category and the variance at cost.
+CREATE VIEW View_StockTake_VarianceReport AS
+SELECT t.TransID AS StockTakeLineID, t.CentralProductCode AS Central_Product_Code, p.Product_Description, c1.Category_Name1,
+    c2.Category_Name2, t.PickedLocation AS Location_Code, t.Qty AS VarianceQty, COALESCE(p.Cost_Price, 0) AS Cost_Price,
+    t.Qty * COALESCE(p.Cost_Price, 0) AS VarianceValue, COALESCE(p.Physical_Qty, 0) AS Physical_Qty, t.TransactionDate AS StockTakeClosedAt,
+    COALESCE(u.Usr_FName, t.UserID) AS UserName, 1 AS UpdatedLine
+FROM Stock_Transactions t INNER JOIN Product_Master p ON p.Central_Product_Code = t.CentralProductCode
+LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+LEFT JOIN User_Logins u ON u.Usr_Code = t.UserID
+WHERE t.TransactionType = 'Stock Take';
+
+-- Stock summary snapshot: per product and day of the range with a movement, the stock in (stock transactions
+-- adding), out (stock transactions taking away, and sales), and the stock at the day's start and end, worked back
+-- from the stock now. Sp_RunningStockbyDay_Report fills it for @FromDate <= day < @ToDate (one @Category, or all).
+CREATE TABLE TempRunningStockbyDay (StockDate datetime, CentralProductCode nvarchar(50), Product_Description nvarchar(255),
+    Category_Name1 nvarchar(100), OpeningStock decimal(18,3), StockIn decimal(18,3), StockOut decimal(18,3), ClosingStock decimal(18,3));
+GO
+
+CREATE PROCEDURE Sp_RunningStockbyDay_Report @FromDate datetime, @ToDate datetime, @Category nvarchar(100) AS
+insert into TempRunningStockbyDay (StockDate, CentralProductCode, Product_Description, Category_Name1, StockIn, StockOut)
+select DATEADD(dd, 0, DATEDIFF(dd, 0, x.MoveDate)), x.Code, p.Product_Description, c1.Category_Name1,
+    SUM(CASE WHEN x.Qty > 0 THEN x.Qty ELSE 0 END), SUM(CASE WHEN x.Qty < 0 THEN -x.Qty ELSE 0 END)
+from (select CentralProductCode AS Code, TransactionDate AS MoveDate, Qty from Stock_Transactions
+    union all select d.CentralProductCode, m.Sales_OrderDate, -d.Qty from Sales_Dtl d inner join Sales_Mst m on m.Sales_OrderID = d.Sales_OrderID) x
+inner join Product_Master p on p.Central_Product_Code = x.Code
+left join Product_Categories_Level1 c1 on c1.Category_Id1 = p.Category_ID1
+where x.MoveDate >= @FromDate and x.MoveDate < @ToDate and (@Category = '' or c1.Category_Name1 = @Category)
+group by DATEADD(dd, 0, DATEDIFF(dd, 0, x.MoveDate)), x.Code;
+update TempRunningStockbyDay set ClosingStock =
+    (select COALESCE(p.Physical_Qty, 0) from Product_Master p where p.Central_Product_Code = TempRunningStockbyDay.CentralProductCode)
+    - (select COALESCE(SUM(o.Qty), 0) from Stock_Transactions o where o.CentralProductCode = TempRunningStockbyDay.CentralProductCode
+        and o.TransactionDate >= DATEADD(dd, 1, TempRunningStockbyDay.StockDate))
+    + (select COALESCE(SUM(d.Qty), 0) from Sales_Dtl d inner join Sales_Mst m on m.Sales_OrderID = d.Sales_OrderID
+        where d.CentralProductCode = TempRunningStockbyDay.CentralProductCode and m.Sales_OrderDate >= DATEADD(dd, 1, TempRunningStockbyDay.StockDate));
+update TempRunningStockbyDay set OpeningStock = ClosingStock - StockIn + StockOut;
+select * from TempRunningStockbyDay order by Category_Name1, Product_Description, StockDate;
+GO
+
+-- Sales turnover by source: each sale with the till it came in on (a web shop posts its sales under its own till).
+CREATE VIEW View_rpt_SalesbyWebsite AS
+SELECT Sales_OrderID, Sales_OrderDate, TillNo AS WebSite, Cust_Id, TotalBillAmount, COALESCE(VatTotal, 0) AS VatTotal, Br_Code
+FROM Sales_Mst;
+
+-- Modified services log: the changes made to saved appointments (frmNewAppointment logs them) with who made them.
+CREATE VIEW View_CancelledAppointment_rpt_Details AS
+SELECT m.LogMaster_Id, m.PrimaryKeyValue, m.ModifiedDateTime, m.ModifiedBy, u.Usr_Title, u.Usr_FName AS Usr_Fname, u.Usr_LName AS Usr_Lname,
+    d.ColumnName, d.PreviousValue, d.NewValue
+FROM Log_Master m INNER JOIN Log_Detail d ON d.Log_MasterID = m.LogMaster_Id
+LEFT JOIN User_Logins u ON u.Usr_Code = m.ModifiedBy
+WHERE m.TableChanged = 'Appointments_Master';
+
+-- Age restriction log (CAPTURELOG_AGERESTRICTION): each age-restricted product a till asked about, and the answer.
+CREATE TABLE AgeRestrictionsLog (AgeRestrictionsLogID int IDENTITY(1,1), CentralProductCode nvarchar(50), ProductDescription nvarchar(255),
+    Response nvarchar(50), TillNo nvarchar(20), UserID nvarchar(20), CreatedDateTime datetime, Br_Code nvarchar(20));
+CREATE VIEW View_AgeRestrictionsLog AS
+SELECT a.AgeRestrictionsLogID, a.CreatedDateTime, a.TillNo, COALESCE(u.Usr_FName, a.UserID) AS UserName, a.CentralProductCode,
+    a.ProductDescription, a.Response, a.Br_Code
+FROM AgeRestrictionsLog a LEFT JOIN User_Logins u ON u.Usr_Code = a.UserID;
+
+-- Sales discount summary: each discounted sold line (line discount amount in LineDiscountTotal), and per sale its
+-- line discounts with the overall discounts given.
+CREATE VIEW View_Sales_DiscountsWise AS
+SELECT m.Sales_OrderID, m.Sales_OrderDate, m.TillNo, COALESCE(u.Usr_FName, m.UserID) AS UserName, d.CentralProductCode,
+    d.ProductDescription, d.Qty, d.UnitPrice, d.Selling_Price, d.LineDiscountText, COALESCE(d.LineDiscount, 0) AS LineDiscountTotal, d.ReasonForDiscount
+FROM Sales_Dtl d INNER JOIN Sales_Mst m ON m.Sales_OrderID = d.Sales_OrderID
+LEFT JOIN User_Logins u ON u.Usr_Code = m.UserID;
+CREATE VIEW View_SummaryDiscounts AS
+SELECT Sales_OrderID, MAX(Sales_OrderDate) AS Sales_OrderDate, MAX(TillNo) AS TillNo, MAX(UserName) AS UserName,
+    SUM(LineDiscountTotal) AS LineDiscountTotal,
+    (SELECT COALESCE(m.Products_OverallDiscountAmount, 0) + COALESCE(m.Services_OverallDiscountAmount, 0) FROM Sales_Mst m WHERE m.Sales_OrderID = v.Sales_OrderID) AS OverallDiscountAmount,
+    (SELECT m.Products_ReasonForOverallDiscount FROM Sales_Mst m WHERE m.Sales_OrderID = v.Sales_OrderID) AS ReasonForOverallDiscount
+FROM View_Sales_DiscountsWise v
+GROUP BY Sales_OrderID;
+
+-- Commission on sales (misc. sales commission, and by brand for concessions): each sold line with who sold it, its
+-- brand's commission percentage (Product_Categories_Level2.CommPerc) and the commission on the line.
+CREATE VIEW View_rpt_ProductServicesSales_MiscCommission AS
+SELECT v.*, COALESCE(u.Usr_FName, v.UserID) AS UserName, COALESCE(c2.CommPerc, 0) AS CommPerc,
+    v.TotalLinePrice * COALESCE(c2.CommPerc, 0) / 100 AS Commission
+FROM View_rpt_ProductServicesSales v LEFT JOIN Product_Master p ON p.Central_Product_Code = v.CentralProductCode
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+LEFT JOIN User_Logins u ON u.Usr_Code = v.UserID;
+CREATE VIEW CommissionByBrands1 AS SELECT * FROM View_rpt_ProductServicesSales_MiscCommission;
+
+-- Products list with barcodes: a row per product, its barcodes in one column.
+CREATE VIEW ViewProductsList_GetBarcodesbyColumn1 AS
+SELECT p.Central_Product_Code, p.Product_Name, p.Product_Description, c1.Category_Name1, c2.Category_Name2, p.Physical_Qty, p.Cost_Price,
+    p.Vat_Percentage, (SELECT MIN(q.Price) FROM Product_Qty_PriceList q WHERE q.CentralProductCode = p.Central_Product_Code AND q.Is_Deleted = 'N') AS MinPrice,
+    (SELECT group_concat(b.Supplier_Product_Code, ', ') FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code AND b.Is_Deleted = 'N') AS Barcodes
+FROM Product_Master p LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
+LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2
+WHERE p.Is_Deleted = 'N';
+-- Products list with barcodes and promotions: the same, a row per promotion the product is bought in.
+CREATE VIEW View_AllProductCustomizedReport AS
+SELECT l.*, r.Promotion_Name, r.Promotion_From, r.Promotion_To, r.Buying_Qty, r.Discount_Percentage, r.PromotionPrice
+FROM ViewProductsList_GetBarcodesbyColumn1 l
+LEFT JOIN (SELECT d.Buying_CentralProductCode, m.Promotion_Name, COALESCE(m.Promotion_From, m.StartDate) AS Promotion_From,
+        COALESCE(m.Promotion_To, m.EndDate) AS Promotion_To, d.Buying_Qty, d.Discount_Percentage, d.Price AS PromotionPrice
+    FROM Promotions_Detail d INNER JOIN Promotions_Master m ON m.Promotion_ID = COALESCE(d.Promotion_MasterID, d.Promotion_ID)
+    WHERE COALESCE(m.Is_Deleted, 'N') = 'N') r ON r.Buying_CentralProductCode = l.Central_Product_Code;
+
+-- Locations list: the reports sort locations by their name.
+ALTER TABLE Locations_Master ADD COLUMN Location_Name nvarchar(100);
+GO
+
+-- Stock valuation: a product's average cost over the goods received with a cost (0 when none, and the report then
+-- takes the product's cost price).
+CREATE PROCEDURE sp_GET_AVRPRICE @Prod_Code varchar(20), @AVGCOSTPRICE money OUTPUT AS
+set @AVGCOSTPRICE = 0;
+select @AVGCOSTPRICE = COALESCE(SUM(Qty * Cost_Price) / SUM(Qty), 0) from Stock_Transactions
+where CentralProductCode = @Prod_Code and TransactionType = 'Purchase' and Qty > 0 and Cost_Price is not null;
+GO
+
+-- Rooms list: each room's description.
+ALTER TABLE Service_Rooms ADD COLUMN Room_Description nvarchar(255);
+
+-- Services rooms link report (frmServices_Rooms_Linking opened from the report screen): each service and room link.
+CREATE VIEW View_Services_Rooms_Linking AS
+SELECT l.ServiceRoomLinkID, l.Service_Code, s.ServiceName, l.RoomID, r.Room_Name, l.Linked, l.Br_Code
+FROM Service_Rooms_Linking l LEFT JOIN Services_Master s ON s.Service_Code = l.Service_Code
+LEFT JOIN Service_Rooms r ON r.RoomID = l.RoomID;

@@ -41,6 +41,23 @@ Public Class ReportsTests
         Return seen
     End Function
 
+    ''' <summary>Presses a button that opens the report viewer (modal) and returns the text it shows.</summary>
+    Private Function Viewed(ByVal button As Control) As String
+        Dim text As String = ""
+        Assert.Empty(Answering(Sub() CType(button, Button).PerformClick(), Sub(dlg)
+                                                                              text = CType(dlg, frmReportViewer).CrystalReportViewer1.Text
+                                                                              dlg.Close()
+                                                                          End Sub))
+        Return text
+    End Function
+
+    ''' <summary>Chooses a report in an area's menu, then the month of 2020 it covers (choosing resets the dates).</summary>
+    Private Sub Choose(ByVal menu As ListBox, ByVal report As String, ByVal fromDate As DateTimePicker, ByVal toDate As DateTimePicker, ByVal month As Integer)
+        menu.SelectedItem = report
+        fromDate.Value = New Date(2020, month, 1)
+        toDate.Value = New Date(2020, month, Date.DaysInMonth(2020, month))
+    End Sub
+
     Private Function NewestSpool(ByVal since As DateTime) As String
         Dim files = New DirectoryInfo(Spool).GetFiles("*.txt").Where(Function(f) f.LastWriteTime >= since).OrderBy(Function(f) f.Name)
         Return File.ReadAllText(files.Last().FullName)
@@ -65,11 +82,9 @@ Public Class ReportsTests
         ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990001")
         ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990001")
         ExcuteQry_SqlConn_Scalar("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,TotalBillAmount) values (990001,'2020-06-15 10:00:00','Till01',1.60)")
-        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price,Vat_Percentage,CostPrice) values (990001,'P1001','Sold in June',2,0.80,20,0.50)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price,Vat_Percentage,CostPrice) values (990001,'P1001','Sold in June',2,1.60,20,0.50)")
         frm.rdSales.Checked = True
-        frm.lst_Sales_Menu.SelectedItem = "Sold Items Summary List"
-        frm.dtp_Sales_FromDate.Value = New Date(2020, 6, 1)
-        frm.dtp_Sales_ToDate.Value = New Date(2020, 6, 30)
+        Choose(frm.lst_Sales_Menu, "Sold Items Summary List", frm.dtp_Sales_FromDate, frm.dtp_Sales_ToDate, 6)
         Dim since As DateTime = DateTime.Now.AddSeconds(-1)
         Dim rows As Integer
         Assert.Empty(ShowAndPrint(frm.cmd_Print_Sales, rows))
@@ -194,5 +209,94 @@ Public Class ReportsTests
             Assert.Contains(".pdf", eml)
             frm.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SalesDiscountCommissionAndHitParadeReportsShowTheDiscountedLine()
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990002")
+        ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990002")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,TotalBillAmount) values (990002,'2020-07-15 10:00:00','Till01','1001',1.20)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price,LineDiscountText,LineDiscount,Vat_Percentage,VatAmount,UserID) values (990002,'P1001','Discounted cola',2,1.20,'Manager offer',0.20,20,0.20,'1001')")
+        ExcuteQry_SqlConn_Scalar("Update Product_Categories_Level2 set CommPerc=10 where Category_Name2='Drinks'")
+        BrandsConcession = True
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdSales.Checked = True
+            Choose(frm.lst_Sales_Menu, "Sales Discount Summary", frm.dtp_Sales_FromDate, frm.dtp_Sales_ToDate, 7)
+            Dim shown As String = Viewed(frm.cmd_Print_Sales)
+            Assert.Contains("Discounted cola", shown)
+            Assert.Contains("Manager offer", shown)
+            Choose(frm.lst_Sales_Menu, "Commission Reports by Brand", frm.dtp_Sales_FromDate, frm.dtp_Sales_ToDate, 7)
+            Assert.Contains("0.12", Viewed(frm.cmd_Print_Sales))
+            Choose(frm.lst_Sales_Menu, "Product Sales Hit Parades", frm.dtp_Sales_FromDate, frm.dtp_Sales_ToDate, 7)
+            frm.cmb_Sales_PriceQuantity.Text = "Quantity"
+            frm.cmb_Sales_TopBottom.Text = "Top"
+            frm.txt_Sales_Number.Text = "5"
+            Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+            Dim rows As Integer
+            Assert.Empty(ShowAndPrint(frm.cmd_Print_Sales, rows))
+            Assert.Equal(1, rows)
+            Assert.Contains("Discounted cola", NewestSpool(since))
+            frm.Close()
+        Finally
+            BrandsConcession = False
+            ExcuteQry_SqlConn_Scalar("Update Product_Categories_Level2 set CommPerc=Null where Category_Name2='Drinks'")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990002")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990002")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StockTakeSnapshotAndValuationReportsShowTheStockTaken()
+        ExcuteQry_SqlConn_Scalar("Delete from Stock_Transactions where Reference='Report stock take'")
+        ExcuteQry_SqlConn_Scalar("Insert into Stock_Transactions(CentralProductCode,TransactionDate,TransactionType,Qty,PickedLocation,Reference) values ('P1002','2020-08-14 09:00:00','Stock Take',-3,'SHOP','Report stock take')")
+        HASSTOCKTAKEV2 = "Yes"
+        ManageBatchNo = "Yes"
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdStockMaintainance.Checked = True
+            Choose(frm.lst_Inventory_Menu, "Stock Take Variance Details", frm.dt_Inventory_FromExpiry, frm.dt_Inventory_ToExpiry, 8)
+            Dim shown As String = Viewed(frm.cmd_Print_Inventory)
+            Assert.Contains("Orange Juice 1L", shown)
+            Assert.Contains("-3", shown)
+            Choose(frm.lst_Inventory_Menu, "Stock Summary Snapshot", frm.dt_Inventory_FromExpiry, frm.dt_Inventory_ToExpiry, 8)
+            Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+            Dim rows As Integer
+            Assert.Empty(ShowAndPrint(frm.cmd_Print_Inventory, rows))
+            Assert.Contains("Orange Juice 1L", NewestSpool(since))
+            frm.lst_Inventory_Menu.SelectedItem = "Stock Valuation"
+            Assert.Empty(ShowAndPrint(frm.cmd_Print_Inventory, rows))
+            frm.Close()
+        Finally
+            HASSTOCKTAKEV2 = ""
+            ManageBatchNo = ""
+            ExcuteQry_SqlConn_Scalar("Delete from Stock_Transactions where Reference='Report stock take'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductsListsWithBarcodesShowBarcodesAndPromotions()
+        ExcuteQry_SqlConn_Scalar("Delete from Promotions_Detail where Promotion_MasterID=990003")
+        ExcuteQry_SqlConn_Scalar("Delete from Promotions_Master where Promotion_ID=990003")
+        ExcuteQry_SqlConn_Scalar("Insert into Promotions_Master(Promotion_ID,Promotion_Name,Is_Deleted) values (990003,'Summer cola offer','N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Discount_Percentage) values (990003,'P1001',2,10)")
+        ProductsListwithBarcodes = "Yes"
+        ProductsListwithBarcodesandPromotions = "Yes"
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.lstProductsMenu.SelectedItem = "Products List with Barcodes"
+            Assert.Contains("5000112548167", Viewed(frm.cmdPrintProductReports))
+            frm.lstProductsMenu.SelectedItem = "Products List with Barcodes and Promotions"
+            Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+            Dim rows As Integer
+            Assert.Empty(ShowAndPrint(frm.cmdPrintProductReports, rows))
+            Assert.Contains("Summer cola offer", NewestSpool(since))
+            frm.Close()
+        Finally
+            ProductsListwithBarcodes = ""
+            ProductsListwithBarcodesandPromotions = ""
+            ExcuteQry_SqlConn_Scalar("Delete from Promotions_Detail where Promotion_MasterID=990003")
+            ExcuteQry_SqlConn_Scalar("Delete from Promotions_Master where Promotion_ID=990003")
+        End Try
     End Sub
 End Class
