@@ -33,7 +33,9 @@ Public Class BackOfficeTests
 
     <Fact>
     Public Sub StartRefusesWrongPasscodeThenShowsTheMenusOfTheSeededUser()
+        ' As at the back office's start: no main screen and nobody signed in (a class before may leave its user).
         If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
+        gUserID = ""
         Dim refusedUser As Object = Nothing
         Dim seen As List(Of String) = Start(Sub(dlg)
                                                 LogIn(dlg, "9999")
@@ -129,6 +131,11 @@ Public Class BackOfficeTests
     End Sub
     <Fact>
     Public Sub AddressLookupFindsAPostcodeAndFillsTheChosenAddress()
+        ' In the test domain, Mono's web service proxy hands the settings over to System.Web's, which has none of the
+        ' test host's: every later start (GetAppInfo) would read no till and no database. They are handed back after.
+        Dim systems As Reflection.FieldInfo() = {GetType(System.Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static),
+                                                 GetType(System.Configuration.ConfigurationSettings).GetField("config", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)}
+        Dim before As Object() = systems.Select(Function(f) f.GetValue(Nothing)).ToArray()
         Using Serving(8089, "stubs/PostcodeLookup/bin/Debug/PostcodeLookup.exe", "8089")
             If Conn.State = 0 Then OpenConnection()
             Dim frm As New Form1
@@ -144,5 +151,7 @@ Public Class BackOfficeTests
             Assert.Equal("ZZ1 2AB", frm.PostCode)
             frm.Close()
         End Using
+        systems(0).SetValue(Nothing, before(0))
+        systems(1).SetValue(Nothing, before(1))
     End Sub
 End Class
