@@ -156,7 +156,8 @@ CREATE VIEW View_SalesOrderReceipt AS
         d.Qty, d.UnitPrice, d.Selling_Price, d.LineDiscountText, d.Vat_Percentage
     FROM Sales_Mst m INNER JOIN Sales_Dtl d ON d.Sales_OrderID = m.Sales_OrderID;
 CREATE VIEW View_SalesPayments AS
-    SELECT Sales_OrderID, PaymentType, Payment_Amount, PaymentDetails, Change, ExchageType, ExchangeRate, TotalExchange_PaymentAmount
+    SELECT Sales_OrderID, PaymentType, Payment_Amount, PaymentDetails, Change, ExchageType, ExchangeRate, TotalExchange_PaymentAmount,
+        PaymentFor, NULL AS RefundID, TillNo, CustRefPaymentID
     FROM Payment_Details;
 
 -- Record numbers (GetMaxID): sales, card transactions, invoice payments, vouchers sold without a number.

@@ -231,8 +231,8 @@ FROM Product_StockList s INNER JOIN Product_Master p ON p.Central_Product_Code =
 -- frmStockAdjustment's list: key, Sr.No., code, description, stock, back order, reorder and maximum levels, cost.
 CREATE VIEW View_ProductListForStockAdjustment AS
 SELECT Central_Product_Code AS ProductID, '' AS SrNo, Central_Product_Code, Product_Description,
-    coalesce(Physical_Qty, 0) AS CurrentStock, coalesce(BackOrder_Qty, 0) AS BackOrder, coalesce(Reorder_Level, 0) AS ReorderLevel,
-    coalesce(Stock_Max_Level, 0) AS MaxLevel, coalesce(Cost_Price, 0) AS CostPrice
+    coalesce(Physical_Qty, 0) AS Physical_Qty, coalesce(BackOrder_Qty, 0) AS BackOrder_Qty, coalesce(Reorder_Level, 0) AS ReorderLevel,
+    coalesce(Stock_Max_Level, 0) AS Stock_Max_Level, coalesce(Cost_Price, 0) AS CostPrice
 FROM Product_Master WHERE Is_Deleted = 'N';
 
 -- Report views: a purchase order, a goods return, a goods received note by location.

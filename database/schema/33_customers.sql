@@ -139,7 +139,7 @@ CREATE TABLE Appointments_Sub_Detail (Appointment_SubDtlID int, Appointment_DtlI
 CREATE TABLE Service_Rooms (RoomID int IDENTITY(1,1), Room_Name nvarchar(50));
 INSERT INTO Service_Rooms (Room_Name) VALUES ('Room 1');
 CREATE VIEW View_Services_Pricing AS
-    SELECT s.Service_BarCode, s.Service_Code, s.ServiceName, p.Price, p.NumberOfServices, s.Vat_Percentage
+    SELECT s.Service_BarCode, s.Service_Code, s.ServiceName, s.ServiceDescription, p.Price, p.NumberOfServices, s.Vat_Percentage
     FROM Services_Master s JOIN Services_Pricing p ON p.Service_Code = s.Service_Code
     WHERE isNull(s.Is_Deleted, 'N') = 'N' AND isNull(p.Is_Deleted, 'N') = 'N';
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Appointments_Master', 1);

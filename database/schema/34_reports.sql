@@ -437,3 +437,12 @@ CREATE VIEW View_Services_Rooms_Linking AS
 SELECT l.ServiceRoomLinkID, l.Service_Code, s.ServiceName, l.RoomID, r.Room_Name, l.Linked, l.Br_Code
 FROM Service_Rooms_Linking l LEFT JOIN Services_Master s ON s.Service_Code = l.Service_Code
 LEFT JOIN Service_Rooms r ON r.RoomID = l.RoomID;
+GO
+
+-- Non selling items: the last time a product was sold (Sales_Mst/Sales_Dtl), NULL when never.
+CREATE FUNCTION dbo.GetLastSoldDate(@central_product_code nvarchar(50)) RETURNS datetime AS
+BEGIN
+RETURN (SELECT TOP 1 m.Sales_OrderDate FROM Sales_Mst m INNER JOIN Sales_Dtl d ON d.Sales_OrderID = m.Sales_OrderID
+    WHERE d.CentralProductCode = @central_product_code ORDER BY m.Sales_OrderDate DESC)
+END
+GO

@@ -2,7 +2,8 @@
 // the schema folder's *.sql files (name order). Stored procedures (the form is described in database/schema/00_core.sql)
 // are kept in each database's __procedures table and run by binding their parameters; SET/SELECT @p = ... give a
 // parameter a new value, which an output parameter carries back to the caller. BACKUP DATABASE name TO DISK = 'path'
-// copies that database's SQLite file.
+// copies that database's SQLite file. Scalar functions (CREATE FUNCTION name(@p type) RETURNS type AS BEGIN RETURN
+// expression END) are kept in __functions and inlined into the statements that call them (see SqlText).
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -68,6 +69,7 @@ namespace SqlServerStandIn
 
         const string Internal =
             "CREATE TABLE __procedures (name text PRIMARY KEY COLLATE NOCASE, params text, body text);" +
+            "CREATE TABLE __functions (name text PRIMARY KEY COLLATE NOCASE, params text, body text);" +
             "CREATE VIEW INFORMATION_SCHEMA_COLUMNS AS SELECT 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, " +
             "p.cid + 1 AS ORDINAL_POSITION, p.type AS DATA_TYPE FROM sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE '\\_\\_%' ESCAPE '\\';" +
             "CREATE VIEW INFORMATION_SCHEMA_TABLES AS SELECT 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE " +
@@ -155,6 +157,7 @@ namespace SqlServerStandIn
                 case "backup": Backup(words, pars); return;
                 case "create": case "alter":
                     if (w1 == "proc" || w1 == "procedure") { DefineProcedure(st, w0 == "alter"); Sink.Done("", 0); return; }
+                    if (w1 == "function") { DefineFunction(st); Sink.Done("", 0); return; }
                     break;
                 case "drop":
                     if (w1 == "proc" || w1 == "procedure")
@@ -165,7 +168,7 @@ namespace SqlServerStandIn
                     break;
             }
             if (words[0].K == K.Word && !Keywords.Contains(w0) && FindProcedure(ProcName(words[0])) != null) { Call(t, t.IndexOf(words[0]), pars); return; }
-            Run(SqlText.Translate(st), pars, Sink, w0);
+            Run(SqlText.Translate(st, ScalarFunctions()), pars, Sink, w0);
         }
 
         static readonly HashSet<string> Keywords = new HashSet<string> { "select", "insert", "update", "delete", "create", "alter", "drop", "with", "values", "pragma" };
@@ -293,7 +296,7 @@ namespace SqlServerStandIn
                 if (i == t.Count || t[i].Is("from")) { end = i; break; }
             }
             var rows = new Capture();
-            Run(SqlText.Translate("SELECT " + string.Join(",", exprs) + " " + SqlText.Join(t.Skip(end))), pars, rows);
+            Run(SqlText.Translate("SELECT " + string.Join(",", exprs) + " " + SqlText.Join(t.Skip(end)), ScalarFunctions()), pars, rows);
             if (rows.Got.Count > 0)
                 for (int i = 0; i < targets.Count; i++) pars[targets[i]] = rows.Got[rows.Got.Count - 1][i];
             Sink.Done("", 0);
@@ -372,6 +375,33 @@ namespace SqlServerStandIn
                 throw new SqlError("Must declare the scalar variable \"" + x.T + "\".", 137);
             }
             return x.Name;   // a bare word argument is text
+        }
+
+        // ---- scalar functions ----
+
+        // CREATE/ALTER FUNCTION [dbo.]name(@p type, ...) RETURNS type AS BEGIN RETURN expression END: kept as the
+        // parameter names and the RETURN expression.
+        void DefineFunction(string text)
+        {
+            var m = Regex.Match(text, @"^\s*(?:create|alter)\s+function\s+(?:\[?dbo\]?\.)?\[?(\w+)\]?\s*\((.*?)\)\s*returns\s+.*?\bas\s+begin\s+return\s+(.*?)\s*;?\s+end\s*;?\s*$",
+                RegexOptions.IgnoreCase | RegexOptions.Singleline);
+            if (!m.Success) throw new SqlError("Incorrect syntax near 'FUNCTION': the stand-in runs only name(@p type, ...) RETURNS type AS BEGIN RETURN expression END.", 102);
+            var names = Regex.Matches(m.Groups[2].Value, @"@\w+").Cast<Match>().Select(p => p.Value.ToLowerInvariant());
+            Run("INSERT OR REPLACE INTO __functions (name, params, body) VALUES (@n, @p, @b)",
+                new Dictionary<string, object> { { "@n", m.Groups[1].Value }, { "@p", string.Join(",", names) }, { "@b", m.Groups[3].Value } }, null);
+        }
+
+        Dictionary<string, Tuple<string[], string>> ScalarFunctions()
+        {
+            var fns = new Dictionary<string, Tuple<string[], string>>(StringComparer.OrdinalIgnoreCase);
+            try
+            {
+                using (var cmd = new SqliteCommand("SELECT name, params, body FROM __functions", Conn))
+                using (var r = cmd.ExecuteReader())
+                    while (r.Read()) fns[r.GetString(0)] = Tuple.Create(r.GetString(1).Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries), r.GetString(2));
+            }
+            catch (SqliteException) { }   // a database made before __functions existed
+            return fns;
         }
 
         // tokens[at] is the procedure name; the rest of the statement are its arguments.

@@ -3,7 +3,10 @@
 // first argument quoted, LEFT(/RIGHT( -> tsql_left/tsql_right, string + string -> ||, 'True'/'False' -> 1/0,
 // dates written with a month name ('14 December 2026') -> 'yyyy-MM-dd HH:mm:ss', INFORMATION_SCHEMA.X -> a view,
 // text columns of CREATE/ALTER TABLE compared without case (as SQL Server's default collation does),
-// `int IDENTITY(1,1)` -> `integer PRIMARY KEY AUTOINCREMENT`, DEFAULT getdate() -> DEFAULT (getdate()).
+// `int IDENTITY(1,1)` -> `integer PRIMARY KEY AUTOINCREMENT`, DEFAULT getdate() -> DEFAULT (getdate()), a call of one of
+// the database's own scalar functions (CREATE FUNCTION f(@p type) RETURNS type AS BEGIN RETURN (select ...) END) ->
+// its RETURN expression as a subquery with each @p replaced by the call's argument (so a column of the body's own tables
+// named like an argument's column would shadow it).
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -119,7 +122,7 @@ namespace SqlServerStandIn
                     if (sb.ToString().Trim().Length == 0)
                     {
                         int f = Next(t, i - 1);
-                        if (f < t.Count && (t[f].Is("create") || t[f].Is("alter")) && (At(t, Next(t, f), "procedure") || At(t, Next(t, f), "proc")))
+                        if (f < t.Count && (t[f].Is("create") || t[f].Is("alter")) && (At(t, Next(t, f), "procedure") || At(t, Next(t, f), "proc") || At(t, Next(t, f), "function")))
                         {
                             for (int j = i; j < t.Count; j++) sb.Append(t[j].T);
                             break;
@@ -172,7 +175,7 @@ namespace SqlServerStandIn
             return false;
         }
 
-        public static string Translate(string sql)
+        public static string Translate(string sql, Dictionary<string, Tuple<string[], string>> functions = null)
         {
             var t = Tokenize(sql);
             int first = Next(t, -1);
@@ -229,6 +232,25 @@ namespace SqlServerStandIn
                 if (w == "information_schema" && At(t, n, ".")) { int m = Next(t, n); t[i] = new Tok(K.Word, "INFORMATION_SCHEMA_" + t[m].T); t.RemoveRange(i + 1, m - i); continue; }
                 if (ddl && TextTypes.Contains(w) && Prev(t, i) >= 0 && (t[Prev(t, i)].K == K.Word || t[Prev(t, i)].K == K.Quoted)) { TextCollate(t, i); continue; }
                 if (!At(t, n, "(")) continue;
+                Tuple<string[], string> fn;
+                if (functions != null && functions.TryGetValue(w, out fn))
+                {
+                    int close = Close(t, n);
+                    var args = Args(t, n + 1, close);
+                    var inline = new List<Tok>();
+                    foreach (var b in Tokenize("(" + fn.Item2 + ")"))
+                    {
+                        int k = Array.IndexOf(fn.Item1, b.Lower);
+                        if (b.K != K.Word || k < 0 || k >= args.Count) { inline.Add(b); continue; }
+                        inline.Add(new Tok(K.Punct, "("));
+                        foreach (var a in args[k]) { inline.Add(a); inline.Add(new Tok(K.Ws, " ")); }
+                        inline.Add(new Tok(K.Punct, ")"));
+                    }
+                    t.RemoveRange(i, close - i + 1);
+                    t.InsertRange(i, inline);
+                    i--;
+                    continue;
+                }
                 if (w == "isnull") t[i] = new Tok(K.Word, "ifnull");
                 else if (w == "left" || w == "right") t[i] = new Tok(K.Word, "tsql_" + w);
                 else if (w == "convert" || w == "datediff" || w == "dateadd" || w == "datepart")

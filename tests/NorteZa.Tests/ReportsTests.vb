@@ -299,4 +299,112 @@ Public Class ReportsTests
             ExcuteQry_SqlConn_Scalar("Delete from Promotions_Master where Promotion_ID=990003")
         End Try
     End Sub
+
+    ''' <summary>Chooses each entry of an area's menu (in September 2020), prints it and checks the spool holds the text given.</summary>
+    Private Sub PrintsEach(ByVal menu As ListBox, ByVal fromDate As DateTimePicker, ByVal toDate As DateTimePicker, ByVal print As Control, ByVal setUp As Action, ByVal expected As String(,))
+        For i As Integer = 0 To expected.GetUpperBound(0)
+            Choose(menu, expected(i, 0), fromDate, toDate, 9)
+            setUp()
+            Dim since As DateTime = DateTime.Now.AddSeconds(-1)
+            Dim rows As Integer
+            Assert.Empty(ShowAndPrint(print, rows))
+            Assert.True(rows > 0, expected(i, 0))
+            Assert.Contains(expected(i, 1), NewestSpool(since))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub CustomerStatementsOutstandingTypesAndDeliveriesPrintTheirRows()
+        ExcuteQry_SqlConn_Scalar("Insert into Customers(Customer_AcNo,CompanyName,Is_Deleted) values ('CRPT1','Report Customer','N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Cust_Id,TotalBillAmount,ActuallyPaidExcludingCredit) values (990020,'2020-09-10 10:00:00','CRPT1',50,30)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price) values (990020,'P1001','Statement jam',1,50)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Payment_Master(Payment_Id,PaymentType,Payment_Amount,Payment_Date,Customer_AccNo) values (990020,'Customer Payment',10,'2020-09-20 12:00:00','CRPT1')")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Payment_Details(Sales_Payment_MasterID,Payment_Amount,Sales_Ref) values (990020,10,990020)")
+        ExcuteQry_SqlConn_Scalar("Insert into Customer_Types(Customer_Type,Is_Deleted) values ('Report Trade','N')")
+        ExcuteQry_SqlConn_Scalar("Insert into CustomerType_Product_Qty_PriceList(CentralProductCode,CustomerType,Number_Of_Items,Discount_Percentage) Select 'P1001',Customer_TypeID,6,5 from Customer_Types where Customer_Type='Report Trade'")
+        ExcuteQry_SqlConn_Scalar("Insert into CustomerMagazines_DeliveryMaster(DeliveryID,RoadLinkedTo,EmployeeLinkedTo,Shift,DeliveryDateTime) values (990020,'Report Road','1001','Morning','2020-09-12')")
+        ExcuteQry_SqlConn_Scalar("Insert into CustomerMagazines_DeliveryDetail(DeliveryMstID,CustomerAccNo,CentralProductCode,MagazinePrice) values (990020,'CRPT1','P1002',1.5)")
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdCustomers.Checked = True
+            frm.txt_Customers_CustomerRef.Text = "Report Customer"
+            frm.txt_Customers_CustomerRef.Tag = "CRPT1"
+            PrintsEach(frm.lst_Customers_Menu, frm.dtp_Customers_FromDate, frm.dtp_Customers_ToDate, frm.cmd_Print_Customers,
+                Sub() frm.cmb_Customers_TurnOver_Year.Text = "2020",
+                New String(,) {{"Customer Statements", "Customer Payment"}, {"Customer Yearly Sales Summary", "Report Customer"},
+                               {"Customer Outstanding Invoices", "990020"}, {"Customer Outstanding Invoices with Products", "Statement jam"},
+                               {"Customer Type Products List", "Report Trade"}, {"Customer Delivery Summary", "Orange Juice 1L"},
+                               {"Customer Weekly Magazine Summary", "Orange Juice 1L"}})
+            frm.Close()
+        Finally
+            ExcuteQry_SqlConn_Scalar("Delete from Customers where Customer_AcNo='CRPT1'")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990020")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990020")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Payment_Details where Sales_Payment_MasterID=990020")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Payment_Master where Payment_Id=990020")
+            ExcuteQry_SqlConn_Scalar("Delete from CustomerType_Product_Qty_PriceList where CustomerType in (Select Customer_TypeID from Customer_Types where Customer_Type='Report Trade')")
+            ExcuteQry_SqlConn_Scalar("Delete from Customer_Types where Customer_Type='Report Trade'")
+            ExcuteQry_SqlConn_Scalar("Delete from CustomerMagazines_DeliveryDetail where DeliveryMstID=990020")
+            ExcuteQry_SqlConn_Scalar("Delete from CustomerMagazines_DeliveryMaster where DeliveryID=990020")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SupplierPurchaseOrdersLedgerAndOutstandingInvoicesPrintTheirRows()
+        ExcuteQry_SqlConn_Scalar("Insert into Supplier_Details(Supplier_Code,Supplier_Name,Is_Deleted) values ('SRPT2','Ledger Supplies','N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Purchase_Orders(PURCHASE_ID,PUR_ORDER_CODE,ORDER_DATE,SUPPLIER_CODE) values (990030,'PORPT1','2020-09-05','SRPT2')")
+        ExcuteQry_SqlConn_Scalar("Insert into Purchase_Order_Details(PUR_ORDER_CODE,CentralProductCode,QTY_IN_UOP,COST_PER_UOP,TOTAL_COST) values ('PORPT1','P1001',12,0.5,6)")
+        ExcuteQry_SqlConn_Scalar("Insert into Purchase_Inv_Entry_Master(PurchaseRefID,Supplier_Code,Supp_InvoiceRef,Internal_PurchaseRef,PurchaseType,InvoicedDate,Nett_Total,VAT_Total,Gross_Total,Paid_Amount) values (990030,'SRPT2','INV-RPT1','PORPT1','Invoice','2020-09-08',6,1.2,7.2,0)")
+        ExcuteQry_SqlConn_Scalar("Insert into Purchase_Inv_Entry_Detail(Purchase_DetailID,Pur_Inv_MasterID,CentralProductCode,Product_Description,QTY_IN_UOP,COST_PER_UOP,TOTAL_COST,Vat_Percentage,Total_Cost_IncVAT) values (990030,990030,'P1001','Ledger cola',12,0.5,6,20,7.2)")
+        ExcuteQry_SqlConn_Scalar("Insert into Purchase_Payment_Master(Payment_Id,Supplier_Code,Payment_Date,Payment_Amount,PaymentType,PaymentRef) values (990030,'SRPT2','2020-09-09',2,'Cheque','CHQ-RPT1')")
+        ShowInstratCodeReport = "Yes"
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdSuppliers.Checked = True
+            PrintsEach(frm.lst_Suppliers_Menu, frm.dtp_Suppliers_FromDate, frm.dtp_Suppliers_ToDate, frm.cmd_Print_Suppliers,
+                Sub() If frm.cmb_Suppliers_SupplierName.Enabled Then frm.cmb_Suppliers_SupplierName.Text = "Ledger Supplies",
+                New String(,) {{"Inventory Based Purchase Orders", "PORPT1"}, {"Purchase Ledger Analysis", "INV-RPT1"},
+                               {"Transaction Analysis", "CHQ-RPT1"}, {"VAT Summary", "1.2"},
+                               {"Outstanding Invoices Journal", "INV-RPT1"}, {"Purchased Items List", "Ledger cola"}})
+            frm.Close()
+        Finally
+            ShowInstratCodeReport = ""
+            ExcuteQry_SqlConn_Scalar("Delete from Supplier_Details where Supplier_Code='SRPT2'")
+            ExcuteQry_SqlConn_Scalar("Delete from Purchase_Order_Details where PUR_ORDER_CODE='PORPT1'")
+            ExcuteQry_SqlConn_Scalar("Delete from Purchase_Orders where PUR_ORDER_CODE='PORPT1'")
+            ExcuteQry_SqlConn_Scalar("Delete from Purchase_Inv_Entry_Detail where Pur_Inv_MasterID=990030")
+            ExcuteQry_SqlConn_Scalar("Delete from Purchase_Inv_Entry_Master where PurchaseRefID=990030")
+            ExcuteQry_SqlConn_Scalar("Delete from Purchase_Payment_Master where Payment_Id=990030")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeCommissionHoursPaySalesAndDeliveriesPrintTheirRows()
+        ExcuteQry_SqlConn_Scalar("Insert into Services_Master(Service_Code,ServiceName,CommissionPercentage,Is_Deleted) values ('SVRPT1','Report massage',15,'N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Services_Users_Linking(Service_Code,User_Id,Linked) values ('SVRPT1','1001',1)")
+        ExcuteQry_SqlConn_Scalar("Insert into User_ClockIn_ClockOut(UserCode,ClockedIn,ClockedInDateTime,ClockedOut,ClockedOutDateTime,Pay) values ('1001',1,'2020-09-03 09:00:00',1,'2020-09-03 17:30:00',10)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,UserID,TotalBillAmount) values (990040,'2020-09-03 10:00:00','1001',2)")
+        ExcuteQry_SqlConn_Scalar("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,ProductDescription,Qty,Selling_Price,UserID) values (990040,'P1001','Employee sold tea',1,2,'1001')")
+        ExcuteQry_SqlConn_Scalar("Insert into CustomerMagazines_DeliveryMaster(DeliveryID,RoadLinkedTo,EmployeeLinkedTo,Shift,DeliveryDateTime) values (990040,'Report Road','1001','Morning','2020-09-12')")
+        ExcuteQry_SqlConn_Scalar("Insert into CustomerMagazines_DeliveryDetail(DeliveryMstID,CustomerAccNo,CentralProductCode,MagazinePrice) values (990040,'CRPT1','P1002',1.5)")
+        Try
+            Dim frm As frm_AccessReports = OpenReports()
+            frm.rdEmployees.Checked = True
+            frm.cmb_Employees_EmployeeList.Text = "1001"
+            PrintsEach(frm.lst_Employees_Menu, frm.dtp_Employees_FromDate, frm.dtp_Employees_ToDate, frm.cmd_Print_Employees,
+                Sub() frm.cmb_Employees_Shift.Text = "Morning",
+                New String(,) {{"Employees Commission Definition", "Report massage"}, {"Employees Working Hours", "8.5"},
+                               {"Employees Payment Summary", "85"}, {"Employees Sales Details", "Employee sold tea"},
+                               {"Employees Deliveries", "Report Road"}})
+            frm.Close()
+        Finally
+            ExcuteQry_SqlConn_Scalar("Delete from Services_Users_Linking where Service_Code='SVRPT1'")
+            ExcuteQry_SqlConn_Scalar("Delete from Services_Master where Service_Code='SVRPT1'")
+            ExcuteQry_SqlConn_Scalar("Delete from User_ClockIn_ClockOut where ClockedInDateTime='2020-09-03 09:00:00'")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Dtl where Sales_OrderID=990040")
+            ExcuteQry_SqlConn_Scalar("Delete from Sales_Mst where Sales_OrderID=990040")
+            ExcuteQry_SqlConn_Scalar("Delete from CustomerMagazines_DeliveryDetail where DeliveryMstID=990040")
+            ExcuteQry_SqlConn_Scalar("Delete from CustomerMagazines_DeliveryMaster where DeliveryID=990040")
+        End Try
+    End Sub
 End Class

@@ -150,6 +150,20 @@ namespace SqlServerStandIn.Tests
         }
 
         [Fact]
+        public void ScalarFunctionReadingATableRunsInsideASelect()
+        {
+            using (var cn = Open("FnTest"))
+            {
+                Exec(cn, "CREATE FUNCTION dbo.FnTestLastSold(@Name nvarchar(50)) RETURNS datetime AS\nBEGIN\nRETURN (select Top 1 Sold from FnTest where Name = @Name order by Sold desc)\nEND");
+                var cmd = new SqlCommand("Select dbo.FnTestLastSold(x.N) as LastSold from (select 'Bread' as N union select 'Jam') x order by x.N", cn);
+                var dt = new DataTable();
+                new SqlDataAdapter(cmd).Fill(dt);
+                Assert.Equal(new DateTime(2026, 12, 20), dt.Rows[0]["LastSold"]);
+                Assert.Equal(DBNull.Value, dt.Rows[1]["LastSold"]);
+            }
+        }
+
+        [Fact]
         public void RolledBackTransactionLeavesNoChange()
         {
             using (var cn = Open("TranTest"))
