@@ -49,7 +49,8 @@ Partial Public Class frmProducts
         If name IsNot Nothing Then
             cmbCategoryLevel3.Text = name
             cmbCategoryLevel3.Tag = cmbCategoryLevel3.Tag & name
-            FillCombo(cmbCategoryLevel4, "Select Category_Name4 from ViewCategories1234 where Category_Name3='" & FixQuotes(cmbCategoryLevel3.Text) & "' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' order by Category_Name4")
+            ParamFillCombo(cmbCategoryLevel4, "Select Category_Name4 from ViewCategories1234 where Category_Name3=@p0 and Category_Name1=@p1 order by Category_Name4", cmbCategoryLevel3.Text, cmbCategoryLevel1.Text)
+            cmbCategoryLevel4.Items.Insert(0, "")
         End If
         name = LookupValue("Select Category_Name4 from Product_Categories_Level4 where Is_Deleted='N' and Category_Id4=@V0", r("Category_Id4"))
         If name IsNot Nothing Then cmbCategoryLevel4.Text = name
@@ -108,17 +109,19 @@ Partial Public Class frmProducts
         lblModifiedDateTime.Text = getStringValue(r("ModifiedDateTime"), True)
 
         IntialiseSupplierCodesGrid()
-        FillGrid("SELECT Product_Supplier_Id, SrNo, Supplier_Product_Code, isNull(Supplier_Name,''), isNull(Supplier_Code,''), Supplier_Description, Purchase_Price,Vat_Percentage, LeadTime, isnull((Select Unit_Name from Unit_Of_Measure where Unit_ID=Unit_Of_Purchase and Is_Deleted='N'),'') as UOP, Unit_Of_Sale_Equivalent, case when Availabilty_Indicator='Y' then 0 else 1 End, isNull(SupplierCostPrice,0), Recommended_RetailPrice,'' as RowSummary,NumberOfItems from ViewProductSupplierCodes where CentralProductCode='" & FixQuotes(SelectedProductCode) & "' ORDER BY Supplier_Product_Code", grdSupplierCodes, True, False)
+        ParamFillGrid("SELECT Product_Supplier_Id, SrNo, Supplier_Product_Code, isNull(Supplier_Name,''), isNull(Supplier_Code,''), Supplier_Description, Purchase_Price,Vat_Percentage, LeadTime, isnull((Select Unit_Name from Unit_Of_Measure where Unit_ID=Unit_Of_Purchase and Is_Deleted='N'),'') as UOP, Unit_Of_Sale_Equivalent, case when Availabilty_Indicator='Y' then 0 else 1 End, isNull(SupplierCostPrice,0), Recommended_RetailPrice,'' as RowSummary,NumberOfItems from ViewProductSupplierCodes where CentralProductCode=@p0 ORDER BY Supplier_Product_Code", grdSupplierCodes, SelectedProductCode)
         If CStr(grdSupplierCodes(grdSupplierCodes.Rows.Count - 1, 0)) <> "" Then grdSupplierCodes.Rows.Add()
         Fill_GridIndex(grdSupplierCodes)
 
         IntialisePriceGrid()
-        FillGrid("SELECT Product_Qty_Id, '' AS SrNo, Number_Of_Items, Price,'' as RowSummary FROM Product_Qty_PriceList WHERE Is_Deleted = 'N' and CentralProductCode='" & FixQuotes(SelectedProductCode) & "' order by Number_Of_Items", grdProductPricing, True, False)
+        ParamFillGrid("SELECT Product_Qty_Id, '' AS SrNo, Number_Of_Items, Price,'' as RowSummary FROM Product_Qty_PriceList WHERE Is_Deleted = 'N' and CentralProductCode=@p0 order by Number_Of_Items", grdProductPricing, SelectedProductCode)
         If CStr(grdProductPricing(grdProductPricing.Rows.Count - 1, 0)) <> "" Then grdProductPricing.Rows.Add()
         Fill_GridIndex(grdProductPricing)
         Updatemargins1(getDecimalValue(txtCostPrice.Text))
 
-        FillGrid("SELECT Product_MixedID, '' AS SrNo,Sub_CentralProductCode,Product_Description,OptionalTopping,PercentageoFUOS,Unit_Name FROM View_MixedProductsList WHERE MainCode='" & FixQuotes(SelectedProductCode) & "'", grdMultipleProducts, True, True)
+        grdMultipleProducts.Rows.Count = 1
+        grdMultipleProducts.Rows.Count = 2
+        ParamFillGrid("SELECT Product_MixedID, '' AS SrNo,Sub_CentralProductCode,Product_Description,OptionalTopping,PercentageoFUOS,Unit_Name FROM View_MixedProductsList WHERE MainCode=@p0", grdMultipleProducts, SelectedProductCode)
         If CStr(grdMultipleProducts(grdMultipleProducts.Rows.Count - 1, 0)) <> "" Then grdMultipleProducts.Rows.Add()
         Fill_GridIndex(grdMultipleProducts)
 
@@ -285,7 +288,9 @@ Partial Public Class frmProducts
     Private Sub TabProducts_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabProducts.SelectedIndexChanged
         ' The branch prices page shows the prices saved for each branch.
         If TabProducts.SelectedTab Is TabPage3 And Mode = "Modify" Then
-            FillGrid("Select Product_Qty_Id,'' as SrNo,Br_Code,Number_Of_Items,Price from Product_Qty_PriceList_Branch where Is_Deleted='N' and CentralProductCode='" & FixQuotes(txtCentralProductCode.Text) & "'", grdBranchwisePricing, True, True)
+            grdBranchwisePricing.Rows.Count = 1
+            grdBranchwisePricing.Rows.Count = 2
+            ParamFillGrid("Select Product_Qty_Id,'' as SrNo,Br_Code,Number_Of_Items,Price from Product_Qty_PriceList_Branch where Is_Deleted='N' and CentralProductCode=@p0", grdBranchwisePricing, txtCentralProductCode.Text)
             Updatemargins1(getDecimalValue(txtCostPrice.Text))
         End If
     End Sub

@@ -63,11 +63,11 @@ Partial Public Class frmSales_V1
                 Exit Sub
             End If
 
-            str = "Sp_GetProductDetails_ProductCode '" & FixQuotes(CentralCode) & "'," & Math.Abs(Quantity) & ",''"
+            str = "Sp_GetProductDetails_ProductCode @p0,@p1,''"
             If AddNewQty = False Then
                 ExistingRowNum = GetEmptyRowNumber()
             End If
-            FillGridAddFromRow(str, ExistingRowNum, grdSales, AddNewQty, "")
+            FillSalesGridFromRow(str, ExistingRowNum, grdSales, AddNewQty, CentralCode, Math.Abs(Quantity))
             RowNum = ExistingRowNum
             AddRow()
             chkSalesRefund.Checked = False

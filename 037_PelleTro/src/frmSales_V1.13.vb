@@ -320,7 +320,7 @@ Partial Public Class frmSales_V1
         Dim Amount As Decimal = IIf(DisableCashRegister, x2.EnteredDiscount, FormatNumber(x2.EnteredDiscount / 100, 2))
         Quantity = 1
         RowNum = GetEmptyRowNumber()
-        FillGridAddFromRow("Select '111111','','111111','Gift Card','Each',1," & Amount.ToString(Globalization.CultureInfo.InvariantCulture), RowNum, grdSales, False, "")
+        FillSalesGridFromRow("Select '111111','','111111','Gift Card','Each',1,@p0", RowNum, grdSales, False, Amount)
         AddRow()
     End Sub
 End Class

@@ -346,4 +346,24 @@ Module modSalesScreenSteps
         Return False
     End Function
 
+    ''' <summary>
+    ''' FillGridAddFromRow for a query whose values are bound as @p0, @p1, ... (LoadSalesTable): the rows from RowStart
+    ''' on (added first unless AlreadyExists), column 1 numbered with the grid row.
+    ''' </summary>
+    Public Sub FillSalesGridFromRow(ByVal qry As String, ByVal RowStart As Integer, ByVal grd As C1FlexGrid, ByVal AlreadyExists As Boolean, ByVal ParamArray values() As Object)
+        Try
+            Dim dt As DataTable = LoadSalesTable(qry, values)
+            For r As Integer = 0 To dt.Rows.Count - 1
+                If Not AlreadyExists Then grd.Rows.Add()
+                For c As Integer = 0 To dt.Columns.Count - 1
+                    grd(RowStart + r, c) = dt.Rows(r)(c)
+                Next
+                grd(RowStart + r, 1) = RowStart + r
+            Next
+            dt.Dispose()
+        Catch ex As Exception
+            MsgBox("Error filling data into grid. Error: " & ex.Message)
+        End Try
+    End Sub
+
 End Module
