@@ -80,6 +80,10 @@ Partial Module modTeldeNia
             Appinfo(3) = "<DB_PASSWORD>"
         End If
         Appinfo(4) = appSetting.Get("TillNo")
+        ' The card terminal of frmTakePaymentCardPresent: CommServer's request folder, merchant and file sequence.
+        Appinfo(5) = appSetting.Get("CommServerFolder")
+        Appinfo(6) = appSetting.Get("MerchantId")
+        Appinfo(7) = appSetting.Get("FileSeqNumber")
         Appinfo(9) = ""
         Appinfo(10) = ""
         Appinfo(11) = ""

@@ -64,11 +64,18 @@ namespace CommServerTerminal
                 var ext = Path.GetExtension(name).ToLowerInvariant();
                 if (ext != ".in" && ext != ".cnf") continue;
                 string line;
-                try { line = File.ReadAllText(file).Trim(); File.Delete(file); }
+                // A request CommServer is still writing (its line not yet ended) is left for the next pass.
+                try { line = File.ReadAllText(file); if (!line.EndsWith("\n")) continue; File.Delete(file); line = line.Trim(); }
                 catch (IOException) { continue; }
                 var seq = Path.GetFileNameWithoutExtension(name).Substring(4);
                 var answer = ext == ".in" ? Request(seq, line.Split(',')) : Confirmation(seq, line.Split(','));
-                if (answer != null) File.WriteAllText(Path.Combine(folder, "T000" + seq + ".out"), string.Join(",", answer) + "\r\n");
+                if (answer == null) continue;
+                // Written aside and moved in whole: CommServer reads the answer as soon as its name appears.
+                var part = Path.Combine(Directory.CreateDirectory(Path.Combine(folder, ".part")).FullName, name);
+                var reply = Path.Combine(folder, "T000" + seq + ".out");
+                File.WriteAllText(part, string.Join(",", answer) + "\r\n");
+                File.Delete(reply);
+                File.Move(part, reply);
             }
         }
 

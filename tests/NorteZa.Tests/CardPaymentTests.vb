@@ -5,13 +5,13 @@ Imports Xunit
 
 ''' <summary>
 ''' Issue 10's card payment (the payment screen's Card through frmTakePaymentCardPresent and 010's CommServer, against
-''' the terminal stand-in stubs/CommServerTerminal, started here on its own folder) and a customer's account pay-off, against the
-''' SQL Server stand-in (database NorteZaTest).
+''' the terminal stand-in stubs/CommServerTerminal, started here on the folder of the CommServerFolder setting) and a
+''' customer's account pay-off, against the SQL Server stand-in (database NorteZaTest).
 ''' </summary>
 Public Class CardPaymentTests
     Implements IClassFixture(Of SqlStandInFixture), IDisposable
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "commserver-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly folder As String
     Private ReadOnly terminal As Process
 
     Public Sub New()
@@ -30,10 +30,8 @@ Public Class CardPaymentTests
         ' The branch's swipe feature, loaded as the start loads it, and the terminal's request folder.
         ParamExecute("Update Branch_Information set HasSwipeFeature=1")
         GetBranchCodeDefined()
+        folder = Path.GetFullPath(Appinfo(5))
         Directory.CreateDirectory(folder)
-        Appinfo(5) = folder
-        Appinfo(6) = "M123"
-        Appinfo(7) = "0001"
         terminal = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/CommServerTerminal/bin/Debug/CommServerTerminal.exe") & """ --folder """ & folder & """") With {.UseShellExecute = False})
     End Sub
 
@@ -41,7 +39,6 @@ Public Class CardPaymentTests
         ParamExecute("Update Branch_Information set HasSwipeFeature=0")
         GetBranchCodeDefined()
         terminal.Kill()
-        Appinfo(5) = ""
         Directory.Delete(folder, True)
     End Sub
 
@@ -77,6 +74,19 @@ Public Class CardPaymentTests
         Return ""
     End Function
 
+    ''' <summary>
+    ''' Waits till CommServer's worker behind the card screen has done with the status it raised (after a decline it
+    ''' still prints the void copy and sends the rejection) and has parked itself, as it does after each result.
+    ''' </summary>
+    Private Sub WorkerParked(ByVal dlg As Form)
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim server As Object = dlg.GetType().GetField("_server", flags).GetValue(dlg)
+        Dim worker As Threading.Thread = server.GetType().GetField("FileLookupThread", flags).GetValue(server)
+        While (worker.ThreadState And Threading.ThreadState.Suspended) = 0
+            Threading.Thread.Sleep(50)
+        End While
+    End Sub
+
     ''' <summary>Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages.</summary>
     Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String) As List(Of String)
         ParamExecute("Update Product_Master set PopUpNotes='' where PopUpNotes is null")
@@ -93,7 +103,10 @@ Public Class CardPaymentTests
                                                                                        ElseIf dlg.Name = "frmTakePaymentCardPresent" Then
                                                                                            Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
                                                                                            said = WorkerBox()
-                                                                                           If said.Contains("declined") Then dlg.Close()
+                                                                                           If said.Contains("declined") Then
+                                                                                               WorkerParked(dlg)
+                                                                                               dlg.Close()
+                                                                                           End If
                                                                                        Else
                                                                                            Ctl(dlg, "txtDiscount").Text = amount
                                                                                            Click(dlg, "cmdOK")
@@ -104,7 +117,7 @@ Public Class CardPaymentTests
         Return seen
     End Function
 
-    <Fact(Skip:="Passed on a used NorteZaTest database, hung on a fresh one; not yet traced")>
+    <Fact>
     Public Sub SalePaidByCardThroughCommServerRecordsTheAuthCode()
         Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
         Dim said As String = ""
@@ -115,7 +128,7 @@ Public Class CardPaymentTests
         Assert.Matches("^\d{6}$", auth)
     End Sub
 
-    <Fact(Skip:="Passed on a used NorteZaTest database, hung on a fresh one; not yet traced")>
+    <Fact>
     Public Sub DeclinedCardLeavesTheSaleUnpaid()
         Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
         Dim said As String = ""
@@ -125,7 +138,7 @@ Public Class CardPaymentTests
         Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Mst where Sales_OrderID=" & ref)))
     End Sub
 
-    <Fact(Skip:="Hangs after posting (at the receipt print or the reload), not yet traced")>
+    <Fact>
     Public Sub CustomerPaysOffAnAccountBalance()
         Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
         ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type,Customer_Title,Customer_FirstName,Customer_LastName,DoNotDisplayOnReceipt) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1,'','Ann','Lee',0)", acc)
