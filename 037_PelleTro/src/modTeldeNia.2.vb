@@ -134,6 +134,9 @@ Partial Module modTeldeNia
             Appinfo(3) = "<DB_PASSWORD>"
         End If
         Appinfo(4) = appSettings.Get("TillNo")
+        ' An OPOS line display: its brand (Toshiba, Epson or IBM) and device name.
+        Appinfo(5) = appSettings.Get("DisplayBrand")
+        Appinfo(6) = appSettings.Get("DisplayDeviceName")
         Appinfo(9) = appSettings.Get("DisplayPort")
         ' Slots 10 and 11 both come from the same DisplayText key.
         Appinfo(10) = appSettings.Get("DisplayText")

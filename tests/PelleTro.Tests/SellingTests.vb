@@ -283,15 +283,12 @@ Public Class SellingTests
     Public Sub CustomerDisplayShowsTheLastLine(ByVal screen As String)
         Dim log As String = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("DEVICES_LOG", log)
-        Appinfo(5) = "Toshiba"
-        Appinfo(6) = "LineDisplay1"
         Try
             OnScreen(screen, Sub(frm)
                                  Scan(frm, "5000112548167")
                                  Scan(frm, "5010029000078")
                              End Sub)
         Finally
-            Appinfo(5) = ""
             Environment.SetEnvironmentVariable("DEVICES_LOG", Nothing)
         End Try
         Dim shown As String = File.ReadAllLines(log).Last(Function(l) l.Contains("DisplayText"))
