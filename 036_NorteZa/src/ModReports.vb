@@ -143,7 +143,7 @@ Module ModReports
     ''' Prints a report whose "SearchCriteria" parameter is set to Parameter. The .rpt must define
     ''' that parameter, or loading is reported as a missing file.
     ''' </summary>
-    Public Sub PrintReporttoPrinter_DisplayParameters(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal Parameter As String = "")
+    Public Sub PrintReporttoPrinter_DisplayParameters(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal Parameter As String = "", Optional ByVal Values() As Object = Nothing)
         Dim rsprint As ADODB.Recordset
         Dim ParameterPrint As CrystalDecisions.Shared.ParameterValues
         Dim ParameterPrintField As CrystalDecisions.Shared.ParameterDiscreteValue
@@ -156,7 +156,8 @@ Module ModReports
 
         rsprint = New ADODB.Recordset
 
-        rsprint.Open(Sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1)
+        ' Values given are bound in order as @p0, @p1, ... and the rows read through ParamTable.
+        If Values Is Nothing Then rsprint.Open(Sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1)
 
         Dim sourcereport As New ReportDocument
 
@@ -189,7 +190,7 @@ Module ModReports
         End Try
 
         Try
-            sourcereport.SetDataSource(rsprint)
+            If Values Is Nothing Then sourcereport.SetDataSource(rsprint) Else sourcereport.SetDataSource(ParamTable(Sql, Values))
         Catch
             MsgBox("Report datatsource invalid. Error: ", MsgBoxStyle.Information, AppTitle)
             Exit Sub
@@ -415,11 +416,13 @@ Module ModReports
     ''' the rows as a DataTable. Any error, including a bad connection string or SQL, returns
     ''' Nothing with no message.
     ''' </summary>
-    Public Function Loaddatatable1(ByVal qry As String, ByVal conn As String) As DataTable
+    Public Function Loaddatatable1(ByVal qry As String, ByVal conn As String, Optional ByVal Values() As Object = Nothing) As DataTable
         ' This starts the result as Nothing, so every failure path returns Nothing.
         loaddatatable1 = Nothing
 
         Try
+            ' Values given are bound in order as @p0, @p1, ... (ParamTable, on the program's connection).
+            If Values IsNot Nothing Then Return ParamTable(qry, Values)
             Dim conn1 As New SqlClient.SqlConnection(conn)
 
             conn1.Open()
@@ -445,7 +448,7 @@ Module ModReports
     ''' given. All data is read through SqlClient rather than ADODB. Parameter is optional here, and
     ''' ZoomPercent of 0 keeps the viewer's own zoom.
     ''' </summary>
-    Public Sub DisplayReportwithSubReport(ByVal Sql As String, ByVal ReportPath As String, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal SubReportParam1 As String = "", Optional ByVal SubReportsql1 As String = "", Optional ByVal Parameter As String = "", Optional ByVal ZoomPercent As Integer = 0, Optional ByVal ShowGroupTree As Boolean = False, Optional ByVal SubReportParam2 As String = "", Optional ByVal SubReportsql2 As String = "", Optional ByVal EmailFileName As String = "")
+    Public Sub DisplayReportwithSubReport(ByVal Sql As String, ByVal ReportPath As String, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal SubReportParam1 As String = "", Optional ByVal SubReportsql1 As String = "", Optional ByVal Parameter As String = "", Optional ByVal ZoomPercent As Integer = 0, Optional ByVal ShowGroupTree As Boolean = False, Optional ByVal SubReportParam2 As String = "", Optional ByVal SubReportsql2 As String = "", Optional ByVal EmailFileName As String = "", Optional ByVal Values() As Object = Nothing)
 
 
         Dim sourceSQLConnString As String
@@ -462,7 +465,7 @@ Module ModReports
         sourceSQLConnString = "Server=" & Appinfo(15) & ";Database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3)
         ' This is loaded before the report file. A failed query leaves data_set as Nothing and
         ' only surfaces later, at SetDataSource.
-        data_set = Loaddatatable1(Sql, sourceSQLConnString)
+        data_set = Loaddatatable1(Sql, sourceSQLConnString, Values)
         Try
             ReportPath = Replace(ReportPath, "..\", "")
             ReportPath = Application.StartupPath & "\" & ReportPath

@@ -1,6 +1,14 @@
 Partial Public Class frm_AccessReports
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>The values of the report being built, bound in order as @p0, @p1, ... (Param gives each its marker).</summary>
+    Private ReportValues As New List(Of Object)
+
+    Private Function Param(ByVal Value As Object) As String
+        ReportValues.Add(Value)
+        Return "@p" & (ReportValues.Count - 1)
+    End Function
+
     ''' <summary>
     ''' Opens the report grid for one report. The sender's name decides whether the report is
     ''' e-mailed to the addresses in the area's e-mail box.
@@ -10,6 +18,7 @@ Partial Public Class frm_AccessReports
         frmReport.ShowTree = False
         frmReport.SqlString = GridSql
         frmReport.ReportSql = ReportSql
+        frmReport.Values = ReportValues.ToArray()
         frmReport.ReportPath = ReportPath
         frmReport.ReportDisplay = ReportName
         frmReport.ReportLabel = ReportName & " " & Criteria
@@ -29,11 +38,11 @@ Partial Public Class frm_AccessReports
 
     Private Function DateRange(ByVal Column As String, ByVal FromDate As DateTimePicker, ByVal ToDate As DateTimePicker, ByRef Criteria As String) As String
         If FromDate.Checked Then
-            DateRange = " and " & Column & ">='" & FormatDate(FromDate.Value) & "'"
+            DateRange = " and " & Column & ">=" & Param(FromDate.Value.Date)
             Criteria = Criteria & " From " & FromDate.Value.ToShortDateString()
         End If
         If ToDate.Checked Then
-            DateRange = DateRange & " and " & Column & "<'" & FormatDate(DateAdd(DateInterval.Day, 1, ToDate.Value)) & "'"
+            DateRange = DateRange & " and " & Column & "<" & Param(ToDate.Value.Date.AddDays(1))
             Criteria = Criteria & " To " & ToDate.Value.ToShortDateString()
         End If
     End Function
@@ -42,7 +51,7 @@ Partial Public Class frm_AccessReports
     Private Function CustomerFilter(ByVal Column As String, ByRef Criteria As String) As String
         If txt_Customers_CustomerRef.Text = "" Then Return ""
         Criteria = Criteria & " " & txt_Customers_CustomerRef.Text
-        Return " and " & Column & "='" & FixQuotes(txt_Customers_CustomerRef.Tag) & "'"
+        Return " and " & Column & "=" & Param(txt_Customers_CustomerRef.Tag & "")
     End Function
 
     ''' <summary>
@@ -55,12 +64,13 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmd_Print_Customers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Print_Customers.Click, cmd_Customers_Email.Click
         Dim Criteria As String = "", Filter As String = "", Sql As String = "", Rpt As String = ""
+        ReportValues.Clear()
         Select Case lst_Customers_Menu.SelectedItem
             Case "Customers List", "Customers List By Types"
                 Filter = DateRange("CreatedDateTime", dtp_CustomersList_FromDate, dtp_CustomersList_ToDate, Criteria)
                 Dim GridSql As String = "Select Customer_AcNo,'' as [Sr.No],Customer_AcNo as [Account No],CompanyName as [Customer Name],Customer_Address as [Address],Customer_Town as [Town],Customer_PostCode as [Post Code],Customer_Tel as [Telephone],Customer_Email as [Email],isNull((Select Customer_Type from Customer_Types where Customer_TypeID=Customers.Customer_Type),'') as [Customer Type] from Customers where Is_Deleted='N'" & Filter & " Order by CompanyName"
                 If chk_customers_ExporttoCSV.Checked And chk_customers_ExporttoCSV.Visible Then
-                    ExporttoCSV("Customers.csv", GridSql, True, False, "Sr.No", "")
+                    ExporttoCSV("Customers.csv", GridSql, True, False, "Sr.No", "", ReportValues.ToArray())
                     Exit Sub
                 End If
                 If lst_Customers_Menu.SelectedItem = "Customers List" Then
@@ -70,7 +80,8 @@ Partial Public Class frm_AccessReports
                 End If
             Case "Top/Bottom Customers"
                 Filter = DateRange("Sales_OrderDate", dtp_Customers_FromDate, dtp_Customers_ToDate, Criteria)
-                Dim TopN As String = IIf(Val(txt_Customers_NumberOfProducts.Text) > 0, " Top " & Val(txt_Customers_NumberOfProducts.Text), "")
+                Dim TopN As String = ""
+                If Val(txt_Customers_NumberOfProducts.Text) > 0 Then TopN = " Top (" & Param(CInt(Val(txt_Customers_NumberOfProducts.Text))) & ")"
                 Sql = "Select" & TopN & " Customer_AcNo,'' as [Sr.No],Customer_AcNo as [Account No],CompanyName as [Customer Name],Sum(TotalBillAmount) as [Total Sales] from View_rpt_CustomerSales where 1=1" & Filter & " Group by Customer_AcNo,CompanyName Order by Sum(TotalBillAmount)" & IIf(cmb_Customers_TopBottom.Text = "Bottom", "", " desc")
                 ShowReportGrid(sender, cmb_Customers_Email, Sql, Sql, "..\Reports\Customers\crptCustomerHitParades.rpt", "Top/Bottom Customers", cmb_Customers_TopBottom.Text & Criteria)
             Case "Customer Statements"
@@ -83,14 +94,14 @@ Partial Public Class frm_AccessReports
                 Rpt = "crptCustomerStatement"
             Case "Customer Yearly Sales Summary"
                 Criteria = cmb_Customers_TurnOver_Year.Text
-                Sql = "Select Customer_AcNo,'' as [Sr.No],Customer_AcNo as [Account No],CompanyName as [Customer Name],month(Sales_OrderDate) as [Month],Count(*) as [Invoices],Sum(TotalBillAmount) as [Total Sales] from View_rpt_CustomerSales where year(Sales_OrderDate)=" & Val(cmb_Customers_TurnOver_Year.Text) & CustomerFilter("Customer_AcNo", Criteria) & " Group by Customer_AcNo,CompanyName,month(Sales_OrderDate) Order by CompanyName,month(Sales_OrderDate)"
+                Sql = "Select Customer_AcNo,'' as [Sr.No],Customer_AcNo as [Account No],CompanyName as [Customer Name],month(Sales_OrderDate) as [Month],Count(*) as [Invoices],Sum(TotalBillAmount) as [Total Sales] from View_rpt_CustomerSales where year(Sales_OrderDate)=" & Param(CInt(Val(cmb_Customers_TurnOver_Year.Text))) & CustomerFilter("Customer_AcNo", Criteria) & " Group by Customer_AcNo,CompanyName,month(Sales_OrderDate) Order by CompanyName,month(Sales_OrderDate)"
                 Rpt = "CrptCustomerYearlySummary"
             Case "Customer Outstanding Invoices", "Customer Outstanding Invoices with Products"
                 ' The invoices the customer payments screen offers for payment; the dates only where the setting
                 ' enables them.
                 Filter = CustomerFilter("h.Cust_ID", Criteria)
                 If dtp_Customers_FromDate.Enabled Then Filter = Filter & DateRange("h.Sales_OrderDate", dtp_Customers_FromDate, dtp_Customers_ToDate, Criteria)
-                If CmbTranType.Visible And CmbTranType.Text <> "" Then Filter = Filter & " and h.Type='" & FixQuotes(CmbTranType.Text) & "'"
+                If CmbTranType.Visible And CmbTranType.Text <> "" Then Filter = Filter & " and h.Type=" & Param(CmbTranType.Text)
                 Dim Products As Boolean = lst_Customers_Menu.SelectedItem = "Customer Outstanding Invoices with Products"
                 Sql = "Select h.Sales_OrderID,'' as [Sr.No],h.Cust_ID as [Account No],c.CompanyName as [Customer Name],h.Sales_OrderID as [Invoice No],h.Sales_OrderDate as [Date],h.TotalBillAmount as [Amount],h.ActuallyPaidExcludingCredit as [Paid],h.TotalBillAmount-h.ActuallyPaidExcludingCredit as [Balance]" & _
                     IIf(Products, ",d.ProductDescription as [Product],d.Qty as [Quantity],d.Selling_Price as [Line Total]", "") & " from View_Customer_Sales_History h inner join Customers c on c.Customer_AcNo=h.Cust_ID" & _
@@ -120,14 +131,14 @@ Partial Public Class frm_AccessReports
     Private Function SupplierFilter(ByRef Criteria As String) As String
         Dim Filter As String = ""
         If cmb_Suppliers_SupplierName.Text <> "" Then
-            Filter = " and Supplier_Name='" & FixQuotes(cmb_Suppliers_SupplierName.Text) & "'"
+            Filter = " and Supplier_Name=" & Param(cmb_Suppliers_SupplierName.Text)
             Criteria = Criteria & " " & cmb_Suppliers_SupplierName.Text
         End If
-        If txt_Suppliers_ProductCode.Text <> "" Then Filter = Filter & " and CentralProductCode='" & FixQuotes(txt_Suppliers_ProductCode.Text) & "'"
-        If txt_Suppliers_SupplierProductCode.Text <> "" Then Filter = Filter & " and Supp_Prod_Code='" & FixQuotes(txt_Suppliers_SupplierProductCode.Text) & "'"
-        If txt_Suppliers_Description.Text <> "" Then Filter = Filter & " and Product_Description like '%" & FixQuotes(txt_Suppliers_Description.Text) & "%'"
-        If txt_Suppliers_PurchaseOrderRef.Text <> "" Then Filter = Filter & " and PurchaseRef='" & FixQuotes(txt_Suppliers_PurchaseOrderRef.Text) & "'"
-        If txt_Suppliers_GoodsReceiptRef.Text <> "" Then Filter = Filter & " and PurchaseRef in (Select Pur_order_Code from Grn_Mst where Grn_No='" & FixQuotes(txt_Suppliers_GoodsReceiptRef.Text) & "')"
+        If txt_Suppliers_ProductCode.Text <> "" Then Filter = Filter & " and CentralProductCode=" & Param(txt_Suppliers_ProductCode.Text)
+        If txt_Suppliers_SupplierProductCode.Text <> "" Then Filter = Filter & " and Supp_Prod_Code=" & Param(txt_Suppliers_SupplierProductCode.Text)
+        If txt_Suppliers_Description.Text <> "" Then Filter = Filter & " and Product_Description like " & Param("%" & txt_Suppliers_Description.Text & "%")
+        If txt_Suppliers_PurchaseOrderRef.Text <> "" Then Filter = Filter & " and PurchaseRef=" & Param(txt_Suppliers_PurchaseOrderRef.Text)
+        If txt_Suppliers_GoodsReceiptRef.Text <> "" Then Filter = Filter & " and PurchaseRef in (Select Pur_order_Code from Grn_Mst where Grn_No=" & Param(txt_Suppliers_GoodsReceiptRef.Text) & ")"
         Return Filter & DateRange("TransDate", dtp_Suppliers_FromDate, dtp_Suppliers_ToDate, Criteria)
     End Function
 
@@ -138,6 +149,7 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmd_Print_Suppliers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Print_Suppliers.Click, cmd_Suppliers_Email.Click
         Dim Criteria As String = "", Sql As String = "", Rpt As String = ""
+        ReportValues.Clear()
         Select Case lst_Suppliers_Menu.SelectedItem
             Case "Suppliers List"
                 ShowReportGrid(sender, cmb_Suppliers_Email, "Select Supplier_Code,'' as [Sr.No],Supplier_Code as [Code],Supplier_Name as [Name],AddressLine1 as [Address],Town,PostCode as [Post Code],PhoneNumber1 as [Telephone],ContactPerson as [Contact] from Supplier_Details where Is_Deleted='N' Order by Supplier_Name", _
@@ -175,18 +187,19 @@ Partial Public Class frm_AccessReports
     Private Function EmployeeFilter(ByVal Column As String, ByVal DateColumn As String, ByRef Criteria As String) As String
         Dim Filter As String = ""
         If cmb_Employees_EmployeeList.Text <> "" Then
-            Filter = " and " & Column & "='" & FixQuotes(cmb_Employees_EmployeeList.Text) & "'"
+            Filter = " and " & Column & "=" & Param(cmb_Employees_EmployeeList.Text)
             Criteria = Criteria & " " & cmb_Employees_EmployeeList.Text
         End If
         If cmb_Employees_Year.Text = "" Then Return Filter & DateRange(DateColumn, dtp_Employees_FromDate, dtp_Employees_ToDate, Criteria)
         Criteria = Criteria & " " & cmb_Employees_Month.Text & " " & cmb_Employees_Year.Text
-        Filter = Filter & " and year(" & DateColumn & ")=" & Val(cmb_Employees_Year.Text)
-        If cmb_Employees_Month.Items.IndexOf(cmb_Employees_Month.Text) >= 0 Then Filter = Filter & " and month(" & DateColumn & ")=" & (cmb_Employees_Month.Items.IndexOf(cmb_Employees_Month.Text) + 1)
+        Filter = Filter & " and year(" & DateColumn & ")=" & Param(CInt(Val(cmb_Employees_Year.Text)))
+        If cmb_Employees_Month.Items.IndexOf(cmb_Employees_Month.Text) >= 0 Then Filter = Filter & " and month(" & DateColumn & ")=" & Param(cmb_Employees_Month.Items.IndexOf(cmb_Employees_Month.Text) + 1)
         Return Filter
     End Function
 
     Private Sub cmd_Print_Employees_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Print_Employees.Click, cmd_Employees_Email.Click
         Dim Criteria As String = "", Sql As String = "", Rpt As String = ""
+        ReportValues.Clear()
         ' Hours of a clock-in (till's Sign In / Sign Out); Pay is the rate the employee had when signing in.
         Const Hours As String = "datediff(minute,ClockedInDateTime,ClockedOutDateTime)/60.0"
         Select Case lst_Employees_Menu.SelectedItem
@@ -208,7 +221,7 @@ Partial Public Class frm_AccessReports
                 Rpt = "crptEmployeesSalesDetails"
             Case "Employees Deliveries"
                 Dim Filter As String = EmployeeFilter("m.EmployeeLinkedTo", "m.DeliveryDateTime", Criteria)
-                If cmb_Employees_Shift.Text <> "" And cmb_Employees_Shift.Text <> "All" Then Filter = Filter & " and m.Shift='" & FixQuotes(cmb_Employees_Shift.Text) & "'"
+                If cmb_Employees_Shift.Text <> "" And cmb_Employees_Shift.Text <> "All" Then Filter = Filter & " and m.Shift=" & Param(cmb_Employees_Shift.Text)
                 Sql = MagazineDeliveries("m.EmployeeLinkedTo,'' as [Sr.No],m.EmployeeLinkedTo as [Code],m.DeliveryDateTime as [Date],m.Shift,m.RoadLinkedTo as [Round],Count(*) as [Deliveries],Sum(d.MagazinePrice) as [Amount]", Filter, "m.EmployeeLinkedTo,m.DeliveryDateTime,m.Shift,m.RoadLinkedTo")
                 Rpt = "crptEmployeesDeliveries"
         End Select
@@ -217,20 +230,21 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmd_Print_Summary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Print_Summary.Click, cmd_Summary_Email.Click
         Dim Criteria As String = "", Filter As String
+        ReportValues.Clear()
         Filter = DateRange("Sales_OrderDate", dtp_Summary_FromDate, dtp_Summary_ToDate, Criteria)
         Select Case lst_Summary_Menu.SelectedItem
             Case "Products Summary"
-                If txt_Summary_Code.Text <> "" Then Filter = Filter & " and CentralProductCode='" & FixQuotes(txt_Summary_Code.Text) & "'"
-                If txt_Summary_Name.Text <> "" Then Filter = Filter & " and Product_Name like '%" & FixQuotes(txt_Summary_Name.Text) & "%'"
-                If txt_Summary_Description.Text <> "" Then Filter = Filter & " and ProductDescription like '%" & FixQuotes(txt_Summary_Description.Text) & "%'"
-                If cmb_Summary_Category.Text <> "" Then Filter = Filter & " and Category_Name1='" & FixQuotes(cmb_Summary_Category.Text) & "'"
-                If cmb_Summary_Brand.Text <> "" Then Filter = Filter & " and Category_Name2='" & FixQuotes(cmb_Summary_Brand.Text) & "'"
+                If txt_Summary_Code.Text <> "" Then Filter = Filter & " and CentralProductCode=" & Param(txt_Summary_Code.Text)
+                If txt_Summary_Name.Text <> "" Then Filter = Filter & " and Product_Name like " & Param("%" & txt_Summary_Name.Text & "%")
+                If txt_Summary_Description.Text <> "" Then Filter = Filter & " and ProductDescription like " & Param("%" & txt_Summary_Description.Text & "%")
+                If cmb_Summary_Category.Text <> "" Then Filter = Filter & " and Category_Name1=" & Param(cmb_Summary_Category.Text)
+                If cmb_Summary_Brand.Text <> "" Then Filter = Filter & " and Category_Name2=" & Param(cmb_Summary_Brand.Text)
                 ShowReportGrid(sender, cmb_Summary_Email, "Select CentralProductCode,'' as [Sr.No],CentralProductCode as [Code],ProductDescription as [Description],Sum(Qty) as Quantity,Sum(TotalLinePrice) as [Sales],Sum(CostPrice) as [Cost] from View_rpt_ProductServicesSales where IsProduct=1" & Filter & " Group by CentralProductCode,ProductDescription Order by ProductDescription", _
                     "Select CentralProductCode,ProductDescription,Category_Name1,Sum(Qty) as Qty,Sum(TotalLinePrice) as TotalLinePrice,Sum(CostPrice) as CostPrice from View_rpt_ProductServicesSales where IsProduct=1" & Filter & " Group by CentralProductCode,ProductDescription,Category_Name1 Order by Category_Name1,ProductDescription", _
                     "..\Reports\Summary\crptProductsSummary.rpt", "Products Summary", Criteria)
             Case "Yearly Sales Summary Comparision", "Monthly Sales Comparision in a Year"
                 Dim Period As String = IIf(lst_Summary_Menu.SelectedItem = "Monthly Sales Comparision in a Year", "month(Sales_OrderDate)", "year(Sales_OrderDate)")
-                Dim Sql As String = "Select " & Period & " as SalesPeriod,'' as [Sr.No]," & Period & " as [Period],Sum(TotalLinePrice) as [Sales],Sum(CostPrice) as [Cost] from View_rpt_ProductServicesSales where year(Sales_OrderDate)>=" & Val(cmb_Summary_FromYear.Text) & " and year(Sales_OrderDate)<=" & Val(cmb_Summary_ToYear.Text) & " Group by " & Period & " Order by " & Period
+                Dim Sql As String = "Select " & Period & " as SalesPeriod,'' as [Sr.No]," & Period & " as [Period],Sum(TotalLinePrice) as [Sales],Sum(CostPrice) as [Cost] from View_rpt_ProductServicesSales where year(Sales_OrderDate)>=" & Param(CInt(Val(cmb_Summary_FromYear.Text))) & " and year(Sales_OrderDate)<=" & Param(CInt(Val(cmb_Summary_ToYear.Text))) & " Group by " & Period & " Order by " & Period
                 ShowReportGrid(sender, cmb_Summary_Email, Sql, Sql, "..\Reports\Summary\crptSalesComparision.rpt", lst_Summary_Menu.SelectedItem, cmb_Summary_FromYear.Text & " - " & cmb_Summary_ToYear.Text)
             Case "VAT Summary", "Tax Summary", "Profit/Loss Summary"
                 Dim Sql As String = "Select VatPercentage,'' as [Sr.No],VatPercentage as [Rate],Sum(TotalLinePrice) as [Sales],Sum(TotalLinePrice-TotalLinePrice/(1+(VatPercentage/100))) as [" & IIf(PriceType = "Wholesale", "Tax", "VAT") & "],Sum(CostPrice) as [Cost],Sum(TotalLinePrice/(1+(VatPercentage/100))-CostPrice) as [Profit] from View_rpt_ProductServicesSales where 1=1" & Filter & " Group by VatPercentage Order by VatPercentage"
@@ -244,8 +258,10 @@ Partial Public Class frm_AccessReports
     ''' </summary>
     Private Sub SalesTurnOverbyHourandWeek()
         Dim Criteria As String = ""
+        ReportValues.Clear()
         ExcuteQry_SqlConn_Scalar("Delete from Temp_SalesTurnOver")
-        ExcuteQry_SqlConn_Scalar("Insert into Temp_SalesTurnOver(SalesWeekDay,SalesHour,Transactions,SalesAmount) Select datepart(weekday,Sales_OrderDate),datepart(hour,Sales_OrderDate),count(distinct Sales_OrderID),sum(TotalLinePrice/(1+(VatPercentage/100))) from View_rpt_ProductServicesSales where 1=1" & DateRange("Sales_OrderDate", dtp_Sales_FromDate, dtp_Sales_ToDate, Criteria) & " Group by datepart(weekday,Sales_OrderDate),datepart(hour,Sales_OrderDate)")
+        Dim Sql As String = "Insert into Temp_SalesTurnOver(SalesWeekDay,SalesHour,Transactions,SalesAmount) Select datepart(weekday,Sales_OrderDate),datepart(hour,Sales_OrderDate),count(distinct Sales_OrderID),sum(TotalLinePrice/(1+(VatPercentage/100))) from View_rpt_ProductServicesSales where 1=1" & DateRange("Sales_OrderDate", dtp_Sales_FromDate, dtp_Sales_ToDate, Criteria) & " Group by datepart(weekday,Sales_OrderDate),datepart(hour,Sales_OrderDate)"
+        ParamExecute(Sql, ReportValues.ToArray())
     End Sub
 
 End Class

@@ -11,7 +11,7 @@ Partial Public Class frm_AccessReports
     ''' </summary>
     Private Sub getPromotionPrices(ByVal rownum As Integer, ByVal productcode As String, ByVal ptype As String)
         If ptype = "Reduction" Then
-            Dim rsProdCode As DataTable = LoadDataTable("sp_GetFreeProductsPromotion '" & FixQuotes(productcode) & "',1")
+            Dim rsProdCode As DataTable = ParamTable("sp_GetFreeProductsPromotion @p0,1", productcode)
             If rsProdCode.Rows.Count > 0 Then
                 grd_Products_Labels.Item(rownum, 6) = "Was  "
                 grd_Products_Labels.Item(rownum, 7) = currencySymbol & FormatNumber(getDecimalValue(rsProdCode.Rows(0)("ProductPrice")), 2)
@@ -21,7 +21,7 @@ Partial Public Class frm_AccessReports
             rsProdCode.Dispose()
         End If
         If ptype = "Family" Then
-            Dim rsGetPrices As DataTable = LoadDataTable("Select * from Product_qty_pricelist where IS_DELETED='N' and Centralproductcode='" & FixQuotes(productcode) & "' Order by Number_Of_Items")
+            Dim rsGetPrices As DataTable = ParamTable("Select * from Product_qty_pricelist where IS_DELETED='N' and Centralproductcode=@p0 Order by Number_Of_Items", productcode)
             If rsGetPrices.Rows.Count > 0 Then
                 grd_Products_Labels.Item(rownum, 6) = currencySymbol & FormatNumber(getDecimalValue(rsGetPrices.Rows(0)("Price")), 2)
                 grd_Products_Labels.Item(rownum, 7) = "  Each"
@@ -52,15 +52,16 @@ Partial Public Class frm_AccessReports
 
     ''' <summary>Adds the scanned barcode or product code with its label count as a grid row.</summary>
     Private Sub CMD_pRODUCTS_lABELS_aDD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CMD_pRODUCTS_lABELS_aDD.Click
-        Dim dtBarCodes As DataTable = LoadDataTable("Select CentralProductCode from Product_Supplier_BarCodes where is_deleted='N' and Supplier_Product_Code='" & FixQuotes(txt_Products_Barcode.Text) & "'")
+        Dim dtBarCodes As DataTable = ParamTable("Select CentralProductCode from Product_Supplier_BarCodes where is_deleted='N' and Supplier_Product_Code=@p0", txt_Products_Barcode.Text)
         Dim centralcode As String = txt_Products_Barcode.Text
         If dtBarCodes.Rows.Count > 0 Then centralcode = dtBarCodes.Rows(0)(0)
         dtBarCodes.Dispose()
-        FillGridAddFromRow("Select central_product_code,'' as srno,central_product_code,Product_Description," & getDecimalValue(txt_Products_Qty.Text) & ",'" & FixQuotes(txt_Products_Barcode.Text) & "' from Product_Master where Is_Deleted='N' and Central_Product_Code='" & FixQuotes(centralcode) & "'", grd_Products_Labels.Rows.Count - 1, grd_Products_Labels, True, False)
-        If getStringValue(grd_Products_Labels.Item(grd_Products_Labels.Rows.Count - 1, 2), True) <> "" Then
-            If cmb_Products_Labels.Text = "Bar Codes Label for Roll 55 * 36 Was/Now" Then getPromotionPrices(grd_Products_Labels.Rows.Count - 1, grd_Products_Labels.Item(grd_Products_Labels.Rows.Count - 1, 0), "Reduction")
-            If cmb_Products_Labels.Text = "Bar Codes Label for Roll 55 * 36 MultiBuy" Or cmb_Products_Labels.Text = "Bar Codes 21 Per Sheet Multi Price" Then getPromotionPrices(grd_Products_Labels.Rows.Count - 1, grd_Products_Labels.Item(grd_Products_Labels.Rows.Count - 1, 0), "Family")
-            grd_Products_Labels.Rows.Add()
+        ' The product goes into the grid's last (empty) row; a row is added after it.
+        Dim row As Integer = grd_Products_Labels.Rows.Count - 1
+        ParamFillGridAddFromRow("Select central_product_code,'' as srno,central_product_code,Product_Description,@p0,@p1 from Product_Master where Is_Deleted='N' and Central_Product_Code=@p2", row, grd_Products_Labels, getDecimalValue(txt_Products_Qty.Text), txt_Products_Barcode.Text, centralcode)
+        If getStringValue(grd_Products_Labels.Item(row, 2), True) <> "" Then
+            If cmb_Products_Labels.Text = "Bar Codes Label for Roll 55 * 36 Was/Now" Then getPromotionPrices(row, grd_Products_Labels.Item(row, 0), "Reduction")
+            If cmb_Products_Labels.Text = "Bar Codes Label for Roll 55 * 36 MultiBuy" Or cmb_Products_Labels.Text = "Bar Codes 21 Per Sheet Multi Price" Then getPromotionPrices(row, grd_Products_Labels.Item(row, 0), "Family")
         End If
         Fill_GridIndex(grd_Products_Labels)
         txt_Products_Barcode.Text = ""
@@ -88,9 +89,9 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmdProduct_setasdefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProduct_setasdefault.Click
         If LoadDataTable("Select * from General_ReasonList where TableLinkedTo='DefaultPrintType'").Rows.Count = 0 Then
-            ExcuteQry_SqlConn_Scalar("Insert into General_ReasonList(Reason,TableLinkedTo) values ('" & FixQuotes(cmb_Products_Labels.Text) & "','DefaultPrintType')")
+            ParamExecute("Insert into General_ReasonList(Reason,TableLinkedTo) values (@p0,'DefaultPrintType')", cmb_Products_Labels.Text)
         Else
-            ExcuteQry_SqlConn_Scalar("Update General_ReasonList set Reason='" & FixQuotes(cmb_Products_Labels.Text) & "' where TableLinkedTo='DefaultPrintType'")
+            ParamExecute("Update General_ReasonList set Reason=@p0 where TableLinkedTo='DefaultPrintType'", cmb_Products_Labels.Text)
         End If
     End Sub
 
@@ -101,11 +102,11 @@ Partial Public Class frm_AccessReports
 
     ''' <summary>Loads the products changed between the two dates.</summary>
     Private Sub cmdProductsShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProductsShow.Click
-        ImportLabels("Select distinct PrimaryKeyValue from View_LogDetails where TableChanged='Product_Master' and ModifiedDateTime>='" & FormatDate(dtpProductsFromDate.Value) & "' and ModifiedDateTime<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtpProductsToDate.Value)) & "'")
+        ImportLabels("Select distinct PrimaryKeyValue from View_LogDetails where TableChanged='Product_Master' and ModifiedDateTime>=@p0 and ModifiedDateTime<@p1", dtpProductsFromDate.Value.Date, dtpProductsToDate.Value.Date.AddDays(1))
     End Sub
 
-    Private Sub ImportLabels(ByVal CodesSql As String)
-        FillGridFromRow("SELECT distinct(Central_Product_Code),'' as SrNo,Central_Product_Code,Product_Description," & IIf(chk_Products_Labels.Checked = True, "1", "(Select Top 1 Physical_Qty from Product_Master where Product_Master.Central_Product_Code=ViewProductsLinktoPricing.Central_Product_Code)") & " as Qty,isNull((Select Top 1 Supplier_Product_Code from Product_Supplier_BarCodes where Product_Supplier_BarCodes.CentralProductCode=Central_Product_Code and  (isNull(NumberOfItems,1)=1 or NumberOfItems=0)and Is_Deleted='N' and len(Supplier_Product_Code)>5),ViewProductsLinktoPricing.Central_Product_Code)  as BarCode from ViewProductsLinktoPricing where Central_Product_Code in (" & CodesSql & ")", grd_Products_Labels.Rows.Count - 1, grd_Products_Labels)
+    Private Sub ImportLabels(ByVal CodesSql As String, ByVal ParamArray Values() As Object)
+        ParamFillGridAddFromRow("SELECT distinct(Central_Product_Code),'' as SrNo,Central_Product_Code,Product_Description," & IIf(chk_Products_Labels.Checked = True, "1", "(Select Top 1 Physical_Qty from Product_Master where Product_Master.Central_Product_Code=ViewProductsLinktoPricing.Central_Product_Code)") & " as Qty,isNull((Select Top 1 Supplier_Product_Code from Product_Supplier_BarCodes where Product_Supplier_BarCodes.CentralProductCode=Central_Product_Code and  (isNull(NumberOfItems,1)=1 or NumberOfItems=0)and Is_Deleted='N' and len(Supplier_Product_Code)>5),ViewProductsLinktoPricing.Central_Product_Code)  as BarCode from ViewProductsLinktoPricing where Central_Product_Code in (" & CodesSql & ")", grd_Products_Labels.Rows.Count - 1, grd_Products_Labels, Values)
         For inc As Integer = 1 To grd_Products_Labels.Rows.Count - 1
             If getStringValue(grd_Products_Labels.Item(inc, 0), True) <> "" Then
                 If cmb_Products_Labels.Text = "Bar Codes Label for Roll 55 * 36 Was/Now" Then getPromotionPrices(inc, grd_Products_Labels.Item(inc, 0), "Reduction")
@@ -119,7 +120,7 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmdClearPrintQueue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearPrintQueue.Click
         If MsgBox("Are you sure you want to clear print queue", vbQuestion + vbYesNo, AppTitle) = MsgBoxResult.No Then Exit Sub
-        ExcuteQry_SqlConn_Scalar("Update ShelfEdge_ProductsList set printedref=" & GetMaxID("ServiceBarCode") & " where isNull(printedref,0)=0")
+        ParamExecute("Update ShelfEdge_ProductsList set printedref=@p0 where isNull(printedref,0)=0", GetMaxID("ServiceBarCode"))
         MsgBox("Cleared print queue", MsgBoxStyle.Information, AppTitle)
     End Sub
 
@@ -214,8 +215,8 @@ Partial Public Class frm_AccessReports
     Private Sub cmb_Summary_Category_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Summary_Category.SelectedValueChanged
         cmb_Summary_Subcategory.Items.Clear()
         cmb_Summary_Brand.Items.Clear()
-        FillCombo1(cmb_Summary_Subcategory, "Select Distinct(Category_Name2) from SubCategories where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1='" & FixQuotes(cmb_Summary_Category.Text) & "') Order by Category_Name2")
-        FillCombo1(cmb_Summary_Brand, "Select Distinct(Category_Name2) from Product_Categories_Level2 where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1='" & FixQuotes(cmb_Summary_Category.Text) & "') Order by Category_Name2")
+        ParamFillCombo(cmb_Summary_Subcategory, "Select Distinct(Category_Name2) from SubCategories where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1=@p0) Order by Category_Name2", cmb_Summary_Category.Text)
+        ParamFillCombo(cmb_Summary_Brand, "Select Distinct(Category_Name2) from Product_Categories_Level2 where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1=@p0) Order by Category_Name2", cmb_Summary_Category.Text)
     End Sub
 
     Private Sub cmd_Summary_ClearSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Summary_ClearSearch.Click
@@ -228,12 +229,12 @@ Partial Public Class frm_AccessReports
 
     Private Sub cmb_Sales_Products_Category_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Sales_Products_Category.SelectedValueChanged, cmb_Sales_Products_Category.SelectedIndexChanged
         cmb_Sales_SubCategory.Items.Clear()
-        FillCombo1(cmb_Sales_SubCategory, "Select Distinct(Category_Name2) from SubCategories where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1='" & FixQuotes(cmb_Sales_Products_Category.Text) & "') Order by Category_Name2")
+        ParamFillCombo(cmb_Sales_SubCategory, "Select Distinct(Category_Name2) from SubCategories where Is_Deleted='N' and Category_ID1=(Select Top 1 Category_Id1 from Product_Categories_Level1 where IsProduct=1 and Is_Deleted='N' and Category_Name1=@p0) Order by Category_Name2", cmb_Sales_Products_Category.Text)
     End Sub
 
     Private Sub cmb_Sales_SubCategory_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmb_Sales_SubCategory.SelectedValueChanged, cmb_Sales_SubCategory.SelectedIndexChanged
         cmb_Sales__SubSubCategory.Items.Clear()
-        FillCombo1(cmb_Sales__SubSubCategory, "Select Distinct(Category_Name3) from ViewCategories123 where Category_Name1='" & FixQuotes(cmb_Sales_Products_Category.Text) & "' and Category_Name2='" & FixQuotes(cmb_Sales_SubCategory.Text) & "' Order by Category_Name3")
+        ParamFillCombo(cmb_Sales__SubSubCategory, "Select Distinct(Category_Name3) from ViewCategories123 where Category_Name1=@p0 and Category_Name2=@p1 Order by Category_Name3", cmb_Sales_Products_Category.Text, cmb_Sales_SubCategory.Text)
     End Sub
 
     Private Sub chk_Inventory_StockMovement_Today_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_Inventory_StockMovement_Today.CheckedChanged

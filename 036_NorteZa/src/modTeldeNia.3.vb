@@ -7,7 +7,7 @@ Partial Module modTeldeNia
 #Region " Helper Functions "
 
 
-    Public Sub FillGrid_ColumnHeaders(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
+    Public Sub FillGrid_ColumnHeaders(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid, Optional ByVal Values() As Object = Nothing)
 
         Dim Rs As ADODB.Recordset
         Dim i, j, k As Integer
@@ -16,7 +16,18 @@ Partial Module modTeldeNia
         Try
             Rs = New ADODB.Recordset
 
-            Rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+            If Values Is Nothing Then
+                Rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+            Else
+                ' Values given are the command's parameters, bound in order as @p0, @p1, ...
+                Dim Cmd As New ADODB.Command
+                Cmd.ActiveConnection = Conn
+                Cmd.CommandText = sql
+                For Each Value As Object In Values
+                    Cmd.Parameters.Append(Cmd.CreateParameter("", , , , Value))
+                Next
+                Rs.Open(Cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+            End If
 
             Ctrl.Clear()
             ' One column plus one Add per field except the last leaves Cols.Count equal to the

@@ -209,11 +209,13 @@ Partial Module modTeldeNia
             MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
         End Try
     End Function
-    Function ExporttoCSV(ByVal Filename As String, ByVal qry As String, Optional ByVal showheader As Boolean = False, Optional ByVal Notnotshowconfirmation As Boolean = False, Optional ByVal ExcludeColumns As String = "", Optional ByVal searchCriteria As String = "") As Boolean
+    Function ExporttoCSV(ByVal Filename As String, ByVal qry As String, Optional ByVal showheader As Boolean = False, Optional ByVal Notnotshowconfirmation As Boolean = False, Optional ByVal ExcludeColumns As String = "", Optional ByVal searchCriteria As String = "", Optional ByVal Values() As Object = Nothing) As Boolean
         Try
 
             ExporttoCSV = False
-            Dim dt As DataTable = LoadDataTable(qry)
+            ' Values given are bound in order as @p0, @p1, ... (ParamTable).
+            Dim dt As DataTable
+            If Values Is Nothing Then dt = LoadDataTable(qry) Else dt = ParamTable(qry, Values)
 
             If (Not System.IO.Directory.Exists("C:\obsatiaCSV")) Then
                 System.IO.Directory.CreateDirectory("C:\obsatiaCSV")
