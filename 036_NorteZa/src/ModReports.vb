@@ -629,12 +629,13 @@ Module ModReports
     ''' Previews an ADODB-bound report in a non-modal viewer placed to the right of the main
     ''' screen's menu list. ReportDisplay becomes the window title.
     ''' </summary>
-    Public Sub DisplayReport(ByVal Sql As String, ByVal ReportPath As String, ByVal ShowTree As Boolean, ByVal ZoomPercentage As Integer, ByVal ReportDisplay As String)
+    Public Sub DisplayReport(ByVal Sql As String, ByVal ReportPath As String, ByVal ShowTree As Boolean, ByVal ZoomPercentage As Integer, ByVal ReportDisplay As String, Optional ByVal Values() As Object = Nothing)
         Dim rsprint As ADODB.Recordset
 
         rsprint = New ADODB.Recordset
 
-        rsprint.Open(Sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1)
+        ' Values given are bound in order as @p0, @p1, ...
+        If Values Is Nothing Then rsprint.Open(Sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1) Else rsprint.Open(ParamCommand(Sql, Values), , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1)
 
 
         ' An empty result shows a message and returns before the report file is loaded, so no

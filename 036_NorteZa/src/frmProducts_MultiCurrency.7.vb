@@ -121,11 +121,11 @@ Partial Public Class frmProducts_MultiCurrency
     End Sub
 
     Private Sub cmdBackOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBackOrders.Click
-        DisplayReport("Select * from Purchase_Order_Details where CentralProductCode='" & FixQuotes(Trim(txtCentralProductCode.Text)) & "'", "..\Reports\Products\ProductBackOrders.rpt", False, 100, "Back Orders")
+        DisplayReport("Select * from Purchase_Order_Details where CentralProductCode=@p0", "..\Reports\Products\ProductBackOrders.rpt", False, 100, "Back Orders", New Object() {Trim(txtCentralProductCode.Text)})
     End Sub
 
     Private Sub cmdProductHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProductHistory.Click
-        DisplayReport("Select * from Stock_Transactions where CentralProductCode='" & FixQuotes(Trim(txtCentralProductCode.Text)) & "'", "..\Reports\Products\ProductHistory.rpt", False, 100, "Product History")
+        DisplayReport("Select * from Stock_Transactions where CentralProductCode=@p0", "..\Reports\Products\ProductHistory.rpt", False, 100, "Product History", New Object() {Trim(txtCentralProductCode.Text)})
     End Sub
 
     Private Sub txtCostPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCostPrice.KeyPress, txtWeight.KeyPress

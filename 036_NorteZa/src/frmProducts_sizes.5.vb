@@ -175,11 +175,11 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub cmdBackOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBackOrders.Click
-        DisplayReport("Select * from Purchase_Order_Details where CentralProductCode in (Select Central_Product_Code from Product_Master where MainProductCode='" & FixQuotes(Trim(txtCentralProductCode.Text)) & "')", "..\Reports\Products\ProductBackOrders.rpt", False, 100, "Back Orders")
+        DisplayReport("Select * from Purchase_Order_Details where CentralProductCode in (Select Central_Product_Code from Product_Master where MainProductCode=@p0)", "..\Reports\Products\ProductBackOrders.rpt", False, 100, "Back Orders", New Object() {Trim(txtCentralProductCode.Text)})
     End Sub
 
     Private Sub cmdProductHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdProductHistory.Click
-        DisplayReport("Select * from Stock_Transactions where CentralProductCode in (Select Central_Product_Code from Product_Master where MainProductCode='" & FixQuotes(Trim(txtCentralProductCode.Text)) & "')", "..\Reports\Products\ProductHistory.rpt", False, 100, "Product History")
+        DisplayReport("Select * from Stock_Transactions where CentralProductCode in (Select Central_Product_Code from Product_Master where MainProductCode=@p0)", "..\Reports\Products\ProductHistory.rpt", False, 100, "Product History", New Object() {Trim(txtCentralProductCode.Text)})
     End Sub
 
     Private Sub txtCostPrice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCostPrice.KeyPress, txtMargin.KeyPress, txtSellingPrice.KeyPress

@@ -23,6 +23,17 @@ Module modSalesCustomersSql
         End Using
     End Function
 
+    ''' <summary>An ADODB command on the program's connection with the values bound in order as @p0, @p1, ...</summary>
+    Public Function ParamCommand(ByVal sql As String, ByVal values() As Object) As ADODB.Command
+        Dim Cmd As New ADODB.Command
+        Cmd.ActiveConnection = Conn
+        Cmd.CommandText = sql
+        For Each Value As Object In values
+            Cmd.Parameters.Append(Cmd.CreateParameter("", , , , Value))
+        Next
+        Return Cmd
+    End Function
+
     Private Function BindParams(ByVal cmd As SqlCommand, ByVal values() As Object) As SqlCommand
         For i As Integer = 0 To values.Length - 1
             cmd.Parameters.AddWithValue("@p" & i, IIf(values(i) Is Nothing, DBNull.Value, values(i)))

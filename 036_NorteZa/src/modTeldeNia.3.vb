@@ -20,13 +20,7 @@ Partial Module modTeldeNia
                 Rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Else
                 ' Values given are the command's parameters, bound in order as @p0, @p1, ...
-                Dim Cmd As New ADODB.Command
-                Cmd.ActiveConnection = Conn
-                Cmd.CommandText = sql
-                For Each Value As Object In Values
-                    Cmd.Parameters.Append(Cmd.CreateParameter("", , , , Value))
-                Next
-                Rs.Open(Cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+                Rs.Open(ParamCommand(sql, Values), , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             End If
 
             Ctrl.Clear()
