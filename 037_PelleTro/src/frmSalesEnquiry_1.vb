@@ -233,7 +233,7 @@ Public Class frmSalesEnquiry_1
         If grdSales.RowSel = 0 Then
             Exit Sub
         End If
-        gBranchCode = GetBranchCodeDefined()
+        GetBranchCodeDefined()
         If gBranchCode = "" Then
             Exit Sub
         End If

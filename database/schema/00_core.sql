@@ -104,8 +104,8 @@ INSERT INTO Branch_Information (Br_Id, Br_Code, Br_Name, Br_Address, Br_PostCode
 VALUES (1, 'BR01', 'Main Branch', '1 High Street', 'AB1 2CD', 1, 'Retail', '£', 'Receipt', 1, 0, 0);
 
 -- The till prints on the printer queue POSPrinter; its card terminals are reached on this machine.
-INSERT INTO TillSettings (TillId, TillNo, Sales, Cardreceipt, BarCodePrinter, TerminalIP, PrintTo, ScreenResolution, ChipandPinActive)
-    VALUES (1, 'Till01', 'POSPrinter', 'POSPrinter', 'POSPrinter', '127.0.0.1', 1, 1, 0);
+INSERT INTO TillSettings (TillId, TillNo, Sales, Refund, Cardreceipt, BarCodePrinter, TerminalIP, PrintTo, ScreenResolution, ChipandPinActive)
+    VALUES (1, 'Till01', 'POSPrinter', 'POSPrinter', 'POSPrinter', 'POSPrinter', '127.0.0.1', 1, 1, 0);
 
 INSERT INTO User_Logins (Usr_Code, Usr_Password, Usr_Title, Usr_FName, Usr_MName, Usr_LName, Is_Deleted, ExternalEmployee)
 VALUES ('1001', '1234', 'Mr', 'System', '', 'Administrator', 'N', 0);

@@ -88,7 +88,8 @@ CREATE TABLE Payment_Details (
     PaymentID int IDENTITY(1,1), AppointmentID int, Sales_OrderID int, PaymentType nvarchar(50), Payment_Amount money,
     PaymentDetails nvarchar(255), Payment_Date datetime, TillNo nvarchar(20), Payment_UserId nvarchar(20), PaymentFor nvarchar(50),
     Customer_PaymentId nvarchar(20), Br_Code nvarchar(20), Gratutity money, Change money, ExchageType nvarchar(20),
-    ExchangeRate nvarchar(20), TotalExchange_PaymentAmount money, Customer_AccNo nvarchar(20), CustRefPaymentID int);
+    ExchangeRate nvarchar(20), TotalExchange_PaymentAmount money, Customer_AccNo nvarchar(20), CustRefPaymentID int,
+    RefundID int);
 
 -- What an account customer paid towards invoices (a sale's non-credit part is recorded against its invoice).
 CREATE TABLE Sales_Payment_Master (
@@ -157,7 +158,7 @@ CREATE VIEW View_SalesOrderReceipt AS
     FROM Sales_Mst m INNER JOIN Sales_Dtl d ON d.Sales_OrderID = m.Sales_OrderID;
 CREATE VIEW View_SalesPayments AS
     SELECT Sales_OrderID, PaymentType, Payment_Amount, PaymentDetails, Change, ExchageType, ExchangeRate, TotalExchange_PaymentAmount,
-        PaymentFor, NULL AS RefundID, TillNo, CustRefPaymentID
+        PaymentFor, RefundID, TillNo, CustRefPaymentID
     FROM Payment_Details;
 
 -- Record numbers (GetMaxID): sales, card transactions, invoice payments, vouchers sold without a number.

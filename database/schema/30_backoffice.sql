@@ -102,3 +102,7 @@ INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, Displ
 INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, DisplayOnRetail, DisplayOnSizes) VALUES (63, 'Reports', 'Reports Customers', 1, 1);
 INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, DisplayOnRetail, DisplayOnSizes) VALUES (64, 'Reports', 'Reports Sales', 1, 1);
 INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, DisplayOnRetail, DisplayOnSizes) VALUES (65, 'Reports', 'Summary Reports', 1, 1);
+
+-- The search list's "Search By" names (the columns of its list) and the column each searches (TableNameLinked:
+-- Suppliers, Customers).
+CREATE TABLE Database_Display_Columns (Display_ColumnName nvarchar(100), Database_ColumnName nvarchar(100), TableNameLinked nvarchar(100));

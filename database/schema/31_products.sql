@@ -213,3 +213,35 @@ SELECT s.Service_Code, '' AS SrNo, s.Service_Code AS Code, s.ServiceName, s.Serv
     s.ServiceTime
 FROM Services_Master s LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = s.Category_Id1
 WHERE s.Is_Deleted = 'N';
+
+-- The services a mixed service is made of carry how many of each and the commission on each (frmServices_Individual
+-- writes them and deletes rows by Is_Deleted); the service search lists each service with its parts.
+ALTER TABLE Services_MixedServices ADD COLUMN NumberOfServices decimal(18,2);
+ALTER TABLE Services_MixedServices ADD COLUMN CommissionPercentage decimal(18,2);
+ALTER TABLE Services_MixedServices ADD COLUMN Is_Deleted nvarchar(1) DEFAULT 'N';
+CREATE VIEW View_Services_MixedServicesLink AS
+SELECT s.Service_Code, s.ServiceName, s.ServiceDescription, s.Vat_Percentage, s.MixedCourseYesNo, c1.Category_Name1, m.IndividualService_Code
+FROM Services_Master s LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = s.Category_Id1
+    LEFT JOIN Services_MixedServices m ON m.Service_Code = s.Service_Code AND m.Is_Deleted = 'N'
+WHERE isNull(s.Is_Deleted, 'N') = 'N';
+
+-- Marketing messages shown between the dates given (frmPromotionsMarketing); the procedure adds one (ID 0) or
+-- changes the one with the ID.
+CREATE TABLE PromotionMarketingList (PromotionMarketingID int IDENTITY(1,1), MarketingName nvarchar(100), MarketingDescription nvarchar(255),
+    DisplayFrom datetime, DisplayTo datetime, MarketingImagePath nvarchar(255), CreatedBy nvarchar(20), CreatedDateTime datetime);
+CREATE PROCEDURE Sp_PromotionMarketingList @PromotionMarketingID int, @MarketingName nvarchar(100), @MarketingDescription nvarchar(255),
+    @DisplayFrom datetime, @DisplayTo datetime, @MarketingImagePath nvarchar(255), @UserID nvarchar(20) AS
+update PromotionMarketingList set MarketingName = @MarketingName, MarketingDescription = @MarketingDescription, DisplayFrom = @DisplayFrom,
+    DisplayTo = @DisplayTo, MarketingImagePath = @MarketingImagePath where PromotionMarketingID = @PromotionMarketingID;
+insert into PromotionMarketingList (MarketingName, MarketingDescription, DisplayFrom, DisplayTo, MarketingImagePath, CreatedBy, CreatedDateTime)
+    select @MarketingName, @MarketingDescription, @DisplayFrom, @DisplayTo, @MarketingImagePath, @UserID, getdate()
+    where not exists (select PromotionMarketingID from PromotionMarketingList where PromotionMarketingID = @PromotionMarketingID);
+GO
+
+-- The products export (product search, Export) in the columns of the products import sheet.
+CREATE VIEW Excel_ProductsTemplate AS
+SELECT p.Central_Product_Code AS [Product Code **], p.Product_Description AS [Description],
+    (SELECT min(b.Supplier_Product_Code) FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code) AS Barcode,
+    (SELECT min(b.Supplier_Code) FROM Product_Supplier_BarCodes b WHERE b.CentralProductCode = p.Central_Product_Code) AS [Supllier Code],
+    p.Cost_Price AS [Supplier cost Euro], p.Vat_Percentage AS [VAT]
+FROM Product_Master p WHERE isNull(p.Is_Deleted, 'N') = 'N';

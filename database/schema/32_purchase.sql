@@ -79,6 +79,24 @@ CREATE TABLE Purchase_Payment_Details (
     PurchaseType nvarchar(20), InvoicedDate datetime, InvoiceAmount money, PaidAmount money);
 CREATE TABLE BankDetails (BankName nvarchar(100), SortCode nvarchar(20), AccountNumber nvarchar(30));
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Purchase_Payment_Master', 1);
+-- What each invoice of a payment got (the remittance screen writes it); the remittance advice, and a supplier's
+-- invoices, credits and payments (payments lessen the balance).
+ALTER TABLE Purchase_Payment_Details ADD COLUMN Payment_Amount money;
+ALTER TABLE Purchase_Payment_Details ADD COLUMN Br_Code nvarchar(20);
+CREATE VIEW View_rpt_Purchase_RemmittanceAdvice AS
+    SELECT m.Payment_Id, m.DiscountPayment_ID, m.SortCode, m.AccountNumber, m.BankPaidBy, m.Payment_Date, m.Payment_Amount AS TotalPaid,
+        m.PaymentType, m.PaymentBy, m.PaymentRef, m.Notes, m.Supplier_Code, s.Supplier_Name, s.AddressLine1, s.AddressLine2, s.Town,
+        s.County, s.PostCode, d.Supp_Inv_Ref, d.InvoicedDate, d.PurchaseType, d.InvoiceAmount, d.PaidAmount, d.Payment_Amount
+    FROM Purchase_Payment_Master m LEFT JOIN Purchase_Payment_Details d ON d.Purchase_Payment_MasterID = m.Payment_Id
+        LEFT JOIN Supplier_Details s ON s.Supplier_Code = m.Supplier_Code;
+CREATE VIEW View_Supplier_Invoice_Log AS
+    SELECT 0 AS Payment_ID, PurchaseType, InvoicedDate, Supp_InvoiceRef,
+        CASE WHEN PurchaseType = 'Credit' THEN -Gross_Total ELSE Gross_Total END AS PayAmt, isNull(Paid_Amount, 0) AS PaidBy,
+        '' AS PaymentBy, '' AS BankPaidBy, '' AS PaymentRef, Supplier_Code
+    FROM Purchase_Inv_Entry_Master
+    UNION ALL
+    SELECT Payment_Id, PaymentType, Payment_Date, PaymentRef, -Payment_Amount, PaymentType, PaymentBy, BankPaidBy, PaymentRef, Supplier_Code
+    FROM Purchase_Payment_Master;
 
 -- Stock locations (one shop floor) and the stock of each product at each location.
 CREATE TABLE Locations_Master (

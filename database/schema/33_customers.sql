@@ -17,11 +17,68 @@ ALTER TABLE Sales_Mst ADD COLUMN RecurringInvoice bit;
 ALTER TABLE Refund_Mst ADD COLUMN Sales_OrderID int;
 ALTER TABLE Refund_Mst ADD COLUMN TillNo nvarchar(20);
 ALTER TABLE Refund_Mst ADD COLUMN UserID nvarchar(20);
-ALTER TABLE Refund_Mst ADD COLUMN RecursiveFeeIncVAT money;
+ALTER TABLE Refund_Mst ADD COLUMN RecursiveFeeIncVAT money DEFAULT 0;
 ALTER TABLE Refund_Mst ADD COLUMN Br_Code nvarchar(20);
 CREATE TABLE Refund_Detail (Refund_DetailID int IDENTITY(1,1), Refund_MstId int, Sales_DtlID int, CentralProductCode nvarchar(50),
     RefundSupplierCode nvarchar(50), RefundProductDescription nvarchar(255), RefundQty decimal(18,3), RefundUnitPrice money,
     RefundLinePrice money);
+
+-- A refund's receipt (Sales Enquiry reprints it): its lines with the refund's header, on A4 with the branch's details,
+-- and its payments. The returns screen notes a payment's refund in PaymentDetails ('Refund <RefundID>').
+CREATE VIEW View_RefundReceipt AS
+    SELECT d.Refund_MstId AS Refund_MstID, d.CentralProductCode, d.RefundProductDescription, d.RefundQty, d.RefundUnitPrice,
+        d.RefundLinePrice, m.RefundDate, m.RefundAmount, m.RefundActuallyPaidExcludingCredit, m.CustomerID, m.Sales_OrderID,
+        m.TillNo, m.UserID, m.Br_Code
+    FROM Refund_Detail d INNER JOIN Refund_Mst m ON m.RefundID = d.Refund_MstId;
+CREATE VIEW View_RefundBranchInformation AS
+    SELECT r.Refund_MstID AS RefundID, r.*, b.Br_Name, b.Br_Address, b.Br_PostCode, b.BR_EMAIL, b.ReceiptText, b.CurrencySymbol
+    FROM View_RefundReceipt r LEFT JOIN Branch_Information b ON b.Br_Code = r.Br_Code;
+CREATE VIEW View_RefundPaymentDetails AS
+    SELECT m.RefundID, p.PaymentType, p.Payment_Amount, p.PaymentDetails, p.Change, p.Payment_Date, p.TillNo, p.PaymentFor
+    FROM Payment_Details p INNER JOIN Refund_Mst m
+        ON m.RefundID = p.RefundID OR (p.PaymentFor = 'Refund' AND p.PaymentDetails = 'Refund ' + convert(nvarchar(20), m.RefundID));
+
+-- Sales Enquiry's other prints: a sale's delivery note and picking list, a recurring order on A4 with the branch's details.
+CREATE VIEW View_DeliveryNote AS
+    SELECT m.Sales_OrderID, m.Sales_OrderDate, m.Cust_Id, m.Delivery_Title, m.Delivery_FirstName, m.Delivery_LastName,
+        m.Delivery_CompanyName, m.Delivery_AddressLine1, m.Delivery_Town, m.Delivery_County, m.Delivery_Postcode, m.DeliveryPhoneNo,
+        m.DeliveryType, m.DeliveryDate, d.CentralProductCode, d.ProductDescription, d.UnitOfSale, d.Qty, d.DeliveryQty
+    FROM Sales_Mst m INNER JOIN Sales_Dtl d ON d.Sales_OrderID = m.Sales_OrderID;
+CREATE VIEW View_PickingList AS
+    SELECT d.Sales_OrderID AS SalesOrderID, d.CentralProductCode, d.SupplierCode, d.ProductDescription, d.UnitOfSale, d.Qty, d.Location,
+        m.Sales_OrderDate, m.Cust_Id, m.DeliveryDate
+    FROM Sales_Dtl d INNER JOIN Sales_Mst m ON m.Sales_OrderID = d.Sales_OrderID;
+CREATE VIEW View_SalesOrderBranchInformation AS
+    SELECT r.Sales_OrderID AS OrderID, r.*, b.Br_Name, b.Br_Address, b.Br_PostCode, b.BR_EMAIL, b.ReceiptText, b.CurrencySymbol
+    FROM View_SalesOrderReceipt r LEFT JOIN Branch_Information b ON b.Br_Code = r.Br_Code;
+-- Tills whose takings Sales Enquiry reconciles from their own database (setting UPDATE_RECONCILIATION_RESILIENCE_TILLS).
+CREATE TABLE GMSBTillLinking (TillNo nvarchar(20), IPAddress nvarchar(50), DbName nvarchar(50), UserID nvarchar(50), PWD nvarchar(50));
+
+-- Customer details: the customer's card, the account numbers it hands out (prefix + last number), activities and
+-- their sub-activities.
+CREATE VIEW View_CustomerCard AS SELECT * FROM Customers;
+CREATE TABLE IdentityMaster (TableName nvarchar(100), Prefix nvarchar(10), LastID int);
+INSERT INTO IdentityMaster (TableName, Prefix, LastID) VALUES ('Customers', 'C', 0);
+CREATE TABLE Customer_Activities (Activity_Id int IDENTITY(1,1), Activity_Name nvarchar(100));
+CREATE TABLE Customer_Sub_Activities (Sub_Activity_Id int IDENTITY(1,1), Activity_ID int, Sub_Activity_Name nvarchar(100));
+
+-- Compliment letters (birthdays and yearly occasions) and the letters printed for each customer and year.
+CREATE TABLE CustomerComplimentList (ComplimentID int IDENTITY(1,1), ComplimentTitle nvarchar(100), ComplimentaryNotes ntext,
+    DisplayDateForEveryYear datetime, BirthDay bit DEFAULT 0);
+CREATE TABLE Customer_Compliments_Letters (Compliment_CustomerID int, ComplimentID int, Customer_AccNo nvarchar(20),
+    PrintedYear nvarchar(4), Printed bit, PrintedBy nvarchar(20), PrintedDateTime datetime, NoOfPrints int DEFAULT 0);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Customer_Compliments_Letters', 1);
+CREATE VIEW View_rpt_ComplimentList AS
+    SELECT l.Compliment_CustomerID, l.ComplimentID, l.Customer_AccNo, l.PrintedYear, l.PrintedDateTime, k.ComplimentTitle,
+        k.ComplimentaryNotes, c.Customer_Title, c.Customer_FirstName, c.Customer_LastName, c.CompanyName, c.CUSTOMER_ADDRESS,
+        c.Customer_AddressLine2, c.Customer_Town, c.Customer_County, c.CUSTOMER_POSTCODE
+    FROM Customer_Compliments_Letters l LEFT JOIN CustomerComplimentList k ON k.ComplimentID = l.ComplimentID
+        LEFT JOIN Customers c ON c.CUSTOMER_ACNO = l.Customer_AccNo;
+
+-- General medical history questions, and a customer's answers to them.
+CREATE TABLE CustomerMedicalHistoryList (MedicalID int IDENTITY(1,1), MedicalReason nvarchar(255), Notes nvarchar(255), Br_Code nvarchar(20));
+CREATE TABLE Customer_MedicalHistory_Link (Customer_MedicalID int IDENTITY(1,1), Customer_AccNo nvarchar(20), MedicalID int,
+    Medical_Checked bit, Notes nvarchar(255));
 
 -- Sales enquiry: a sale (its AppointmentID is its own reference), and its lines with what has been refunded of each.
 CREATE VIEW View_Sales_Enquiry_New AS
@@ -44,6 +101,8 @@ CREATE VIEW ViewSalesEnquiry AS
 CREATE VIEW View_Customer_Sales_History AS
     SELECT Sales_OrderID, Sales_OrderDate, isNull(Sales_Type, 'Sales') AS Type, TotalBillAmount, isNull(ActuallyPaidExcludingCredit, 0) AS ActuallyPaidExcludingCredit,
         'Sales_Mst' AS TableName, 'Sales_OrderID' AS PrimaryColumn, Cust_ID FROM Sales_Mst;
+-- The same as the customer's transactions history.
+CREATE VIEW View_Customer_Sales_Log AS SELECT * FROM View_Customer_Sales_History;
 CREATE VIEW View_Customer_InvoicePayments AS
     SELECT m.Payment_Id, m.PaymentType, m.Payment_Amount AS TotalPaid, m.Payment_Date, m.Customer_AccNo, c.CompanyName,
         d.Sales_Ref, d.SalesType, d.InvoiceAmount, d.Already_PaidAmount, d.Payment_Amount
@@ -119,6 +178,17 @@ CREATE VIEW ViewCustomerMagazine_DeliveryList AS
 CREATE VIEW View_CustomerMagazinesOff AS SELECT * FROM CustomerMagazines_Off;
 INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Daily', 'Magazine Types');
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('CustomerMagazines_DeliveryMaster', 1);
+-- The rounds already delivered (the delivery screen ticks them), and a round's sheet for its paper boy or girl.
+CREATE VIEW View_AlreadyDeliverySummary AS
+    SELECT m.DeliveryID, m.RoadLinkedTo, m.EmployeeLinkedTo, m.Shift, m.DeliveryDateTime, d.DeliverydtlID AS DeliveryDtlID,
+        d.CustomerAccNo, d.CentralProductCode, d.MagazinePrice
+    FROM CustomerMagazines_DeliveryMaster m INNER JOIN CustomerMagazines_DeliveryDetail d ON d.DeliveryMstID = m.DeliveryID;
+CREATE VIEW View_rptPaperRounding AS
+    SELECT a.EmployeeLinkedTo AS Usr_Code, u.Usr_FName, u.Usr_LName, a.RoadLinkedTo, a.Shift, a.DeliveryDateTime, a.CustomerAccNo,
+        c.CompanyName, c.CUSTOMER_ADDRESS AS Customer_Address, c.CUSTOMER_POSTCODE AS Customer_PostCode, a.CentralProductCode,
+        p.Product_Description, a.MagazinePrice
+    FROM View_AlreadyDeliverySummary a LEFT JOIN User_Logins u ON u.Usr_Code = a.EmployeeLinkedTo
+        LEFT JOIN Customers c ON c.CUSTOMER_ACNO = a.CustomerAccNo LEFT JOIN Product_Master p ON p.Central_Product_Code = a.CentralProductCode;
 
 -- Appointments: the booking (master), a line a service, a row a part of a service (time, staff, room, status).
 CREATE TABLE Appointments_Master (AppointmentID int, CustomerAccNo nvarchar(20), FinalStatus nvarchar(20), Notes nvarchar(255),
@@ -142,6 +212,14 @@ CREATE VIEW View_Services_Pricing AS
     SELECT s.Service_BarCode, s.Service_Code, s.ServiceName, s.ServiceDescription, p.Price, p.NumberOfServices, s.Vat_Percentage
     FROM Services_Master s JOIN Services_Pricing p ON p.Service_Code = s.Service_Code
     WHERE isNull(s.Is_Deleted, 'N') = 'N' AND isNull(p.Is_Deleted, 'N') = 'N';
+-- An appointment's receipt (Sales Enquiry reprints it) and its payments.
+CREATE VIEW View_rpt_ServicesReceipt AS
+    SELECT m.AppointmentID, m.CustomerAccNo, c.CompanyName, m.TotalAmount, m.PaidAmount, m.Deposit, m.AppointmentsVAT, m.ReceiptDisplay,
+        m.CreatedDateTime, m.Br_Code, d.Main_Service_Code, d.Main_Service_Name, d.TotalCourseValue, d.VATPercentage, d.TotalLinePrice
+    FROM Appointments_Master m INNER JOIN Appointments_Detail d ON d.Appointment_MasterID = m.AppointmentID
+        LEFT JOIN Customers c ON c.CUSTOMER_ACNO = m.CustomerAccNo;
+CREATE VIEW View_ServicesPayment AS
+    SELECT AppointmentID, PaymentType, Payment_Amount, PaymentDetails, Change, Payment_Date, TillNo, PaymentFor FROM Payment_Details;
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Appointments_Master', 1);
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Appointments_Detail', 1);
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Appointments_Sub_Detail', 1);

@@ -10,7 +10,7 @@ Imports Xunit
 ''' (stubs/LicenceService, 127.0.0.1:18090, always refuses); databases are on the SQL Server stand-in.
 ''' </summary>
 Public Class WizardTests
-    Implements IClassFixture(Of SqlStandInFixture)
+    Implements IClassFixture(Of SqlStandInFixture), IClassFixture(Of LicenceServiceFixture)
 
     Private Shared Sub Click(ByVal frm As Form, ByVal handler As String)
         frm.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
@@ -75,35 +75,31 @@ Public Class WizardTests
 
     <Fact>
     Public Sub OnlineActivationShowsTheLicenceServiceRefusal()
-        Using Serving(18090, "stubs/LicenceService/bin/Debug/LicenceService.exe", "18090")
-            Dim frm As frmPosConfigv2 = NewWizard()
-            Click(frm, "cmdYes_Click")
-            Ctl(frm, "txtActivationCodeLicense").Text = "ACT-123"
-            Dim dialogs As Integer = 0
-            Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button4_Click"), Sub(dlg)
-                                                                                           dialogs += 1
-                                                                                           dlg.Close()
-                                                                                       End Sub)
-            Assert.Equal(New String() {"Software Activation: Activation refused: this licence service does not issue licences."}, seen.ToArray())
-            Assert.Equal(0, dialogs)
-            Assert.Equal("ABCDE", Ctl(frm, "txtkey1").Text)
-        End Using
+        Dim frm As frmPosConfigv2 = NewWizard()
+        Click(frm, "cmdYes_Click")
+        Ctl(frm, "txtActivationCodeLicense").Text = "ACT-123"
+        Dim dialogs As Integer = 0
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button4_Click"), Sub(dlg)
+                                                                                       dialogs += 1
+                                                                                       dlg.Close()
+                                                                                   End Sub)
+        Assert.Equal(New String() {"Software Activation: Activation refused: this licence service does not issue licences."}, seen.ToArray())
+        Assert.Equal(0, dialogs)
+        Assert.Equal("ABCDE", Ctl(frm, "txtkey1").Text)
     End Sub
 
     <Fact>
     Public Sub ActivationCodeRequestShowsTheLicenceServiceRefusal()
-        Using Serving(18090, "stubs/LicenceService/bin/Debug/LicenceService.exe", "18090")
-            Dim frm As frmPosConfigv2 = NewWizard()
-            Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdRequestActivationcode_Click"), Sub(dlg)
-                                                                                                            For Each box As String In New String() {"txtBusinessName", "txtCustomerName", "txtEmail", "cmbSoftware"}
-                                                                                                                Ctl(dlg, box).Text = "Retail"
-                                                                                                            Next
-                                                                                                            CType(Ctl(dlg, "cmdSend"), Button).PerformClick()
-                                                                                                            dlg.Close()
-                                                                                                        End Sub)
-            Assert.Equal(New String() {"Software Activation: Activation refused: this licence service does not issue licences."}, seen.ToArray())
-            Assert.Equal("Retail", RequestedActivationforSoftwareType)
-        End Using
+        Dim frm As frmPosConfigv2 = NewWizard()
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdRequestActivationcode_Click"), Sub(dlg)
+                                                                                                        For Each box As String In New String() {"txtBusinessName", "txtCustomerName", "txtEmail", "cmbSoftware"}
+                                                                                                            Ctl(dlg, box).Text = "Retail"
+                                                                                                        Next
+                                                                                                        CType(Ctl(dlg, "cmdSend"), Button).PerformClick()
+                                                                                                        dlg.Close()
+                                                                                                    End Sub)
+        Assert.Equal(New String() {"Software Activation: Activation refused: this licence service does not issue licences."}, seen.ToArray())
+        Assert.Equal("Retail", RequestedActivationforSoftwareType)
     End Sub
 
     <Fact>
@@ -128,5 +124,17 @@ Public Class WizardTests
         doc.Load(file)
         Dim values As String = String.Join(";", doc.SelectNodes("/configuration/appSettings/add").Cast(Of XmlElement).Select(Function(e) e.GetAttribute("key") & "=" & e.GetAttribute("value")))
         Assert.Equal("ServerName=127.0.0.1;DBName=RetailV2;TillNo=Till02", values)
+    End Sub
+End Class
+
+''' <summary>
+''' The licence service stand-in (127.0.0.1:18090) for the wizard's tests, one for the class: a client keeps its
+''' connection to the service open from one test to the next.
+''' </summary>
+Public Class LicenceServiceFixture
+    Implements IDisposable
+    Private ReadOnly server As IDisposable = Serving(18090, "stubs/LicenceService/bin/Debug/LicenceService.exe", "18090")
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Dispose()
     End Sub
 End Class
