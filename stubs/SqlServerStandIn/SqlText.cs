@@ -149,7 +149,7 @@ namespace SqlServerStandIn
             if (fn < 0 || t[fn].K != K.Word) return false;
             var f = t[fn].Lower;
             if (StringFuncs.Contains(f)) return true;
-            if (f == "tsql_convert") { int a = Next(t, open); return a < t.Count && t[a].K == K.Str && IsTextType(t[a].T); }
+            if (f == "tsql_convert" || f == "convert") { int a = Next(t, open); return a < close && IsTextType(t[a].T); }
             if (f == "ifnull" || f == "coalesce") { int p = Prev(t, close); return p >= 0 && t[p].K == K.Str || StringOperand(t, p, false); }
             if (f == "cast") { for (int i = open; i < close; i++) if (t[i].Is("as")) { int a = Next(t, i); return a < close && IsTextType(t[a].T); } }
             return false;
@@ -159,7 +159,9 @@ namespace SqlServerStandIn
         {
             if (i < 0 || i >= t.Count) return false;
             if (t[i].K == K.Str) return true;
-            if (!forward && t[i].Is(")")) { int o = Open(t, i); return StringCall(t, Prev(t, o), o, i); }
+            int p = forward ? i : t[i].Is(")") ? Open(t, i) : -1;   // (select <text> ...)
+            if (At(t, p, "(") && At(t, Next(t, p), "select")) return StringOperand(t, Next(t, Next(t, p)), true);
+            if (!forward && t[i].Is(")")) return StringCall(t, Prev(t, p), p, i);
             if (forward && t[i].K == K.Word) { int o = Next(t, i); if (At(t, o, "(")) return StringCall(t, i, o, Close(t, o)); }
             if (!forward && t[i].Is("end"))
             {

@@ -79,6 +79,18 @@ namespace SqlServerStandIn.Tests
         }
 
         [Fact]
+        public void SubqueryPlusConvertToVarcharIsConcatenation()
+        {
+            using (var cn = Open("PlusTest"))
+            {
+                var dt = new DataTable();
+                new SqlDataAdapter("select (select Name from PlusTest where Id = 1) +convert(varchar, max (Id)+1) , (max (Id)+1) as lastid from PlusTest", cn).Fill(dt);
+                Assert.Equal("Tea4", dt.Rows[0][0]);
+                Assert.Equal(4, dt.Rows[0]["lastid"]);
+            }
+        }
+
+        [Fact]
         public void InsertAndUpdateReportTheirRowCounts()
         {
             using (var cn = Open("CountTest"))
