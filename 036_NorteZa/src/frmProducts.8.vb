@@ -29,37 +29,37 @@ Partial Public Class frmProducts
         txtDescription.Text = getStringValue(r("Product_Description"), False)
         txtDescription.Tag = txtDescription.Tag & txtDescription.Text
 
-        Dim name As Object = LookupValue("Select Category_Name1 from Product_Categories_Level1 where Is_Deleted='N' and Category_Id1=@V0", r("Category_Id1"))
+        Dim name As Object = LookupValue("Select Category_Name1 from Product_Categories_Level1 where Is_Deleted='N' and Category_Id1=@p0", r("Category_Id1"))
         If name IsNot Nothing Then
             cmbCategoryLevel1.Text = name
             cmbCategoryLevel1.Tag = cmbCategoryLevel1.Tag & name
             FillCategoryLists()
         End If
-        name = LookupValue("Select Category_Name2 from Product_Categories_Level2 where Is_Deleted='N' and Category_Id2=@V0", r("Category_Id2"))
+        name = LookupValue("Select Category_Name2 from Product_Categories_Level2 where Is_Deleted='N' and Category_Id2=@p0", r("Category_Id2"))
         If name IsNot Nothing Then
             cmbCategoryLevel2.Text = name
             cmbCategoryLevel2.Tag = cmbCategoryLevel2.Tag & name
         End If
-        name = LookupValue("Select Category_Name2 from SubCategories where Is_Deleted='N' and Category_ID2=@V0", r("SubCategoryID"))
+        name = LookupValue("Select Category_Name2 from SubCategories where Is_Deleted='N' and Category_ID2=@p0", r("SubCategoryID"))
         If name IsNot Nothing Then
             cmbSubCategory.Text = name
             FillCategoryLevel3(cmbCategoryLevel1, cmbSubCategory, cmbCategoryLevel3)
         End If
-        name = LookupValue("Select Category_Name3 from Product_Categories_Level3 where Is_Deleted='N' and Category_Id3=@V0", r("Category_Id3"))
+        name = LookupValue("Select Category_Name3 from Product_Categories_Level3 where Is_Deleted='N' and Category_Id3=@p0", r("Category_Id3"))
         If name IsNot Nothing Then
             cmbCategoryLevel3.Text = name
             cmbCategoryLevel3.Tag = cmbCategoryLevel3.Tag & name
             ParamFillCombo(cmbCategoryLevel4, "Select Category_Name4 from ViewCategories1234 where Category_Name3=@p0 and Category_Name1=@p1 order by Category_Name4", cmbCategoryLevel3.Text, cmbCategoryLevel1.Text)
             cmbCategoryLevel4.Items.Insert(0, "")
         End If
-        name = LookupValue("Select Category_Name4 from Product_Categories_Level4 where Is_Deleted='N' and Category_Id4=@V0", r("Category_Id4"))
+        name = LookupValue("Select Category_Name4 from Product_Categories_Level4 where Is_Deleted='N' and Category_Id4=@p0", r("Category_Id4"))
         If name IsNot Nothing Then cmbCategoryLevel4.Text = name
-        name = LookupValue("Select Unit_Name from Unit_Of_Measure where Is_Deleted='N' and Unit_Id=@V0", r("UnitOfSale"))
+        name = LookupValue("Select Unit_Name from Unit_Of_Measure where Is_Deleted='N' and Unit_Id=@p0", r("UnitOfSale"))
         If name IsNot Nothing Then
             cmbUnitOfSale.Text = name
             cmbUnitOfSale.Tag = cmbUnitOfSale.Tag & name
         End If
-        name = LookupValue("Select Supplier_Name from Supplier_Details where Supplier_Code=@V0", r("Supplier_Code"))
+        name = LookupValue("Select Supplier_Name from Supplier_Details where Supplier_Code=@p0", r("Supplier_Code"))
         If name IsNot Nothing Then cmbSupplier.Text = name
 
         chkNonStockableItem.Checked = getStringValue(r("NonStockableItem"), True) = "Y"
@@ -132,12 +132,12 @@ Partial Public Class frmProducts
     Private Function ValidateForm() As Boolean
         If ProductNamesEntered(txtCentralProductCode, txtProductName, txtDescription, cmbCategoryLevel1, cmbUnitOfSale, cmbVatPercentage, True) = False Then Return False
         If Mode = "Add" Then
-            If LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
+            If LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@p0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
                 MsgBox("Product Code already exists, please enter a different Product Code", MsgBoxStyle.Information, AppTitle)
                 txtCentralProductCode.Focus()
                 Return False
             End If
-            Dim owner As Object = LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Product_Code=@V0", Trim(txtCentralProductCode.Text))
+            Dim owner As Object = LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Product_Code=@p0", Trim(txtCentralProductCode.Text))
             If owner IsNot Nothing Then
                 MsgBox("Please enter a different Product Code as it exists as a Bar Code for " & owner, MsgBoxStyle.Information, AppTitle)
                 txtCentralProductCode.Focus()
@@ -145,7 +145,7 @@ Partial Public Class frmProducts
             End If
         End If
         If gCheckForDuplicateDescription Then
-            If LookupValue("Select Central_Product_Code from Product_Master where Is_Deleted='N' and Product_Description=@V0 and Central_Product_Code<>@V1", txtDescription.Text, Trim(txtCentralProductCode.Text)) IsNot Nothing Then
+            If LookupValue("Select Central_Product_Code from Product_Master where Is_Deleted='N' and Product_Description=@p0 and Central_Product_Code<>@p1", txtDescription.Text, Trim(txtCentralProductCode.Text)) IsNot Nothing Then
                 MsgBox("A product with this Description exists already", MsgBoxStyle.Information, AppTitle)
                 txtDescription.Focus()
                 Return False
@@ -157,7 +157,7 @@ Partial Public Class frmProducts
     ''' <summary>The Product_Master columns this screen sets, with their values.</summary>
     Private Function ProductValues() As Dictionary(Of String, Object)
         Dim v As Dictionary(Of String, Object) = ProductMasterValues(Me)
-        v("Supplier_Code") = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", cmbSupplier.Text)
+        v("Supplier_Code") = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@p0", cmbSupplier.Text)
         v("WeighProduct") = chkWeightProduct.Checked
         v("PriceLast4Digits") = chkPriceLast4Digits.Checked
         v("HasNoDiscount") = chkDoNotApplyOverallDiscount.Checked
@@ -333,7 +333,7 @@ Partial Public Class frmProducts
 
     Private Sub cmbSupplier_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbSupplier.Leave
         ' The chosen supplier fills the first bar code row that has none yet.
-        Dim code As Object = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", cmbSupplier.Text)
+        Dim code As Object = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@p0", cmbSupplier.Text)
         If code Is Nothing Then Exit Sub
         For i As Integer = 1 To grdSupplierCodes.Rows.Count - 1
             If Len(grdSupplierCodes(i, 4)) = 0 Then
@@ -398,8 +398,8 @@ Partial Public Class frmProducts
         Dim code As String
         Do
             code = CStr(GetMaxID("Product_Master"))
-        Loop While code <> "0" AndAlso (LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@V0", code) IsNot Nothing Or _
-            LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code=@V0", code) IsNot Nothing)
+        Loop While code <> "0" AndAlso (LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@p0", code) IsNot Nothing Or _
+            LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code=@p0", code) IsNot Nothing)
         txtCentralProductCode.Text = code
     End Sub
 
@@ -434,7 +434,7 @@ Partial Public Class frmProducts
     Private Sub cmdUpdateStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateStock.Click
         Dim frm As New frmStockAdjustment
         frm.ShowDialog()
-        lblCurrentStock.Text = getDecimalValue(LookupValue("Select Physical_Qty from Product_Master where Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)))
+        lblCurrentStock.Text = getDecimalValue(LookupValue("Select Physical_Qty from Product_Master where Central_Product_Code=@p0", Trim(txtCentralProductCode.Text)))
     End Sub
 
     Private Sub cmdBackOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBackOrders.Click
@@ -489,7 +489,7 @@ Partial Public Class frmProducts
             If Len(grdSupplierCodes(e.Row, 10)) = 0 Then grdSupplierCodes(e.Row, 10) = 1
             If Len(grdSupplierCodes(e.Row, 7)) = 0 Then grdSupplierCodes(e.Row, 7) = getDecimalValue(cmbVatPercentage.Text)
         End If
-        If e.Col = 3 Then grdSupplierCodes(e.Row, 4) = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", CStr(grdSupplierCodes(e.Row, 3)))
+        If e.Col = 3 Then grdSupplierCodes(e.Row, 4) = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@p0", CStr(grdSupplierCodes(e.Row, 3)))
         ' Cost per unit of sale: the purchase price over the units of sale it buys.
         If (e.Col = 6 Or e.Col = 10) And SHOWRECOMMENDEDRETAILPRICE <> "Yes" And getDecimalValue(grdSupplierCodes(e.Row, 10)) > 0 Then
             grdSupplierCodes(e.Row, 13) = getDecimalValue(grdSupplierCodes(e.Row, 6)) / getDecimalValue(grdSupplierCodes(e.Row, 10))

@@ -11,7 +11,7 @@ Partial Public Class frmProducts_MultiCurrency
 
     Private Function ValidateForm() As Boolean
         If ProductNamesEntered(txtCentralProductCode, txtProductName, txtDescription, cmbCategoryLevel1, cmbUnitOfSale, cmbVatPercentage, True) = False Then Return False
-        If Mode = "Add" And LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
+        If Mode = "Add" And LookupValue("Select Central_Product_Code from Product_Master where Central_Product_Code=@p0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
             MsgBox("Product Code already exists, please enter a different Product Code", MsgBoxStyle.Information, AppTitle)
             txtCentralProductCode.Focus()
             Return False
@@ -117,7 +117,7 @@ Partial Public Class frmProducts_MultiCurrency
     Private Sub cmdUpdateStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdateStock.Click
         Dim frm As New frmStockAdjustment
         frm.ShowDialog()
-        lblCurrentStock.Text = getDecimalValue(LookupValue("Select Physical_Qty from Product_Master where Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)))
+        lblCurrentStock.Text = getDecimalValue(LookupValue("Select Physical_Qty from Product_Master where Central_Product_Code=@p0", Trim(txtCentralProductCode.Text)))
     End Sub
 
     Private Sub cmdBackOrders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBackOrders.Click
@@ -159,8 +159,8 @@ Partial Public Class frmProducts_MultiCurrency
         End If
         ' The supplier's currency comes with the supplier.
         If e.Col = 3 Then
-            grdSupplierCodes(e.Row, 4) = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", CStr(grdSupplierCodes(e.Row, 3)))
-            grdSupplierCodes(e.Row, 15) = LookupValue("Select CurrencyType from Supplier_Details where Is_Deleted='N' and Supplier_Name=@V0", CStr(grdSupplierCodes(e.Row, 3)))
+            grdSupplierCodes(e.Row, 4) = LookupValue("Select Supplier_Code from Supplier_Details where Is_Deleted='N' and Supplier_Name=@p0", CStr(grdSupplierCodes(e.Row, 3)))
+            grdSupplierCodes(e.Row, 15) = LookupValue("Select CurrencyType from Supplier_Details where Is_Deleted='N' and Supplier_Name=@p0", CStr(grdSupplierCodes(e.Row, 3)))
         End If
         If Len(grdSupplierCodes(e.Row, 0)) > 0 Then grdSupplierCodes(e.Row, 14) = "M"
         If e.Row = grdSupplierCodes.Rows.Count - 1 And Len(grdSupplierCodes(e.Row, 2)) > 0 Then

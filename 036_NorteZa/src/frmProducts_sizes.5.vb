@@ -12,7 +12,7 @@ Partial Public Class frmProducts_sizes
 
     Private Function ValidateForm() As Boolean
         If ProductNamesEntered(txtCentralProductCode, txtProductName, txtDescription, cmbCategoryLevel1, cmbUnitOfSale, cmbVatPercentage, False) = False Then Return False
-        If Mode = "Add" And LookupValue("Select Central_Product_Code from Product_Master where MainProductCode=@V0 or Central_Product_Code=@V0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
+        If Mode = "Add" And LookupValue("Select Central_Product_Code from Product_Master where MainProductCode=@p0 or Central_Product_Code=@p0", Trim(txtCentralProductCode.Text)) IsNot Nothing Then
             MsgBox("Product Code already exists, please enter a different Product Code", MsgBoxStyle.Information, AppTitle)
             txtCentralProductCode.Focus()
             Return False
@@ -66,7 +66,7 @@ Partial Public Class frmProducts_sizes
     ''' <summary>The selling price of one item, the same for every size.</summary>
     Private Sub SaveSizePrice(ByVal Code As String)
         Dim cmd As New SqlCommand("Update Product_Qty_PriceList set Price=@Price,ModifiedBy=@User,ModifiedDateTime=getdate() where CentralProductCode=@Code and Number_Of_Items=1 and Is_Deleted='N'")
-        If LookupValue("Select Product_Qty_Id from Product_Qty_PriceList where CentralProductCode=@V0 and Number_Of_Items=1 and Is_Deleted='N'", Code) Is Nothing Then
+        If LookupValue("Select Product_Qty_Id from Product_Qty_PriceList where CentralProductCode=@p0 and Number_Of_Items=1 and Is_Deleted='N'", Code) Is Nothing Then
             cmd.CommandText = "Insert into Product_Qty_PriceList (CentralProductCode,Number_Of_Items,Price,Is_Deleted,CreatedBy,CreatedDateTime,ModifiedBy,ModifiedDateTime,Br_Code) values (@Code,1,@Price,'N',@User,getdate(),@User,getdate(),@Branch)"
         End If
         cmd.Parameters.AddWithValue("@Code", Code)
@@ -77,7 +77,7 @@ Partial Public Class frmProducts_sizes
     End Sub
 
     Private Sub SaveSizeBarCode(ByVal Code As String, ByVal BarCode As String, ByVal Supplier As String)
-        Dim owner As Object = LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Product_Code=@V0", BarCode)
+        Dim owner As Object = LookupValue("Select CentralProductCode from Product_Supplier_BarCodes where Is_Deleted='N' and Supplier_Product_Code=@p0", BarCode)
         If owner IsNot Nothing Then
             If CStr(owner) <> Code Then MsgBox("Please enter a different supplier Bar Code as it exists already for " & owner, MsgBoxStyle.Information, AppTitle)
             Exit Sub

@@ -6,16 +6,12 @@
 Module modProducts
 
     ''' <summary>
-    ''' First cell of sql, whose values are @V0, @V1... in the order given; Nothing when no row.
+    ''' First cell of sql (ParamScalar: values bound as @p0, @p1...); Nothing when no row or a null.
     ''' </summary>
     Public Function LookupValue(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Dim cmd As New SqlClient.SqlCommand(sql)
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@V" & i, values(i))
-        Next
-        Dim dt As DataTable = LoadDataTableParameterised(cmd)
-        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)(0)) Then Return Nothing
-        Return dt.Rows(0)(0)
+        Dim value As Object = ParamScalar(sql, values)
+        If IsDBNull(value) Then Return Nothing
+        Return value
     End Function
 
     ''' <summary>The checks every product screen makes first: the names filled in and, where asked, a listed category.</summary>
@@ -26,7 +22,7 @@ Module modProducts
         If Vldn_CheckNotNull(cmbCategoryLevel1, "Category") = False Then Return False
         If Vldn_CheckNotNull(cmbUnitOfSale, "Unit Of Sale") = False Then Return False
         If Vldn_CheckNotNull(cmbVatPercentage, "VAT Percentage") = False Then Return False
-        If ListedCategory AndAlso LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@V0", cmbCategoryLevel1.Text) Is Nothing Then
+        If ListedCategory AndAlso LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@p0", cmbCategoryLevel1.Text) Is Nothing Then
             MsgBox("Please select a Category from the list", MsgBoxStyle.Information, AppTitle)
             cmbCategoryLevel1.Focus()
             Return False
@@ -45,12 +41,12 @@ Module modProducts
     ''' </summary>
     Public Sub AddProductCategoryIds(ByVal frm As Form, ByVal v As Dictionary(Of String, Object), ByVal Level4 As Boolean)
         Dim Category As String = ProductControl(frm, "cmbCategoryLevel1").Text
-        v("Category_Id1") = LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@V0", Category)
-        v("Category_Id2") = LookupValue("Select Category_Id2 from ViewCategories12 where Category_Name2=@V0 and Category_Name1=@V1", ProductControl(frm, "cmbCategoryLevel2").Text, Category)
-        v("SubCategoryID") = LookupValue("Select Category_ID2 from ViewCategoriessubcategories where Category_Name2=@V0 and Category_Name1=@V1", ProductControl(frm, "cmbSubCategory").Text, Category)
-        v("Category_Id3") = LookupValue("Select Category_Id3 from ViewCategories123 where Category_Name3=@V0 and Category_Name1=@V1", ProductControl(frm, "cmbCategoryLevel3").Text, Category)
-        If Level4 Then v("Category_Id4") = LookupValue("Select Category_Id4 from ViewCategories1234 where Category_Name4=@V0 and Category_Name3=@V1", ProductControl(frm, "cmbCategoryLevel4").Text, ProductControl(frm, "cmbCategoryLevel3").Text)
-        v("UnitOfSale") = LookupValue("Select Unit_Id from Unit_Of_Measure where Is_Deleted='N' and Unit_Name=@V0", ProductControl(frm, "cmbUnitOfSale").Text)
+        v("Category_Id1") = LookupValue("Select Category_Id1 from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1 and Category_Name1=@p0", Category)
+        v("Category_Id2") = LookupValue("Select Category_Id2 from ViewCategories12 where Category_Name2=@p0 and Category_Name1=@p1", ProductControl(frm, "cmbCategoryLevel2").Text, Category)
+        v("SubCategoryID") = LookupValue("Select Category_ID2 from ViewCategoriessubcategories where Category_Name2=@p0 and Category_Name1=@p1", ProductControl(frm, "cmbSubCategory").Text, Category)
+        v("Category_Id3") = LookupValue("Select Category_Id3 from ViewCategories123 where Category_Name3=@p0 and Category_Name1=@p1", ProductControl(frm, "cmbCategoryLevel3").Text, Category)
+        If Level4 Then v("Category_Id4") = LookupValue("Select Category_Id4 from ViewCategories1234 where Category_Name4=@p0 and Category_Name3=@p1", ProductControl(frm, "cmbCategoryLevel4").Text, ProductControl(frm, "cmbCategoryLevel3").Text)
+        v("UnitOfSale") = LookupValue("Select Unit_Id from Unit_Of_Measure where Is_Deleted='N' and Unit_Name=@p0", ProductControl(frm, "cmbUnitOfSale").Text)
     End Sub
 
     ''' <summary>The Product_Master columns the product screens (frmProducts, frmProducts_MultiCurrency) both set, with their values.</summary>

@@ -7,13 +7,7 @@ Imports System.Data.SqlClient
 Module modSalesCustomersSql
 
     Public Function ParamTable(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim dt As New DataTable
-        Using con As New SqlConnection(sqlstr)
-            con.Open()
-            Dim da As New SqlDataAdapter(BindParams(New SqlCommand(sql, con), values))
-            da.Fill(dt)
-        End Using
-        Return dt
+        Return LoadDataTableParameterised(BindParams(New SqlCommand(sql), values))
     End Function
 
     Public Function ParamExecute(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
