@@ -16,11 +16,7 @@ Module modSalesScreens
     ''' </summary>
     Public Function LoadSalesTable(ByVal qry As String, ByVal ParamArray values() As Object) As DataTable
         Call Open_SqlConnection1()
-        Dim cmd As New SqlCommand(qry, conn_sql)
-        For i As Integer = 0 To values.Length - 1
-            cmd.Parameters.AddWithValue("@p" & i, IIf(values(i) Is Nothing, DBNull.Value, values(i)))
-        Next
-        Dim da As New SqlDataAdapter(cmd)
+        Dim da As New SqlDataAdapter(BindParams(New SqlCommand(qry, conn_sql), values))
         Dim dt As New DataTable
         da.Fill(dt)
         da.Dispose()

@@ -29,7 +29,8 @@ Module modTillScreens
         End Using
     End Function
 
-    Private Function BindParams(ByVal cmd As SqlCommand, ByVal values() As Object) As SqlCommand
+    ''' <summary>Binds values in order as @p0, @p1, ... (ParamTable, ParamExecute, LoadSalesTable).</summary>
+    Public Function BindParams(ByVal cmd As SqlCommand, ByVal values() As Object) As SqlCommand
         For i As Integer = 0 To values.Length - 1
             cmd.Parameters.AddWithValue("@p" & i, IIf(values(i) Is Nothing, DBNull.Value, values(i)))
         Next
