@@ -25,6 +25,7 @@ Public Class frmExchangeRateScreen
     ''' </summary>
     Friend Function SaveExchangeRate() As Boolean
         If Vldn_CheckNotNull(cmbCurrency, "Currency") = False Then Return False
+        If Vldn_CheckNotNull(txtExchangeRate, "Exchange Rate") = False Then Return False
         If Vldn_CheckAmount(txtExchangeRate, "Exchange Rate") = False Then Return False
         Dim cmd As New SqlClient.SqlCommand("Select CurrencyDisplay from ExchangeRates where CurrencyDisplay=@cur")
         cmd.Parameters.AddWithValue("@cur", cmbCurrency.Text)

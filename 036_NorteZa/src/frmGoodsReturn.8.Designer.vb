@@ -460,6 +460,7 @@ Partial Class frmGoodsReturn
         Me.cmdGetReorderProducts.TabIndex = 41
         Me.cmdGetReorderProducts.Text = "G&et Reorder Products"
         Me.cmdGetReorderProducts.UseVisualStyleBackColor = True
+        Me.cmdGetReorderProducts.Visible = False
         '
         'cmdGetAllProducts
         '
@@ -514,6 +515,7 @@ Partial Class frmGoodsReturn
         Me.cmdDeletefromqueue.TabIndex = 47
         Me.cmdDeletefromqueue.Text = "De&lete Line"
         Me.cmdDeletefromqueue.UseVisualStyleBackColor = True
+        Me.cmdDeletefromqueue.Visible = False
         '
         'cmdSave
         '

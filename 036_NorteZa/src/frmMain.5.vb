@@ -313,8 +313,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuDisplayPaymentDenominations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDisplayPaymentDenominations.Click
-        Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Payment Screen Denominations")
+        Dim i As New frmPaymentScreenCashDenominations()
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
@@ -406,11 +405,7 @@ Partial Public Class frmMain
     ''' Writes the products to a CSV file for the weighing scale's program to read.
     ''' </summary>
     Private Sub mnuCreateWeighingScaleExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCreateWeighingScaleExport.Click
-        Dim dlg As New SaveFileDialog
-        dlg.Filter = "CSV files (*.csv)|*.csv"
-        dlg.FileName = "WeighingScale.csv"
-        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-        If ExporttoCSV(dlg.FileName, "Select * from Product_Master where is_Deleted='N' order by Central_Product_Code", True) Then
+        If ExporttoCSV("WeighingScale.csv", "Select * from Product_Master where is_Deleted='N' order by Central_Product_Code", True) Then
             MsgBox("Weighing scale file created", MsgBoxStyle.Information, AppTitle)
         End If
     End Sub
@@ -419,11 +414,7 @@ Partial Public Class frmMain
     ''' Exports the products list to a CSV file.
     ''' </summary>
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
-        Dim dlg As New SaveFileDialog
-        dlg.Filter = "CSV files (*.csv)|*.csv"
-        dlg.FileName = "Products.csv"
-        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-        If ExporttoCSV(dlg.FileName, "Select * from Product_Master where is_Deleted='N' order by Central_Product_Code", True) Then
+        If ExporttoCSV("Products.csv", "Select * from Product_Master where is_Deleted='N' order by Central_Product_Code", True) Then
             MsgBox("Export completed", MsgBoxStyle.Information, AppTitle)
         End If
     End Sub
@@ -433,7 +424,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub mnuZeroOutStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuZeroOutStock.Click
         If MsgBox("Are you sure you want to set the stock of all products to zero for the stock take?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) = MsgBoxResult.No Then Exit Sub
-        If ExcuteQry_SqlConn_Scalar("Update Product_StockList set Quantity=0") Then
+        If ExcuteQry_SqlConn_Scalar("Update Product_StockList set Quantity=0") And ExcuteQry_SqlConn_Scalar("Update Product_Master set Physical_Qty=0") Then
             MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
         End If
     End Sub
@@ -468,6 +459,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub mnuProductsQuickEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductsQuickEntry.Click
         Dim i As New frmProducts()
+        i.Mode = "Add"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub

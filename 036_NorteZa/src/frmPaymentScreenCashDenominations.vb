@@ -14,5 +14,10 @@ Public Class frmPaymentScreenCashDenominations
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        ' The Value column is the grid's one editable column: each row's value goes back to its denomination.
+        For i As Integer = 1 To grdDenominationGrid.Rows.Count - 1
+            ParamExecute("Update Currency_HotKeys set CurrencyValue=@p0 where CurrencyID=@p1", getDecimalValue(grdDenominationGrid(i, 2)), grdDenominationGrid(i, 0))
+        Next
+        MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
     End Sub
 End Class

@@ -60,9 +60,15 @@ Partial Public Class frmSales
                 End With
                 cmd.ExecuteNonQuery()
 
-                ' One UpdateSalesDetail call a line: it writes Sales_Dtl and takes the stock down.
+                ' One UpdateSalesDetail call a line: it writes Sales_Dtl and takes the stock down. As the till's save, the line's
+                ' VAT is at the product's rate on its total less the overall discount, and its cost and weight are the product's.
+                Dim VatTotal As Decimal
                 For II = 1 To grdSales.Rows.Count - 1
                     If Len(getStringValue(grdSales.Item(II, 0), True)) > 0 Then
+                        Dim Product As DataRow = ParamTable("Select isNull(max(Vat_Percentage),0),isNull(max(Cost_Price),0),isNull(max(Weight),0) from Product_Master where Central_Product_Code=@p0", getStringValue(grdSales.Item(II, 0), True)).Rows(0)
+                        Dim LineTotal As Decimal = getDecimalValue(grdSales.Item(II, 9)) - getDecimalValue(grdSales.Item(II, 9)) * getDecimalValue(lblProducts_OverallDiscount.Text) / 100
+                        Dim VatAmount As Decimal = CDec(FormatNumber(LineTotal - LineTotal * 100 / (100 + Product(0)), 2))
+                        VatTotal = VatTotal + VatAmount
                         cmd = New SqlCommand("UpdateSalesDetail", con)
                         cmd.CommandType = CommandType.StoredProcedure
                         With cmd.Parameters
@@ -82,19 +88,23 @@ Partial Public Class frmSales
                             .AddWithValue("@LineDiscountText", getStringValue(grdSales.Item(II, 7), True))
                             .AddWithValue("@LineDiscount", getDecimalValue(grdSales.Item(II, 8)))
                             .AddWithValue("@DeliveryQty", 0)
-                            .AddWithValue("@VatAmount", 0)
+                            .AddWithValue("@VatAmount", VatAmount)
                             .AddWithValue("@NonStockableItem", "")
-                            .AddWithValue("@CostPrice", 0)
-                            .AddWithValue("@Weight", 0)
-                            .AddWithValue("@Vat_Percentage", 0)
+                            .AddWithValue("@CostPrice", Product(1))
+                            .AddWithValue("@Weight", getDecimalValue(grdSales.Item(II, 5)) * Product(2))
+                            .AddWithValue("@Vat_Percentage", Product(0))
                             .AddWithValue("@OverallDiscountPercentage", getDecimalValue(lblProducts_OverallDiscount.Text))
-                            .AddWithValue("@CostPriceFromMaster", 0)
+                            .AddWithValue("@CostPriceFromMaster", getDecimalValue(grdSales.Item(II, 5)) * Product(1))
                             .AddWithValue("@Blank", "")
                             .AddWithValue("@Br_Code", getStringValue(gBranchCode, True))
                         End With
                         cmd.ExecuteNonQuery()
                     End If
                 Next
+                cmd = New SqlCommand("Update Sales_Mst set VatTotal=@Vat where Sales_OrderID=@ID", con)
+                cmd.Parameters.AddWithValue("@Vat", VatTotal)
+                cmd.Parameters.AddWithValue("@ID", SalesOrderId)
+                cmd.ExecuteNonQuery()
 
                 ' gPaymentDetails: rows joined by "~~~```", each row's cells (type, details, amount...) by "¬¬¬```".
                 Dim PaymentLines() As String = Split(gPaymentDetails, "~~~```")
