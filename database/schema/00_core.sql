@@ -33,7 +33,7 @@
 
 CREATE TABLE Branch_Information (
     Br_Id int, Br_Code nvarchar(20), Br_Name nvarchar(100), Br_Address nvarchar(255), Br_PostCode nvarchar(20),
-    BR_EMAIL nvarchar(100), Br_HeadOffice bit, BranchPurchaseFromHeadOffice bit, AppType nvarchar(20),
+    BR_EMAIL nvarchar(100), Br_HeadOffice bit, BranchPurchaseFromHeadOffice bit DEFAULT 0, AppType nvarchar(20),
     ReceiptText ntext, ReceiptPaperSize nvarchar(20), DefaultPrintType nvarchar(50), CurrencySymbol nvarchar(5),
     LogOutAfterTransaction bit, HasSwipeFeature bit, HasWeight nvarchar(10), HasScaleWeight nvarchar(10), HasTables bit,
     AddProductFromSalesScreen bit, OnlyPaneer bit, WeighingcodeCharacters int, MultiCurrency bit, PrintBothReceipts bit,

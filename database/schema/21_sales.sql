@@ -65,7 +65,7 @@ CREATE TABLE Customers (
     CUSTOMER_EMAIL nvarchar(100), Customer_DOB datetime, CUSTOMER_Type nvarchar(50), CREDIT_LIMIT money, LoyaltyBarcode nvarchar(50),
     PopUpNotes nvarchar(255), Gender nvarchar(10), Hear_AboutUs nvarchar(100), Epliation_Results nvarchar(255),
     Which_Treatment_You_Require nvarchar(255), Branch_Code_CreatedAt nvarchar(20), CreatedBy nvarchar(20), CreatedDateTime datetime,
-    ModifiedBy nvarchar(20), ModifiedDateTime datetime, DoNotDisplayOnReceipt bit, TotalLoyaltyPoints decimal(18,2),
+    ModifiedBy nvarchar(20), ModifiedDateTime datetime, DoNotDisplayOnReceipt bit DEFAULT 0, TotalLoyaltyPoints decimal(18,2),
     Is_Deleted nvarchar(1) DEFAULT 'N');
 
 CREATE VIEW ViewGetCustomerDetails AS SELECT * FROM Customers;
@@ -150,8 +150,8 @@ GO
 
 CREATE PROCEDURE Sp_GetFreeProducts_Multi_Promotion @Code nvarchar(50) AS
 select d.Promotion_DetailID, d.Buying_CentralProductCode, d.Buying_Qty, d.Getting_CentralProductCode, d.Getting_Qty, d.Discount_Percentage, m.Promotion_Name
-from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_ID
-where m.Is_Deleted = 'N' and getdate() between m.StartDate and m.EndDate and isNull(d.Getting_CentralProductCode, '') <> ''
+from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_MasterID
+where isNull(m.Is_Deleted, 'N') = 'N' and getdate() between m.Promotion_From and dateadd(dd, 1, m.Promotion_To) and isNull(d.Getting_CentralProductCode, '') <> ''
 and (charindex(@Code, d.Buying_CentralProductCode) > 0 or charindex(@Code, d.Getting_CentralProductCode) > 0)
 order by d.Discount_Percentage desc;
 GO
@@ -159,8 +159,8 @@ GO
 CREATE PROCEDURE Sp_GetFreeProductsPromotion @Code nvarchar(50), @Qty decimal(18,3) AS
 select (select q.Price from Product_Qty_PriceList q where q.CentralProductCode = @Code and q.Number_Of_Items = 1 and q.Is_Deleted = 'N') as ProductPrice,
     d.Discount_Percentage, m.Promotion_Name
-from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_ID
-where m.Is_Deleted = 'N' and getdate() between m.StartDate and m.EndDate and isNull(d.Getting_CentralProductCode, '') = ''
+from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_MasterID
+where isNull(m.Is_Deleted, 'N') = 'N' and getdate() between m.Promotion_From and dateadd(dd, 1, m.Promotion_To) and isNull(d.Getting_CentralProductCode, '') = ''
 and d.Buying_CentralProductCode = @Code and d.Buying_Qty <= @Qty
 order by d.Discount_Percentage desc;
 GO
@@ -191,26 +191,27 @@ INSERT INTO Product_Categories_Level2 (Category_ID2, Category_Name2, Category_ID
 INSERT INTO SubCategories (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (1, 'Drinks', 1, 'N');
 INSERT INTO SubCategories (Category_ID2, Category_Name2, Category_ID1, Is_Deleted) VALUES (2, 'Fruit', 2, 'N');
 
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('9999', 'Miscellaneous', 'Miscellaneous', 'Each', 0, 0, 0, 0, 20, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('0000', 'Miscellaneous Zero VAT', 'Miscellaneous Zero VAT', 'Each', 0, 0, 0, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('1111', 'Pay Out', 'Pay Out', 'Each', 0, 0, 0, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('22222222', 'Pay point', 'Pay point', 'Each', 0, 0, 0, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('33333333', 'Pay zone', 'Pay zone', 'Each', 0, 0, 0, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('P1001', '5000112548167', 'Cola 330ml', 'Cola 330ml', 'Each', 1, 1, 1, 1, 0, 20, 'N');
-INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('P1002', '5010029000078', 'Orange Juice 1L', 'Orange Juice 1L', 'Each', 1, 1, 1, 1, 0, 0, 'N');
-INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Is_Deleted)
-    VALUES ('W2001', 'Apples', 'Apples', 'Kg', 2, 2, 2, 0, 1, 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('9999', 'Miscellaneous', 'Miscellaneous', 'Each', 0, 0, 0, 0, 20, 0, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('0000', 'Miscellaneous Zero VAT', 'Miscellaneous Zero VAT', 'Each', 0, 0, 0, 0, 0, 0, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('1111', 'Pay Out', 'Pay Out', 'Each', 0, 0, 0, 0, 0, 0, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('22222222', 'Pay point', 'Pay point', 'Each', 0, 0, 0, 0, 0, 0, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('33333333', 'Pay zone', 'Pay zone', 'Each', 0, 0, 0, 0, 0, 0, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('P1001', '5000112548167', 'Cola 330ml', 'Cola 330ml', 'Each', 1, 1, 1, 1, 0, 20, 0.50, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, SupplierProductCode, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('P1002', '5010029000078', 'Orange Juice 1L', 'Orange Juice 1L', 'Each', 1, 1, 1, 1, 0, 0, 1.00, '', 'N', 0, 'N');
+INSERT INTO Product_Master (Central_Product_Code, Product_Name, Product_Description, UnitOfProduct, Category_ID1, Category_ID2, SubCategoryID, HotProduct, WeighProduct, Vat_Percentage, Cost_Price, PopUpNotes, NonStockableItem, Physical_Qty, Is_Deleted)
+    VALUES ('W2001', 'Apples', 'Apples', 'Kg', 2, 2, 2, 0, 1, 0, 1.20, '', 'N', 0, 'N');
 
 INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (1, 'P1001', '5000112548167', 1, 'N');
 INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (2, 'P1002', '5010029000078', 1, 'N');
 INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (3, 'W2001', 'W2001', 1, 'N');
+INSERT INTO Product_Supplier_BarCodes (BarCodeID, CentralProductCode, Supplier_Product_Code, NumberOfItems, Is_Deleted) VALUES (4, '9999', '9999', 1, 'N');
 
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('P1001', 1, 0.80, 'N');
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('P1001', 6, 0.70, 'N');
@@ -218,8 +219,8 @@ INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, I
 INSERT INTO Product_Qty_PriceList (CentralProductCode, Number_Of_Items, Price, Is_Deleted) VALUES ('W2001', 1, 2.40, 'N');
 
 INSERT INTO Customer_Types (Customer_TypeID, Customer_Type, RegistrationRequired, CustomerFlatDisc, Is_Deleted, Credit_Available, Flat_Discount) VALUES (1, 'Staff', 'N', 10, 'N', 'N', 10);
-INSERT INTO Customers (Cust_ID, CUSTOMER_ACNO, CompanyName, CUSTOMER_ADDRESS, Customer_AddressLine2, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_Type, CREDIT_LIMIT)
-    VALUES (1, 'C0001', 'Jane Walker', '12 High Street', '', 'Leeds', 'West Yorkshire', 'LS1 4AB', '', 500);
+INSERT INTO Customers (Cust_ID, CUSTOMER_ACNO, CompanyName, Customer_Title, Customer_FirstName, Customer_LastName, CUSTOMER_ADDRESS, Customer_AddressLine2, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_COUNTRY, CUSTOMER_TEL, Customer_Mob, Customer_WorkTel, CUSTOMER_FAX, CUSTOMER_EMAIL, CUSTOMER_Type, CREDIT_LIMIT, PopUpNotes, Hear_AboutUs)
+    VALUES (1, 'C0001', 'Jane Walker', '', 'Jane', 'Walker', '12 High Street', '', 'Leeds', 'West Yorkshire', 'LS1 4AB', '', '', '', '', '', '', '1', 500, '', '');
 
 -- Promotion lists the screens load when they open: spend promotions, buy-get (free or cheaper) promotions, and bundles
 -- (a detail row whose buying products are several codes joined by '¬').

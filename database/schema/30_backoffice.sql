@@ -16,7 +16,7 @@ CREATE TABLE User_Salary_Log (UserPaymentLogID int, UserCode nvarchar(20), Salar
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('User_Salary_Log', 1);
 
 -- Name titles offered to an employee (frmNewEmployee adds a new one; frmNameTitles lists them).
-CREATE TABLE Titles_Master (Title_Name nvarchar(20));
+CREATE TABLE Titles_Master (Title_Id int IDENTITY(1,1), Title_Name nvarchar(20), Br_Code nvarchar(20));
 INSERT INTO Titles_Master (Title_Name) VALUES ('Mr');
 INSERT INTO Titles_Master (Title_Name) VALUES ('Mrs');
 INSERT INTO Titles_Master (Title_Name) VALUES ('Miss');
@@ -104,5 +104,27 @@ INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, Displ
 INSERT INTO AccessRightsScreen (AccessRightID, AccessModule, AccessScreen, DisplayOnRetail, DisplayOnSizes) VALUES (65, 'Reports', 'Summary Reports', 1, 1);
 
 -- The search list's "Search By" names (the columns of its list) and the column each searches (TableNameLinked:
--- Suppliers, Customers).
+-- Suppliers, Customers, Purchase_Invoice, Services), as its callers name them.
 CREATE TABLE Database_Display_Columns (Display_ColumnName nvarchar(100), Database_ColumnName nvarchar(100), TableNameLinked nvarchar(100));
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Customer Name', 'CompanyName', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Address Line 1', 'Customer_Address', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Address Line 2', 'Customer_AddressLine2', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Town', 'Customer_Town', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Post Code', 'Customer_PostCode', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Account No.', 'Customer_AcNo', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Customer Type', 'Customer_Type', 'Customers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Name', 'Supplier_Name', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Code', 'Supplier_Code', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Address', 'AddressLine1', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Town', 'Town', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('County', 'County', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('PostCode', 'PostCode', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('ContactPerson', 'ContactPerson', 'Suppliers');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Internal Purchase Reference', 'Internal_PurchaseRef', 'Purchase_Invoice');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Supplier Code', 'Supplier_Code', 'Purchase_Invoice');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Supplier Invoice Ref', 'Supp_InvoiceRef', 'Purchase_Invoice');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Purchase Type', 'PurchaseType', 'Purchase_Invoice');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Invoiced Date', 'InvoicedDate', 'Purchase_Invoice');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Service Code', 'Service_Code', 'Services');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Service Name', 'ServiceName', 'Services');
+INSERT INTO Database_Display_Columns (Display_ColumnName, Database_ColumnName, TableNameLinked) VALUES ('Description', 'ServiceDescription', 'Services');

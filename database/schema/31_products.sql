@@ -42,6 +42,8 @@ ALTER TABLE Product_Master ADD COLUMN CreatedDateTime datetime;
 ALTER TABLE Product_Master ADD COLUMN ModifiedBy nvarchar(50);
 ALTER TABLE Product_Master ADD COLUMN ModifiedDateTime datetime;
 ALTER TABLE Product_Master ADD COLUMN Br_Code nvarchar(20);
+-- The seeded products (21_sales.sql) hold in these columns what the product screens write.
+UPDATE Product_Master SET Catalogue_PageNumber = '', Catalogue_Description = '', Dimension = '', ReOrder_Level = 0, Stock_Max_Level = 0;
 
 ALTER TABLE Till_Category_Linking ADD COLUMN ModifiedBy nvarchar(50);
 ALTER TABLE Till_Category_Linking ADD COLUMN ModifiedDateTime datetime;
@@ -99,6 +101,15 @@ CREATE TABLE Product_DiscountGrouping_Detail (
 
 CREATE TABLE ShelfEdge_ProductsList (ID int IDENTITY(1,1), ProductCode nvarchar(50), printedref int);
 CREATE TABLE ExcelQueue (ID int IDENTITY(1,1), Productcode nvarchar(50), clearedfromqueue bit DEFAULT 0);
+-- Counters (GetMaxID): Create Code's product codes, the print queue's batch (and service barcode) numbers, branch
+-- prices and promotions, and the services' rows.
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Product_Master', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('ServiceBarCode', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Br_Product_Qty_Id', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Br_Promotion_Id', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Services_Pricing', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Services_MixedServices', 1);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('Service_Rooms_Linking', 1);
 
 
 GO

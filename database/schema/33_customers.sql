@@ -176,7 +176,21 @@ CREATE VIEW ViewCustomerMagazine_DeliveryList AS
     FROM CustomerMagazinesLink_Master l LEFT JOIN Customers c ON c.CUSTOMER_ACNO = l.CustomerAccNo
         LEFT JOIN Product_Master p ON p.Central_Product_Code = l.CentralProductCode;
 CREATE VIEW View_CustomerMagazinesOff AS SELECT * FROM CustomerMagazines_Off;
+-- Magazine types (the delivery screen's rounds take a weekday's name, Weekly, Fortnight or Monthly) and the delivery
+-- screen's shifts (those the link screen offers).
 INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Daily', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Weekly', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Fortnight', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Monthly', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Monday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Tuesday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Wednesday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Thursday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Friday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Saturday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Sunday', 'Magazine Types');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Morning', 'PaperRounding');
+INSERT INTO General_ReasonList (Reason, TableLinkedTo) VALUES ('Evening', 'PaperRounding');
 INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('CustomerMagazines_DeliveryMaster', 1);
 -- The rounds already delivered (the delivery screen ticks them), and a round's sheet for its paper boy or girl.
 CREATE VIEW View_AlreadyDeliverySummary AS
@@ -235,4 +249,23 @@ select d.Promotion_DetailID, d.Promotion_ID
 from Promotions_Detail d inner join Promotions_Master m on m.Promotion_ID = d.Promotion_ID
 where m.Is_Deleted = 'N' and getdate() between m.StartDate and m.EndDate
 and (charindex(@Code, d.Buying_CentralProductCode) > 0 or charindex(@Code, d.Getting_CentralProductCode) > 0);
+GO
+
+-- The free/less price promotion screen asks, before it saves, whether a product of it is in another such promotion
+-- (PromotionProducts) whose dates meet the ones chosen; the head office's form also names the branch ('' for any).
+CREATE PROCEDURE Sp_CheckPromotionExists_CheapestProductfree @Code nvarchar(50), @BranchCode nvarchar(20), @PromotionID int,
+    @FromDate datetime, @ToDate datetime, @Purchased decimal(18,4), @Free decimal(18,4) AS
+select m.Promotion_ID, m.Promotion_Name
+from PromotionProducts p inner join Promotions_Master m on m.Promotion_ID = p.PromotionId
+where isNull(m.Is_Deleted, 'N') = 'N' and m.Promotion_ID <> @PromotionID and p.Product_Id = @Code
+and m.Promotion_From <= @ToDate and m.Promotion_To >= @FromDate
+and (@BranchCode = '' or m.Promotion_ID in (select l.PromotionID from PromotionBranchLinking l where l.BranchCode = @BranchCode));
+GO
+
+CREATE PROCEDURE Sp_CheckPromotionExists_CheapestProductfree_singlestore @Code nvarchar(50), @PromotionID int,
+    @FromDate datetime, @ToDate datetime, @Purchased decimal(18,4), @Free decimal(18,4) AS
+select m.Promotion_ID, m.Promotion_Name
+from PromotionProducts p inner join Promotions_Master m on m.Promotion_ID = p.PromotionId
+where isNull(m.Is_Deleted, 'N') = 'N' and m.Promotion_ID <> @PromotionID and p.Product_Id = @Code
+and m.Promotion_From <= @ToDate and m.Promotion_To >= @FromDate;
 GO

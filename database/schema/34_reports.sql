@@ -89,13 +89,6 @@ LEFT JOIN Product_Master p ON p.Central_Product_Code = m.PrimaryKeyValue
 LEFT JOIN Product_Categories_Level1 c1 ON c1.Category_Id1 = p.Category_ID1
 LEFT JOIN Product_Categories_Level2 c2 ON c2.Category_Id2 = p.Category_ID2;
 
--- Stock valuation of the branch's products at cost and at their lowest selling price.
-CREATE VIEW View_rptPricing_StockValuation AS
-SELECT p.Central_Product_Code, p.Product_Description, r.MinPrice, p.Vat_Percentage, b.Br_Code, p.Cost_Price, p.Physical_Qty
-FROM Product_Master p INNER JOIN View_rptPricingReport r ON r.Central_Product_Code = p.Central_Product_Code
-CROSS JOIN Branch_Information b
-WHERE p.Is_Deleted = 'N';
-
 -- Location wise stock valuation, filled by Sp_StockValuation.
 CREATE TABLE TEMPSTOCKVALUE (Central_Product_Code nvarchar(50), Product_Description nvarchar(255), Location_Code nvarchar(20),
     Quantity decimal(18,3), Cost_Price money, MinPrice money, StockValue money);
@@ -183,6 +176,11 @@ WHERE p.Is_Deleted = 'N';
 -- The stock valuation rows the report screen fills per branch.
 CREATE TABLE StockValuation (Central_Product_Code nvarchar(50), ProductDescription nvarchar(255), MinPrice money, Cost_Price money,
     Vat_Percentage decimal(18,2), Br_Code nvarchar(20), Physical_Qty decimal(18,3));
+-- Stock valuation of the branch's products at cost and at their lowest selling price: the rows the report screen
+-- filled from its filters.
+CREATE VIEW View_rptPricing_StockValuation AS
+SELECT Central_Product_Code, ProductDescription AS Product_Description, MinPrice, Vat_Percentage, Br_Code, Cost_Price, Physical_Qty
+FROM StockValuation;
 
 -- Customers list (THYRGON): customers with their type's name.
 CREATE VIEW Rpt_GetCustomerList AS
@@ -237,6 +235,7 @@ LEFT JOIN Unit_Of_Measure u ON u.Unit_Id = p.UnitOfSale;
 CREATE TABLE ReorderingSuggested (ReorderingRequestID int, Supplier_Code nvarchar(20), CentralProductCode nvarchar(50),
     Product_Description nvarchar(255), Physical_Qty decimal(18,3), SoldQty decimal(18,3), SuggestedQty decimal(18,3),
     CreatedBy nvarchar(20), CreatedDateTime datetime);
+INSERT INTO PrimaryKeyMax_IDS (UniqueTableName, UniqueColumnMaxValue) VALUES ('ReorderingRequestID', 1);
 GO
 
 CREATE PROCEDURE GetOrderingStocks_Reporting @SupplierCode nvarchar(20), @OrderDays decimal(18,3), @SalesDays decimal(18,3),

@@ -69,6 +69,7 @@ namespace SqlServerStandIn
                     while (i < n && (char.IsDigit(s[i]) || s[i] == '.')) i++;
                     if (i < n && (s[i] == 'e' || s[i] == 'E') && i + 1 < n && (char.IsDigit(s[i + 1]) || s[i + 1] == '-' || s[i + 1] == '+')) { i += 2; while (i < n && char.IsDigit(s[i])) i++; }
                     l.Add(new Tok(K.Num, s.Substring(st, i - st)));
+                    if (i < n && (char.IsLetter(s[i]) || s[i] == '_')) l.Add(new Tok(K.Ws, " "));   // 40002order by: SQL Server ends the number there
                 }
                 else
                 {

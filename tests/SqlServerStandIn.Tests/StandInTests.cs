@@ -176,6 +176,17 @@ namespace SqlServerStandIn.Tests
         }
 
         [Fact]
+        public void NumberWrittenStraightBeforeAKeywordEndsThere()
+        {
+            using (var cn = Open("NumKeyTest"))
+            {
+                var dt = new DataTable();
+                new SqlDataAdapter("Select Name from NumKeyTest where Id = 3order by Id asc", cn).Fill(dt);
+                Assert.Equal("Bread", dt.Rows[0]["Name"]);
+            }
+        }
+
+        [Fact]
         public void RolledBackTransactionLeavesNoChange()
         {
             using (var cn = Open("TranTest"))
