@@ -50,7 +50,8 @@ CREATE VIEW View_QuickMenus AS
     SELECT q.Central_product_code, p.Product_Description AS Product_name, q.BackColor, q.ForeColor, p.Prod_Image, q.DisplayOrder
     FROM QuickMenus q INNER JOIN Product_Master p ON p.Central_Product_Code = q.Central_product_code;
 
--- Customer types and customers: the back office (036) adds them without an ID or Is_Deleted, which the database gives.
+-- Customer types and customers: the back office (036) adds them without an ID or Is_Deleted, which the database gives;
+-- its customer screen writes no names or DoNotDisplayOnReceipt, which the sales screens read ('' and 0).
 CREATE TABLE Customer_Types (Customer_TypeID int IDENTITY(1,1), Customer_Type nvarchar(50), RegistrationRequired nvarchar(1),
     CustomerFlatDisc decimal(18,2), Is_Deleted nvarchar(1) DEFAULT 'N', Credit_Available nvarchar(1), Flat_Discount decimal(18,2),
     CreatedBy nvarchar(20), CreatedDateTime datetime, ModifiedBy nvarchar(20), ModifiedDateTime datetime, Br_Code nvarchar(20));
@@ -58,8 +59,8 @@ CREATE TABLE CustomerType_Product_Qty_PriceList (CentralProductCode nvarchar(50)
     Discount_Percentage decimal(18,2));
 
 CREATE TABLE Customers (
-    Cust_ID int IDENTITY(1,1), CUSTOMER_ACNO nvarchar(20), CompanyName nvarchar(100), Customer_Title nvarchar(10),
-    Customer_FirstName nvarchar(50), Customer_LastName nvarchar(50), CUSTOMER_ADDRESS nvarchar(255), Customer_AddressLine2 nvarchar(255),
+    Cust_ID int IDENTITY(1,1), CUSTOMER_ACNO nvarchar(20), CompanyName nvarchar(100), Customer_Title nvarchar(10) DEFAULT '',
+    Customer_FirstName nvarchar(50) DEFAULT '', Customer_LastName nvarchar(50) DEFAULT '', CUSTOMER_ADDRESS nvarchar(255), Customer_AddressLine2 nvarchar(255),
     Customer_Town nvarchar(50), Customer_County nvarchar(50), CUSTOMER_POSTCODE nvarchar(20), CUSTOMER_COUNTRY nvarchar(50),
     CUSTOMER_TEL nvarchar(30), Customer_Mob nvarchar(30), Customer_WorkTel nvarchar(30), CUSTOMER_FAX nvarchar(30),
     CUSTOMER_EMAIL nvarchar(100), Customer_DOB datetime, CUSTOMER_Type nvarchar(50), CREDIT_LIMIT money, LoyaltyBarcode nvarchar(50),

@@ -89,7 +89,6 @@ Public Class CardPaymentTests
 
     ''' <summary>Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages.</summary>
     Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String) As List(Of String)
-        ParamExecute("Update Product_Master set PopUpNotes='' where PopUpNotes is null")
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
         Answering(Sub() Enter(Ctl(frm, "txtProductCode"), "P1002"))
@@ -141,7 +140,7 @@ Public Class CardPaymentTests
     <Fact>
     Public Sub CustomerPaysOffAnAccountBalance()
         Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
-        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type,Customer_Title,Customer_FirstName,Customer_LastName,DoNotDisplayOnReceipt) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1,'','Ann','Lee',0)", acc)
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1)", acc)
         Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
         ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Cust_Id,TotalBillAmount,ActuallyPaidExcludingCredit,AppointmentID) values (@p0,@p1,@p2,12.5,0,0)", sale, Now, acc)
         NewMainScreen.mnuCustomerPayments.PerformClick()

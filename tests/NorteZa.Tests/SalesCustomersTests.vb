@@ -56,8 +56,6 @@ Public Class SalesCustomersTests
     ''' <summary>Opens the sales screen with P1001 and P1002 rung up (2.30).</summary>
     Private Function RingUpTwoProducts() As Form
         Start()
-        ' The product screen saves a product's pop-up notes as '' (the sales screen trims them); the seeded products have none.
-        ParamExecute("Update Product_Master set PopUpNotes='' where PopUpNotes is null")
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
         Assert.Empty(Answering(Sub()

@@ -1,0 +1,45 @@
+Imports System.IO
+Imports System.Reflection
+Imports PelleTro
+Imports Xunit
+
+''' <summary>
+''' Issue 25: a discount promotion as the back office's promotion screen (036 frmPromotionProductsDiscount) writes it
+''' (detail rows under Promotion_MasterID, dates in Promotion_From/Promotion_To, Is_Deleted left unset) changes the
+''' price on the till's sales screens, opened behind the licence check as the other till tests open them.
+''' </summary>
+<Collection("Till")>
+Public Class PromotionTests
+    Implements IClassFixture(Of SqlStandInFixture)
+
+    Public Sub New()
+        If Conn.State = 0 Then OpenConnection()
+        ModColorSchemes.PrcModeSetcolours()
+        GetBranchCodeDefined()
+        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
+        gUserID = "1001"
+        DisableCashRegister = False
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub BackOfficeDiscountPromotionLowersThePrice(ByVal screen As String)
+        ParamExecute("Insert into Promotions_Master(Promotion_Id,Promotion_Name,Description,Promotion_From,Promotion_To,Type_Of_Promotion,CreatedBy,CreatedDateTime) values (990025,'Cola 10% off','',@p0,@p0,'Discount on Product/s','1001',getdate())", Today.ToString("dd MMMM yyyy"))
+        ParamExecute("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,CreatedBy,CreatedDateTime) values (990025,'P1001',1,10,'1001',getdate())")
+        Dim total As String = ""
+        Try
+            Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+            Answering(Sub()
+                          frm.Show()
+                          Ctl(frm, "txtProductCode").Text = "5000112548167"
+                          GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "txtProductCode"), New Object() {New KeyPressEventArgs(Chr(13))})
+                          total = Ctl(frm, "lblNettAmounttoPay").Text
+                      End Sub, Sub(dlg) dlg.Close())
+            frm.Dispose()
+        Finally
+            ParamExecute("Delete from Promotions_Detail where Promotion_MasterID=990025")
+            ParamExecute("Delete from Promotions_Master where Promotion_Id=990025")
+        End Try
+        ' Cola at 0.80 less 10%.
+        Assert.Equal("0.72", total)
+    End Sub
+End Class
