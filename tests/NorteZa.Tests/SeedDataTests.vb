@@ -59,6 +59,12 @@ Public Class SeedDataTests
         cmb.SelectedIndex = cmb.FindString(text)
     End Sub
 
+    ''' <summary>Opens Reporting from the back office's menu.</summary>
+    Private Shared Function OpenReports() As frm_AccessReports
+        NewMainScreen.mnuReportModule.PerformClick()
+        Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+    End Function
+
     ''' <summary>In the sales screen's customer search, finds the account and selects it.</summary>
     Private Shared Sub SelectCustomer(ByVal search As Form, ByVal acc As String)
         Ctl(search, "txtAccNo").Text = acc
@@ -167,8 +173,7 @@ Public Class SeedDataTests
     <Fact>
     Public Sub ClearPrintQueueMarksTheQueue()
         ParamExecute("Insert into ShelfEdge_ProductsList(ProductCode) values ('P1002')")
-        NewMainScreen.mnuReportModule.PerformClick()
-        Dim frm As frm_AccessReports = Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+        Dim frm As frm_AccessReports = OpenReports()
         frm.lstProductsMenu.SelectedItem = "Shelf Edge Tickets"
         Assert.Contains(": Cleared print queue", String.Join(vbLf, Answering(Sub() frm.cmdClearPrintQueue.PerformClick())))
         Assert.Equal(0, CInt(Scalar("Select count(*) from ShelfEdge_ProductsList where isNull(printedref,0)=0")))
@@ -177,8 +182,7 @@ Public Class SeedDataTests
 
     <Fact>
     Public Sub ReportingScreensCustomerSearchFindsTheSeededCustomer()
-        NewMainScreen.mnuReportModule.PerformClick()
-        Dim frm As frm_AccessReports = Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+        Dim frm As frm_AccessReports = OpenReports()
         frm.rdSales.Checked = True
         frm.lst_Sales_Menu.SelectedItem = "Sold Items Summary List"
         Assert.Empty(Answering(Sub() frm.cmd_Sales_SelectCustomer.PerformClick(), Sub(dlg)
@@ -195,8 +199,7 @@ Public Class SeedDataTests
 
     <Fact>
     Public Sub StockValuationForOneCategoryListsOnlyThatCategory()
-        NewMainScreen.mnuReportModule.PerformClick()
-        Dim frm As frm_AccessReports = Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+        Dim frm As frm_AccessReports = OpenReports()
         frm.rdStockMaintainance.Checked = True
         frm.lst_Inventory_Menu.SelectedItem = "Stock Valuation"
         frm.cmb_Inventory_Category.Text = "Fresh Produce"
