@@ -122,8 +122,6 @@ Public Class MenuScreensTests
 
     <Fact>
     Public Sub SaleOfATwentyPercentProductRecordsItsVatAndCost()
-        ' The product screen saves a product's pop-up notes as '' (the sales screen trims them) and a cost; the seeded Cola has neither.
-        ParamExecute("Update Product_Master set PopUpNotes='',Cost_Price=0.4 where Central_Product_Code='P1001'")
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
         Dim box As Control = Ctl(frm, "txtProductCode")
@@ -141,7 +139,7 @@ Public Class MenuScreensTests
                                                           End If
                                                       End Sub)
         Dim line As DataRow = ParamTable("Select VatAmount,Vat_Percentage,CostPrice,CostPriceFromMaster from Sales_Dtl where Sales_OrderID=@p0", ref).Rows(0)
-        Assert.Equal({0.13D, 20D, 0.4D, 0.4D}, line.ItemArray.Select(Function(v) getDecimalValue(v)).ToArray())
+        Assert.Equal({0.13D, 20D, 0.5D, 0.5D}, line.ItemArray.Select(Function(v) getDecimalValue(v)).ToArray())
         Assert.Equal(0.13D, getDecimalValue(Scalar("Select VatTotal from Sales_Mst where Sales_OrderID=@p0", ref)))
     End Sub
 End Class
