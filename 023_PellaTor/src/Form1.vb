@@ -12,6 +12,18 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' Start: Load runs the backup and closes the form; Mono then disposes the form before Run shows it,
+    ''' which ends the run here.
+    ''' </summary>
+    Public Shared Sub Main()
+        Dim frm As New Form1
+        Try
+            Application.Run(frm)
+        Catch ex As ObjectDisposedException When frm.IsDisposed
+        End Try
+    End Sub
+
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' With the designer's Opacity of 0, this keeps the window unseen while the backup runs.
         Me.WindowState = System.Windows.Forms.FormWindowState.Minimized

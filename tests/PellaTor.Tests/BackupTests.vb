@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Diagnostics
 Imports System.IO
 Imports Xunit
 
@@ -28,13 +29,18 @@ Public Class BackupTests
         Using SqlStandIn()
             Dim bak As String = BackupFile()
             If File.Exists(bak) Then File.Delete(bak)
-            Dim seen As List(Of String) = Answering(Sub() Call New PellaTor.Form1().ShowDialog())
-            Assert.Empty(seen)
+            ' The program as started: it closes its form after the backup and ends with code 0.
+            Dim p As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "023_PellaTor/src/bin/Debug/PellaTor.exe") & """") With {.UseShellExecute = False})
+            Dim exited As Boolean = p.WaitForExit(60000)
+            If Not exited Then p.Kill()
+            Assert.True(exited)
+            Assert.Equal(0, p.ExitCode)
             Assert.True(File.Exists(bak))
 
             ' A folder where the backup file goes: the backup fails and the program says so.
             File.Delete(bak)
             Directory.CreateDirectory(bak)
+            Dim seen As List(Of String)
             Try
                 seen = Answering(Sub() Call New PellaTor.Form1().ShowDialog())
             Finally
