@@ -64,11 +64,15 @@ namespace CrystalDecisions.Windows.Forms
             }
         }
 
-        /// <summary>Zoom in percent; 1 and 2 (page width, whole page) keep the normal size.</summary>
+        /// <summary>
+        /// Zoom in percent; 1 and 2 (page width, whole page) keep the normal size. Once the window is shown, Mono
+        /// sizes the text box to one line on the new font, so the layout fills the viewer with it again.
+        /// </summary>
         public void Zoom(int zoomLevel)
         {
             float percent = zoomLevel < 25 ? 100 : Math.Min(zoomLevel, 400);
             text.Font = new Font(FontFamily.GenericMonospace, BaseFontSize * percent / 100f);
+            PerformLayout();
         }
     }
 }
