@@ -7,7 +7,7 @@ Imports TableManagement
 ''' (tables, tabs) and the six forms the way their code expects. Run (stand-in started):
 ''' mono examples/TableManagement/bin/Debug/TableManagementExample.exe   (prints land in bin/Debug/Spool)
 ''' </summary>
-Module Program
+Public Module Program
     Const ConnStr As String = "Driver={SQL Server};Server=127.0.0.1;Database=Hospitality;Uid=sa;Pwd="
 
     Sub Main()
@@ -34,16 +34,23 @@ Module Program
         Application.Run(till)
     End Sub
 
-    ''' <summary>ManageTables on a form of its own (its Close disposes its parent); the choice is read after.</summary>
+    ''' <summary>
+    ''' ManageTables on a panel of a form of its own: its Close button closes the form; a tab picked disposes its
+    ''' parent, the panel, and the form then closes. The choice is read after: the tab, or the tables the control
+    ''' lists (Close empties SelectedTables).
+    ''' </summary>
     Sub ShowTables(ByVal tabs As Boolean)
         Dim host As New Form With {.Text = If(tabs, "Tabs", "Tables"), .AutoSize = True}
+        Dim panel As New Panel With {.AutoSize = True}
         Dim mt As New ManageTables With {.Connstr = ConnStr}
         mt.BookingString = "Select TableNumbers as TableNumber from TempOrders where TabOrder=0 and OrderStatus in ('OrderOpen','OrderOnHold')"
-        host.Controls.Add(mt)
+        panel.Controls.Add(mt)
+        host.Controls.Add(panel)
+        AddHandler panel.Disposed, Sub() host.Close()
         mt.LoadColors()
         If tabs Then mt.LoadTabNumbers() Else mt.LoadAllTables()
         host.ShowDialog()
-        MsgBox(If(tabs, "Tab chosen: " & mt.SelectedTab, "Tables chosen: " & mt.SelectedTables), MsgBoxStyle.Information, "Hospitality till")
+        MsgBox(If(tabs, "Tab chosen: " & mt.SelectedTab, "Tables chosen: " & mt.SelectedTablesList.Text), MsgBoxStyle.Information, "Hospitality till")
     End Sub
 
     ''' <summary>The messages screen for order 1: ManageTables lists the standard messages to pick.</summary>
