@@ -65,8 +65,8 @@ namespace CrystalDecisions.Windows.Forms
         }
 
         /// <summary>
-        /// Zoom in percent; 1 and 2 (page width, whole page) keep the normal size. Once the window is shown, Mono
-        /// sizes the text box to one line on the new font, so the layout fills the viewer with it again.
+        /// Zoom in percent; 1 and 2 (page width, whole page) keep the normal size. Under Mono a new font can leave the
+        /// text box one line high once the window is shown, so the viewer is laid out again to fill it with the box.
         /// </summary>
         public void Zoom(int zoomLevel)
         {
