@@ -64,11 +64,15 @@ namespace CrystalDecisions.Windows.Forms
             }
         }
 
-        /// <summary>Zoom in percent; 1 and 2 (page width, whole page) keep the normal size.</summary>
+        /// <summary>
+        /// Zoom in percent; 1 and 2 (page width, whole page) keep the normal size. Under Mono a new font can leave the
+        /// text box one line high once the window is shown, so the viewer is laid out again to fill it with the box.
+        /// </summary>
         public void Zoom(int zoomLevel)
         {
             float percent = zoomLevel < 25 ? 100 : Math.Min(zoomLevel, 400);
             text.Font = new Font(FontFamily.GenericMonospace, BaseFontSize * percent / 100f);
+            PerformLayout();
         }
     }
 }
