@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Cash put into or taken out of the till's drawer (float, banked, cash in, cash out), one CashDrawer_BankedAmt row
-''' each, listed by date (View_CashDrawer, the Cash Drawer Transactions report). Open Drawer logs a "No Sale"
-''' opening in CashDrawer_Log.
+''' each, listed by date (View_CashDrawer, the Cash Drawer Transactions report). Open Drawer opens the drawer as the
+''' sales screens do (OpenCashDrawerNew), which logs a "No Sale" opening in CashDrawer_Log.
 ''' </summary>
 Public Class frmCashDrawer
 
@@ -28,7 +28,7 @@ Public Class frmCashDrawer
     End Sub
 
     Private Sub cmdOpenDrawer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOpenDrawer.Click
-        ParamExecute("Insert into CashDrawer_Log(CashDrawerDateTime,OpenedBy,OpenedScreen,TillNo) values (getdate(),@p0,'No Sale',@p1)", getStringValue(gUserID), Appinfo(4))
+        OpenCashDrawerNew("Sales", "No Sale")
         MsgBox("Cash Drawer opened", MsgBoxStyle.Information, AppTitle)
     End Sub
 

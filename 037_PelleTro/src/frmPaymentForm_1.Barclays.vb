@@ -17,7 +17,6 @@ Partial Public Class frmPaymentForm_1
         Dim CCTransNo As String
         Dim TxnStatus, TxnAuthCode As String
 
-        gCashBackValue = 0
         PrintReceiptTo = SalesPrinter
         If getDecimalValue(txtNumPad.Text) = 0 Then Exit Sub
         CCToPayAmt = EnteredAmount()

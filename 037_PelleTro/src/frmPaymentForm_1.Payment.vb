@@ -72,13 +72,14 @@ Partial Public Class frmPaymentForm_1
         txtNumPad.Text = ""
         Call UpdateTotals()
 
-        If CDec(lblBalance.Text) <= 0 Then
+        If CDec(lblBalance.Text) = 0 Then
             Call cmdDone_Click(Me, e)
         End If
     End Sub
 
     ''' <summary>
-    ''' Paid, balance and change from the payment rows; balance and change exclude each other.
+    ''' Paid, balance and change from the payment rows; balance and change exclude each other. A refund (a
+    ''' negative amount to pay) keeps a negative balance until it is paid back.
     ''' </summary>
     Private Sub UpdateTotals()
         Dim X As Integer
@@ -93,7 +94,7 @@ Partial Public Class frmPaymentForm_1
         Next
         lblPaidAmt.Text = Format(TotalPaidAmt, "0.00")
 
-        If getDecimalValue(lblBalanceToPay.Text) >= TotalPaidAmt Then
+        If getDecimalValue(lblBalanceToPay.Text) >= TotalPaidAmt Or getDecimalValue(lblBalanceToPay.Text) < 0 Then
             lblBalance.Text = Format(getDecimalValue(lblBalanceToPay.Text) - TotalPaidAmt, "0.00")
         Else
             lblChange.Text = Format(TotalPaidAmt - getDecimalValue(lblBalanceToPay.Text), "0.00")
@@ -267,7 +268,7 @@ Partial Public Class frmPaymentForm_1
         Dim intCounter, intCounter1 As Integer
         Dim myValue As String
 
-        If grdPayment.Rows.Count = 1 Or CDec(lblBalance.Text) > 0 Then
+        If grdPayment.Rows.Count = 1 Or CDec(lblBalance.Text) <> 0 Then
             DialogScreen("Please take the Balance Amount")
             Exit Sub
         End If
@@ -331,7 +332,6 @@ Partial Public Class frmPaymentForm_1
         Dim CCToPayAmt As Decimal
         Dim Refund As Boolean
 
-        gCashBackValue = 0
         PrintReceiptTo = SalesPrinter
         If getDecimalValue(txtNumPad.Text) = 0 Then Exit Sub
         CCToPayAmt = EnteredAmount()

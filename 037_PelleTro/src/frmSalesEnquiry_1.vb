@@ -162,7 +162,7 @@ Public Class frmSalesEnquiry_1
                 str = "SELECT Appointment_DtlID,'' as srno, Main_Service_Code, Main_Service_Name,Quantity, TotalCourseValue, PromtionalDisc, " & _
                                 "LineDiscTotal, LinePrice FROM ViewSalesEnquiry where SalesID=" & SalesOrderRef & " and AppointmentID=" & AppointmentOrderRef
             End If
-            FillGridAddFromRow(str, 1, grdSalesDtl, False, False)
+            FillGridAddFromRow(str, 1, grdSalesDtl, False)
         Else
             Dim rsRefunding As New ADODB.Recordset
             Dim str As String
@@ -171,7 +171,7 @@ Public Class frmSalesEnquiry_1
                   "RefundQty, RefundUnitPrice, '',   '' as Disc, RefundLinePrice FROM Refund_Detail where Refund_MstId=" & grdSales.Item(grdSales.Row, 10)
 
 
-            FillGridAddFromRow(str, 1, grdSalesDtl, False, False)
+            FillGridAddFromRow(str, 1, grdSalesDtl, False)
         End If
 
     End Sub

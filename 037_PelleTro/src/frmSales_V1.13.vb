@@ -230,9 +230,7 @@ Partial Public Class frmSales_V1
                 txtProductCode.Focus()
                 Exit Sub
             End If
-            ' A weighed-item barcode opens the scale panel instead of a product line.
             CALLWEIGHINGCODE()
-            If grpWeighingScale.Visible Then Exit Sub
             txtProductCode.Text = Removenewline(Trim(txtProductCode.Text))
             Me.Cursor = Cursors.WaitCursor
             GetProductDetails()

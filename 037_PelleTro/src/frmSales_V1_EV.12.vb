@@ -83,6 +83,9 @@ Partial Public Class frmSales_V1_EV
             End If
             FillSalesGridFromRow(str, ExistingRowNum, grdSales, AddNewQty, CentralCode, Math.Abs(Quantity))
             RowNum = ExistingRowNum
+            ' The line's VAT rate goes in column 27, as the weighed-item line's does (AddWeightItemLine).
+            dt = LoadSalesTable("Select Vat_Percentage from Product_Master where Central_Product_Code=@p0", CentralCode)
+            If dt.Rows.Count > 0 And grdSales.Rows.Count > RowNum Then grdSales(RowNum, 27) = getDecimalValue(dt.Rows(0)(0))
             AddRow()
             chkSalesRefund.Checked = False
         Catch Ex As Exception

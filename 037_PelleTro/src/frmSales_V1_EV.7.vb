@@ -331,6 +331,15 @@ Partial Public Class frmSales_V1_EV
             cmdExactValue.Text = FormatNumber(lblNettAmounttoPay.Text, 2, , , False)
             ' This rounds up to the next whole unit, so 12.01 gives 13 and 12.00 stays 12.
             cmdNearestValue.Text = Math.Ceiling(CDec(lblNettAmounttoPay.Text))
+            ' Tax Total: each line's VAT at its rate (column 27) on the line after the overall discount, as the sale
+            ' records it.
+            Dim i As Integer, LocalPrice, VATTotal As Decimal
+            For i = 1 To grdSales.Rows.Count - 1
+                LocalPrice = getDecimalValue(grdSales.Item(i, 9))
+                If Not GetBooleanValue(grdSales.Item(i, 22)) Then LocalPrice = FormatNumber(LocalPrice - FormatNumber(LocalPrice * CDec(lblProducts_OverallDiscount.Text) / 100, 2), 2)
+                VATTotal = VATTotal + FormatNumber(LocalPrice * (getDecimalValue(grdSales.Item(i, 27)) / 100), 2)
+            Next
+            lblVATTotal.Text = Format(VATTotal, "0.00")
 
             If HasSecondMonitor = True Then
                 ' The second monitor total is the products nett only, before the deposit is taken
