@@ -53,7 +53,8 @@ Public Class SalesPaymentFaultsTests
     ''' <summary>
     ''' Opens the sales screen, scans codes (each a refund line when refund), runs atScreen, presses Payment and
     ''' pays with payWith; the till's own dialogs are answered (customer present, cash back 10.00) and the card screen
-    ''' left to the terminal. Returns the message boxes, pop-ups and the summary's change seen.
+    ''' left to the terminal; a payment screen left unpaid is closed. Returns the message boxes, pop-ups and the
+    ''' summary's change seen.
     ''' </summary>
     Private Function Sell(ByVal screen As String, ByVal codes As String(), ByVal payWith As Action(Of frmPaymentForm_1), Optional ByVal refund As Boolean = False, Optional ByVal atScreen As Action(Of Form) = Nothing) As List(Of String)
         Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
@@ -71,6 +72,7 @@ Public Class SalesPaymentFaultsTests
                              Sub(dlg)
                                  If TypeOf dlg Is frmPaymentForm_1 Then
                                      payWith(CType(dlg, frmPaymentForm_1))
+                                     If Not CType(dlg, frmPaymentForm_1).gDone Then dlg.Close()
                                  ElseIf TypeOf dlg Is frmdialogForm Then
                                      Click(dlg, "cmdYes")
                                  ElseIf TypeOf dlg Is frmNumPad Then
