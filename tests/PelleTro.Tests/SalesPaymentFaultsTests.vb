@@ -41,6 +41,10 @@ Public Class SalesPaymentFaultsTests
         CType(Ctl(frm, name), Button).PerformClick()
     End Sub
 
+    Private Shared Function NewScreen(ByVal name As String) As Form
+        Return CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & name)), Form)
+    End Function
+
     Private Shared Sub Scan(ByVal frm As Form, ByVal code As String)
         Ctl(frm, "txtProductCode").Text = code
         Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
@@ -57,7 +61,7 @@ Public Class SalesPaymentFaultsTests
     ''' summary's change seen.
     ''' </summary>
     Private Function Sell(ByVal screen As String, ByVal codes As String(), ByVal payWith As Action(Of frmPaymentForm_1), Optional ByVal refund As Boolean = False, Optional ByVal atScreen As Action(Of Form) = Nothing) As List(Of String)
-        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+        Dim frm As Form = NewScreen(screen)
         Dim seen As New List(Of String)
         Try
             seen.AddRange(Answering(Sub()
@@ -103,7 +107,7 @@ Public Class SalesPaymentFaultsTests
         gHasScaleWeight = "HasScaleWeight"
         Dim code As String = ""
         Try
-            Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+            Dim frm As Form = NewScreen(screen)
             Answering(Sub()
                           frm.Show()
                           Scan(frm, Cola)
