@@ -3,7 +3,7 @@ Public Class frmCustomer_MagazinesDelivery
     Inherits System.Windows.Forms.Form
     ''' <summary>
     ''' Holds the id of a saved round master; 0 makes Save create a new one. FillCustomerMagazines
-    ''' resets it.
+    ''' resets it and loads the round saved for the group, shift and date.
     ''' </summary>
     Dim DeliveryMasterID As Decimal
 
@@ -82,6 +82,7 @@ Public Class frmCustomer_MagazinesDelivery
             End If
             rsCustomers.Close()
             Call MergeSameColumns()
+            Call CheckandUpdatePreviousValues()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -138,7 +139,7 @@ Public Class frmCustomer_MagazinesDelivery
 
         For i = 1 To grdCustomers.Rows.Count - 1
             If Len(grdCustomers.Item(i, 2)) > 0 Then
-                rsChk = FetchRs("Select EmployeeLinkedTo,DeliveryDtlID from View_AlreadyDeliverySummary where DeliveryDateTime='" & FormatDate(dtpSelectDate.Value) & "' and CustomerAccNo='" & FixQuotes(grdCustomers.Item(i, 0) & "") & "' and Shift='" & FixQuotes(Format(cmbShift.Text)) & "' and View_AlreadyDeliverySummary.CentralProductCode='" & FixQuotes(grdCustomers.Item(i, 6) & "") & "'")
+                rsChk = FetchRs("Select EmployeeLinkedTo,DeliveryDtlID from View_AlreadyDeliverySummary where DeliveryDateTime='" & FormatDate(dtpSelectDate.Value) & "' and CustomerAccNo='" & FixQuotes(grdCustomers.Item(i, 2) & "") & "' and Shift='" & FixQuotes(Format(cmbShift.Text)) & "' and View_AlreadyDeliverySummary.CentralProductCode='" & FixQuotes(grdCustomers.Item(i, 6) & "") & "'")
                 If Not rsChk.EOF Then
                     grdCustomers.Item(i, 8) = 1
                     grdCustomers.Item(i, 11) = IIf(Len(rsChk.Fields("DeliveryDtlID").Value) = 0, 0, rsChk.Fields("DeliveryDtlID").Value)
@@ -301,7 +302,7 @@ Public Class frmCustomer_MagazinesDelivery
 
             Me.Cursor = Cursors.Default
             MsgBox("Records successfully Updated", MsgBoxStyle.Information, AppTitle)
-            ' Refilling resets DeliveryMasterID to 0.
+            ' Refilling loads the round just saved.
             Call FillCustomerMagazines()
         Catch ex As Exception
             Me.Enabled = True

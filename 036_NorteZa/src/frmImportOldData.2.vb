@@ -101,7 +101,7 @@ Partial Public Class frmImportOldData
     ''' This updates the case size and purchase price on the supplier link, the unit cost price, and
     ''' the single-item retail price from Sheet1, one row per barcode.
     ''' </summary>
-    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button17_Click(sender As System.Object, e As System.EventArgs) Handles Button17.Click
         ExcelConn()
         Dim rsDorrelix As New ADODB.Recordset
 
@@ -138,7 +138,7 @@ Partial Public Class frmImportOldData
     ''' This imports product-to-supplier links from the productssupplierlinkinglist sheet, including
     ''' the supplier description, prices and lead time.
     ''' </summary>
-    Private Sub Button18_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button18_Click(sender As System.Object, e As System.EventArgs) Handles Button18.Click
         Dim x As Integer
         Dim RStemp As New ADODB.Recordset
         Dim rsProdSupMegCodes As New ADODB.Recordset
@@ -220,7 +220,7 @@ Partial Public Class frmImportOldData
     ''' This renames product codes from Sheet1. The Old column holds the current code and the New
     ''' column holds the replacement, and only rows with Old filled in are read.
     ''' </summary>
-    Private Sub cmdChangeCodes_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmdChangeCodes_Click(sender As System.Object, e As System.EventArgs) Handles cmdChangeCodes.Click
         ExcelConn()
         Dim rsExcel As New ADODB.Recordset
         Dim rs As New ADODB.Recordset

@@ -692,7 +692,7 @@ Partial Public Class frmImportOldData
     Friend WithEvents Button20 As System.Windows.Forms.Button
 
 #Region "Button Clicks"
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Empty and short codes are rejected separately so each gets its own message; surrounding
         ' spaces count toward the length.
         If Len(txtBrCode.Text) = 0 Then

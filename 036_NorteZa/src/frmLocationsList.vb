@@ -188,7 +188,7 @@ Public Class frmLocationsList
     End Sub
 
     Private Sub btnProductList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProductList.Click
-
+        frmUnitOfMeasureListNvgn("Locations Stock")
     End Sub
 
     Private Sub btnclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnclose.Click

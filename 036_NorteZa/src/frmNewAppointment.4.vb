@@ -13,13 +13,15 @@ Partial Public Class frmNewAppointment
     Private gReceiptText As String = ""
     ' The main row the sub grid currently shows.
     Private SubServiceMainRow As Integer = 0
+    ' The main row the discount reason list was opened for.
+    Private DiscountReasonRow As Integer = 0
 
     Private Sub frmNewAppointment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetFormColors(Me)
         If Mode = "" Then Mode = IIf(SelectedAppointmentID > 0, "Modify", "Add")
         Dim dt As DataTable = LoadDataTable("Select ReceiptText from Branch_Information")
         If dt.Rows.Count > 0 Then gReceiptText = getStringValue(dt.Rows(0)(0))
-        FillCombo1(cmbDiscountReason, "Select Reason from General_ReasonList where TableLinkedTo='Discount Reasons List' order by Reason")
+        FillCombo1(cmbDiscountReason, "Select Reason from General_ReasonList where TableLinkedTo='Discount Reason List' order by Reason")
         StrRoomCombo = ""
         For Each r As DataRow In LoadDataTable("Select distinct Room_Name from Service_Rooms order by Room_Name").Rows
             StrRoomCombo &= "|" & getStringValue(r(0))
@@ -238,7 +240,23 @@ Partial Public Class frmNewAppointment
             UpdateGridRow(grdMainService.Row)
             UpdateTotals()
         End If
+        If grdMainService.Col = 10 Then
+            ' The reason is picked from the discount reasons, in the form's list for them.
+            DiscountReasonRow = grdMainService.Row
+            cmbDiscountReason.Visible = True
+            cmbDiscountReason.BringToFront()
+            cmbDiscountReason.Focus()
+        End If
         If grdMainService.Row <> SubServiceMainRow Then UpdateWithAppointmentDetails(grdMainService.Row)
+    End Sub
+
+    Private Sub cmbDiscountReason_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDiscountReason.SelectionChangeCommitted
+        cmbDiscountReason.Visible = False
+        If DiscountReasonRow >= 1 And DiscountReasonRow <= grdMainService.Rows.Count - 1 Then grdMainService(DiscountReasonRow, 10) = getStringValue(cmbDiscountReason.SelectedItem)
+    End Sub
+
+    Private Sub cmbDiscountReason_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDiscountReason.LostFocus
+        cmbDiscountReason.Visible = False
     End Sub
 
     Private Sub grdMainService_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdMainService.LeaveCell
@@ -443,9 +461,15 @@ Partial Public Class frmNewAppointment
         AddOrUpdateRecord(True)
         If SelectedAppointmentID = 0 Then Exit Sub
         Mode = "Modify"
+        ' The deposit is keyed first: the payment screen takes it as the whole amount.
+        Dim pad As New frmNumPad
+        pad.CallingForm = "Deposit Amount"
+        pad.DisplayDiscountType = False
+        pad.ShowDialog()
+        If pad.ClickedClose Or pad.EnteredDiscount <= 0 Then Exit Sub
         Dim f As New frmPaymentForm
         f.gPaymentCalledFrom = "Customer Payments"
-        f.gTotalBillAmt = getDecimalValue(lblBalance.Text)
+        f.gTotalBillAmt = pad.EnteredDiscount
         f.gCustomerAccNo = getStringValue(txtCustomerRef.Tag)
         f.ShowDialog()
         If Not f.gDone Then Exit Sub

@@ -55,8 +55,10 @@ Partial Public Class frmProducts_sizes
             v("Vat_Percentage") = getDecimalValue(cmbVatPercentage.Text)
             v("Cost_Price") = getDecimalValue(txtCostPrice.Text)
             v("NonStockableItem") = IIf(chkNonStockableItem1.Checked, "Y", "N")
-            If Insert Then v("Physical_Qty") = getDecimalValue(grdProductSizesList(i, 7))
+            If Insert Then v("Physical_Qty") = 0
             SaveProductMaster(v, Insert)
+            ' A new size's opening stock goes in at the shop location, with its transaction.
+            If Insert And getDecimalValue(grdProductSizesList(i, 7)) <> 0 Then AddOrDeductStock(Code, getDecimalValue(grdProductSizesList(i, 7)), ShopLocation, "Stock In", "Opening Stock")
             SaveSizePrice(Code)
             If Len(grdProductSizesList(i, 8)) > 0 Then SaveSizeBarCode(Code, CStr(grdProductSizesList(i, 8)), Supplier)
             grdProductSizesList(i, 0) = Code

@@ -12,13 +12,15 @@ Partial Public Class frmNewAppointment
     Private gReceiptText As String = ""
     ' The main row the sub grid currently shows.
     Private SubServiceMainRow As Integer = 0
+    ' The main row the discount reason list was opened for.
+    Private DiscountReasonRow As Integer = 0
 
     Private Sub frmNewAppointment_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         SetFormColors(Me)
         If Mode = "" Then Mode = IIf(SelectedAppointmentID > 0, "Modify", "Add")
         Dim dt As DataTable = LoadDataTable("Select ReceiptText from Branch_Information")
         If dt.Rows.Count > 0 Then gReceiptText = getStringValue(dt.Rows(0)(0))
-        FillCombo1(cmbDiscountReason, "Select Reason from General_ReasonList where TableLinkedTo='Discount Reasons List' order by Reason")
+        FillCombo1(cmbDiscountReason, "Select Reason from General_ReasonList where TableLinkedTo='Discount Reason List' order by Reason")
         StrRoomCombo = ""
         For Each r As DataRow In LoadDataTable("Select distinct Room_Name from Service_Rooms order by Room_Name").Rows
             StrRoomCombo &= "|" & getStringValue(r(0))
@@ -237,7 +239,23 @@ Partial Public Class frmNewAppointment
             UpdateGridRow(grdMainService.Row)
             UpdateTotals()
         End If
+        If grdMainService.Col = 10 Then
+            ' The reason is picked from the discount reasons, in the form's list for them.
+            DiscountReasonRow = grdMainService.Row
+            cmbDiscountReason.Visible = True
+            cmbDiscountReason.BringToFront()
+            cmbDiscountReason.Focus()
+        End If
         If grdMainService.Row <> SubServiceMainRow Then UpdateWithAppointmentDetails(grdMainService.Row)
+    End Sub
+
+    Private Sub cmbDiscountReason_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDiscountReason.SelectionChangeCommitted
+        cmbDiscountReason.Visible = False
+        If DiscountReasonRow >= 1 And DiscountReasonRow <= grdMainService.Rows.Count - 1 Then grdMainService(DiscountReasonRow, 10) = getStringValue(cmbDiscountReason.SelectedItem)
+    End Sub
+
+    Private Sub cmbDiscountReason_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDiscountReason.LostFocus
+        cmbDiscountReason.Visible = False
     End Sub
 
     Private Sub grdMainService_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdMainService.LeaveCell
@@ -357,6 +375,13 @@ Partial Public Class frmNewAppointment
                 Exit Sub
         End Select
         AddRowSummary()
+    End Sub
+
+    ''' <summary>
+    ''' On the till's touch screen a tap on the date or a staff column sets it, as a double click does.
+    ''' </summary>
+    Private Sub grdSubService_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSubService.Click
+        grdSubService_DoubleClick(sender, e)
     End Sub
 
     Private Sub grdSubService_LeaveCell(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSubService.LeaveCell

@@ -1,6 +1,8 @@
 // Stand-in for ADODB.Connection: opens a System.Data.SqlClient connection from the ODBC/OLE DB style
-// string the suite passes (Driver={SQL Server};Server=..;Database=..;Uid=..;Pwd=..).
+// string the suite passes (Driver={SQL Server};Server=..;Database=..;Uid=..;Pwd=..), or a workbook named by an
+// ODBC data source (DSN=..; see Workbook.cs).
 using System;
+using System.Data.Common;
 using System.Data.SqlClient;
 using System.Runtime.InteropServices;
 
@@ -10,6 +12,7 @@ namespace ADODB
     {
         internal SqlConnection SqlConnection;
         internal SqlTransaction Transaction;
+        internal Mono.Data.Sqlite.SqliteConnection Workbook;
 
         public string ConnectionString { get; set; } = "";
         public int ConnectionTimeout { get; set; } = 15;
@@ -17,13 +20,15 @@ namespace ADODB
 
         public int State
         {
-            get { return SqlConnection != null ? (int)ObjectStateEnum.adStateOpen : (int)ObjectStateEnum.adStateClosed; }
+            get { return SqlConnection != null || Workbook != null ? (int)ObjectStateEnum.adStateOpen : (int)ObjectStateEnum.adStateClosed; }
         }
 
         public void Open(string ConnectionString = "")
         {
-            if (SqlConnection != null) throw new InvalidOperationException("Operation is not allowed when the object is open.");
+            if (SqlConnection != null || Workbook != null) throw new InvalidOperationException("Operation is not allowed when the object is open.");
             if (!string.IsNullOrEmpty(ConnectionString)) this.ConnectionString = ConnectionString;
+            string dsn = ADODB.Workbook.DataSourceName(this.ConnectionString);
+            if (dsn != null) { Workbook = ADODB.Workbook.Open(dsn); return; }
             var sql = new SqlConnection(ToSqlClient(this.ConnectionString, ConnectionTimeout));
             Run(() => { sql.Open(); return 0; });
             SqlConnection = sql;
@@ -60,7 +65,7 @@ namespace ADODB
         public Recordset Execute(string CommandText)
         {
             var rs = new Recordset();
-            rs.Load(CreateCommand(CommandText), CommandText, this);
+            rs.Load(Query(CommandText), CommandText, this);
             return rs;
         }
 
@@ -84,6 +89,7 @@ namespace ADODB
 
         public void Close()
         {
+            if (Workbook != null) { Workbook.Close(); Workbook = null; return; }
             Opened();
             if (Transaction != null) { Transaction.Rollback(); Transaction = null; }
             SqlConnection.Close();
@@ -95,12 +101,22 @@ namespace ADODB
         {
             try { return work(); }
             catch (SqlException e) { throw new COMException(e.Errors.Count > 0 ? e.Errors[0].Message : e.Message, unchecked((int)0x80040E14)); }
+            catch (DbException e) { throw new COMException(e.Message, unchecked((int)0x80040E14)); }
         }
 
         internal SqlConnection Opened()
         {
             if (SqlConnection == null) throw new InvalidOperationException("Operation is not allowed when the object is closed.");
             return SqlConnection;
+        }
+
+        // A statement to read with: on the workbook's tables, or on the server.
+        internal DbCommand Query(string text)
+        {
+            if (Workbook == null) return CreateCommand(text);
+            var cmd = Workbook.CreateCommand();
+            cmd.CommandText = text;
+            return cmd;
         }
 
         internal SqlCommand CreateCommand(string text)

@@ -3,6 +3,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Data.Common;
 using System.Data.SqlClient;
 using System.Text;
 using System.Text.RegularExpressions;
@@ -45,12 +46,12 @@ namespace ADODB
                 // As in ADO, a recordset that was open before keeps its connection after Close.
                 var conn = ActiveConnection as Connection ?? connection;
                 if (conn == null) throw new InvalidOperationException("The connection cannot be used to perform this operation. It is either closed or invalid in this context.");
-                Load(conn.CreateCommand((string)Source), (string)Source, conn);
+                Load(conn.Query((string)Source), (string)Source, conn);
             }
         }
 
         // Runs the command and keeps the first result that has columns; with none the recordset stays closed.
-        internal void Load(SqlCommand command, string sql, Connection conn)
+        internal void Load(DbCommand command, string sql, Connection conn)
         {
             Connection.Run(() => Read(command));
             if (Table == null) return;
@@ -60,7 +61,7 @@ namespace ADODB
             fields = new Fields(this);
         }
 
-        int Read(SqlCommand command)
+        int Read(DbCommand command)
         {
             Names.Clear(); Sizes.Clear(); SqlTypes.Clear(); Precisions.Clear(); Scales.Clear();
             using (command)
