@@ -167,18 +167,25 @@ Public Class StockAndAppointmentTests
             ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S26',1,25,'N')")
         End If
         NewMainScreen.mnuAppointments.PerformClick()
-        Return Answering(Sub() Click(NewBookingScreen, "cmdNewAppointment"), Sub(dlg)
-                                                                                If Not TypeOf dlg Is frmNewAppointment Then
-                                                                                    onOther(dlg)
-                                                                                    Exit Sub
-                                                                                End If
-                                                                                Ctl(dlg, "txtCustomerRef").Text = "Ann Lee"
-                                                                                Ctl(dlg, "txtCustomerRef").Tag = "AP" & Tag
-                                                                                Enter(Ctl(dlg, "txtServiceBarCode"), "S26BC")
-                                                                                CType(Ctl(dlg, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
-                                                                                action(dlg)
-                                                                                If dlg.Visible Then dlg.Close()
-                                                                            End Sub)
+        Dim failed As Exception = Nothing
+        Dim seen As List(Of String) = Answering(Sub() Click(NewBookingScreen, "cmdNewAppointment"), Sub(dlg)
+                                                                                                       If Not TypeOf dlg Is frmNewAppointment Then
+                                                                                                           onOther(dlg)
+                                                                                                           Exit Sub
+                                                                                                       End If
+                                                                                                       Ctl(dlg, "txtCustomerRef").Text = "Ann Lee"
+                                                                                                       Ctl(dlg, "txtCustomerRef").Tag = "AP" & Tag
+                                                                                                       Enter(Ctl(dlg, "txtServiceBarCode"), "S26BC")
+                                                                                                       CType(Ctl(dlg, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
+                                                                                                       Try
+                                                                                                           action(dlg)
+                                                                                                       Catch ex As Exception
+                                                                                                           failed = ex
+                                                                                                       End Try
+                                                                                                       If dlg.Visible Then dlg.Close()
+                                                                                                   End Sub)
+        If failed IsNot Nothing Then Throw failed
+        Return seen
     End Function
 
     Private Sub Pad(ByVal dlg As Form, ByVal amount As String)
@@ -220,6 +227,7 @@ Public Class StockAndAppointmentTests
                                                                     If dlg.Name = "frmPaymentForm" Then
                                                                         Click(dlg, "cmdCash")
                                                                         Click(dlg, "cmdDone")
+                                                                        If dlg.Visible Then dlg.Close()
                                                                     Else
                                                                         Pad(dlg, "10")
                                                                     End If
