@@ -136,9 +136,7 @@ Public Class StockAndAppointmentTests
 
     <Fact>
     Public Sub RoundSavedTwiceKeepsOneRoundAndOneDeliveryACustomer()
-        Dim road As String = "Road " & Tag, shift As String = "Shift " & Tag, magazine As String = Product("MG" & Tag)
-        ' The shifts are a general list (not seeded yet): this test's own.
-        ParamExecute("Insert into General_ReasonList (Reason,TableLinkedTo) values (@p0,'PaperRounding')", shift)
+        Dim road As String = "Road " & Tag, shift As String = "Morning", magazine As String = Product("MG" & Tag)
         For Each acc As String In {"K1" & Tag, "K2" & Tag}
             ParamExecute("Insert into CustomerMagazinesLink_Master (LinkID,CustomerAccNo,CentralProductCode,MagazineType,Qty,DeliveryGroup,Shift,DeliveryOrder,Active,StartDate) values (1,@p0,@p1,'Weekly',1,@p2,@p3,1,1,@p4)", acc, magazine, road, shift, Today.AddDays(-7))
         Next
