@@ -13,22 +13,12 @@ Public Class MenuScreensTests
     Private ReadOnly Run As String = (DateTime.Now.Ticks \ 1000 Mod 1000000).ToString("000000")
 
     Public Sub New()
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub,
-                  Sub(dlg)
-                      Ctl(dlg, "txtUserCode").Text = "1001"
-                      Ctl(dlg, "txtPasscode").Text = "1234"
-                      CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                  End Sub)
+        SignIn()
     End Sub
 
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        NewMainScreen.Close()
-        NewMainScreen = Nothing
-        gUserID = ""
+        SignOut()
     End Sub
 
     Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object

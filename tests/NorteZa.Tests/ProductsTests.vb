@@ -15,30 +15,16 @@ Public Class ProductsTests
     Private Const Category As String = "Test Category 8"
 
     Public Sub New()
-        Start()
+        SignIn()
         ExcuteQry_SqlConn_Scalar("Delete from Product_Categories_Level1 where Category_Id1=900")
         ExcuteQry_SqlConn_Scalar("Insert into Product_Categories_Level1 (Category_Id1,Category_Name1,IsProduct,Is_Deleted) values (900,'" & Category & "',1,'N')")
     End Sub
 
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        NewMainScreen = Nothing
-        gUserID = ""
+        SignOut()
     End Sub
 
-    Private Sub Start()
-        If NewMainScreen IsNot Nothing Then Return
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub,
-                  Sub(dlg)
-                      Ctl(dlg, "txtUserCode").Text = "1001"
-                      Ctl(dlg, "txtPasscode").Text = "1234"
-                      CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                  End Sub)
-    End Sub
 
     Private Shared Function Count(ByVal tableAndWhere As String) As Integer
         Return CInt(LoadDataTable("Select count(*) from " & tableAndWhere).Rows(0)(0))

@@ -23,27 +23,13 @@ Public Class PurchaseStockTests
 
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        NewMainScreen = Nothing
-        gUserID = ""
+        SignOut()
     End Sub
 
-    Private Sub Start()
-        If NewMainScreen IsNot Nothing Then Return
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub,
-                  Sub(dlg)
-                      Ctl(dlg, "txtUserCode").Text = "1001"
-                      Ctl(dlg, "txtPasscode").Text = "1234"
-                      CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                  End Sub)
-    End Sub
 
     ''' <summary>The supplier and its products A and B, with stock Physical at the shop floor.</summary>
     Private Sub Seed(Optional ByVal stockA As Decimal = 0, Optional ByVal stockB As Decimal = 0)
-        Start()
+        SignIn()
         ParamExecute("Insert into Supplier_Details (Supplier_Code,Supplier_Name,Is_Deleted) values (@p0,@p1,'N')", Supplier, "Supplier " & Tag)
         For Each p As Object() In {New Object() {A, 12, 24, 1.5, stockA}, New Object() {B, 1, 10, 0.8, stockB}}
             ParamExecute("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Vat_Percentage,Cost_Price,Physical_Qty,BackOrder_Qty,Reorder_Level,Stock_Max_Level,Is_Deleted) values (@p0,@p0,@p0,20,@p1,0,0,5,@p2,'N')", p(0), p(3), p(2))
@@ -314,7 +300,7 @@ Public Class PurchaseStockTests
 
     <Fact>
     Public Sub SavingAnOrderWithNoSupplierShowsTheWarning()
-        Start()
+        SignIn()
         Dim seen As List(Of String) = OnNewOrder(Sub(dlg) Btn(dlg, "cmdSave").PerformClick())
         Assert.Equal(New String() {"Please select the Supplier for raising the Purchase Order"}, Texts(seen))
     End Sub

@@ -13,16 +13,7 @@ Public Class ReportsTests
 
     ''' <summary>Logs in to the back office (unless it is running) and opens Reporting from its menu.</summary>
     Private Function OpenReports() As frm_AccessReports
-        If NewMainScreen Is Nothing Then
-            Answering(Sub()
-                          NewMainScreen = New frmMain
-                          NewMainScreen.Show()
-                      End Sub, Sub(dlg)
-                                   Ctl(dlg, "txtUserCode").Text = "1001"
-                                   Ctl(dlg, "txtPasscode").Text = "1234"
-                                   CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                               End Sub)
-        End If
+        SignIn()
         NewMainScreen.mnuReportModule.PerformClick()
         Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
     End Function

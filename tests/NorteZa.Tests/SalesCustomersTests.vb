@@ -20,18 +20,6 @@ Public Class SalesCustomersTests
         Return LoadDataTable(sql).Rows(0)(0)
     End Function
 
-    Private Sub Start()
-        If NewMainScreen IsNot Nothing Then Exit Sub
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub, Sub(dlg)
-                               Ctl(dlg, "txtUserCode").Text = "1001"
-                               Ctl(dlg, "txtPasscode").Text = "1234"
-                               CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                           End Sub)
-    End Sub
-
     '''<summary>The number GetMaxID gives the table's next record.</summary>
     Private Function NextID(ByVal table As String) As Integer
         Return CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & table & "'"))
@@ -55,7 +43,7 @@ Public Class SalesCustomersTests
 
     ''' <summary>Opens the sales screen with P1001 and P1002 rung up (2.30).</summary>
     Private Function RingUpTwoProducts() As Form
-        Start()
+        SignIn()
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
         Assert.Empty(Answering(Sub()
@@ -69,7 +57,7 @@ Public Class SalesCustomersTests
 
     <Fact>
     Public Sub CustomerTypeAndCustomerAreAddedFoundAndEdited()
-        Start()
+        SignIn()
         openForm(NewMainScreen, "CustomerTypesList")
         Dim types As Form = NewCustomerTypeList
         Dim name As String = "Trade" & (DateTime.Now.Ticks Mod 100000).ToString()
@@ -170,7 +158,7 @@ Public Class SalesCustomersTests
 
     <Fact>
     Public Sub PaymentBelowTheAmountDueShowsTheFormsWarning()
-        Start()
+        SignIn()
         Dim f As New frmPaymentForm With {.gPaymentCalledFrom = "Sales Payment", .gTotalBillAmt = 10D}
         Dim seen As List(Of String) = Answering(Sub() f.ShowDialog(), Sub(dlg)
                                                                           If dlg Is f Then
@@ -187,7 +175,7 @@ Public Class SalesCustomersTests
 
     <Fact>
     Public Sub PettyCashCashDrawerAndEndOfDayRecordTheirAmounts()
-        Start()
+        SignIn()
         Dim petty As New frmPettyCash
         petty.Show()
         CType(Ctl(petty, "cmbReason"), ComboBox).SelectedIndex = 0
@@ -217,7 +205,7 @@ Public Class SalesCustomersTests
 
     <Fact>
     Public Sub AppointmentIsBookedForAServiceAndACustomer()
-        Start()
+        SignIn()
         If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S10'").Rows.Count = 0 Then
             ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S10','Facial',20,30,'S10BC',5,'N')")
             ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S10',1,25,'N')")

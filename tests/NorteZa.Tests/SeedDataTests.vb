@@ -12,22 +12,12 @@ Public Class SeedDataTests
     Private ReadOnly Tag As String = (DateTime.Now.Ticks \ 1000 Mod 100000000).ToString()
 
     Public Sub New()
-        If NewMainScreen IsNot Nothing Then Return
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub, Sub(dlg)
-                               Ctl(dlg, "txtUserCode").Text = "1001"
-                               Ctl(dlg, "txtPasscode").Text = "1234"
-                               Click(dlg, "cmdOK")
-                           End Sub)
+        SignIn()
     End Sub
 
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        NewMainScreen = Nothing
-        gUserID = ""
+        SignOut()
     End Sub
 
     Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object

@@ -15,23 +15,12 @@ Public Class StockAndAppointmentTests
     Public Sub New()
         ' Set by the back office's Main before any screen opens (modTeldeNia.vb).
         gCustomer_DetailsQuery = "Select CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
-        If NewMainScreen IsNot Nothing Then Return
-        Answering(Sub()
-                      NewMainScreen = New frmMain
-                      NewMainScreen.Show()
-                  End Sub,
-                  Sub(dlg)
-                      Ctl(dlg, "txtUserCode").Text = "1001"
-                      Ctl(dlg, "txtPasscode").Text = "1234"
-                      CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
-                  End Sub)
+        SignIn()
     End Sub
 
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If NewMainScreen IsNot Nothing Then NewMainScreen.Close()
-        NewMainScreen = Nothing
-        gUserID = ""
+        SignOut()
     End Sub
 
     Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
