@@ -1,7 +1,8 @@
 // Stand-in for the card terminal software (a device) that the till's COMMIDEA and SENTINEL payment
 // screens (037 obsatia_commideachippin / obsatia_sentinelchippin) reach over TCP, by default on
 // 127.0.0.1:25000. One comma-separated record per line:
-//   L,<login id>,<pin>                                  -> OK             (Sentinel sign-on)
+//   L,<login id>,<pin>                                  -> OK             (Sentinel sign-on, payment screen)
+//   L2,<login id>,<pin>,<n>                             -> OK             (Sentinel sign-on, frmMain's LoginProcess)
 //   T,<trans id>,<type 01 sale|02 refund>,<CNP code>,<amount 0.00>,<gratuity>,<account id>
 //                                                       -> <status>,<auth code>,<cashback>,<message>
 // Status is Success or Declined. A card is declined when the amount's pence are 05 (e.g. 12.05, as the YesPay stand-in);
@@ -60,7 +61,7 @@ namespace CommideaTerminal
         public static string Answer(string record)
         {
             var f = record.Split(',');
-            if (f[0] == "L") return f.Length >= 3 && f[1].Length > 0 ? "OK" : "Declined,,0,Login failed";
+            if (f[0] == "L" || f[0] == "L2") return f.Length >= 3 && f[1].Length > 0 ? "OK" : "Declined,,0,Login failed";
             if (f[0] != "T" || f.Length < 5) return "Declined,,0,Bad request";
             decimal amount;
             if (!decimal.TryParse(f[4], NumberStyles.Number, CultureInfo.InvariantCulture, out amount) || amount <= 0)

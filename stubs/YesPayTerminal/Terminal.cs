@@ -11,8 +11,9 @@
 // 3=9 cancelled on the PIN pad; cancel of a PGTR this terminal approved -> 3=9, of another -> 3=26; delete -> 3=46;
 // otherwise 3=1 approved online with an auth code and a PGTR.
 // Paths: the programs keep writing C:\YESEFT\...; on Linux that lands in their working folder (Root), as one file
-// named "C:\YESEFT\x.txt", or, where MONO_IOMAP maps the open call only, as C:/YESEFT/x.txt. Each answer is written
-// under both names (hard links), so File.Exists and File.OpenText agree in either case.
+// named "C:\YESEFT\x.txt", or, where MONO_IOMAP maps the open call only, as C:/YESEFT/x.txt (File.Exists and
+// File.Delete find the first, Kill the second). Each answer is written as C:/YESEFT/x.txt, and "C:\YESEFT\x.txt" is a
+// symbolic link to it: File.Exists, the read and Kill all reach the one answer, and once it is killed it is gone.
 // Run: mono YesPayTerminal.exe [--root DIR]   (App.config: Root, Card, DeclinedCards)
 using System;
 using System.Collections.Generic;
@@ -33,11 +34,10 @@ namespace YesPayTerminal
         public string Card = ConfigurationManager.AppSettings["Card"] ?? "4929123123123";
         public string[] DeclinedCards = (ConfigurationManager.AppSettings["DeclinedCards"] ?? "").Split(new[] { ',' }, StringSplitOptions.RemoveEmptyEntries);
         readonly HashSet<string> approved = new HashSet<string>();
-        readonly Dictionary<string, string> written = new Dictionary<string, string>();
         int pgtr;
 
         [DllImport("libc", SetLastError = true)]
-        static extern int link(string oldpath, string newpath);
+        static extern int symlink(string target, string linkpath);
 
         // mkdir as named: under MONO_IOMAP, Directory.CreateDirectory would map the backslashes.
         [DllImport("libc", SetLastError = true)]
@@ -72,14 +72,9 @@ namespace YesPayTerminal
 
         string Mapped(string windowsPath) { return Path.Combine(root, windowsPath.Replace('\\', '/')); }
 
-        /// <summary>One pass: answers and removes every request found; drops answers the program has deleted.</summary>
+        /// <summary>One pass: answers and removes every request found.</summary>
         public void AnswerRequests()
         {
-            foreach (var w in written.Where(x => !File.Exists(x.Key)).ToList())
-            {
-                File.Delete(w.Value);
-                written.Remove(w.Key);
-            }
             var requests = new List<KeyValuePair<string, string>>();   // file, Windows path
             foreach (var f in Directory.GetFiles(root))
                 if (Path.GetFileName(f).StartsWith(Folder + @"\")) requests.Add(new KeyValuePair<string, string>(f, Path.GetFileName(f)));
@@ -140,14 +135,13 @@ namespace YesPayTerminal
             Write(Folder + @"\FILE\output.txt", answer.ToString());
         }
 
-        // Writes the answer at its mapped path, then gives it its one-name form too.
+        // Writes the answer at its mapped path, then links its one-name form to it.
         void Write(string windowsPath, string text)
         {
             string mapped = Mapped(windowsPath), literal = Path.Combine(root, windowsPath);
             File.Delete(literal);
             File.WriteAllText(mapped, text);
-            if (link(mapped, literal) != 0) File.Copy(mapped, literal, true);
-            written[literal] = mapped;
+            if (symlink(mapped, literal) != 0) File.Copy(mapped, literal, true);
         }
     }
 }
