@@ -39,6 +39,10 @@ namespace YesPayTerminal
         [DllImport("libc", SetLastError = true)]
         static extern int symlink(string target, string linkpath);
 
+        // unlink as named: under MONO_IOMAP, File.Delete of the link would find the file it points to.
+        [DllImport("libc", SetLastError = true)]
+        static extern int unlink(string path);
+
         // mkdir as named: under MONO_IOMAP, Directory.CreateDirectory would map the backslashes.
         [DllImport("libc", SetLastError = true)]
         static extern int mkdir(string path, int mode);
@@ -139,7 +143,7 @@ namespace YesPayTerminal
         void Write(string windowsPath, string text)
         {
             string mapped = Mapped(windowsPath), literal = Path.Combine(root, windowsPath);
-            File.Delete(literal);
+            unlink(literal);
             File.WriteAllText(mapped, text);
             if (symlink(mapped, literal) != 0) File.Copy(mapped, literal, true);
         }
