@@ -55,14 +55,16 @@ Public Class CardPaymentTests
         box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
     End Sub
 
+    Private ReadOnly answered As New HashSet(Of Form)
+
     ''' <summary>
     ''' Holding this thread, waits for the message box the card screen's status handler opens on CommServer's worker,
-    ''' answers Yes where it asks (else closes it) and returns it as "caption: text".
+    ''' answers Yes where it asks (else closes it) and returns it as "caption: text"; "" when none came in tries looks.
     ''' </summary>
-    Private Function WorkerBox() As String
-        For i As Integer = 1 To 400
+    Private Function WorkerBox(Optional ByVal tries As Integer = 400) As String
+        For i As Integer = 1 To tries
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If f.GetType().Name = "MessageBoxForm" Then
+                If f.GetType().Name = "MessageBoxForm" AndAlso answered.Add(f) Then
                     Dim box As Form = f
                     Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                     box.BeginInvoke(Sub() If yes IsNot Nothing Then yes.PerformClick() Else box.Close())
@@ -76,16 +78,20 @@ Public Class CardPaymentTests
 
     ''' <summary>
     ''' Waits till CommServer's worker behind the card screen has done with the status it raised (after a decline it
-    ''' still prints the void copy and sends the rejection) and has parked itself, as it does after each result.
+    ''' still prints the void copy and sends the rejection) and has parked itself, as it does after each result, for up to
+    ''' 20 seconds; answers any further message box the worker opens meanwhile and returns those boxes.
     ''' </summary>
-    Private Sub WorkerParked(ByVal dlg As Form)
+    Private Function WorkerParked(ByVal dlg As Form) As String
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Dim server As Object = dlg.GetType().GetField("_server", flags).GetValue(dlg)
         Dim worker As Threading.Thread = server.GetType().GetField("FileLookupThread", flags).GetValue(server)
-        While (worker.ThreadState And Threading.ThreadState.Suspended) = 0
-            Threading.Thread.Sleep(50)
-        End While
-    End Sub
+        Dim more As String = ""
+        For i As Integer = 1 To 400
+            If (worker.ThreadState And Threading.ThreadState.Suspended) <> 0 Then Return more
+            more &= WorkerBox(1)
+        Next
+        Return more & " (the worker did not park)"
+    End Function
 
     ''' <summary>Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages.</summary>
     Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String) As List(Of String)
@@ -103,10 +109,8 @@ Public Class CardPaymentTests
                                                                                        ElseIf dlg.Name = "frmTakePaymentCardPresent" Then
                                                                                            Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
                                                                                            said = WorkerBox()
-                                                                                           If said.Contains("declined") Then
-                                                                                               WorkerParked(dlg)
-                                                                                               dlg.Close()
-                                                                                           End If
+                                                                                           If said.Contains("declined") Then said &= WorkerParked(dlg)
+                                                                                           If said = "" OrElse said.Contains("declined") Then dlg.Close()
                                                                                        Else
                                                                                            Ctl(dlg, "txtDiscount").Text = amount
                                                                                            Click(dlg, "cmdOK")
