@@ -15,9 +15,7 @@ Public Class frmActivationCodeRequest
         RequestedActivationforSoftwareType = Trim(cmbSoftware.Text)
         Try
             Dim objWebMethod As New ServiceReference1.GetLicenseVersionV3SoapClient
-            ' Called from a worker: under Mono a web service call made on the form's thread (with its WinForms
-            ' synchronization context) now and then waits for its own answer until it times out.
-            Dim res As String = Threading.Tasks.Task.Run(Function() objWebMethod.MailRequest_ActivationCode_New(Trim(txtBusinessName.Text), Trim(txtCustomerName.Text), Trim(txtEmail.Text), Trim(txtMobile.Text), Trim(txtCountry.Text), RequestedActivationforSoftwareType, UCase(SoftwareType))).GetAwaiter().GetResult()
+            Dim res As String = objWebMethod.MailRequest_ActivationCode_New(Trim(txtBusinessName.Text), Trim(txtCustomerName.Text), Trim(txtEmail.Text), Trim(txtMobile.Text), Trim(txtCountry.Text), RequestedActivationforSoftwareType, UCase(SoftwareType))
             MsgBox(res, MsgBoxStyle.Information, AppTitle)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)

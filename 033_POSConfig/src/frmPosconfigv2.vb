@@ -251,8 +251,7 @@ Public Class frmPosConfigv2
             objWebMethod.Endpoint.Binding.OpenTimeout = New System.TimeSpan(1, 10, 10)
             objWebMethod.Endpoint.Binding.ReceiveTimeout = New System.TimeSpan(1, 10, 10)
             Dim res As String
-            ' Called from a worker, as in frmActivationCodeRequest (Mono).
-            res = Threading.Tasks.Task.Run(Function() objWebMethod.IssueLicenseonActivationCode_NewVersion_New(txtActivationCodeLicense.Text, Trim(Me.txtCompanyName.Text), RequestedActivationforSoftwareType, UCase(SoftwareType))).GetAwaiter().GetResult()
+            res = objWebMethod.IssueLicenseonActivationCode_NewVersion_New(txtActivationCodeLicense.Text, Trim(Me.txtCompanyName.Text), RequestedActivationforSoftwareType, UCase(SoftwareType))
 
             If InStr(res, "@@@") > 0 Then
                 Dim resString() As String = Split(res, "@@@")

@@ -40,9 +40,11 @@ namespace LicenceService
                 using (client)
                 using (var stream = client.GetStream())
                 {
-                    // One request after another on the same connection (the client keeps it alive).
+                    // One request per connection, answered with "Connection: close": under Mono a request sent on a kept-alive
+                    // connection from a thread with a WinForms synchronization context (the wizard's buttons) now and then
+                    // waits for its answer until it times out.
                     string requestLine;
-                    while (!string.IsNullOrEmpty(requestLine = ReadLine(stream)))
+                    if (!string.IsNullOrEmpty(requestLine = ReadLine(stream)))
                     {
                         string soapAction = "", line;
                         int length = 0;
@@ -80,7 +82,7 @@ namespace LicenceService
                             reply = "Licence service stand-in: every request is refused.";
                         }
                         byte[] bytes = Encoding.UTF8.GetBytes(reply);
-                        Write(stream, "HTTP/1.1 200 OK\r\nContent-Type: " + contentType + "\r\nContent-Length: " + bytes.Length + "\r\n\r\n");
+                        Write(stream, "HTTP/1.1 200 OK\r\nContent-Type: " + contentType + "\r\nConnection: close\r\nContent-Length: " + bytes.Length + "\r\n\r\n");
                         stream.Write(bytes, 0, bytes.Length);
                     }
                 }

@@ -128,8 +128,7 @@ Public Class WizardTests
 End Class
 
 ''' <summary>
-''' The licence service stand-in (127.0.0.1:18090) for the wizard's tests, one for the class: a client keeps its
-''' connection to the service open from one test to the next.
+''' The licence service stand-in (127.0.0.1:18090) for the wizard's tests, one for the class.
 ''' </summary>
 Public Class LicenceServiceFixture
     Implements IDisposable
