@@ -81,7 +81,18 @@ Public Class TillSessionTests
                 Answering(Sub()
                               Ctl(f, "txtNumPad").Text = pence
                               CType(Ctl(f, "cmdCard"), Button).PerformClick()
-                          End Sub, Sub(dlg) If TypeOf dlg Is frmdialogForm Then CType(Ctl(dlg, "cmdYes"), Button).PerformClick())
+                          End Sub, Sub(dlg)
+                                       If TypeOf dlg Is frmdialogForm Then
+                                           CType(Ctl(dlg, "cmdYes"), Button).PerformClick()
+                                       Else
+                                           ' The card screen waits for the terminal without end: cancelled after 20 seconds.
+                                           Dim wait As New Timer With {.Interval = 20000, .Enabled = True}
+                                           AddHandler wait.Tick, Sub()
+                                                                     wait.Stop()
+                                                                     If dlg.Visible Then CType(Ctl(dlg, "Btn_CCCancelNow"), Button).PerformClick()
+                                                                 End Sub
+                                       End If
+                                   End Sub)
                 Assert.True(f.gDone)
                 auths.Add(Split(f.gPaymentDetails, "¬¬¬```")(1))
                 f.Dispose()
