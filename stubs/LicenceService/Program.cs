@@ -40,9 +40,8 @@ namespace LicenceService
                 using (client)
                 using (var stream = client.GetStream())
                 {
-                    // One request per connection, answered with "Connection: close": under Mono a request sent on a kept-alive
-                    // connection from a thread with a WinForms synchronization context (the wizard's buttons) now and then
-                    // waits for its answer until it times out.
+                    // One request per connection, answered with "Connection: close": under Mono a request sent again on a
+                    // kept-alive connection now and then leaves its answer unread and times out (the wizard's activation calls).
                     string requestLine;
                     if (!string.IsNullOrEmpty(requestLine = ReadLine(stream)))
                     {
