@@ -14,12 +14,8 @@ Public Class AppointmentTests
     Private ReadOnly Tag As String = (DateTime.Now.Ticks \ 1000 Mod 100000000).ToString()
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
+        StartBehindTheLicenceCheck()
         If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
-        ModColorSchemes.PrcModeSetcolours()
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
-        gUserID = "1001"
         If LoadDataTable("Select Service_Code from Services_Master where Service_Code='S27'").Rows.Count = 0 Then
             ParamExecute("Insert into Services_Master(Service_Code,ServiceName,Vat_Percentage,ServiceTime,Service_BarCode,CommissionPercentage,Is_Deleted) values ('S27','Pedicure',20,30,'S27BC',5,'N')")
             ParamExecute("Insert into Services_Pricing(Service_Code,NumberOfServices,Price,Is_Deleted) values ('S27',1,40,'N')")

@@ -14,12 +14,8 @@ Public Class PaymentTests
     Implements IClassFixture(Of SqlStandInFixture)
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
-        PrcModeSetcolours()
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
+        StartBehindTheLicenceCheck()
         DisableCashRegister = False
-        gUserID = "1001"
         gBranchCode = "BR01"
         ChipandPinActivated = False
         PaymentGateway = ""

@@ -13,11 +13,7 @@ Public Class PromotionTests
     Implements IClassFixture(Of SqlStandInFixture)
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
-        ModColorSchemes.PrcModeSetcolours()
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
-        gUserID = "1001"
+        StartBehindTheLicenceCheck()
         DisableCashRegister = False
     End Sub
 

@@ -18,13 +18,9 @@ Public Class SalesPaymentFaultsTests
     Private Const Cola As String = "5000112548167", Juice As String = "5010029000078"
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
+        StartBehindTheLicenceCheck()
         If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
-        PrcModeSetcolours()
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
         DisableCashRegister = False
-        gUserID = "1001"
         ChipandPinActivated = False
         PaymentGateway = ""
     End Sub

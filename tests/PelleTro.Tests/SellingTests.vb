@@ -14,13 +14,7 @@ Public Class SellingTests
     Implements IClassFixture(Of SqlStandInFixture)
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
-        ModColorSchemes.PrcModeSetcolours()
-        ' The till's settings, read once as the screens' Load reads them; the arrow images that sit beside the
-        ' till's exe are not beside the test host, so the screens take them from the repository.
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
-        gUserID = "1001"
+        StartBehindTheLicenceCheck()
         gSalesModule_AddMiscellaneous = True
         gSalesModule_Discount = True
         ' Prices are keyed in pence (the cash register is on).

@@ -14,11 +14,7 @@ Public Class TillSessionTests
     Implements IClassFixture(Of SqlStandInFixture)
 
     Public Sub New()
-        If Conn.State = 0 Then OpenConnection()
-        ModColorSchemes.PrcModeSetcolours()
-        GetBranchCodeDefined()
-        ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
-        gUserID = "1001"
+        StartBehindTheLicenceCheck()
         gSalesModule_Discount = True
         DisableCashRegister = False
     End Sub
