@@ -22,4 +22,39 @@ Public Module BackOffice
         NewMainScreen = Nothing
         gUserID = ""
     End Sub
+    Public Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Return ParamTable(sql, values).Rows(0)(0)
+    End Function
+
+    Public Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>Types text and Enter into a box, as a scanner does.</summary>
+    Public Sub Enter(ByVal box As Control, ByVal text As String)
+        box.Text = text
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
+    End Sub
+
+    ''' <summary>Answers the number pad with an amount.</summary>
+    Public Sub Pad(ByVal dlg As Form, ByVal amount As String)
+        Ctl(dlg, "txtDiscount").Text = amount
+        Click(dlg, "cmdOK")
+    End Sub
+
+    Public Function Grid(ByVal frm As Form, ByVal name As String) As C1.Win.C1FlexGrid.C1FlexGrid
+        Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
+    End Function
+
+    ''' <summary>The newest of the back office's open child screens of a type.</summary>
+    Public Function Child(Of T As Form)() As T
+        Return NewMainScreen.MdiChildren.OfType(Of T).Last()
+    End Function
+
+    ''' <summary>Signs in (unless the back office is running) and opens Reporting from its menu.</summary>
+    Public Function OpenReports() As frm_AccessReports
+        SignIn()
+        NewMainScreen.mnuReportModule.PerformClick()
+        Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
+    End Function
 End Module

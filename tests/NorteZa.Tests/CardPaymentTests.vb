@@ -42,19 +42,6 @@ Public Class CardPaymentTests
         Directory.Delete(folder, True)
     End Sub
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
-    Private Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
-    Private Sub Enter(ByVal box As Control, ByVal text As String)
-        box.Text = text
-        box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
-    End Sub
-
     Private ReadOnly answered As New HashSet(Of Form)
 
     ''' <summary>

@@ -21,18 +21,6 @@ Public Class MenuScreensTests
         SignOut()
     End Sub
 
-    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Return ParamTable(sql, values).Rows(0)(0)
-    End Function
-
-    Private Function Child(Of T As Form)() As T
-        Return NewMainScreen.MdiChildren.OfType(Of T).Last()
-    End Function
-
-    Private Sub Press(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ExportsWriteTheirFilesIntoTheCsvFolder()
         ' ExporttoCSV makes C:\obsatiaCSV with Directory calls, which MONO_IOMAP does not map: the folder is made here
@@ -55,7 +43,7 @@ Public Class MenuScreensTests
         Dim frm As frmExchangeRateScreen = Child(Of frmExchangeRateScreen)()
         Ctl(frm, "cmbCurrency").Text = "USD"
         Ctl(frm, "txtExchangeRate").Text = ""
-        Dim seen As List(Of String) = Answering(Sub() Press(frm, "cmdSave"))
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
         Assert.Equal(New String() {AppTitle & ": Exchange Rate cannot be Empty "}, seen.ToArray())
         Assert.True(frm.Visible)
         Assert.Equal(0, CInt(Scalar("Select count(*) from ExchangeRates_Log where CurrencyValue='USD'")))
@@ -68,7 +56,7 @@ Public Class MenuScreensTests
         Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(frm, "grdDenominationGrid")
         Assert.Equal("50.00", grid(1, 1))
         grid(1, 2) = 100D
-        Dim seen As List(Of String) = Answering(Sub() Press(frm, "cmdSave"))
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
         Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
         Assert.Equal(100D, getDecimalValue(Scalar("Select CurrencyValue from Currency_HotKeys where CurrencyID=1")))
         Assert.Equal(20D, getDecimalValue(Scalar("Select CurrencyValue from Currency_HotKeys where CurrencyID=2")))
@@ -93,7 +81,7 @@ Public Class MenuScreensTests
         Ctl(frm, "cmbCategoryLevel1").Text = "Groceries"
         Ctl(frm, "cmbUnitOfSale").Text = "Each"
         Ctl(frm, "cmbVatPercentage").Text = "20"
-        Dim seen As List(Of String) = Answering(Sub() Press(frm, "Button2"))
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "Button2"))
         Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
         Assert.Equal(1, CInt(Scalar("Select count(*) from Product_Master where Central_Product_Code=@p0 and Product_Name='Lemonade' and Category_ID1=1", "Q" & Run)))
     End Sub
@@ -102,7 +90,7 @@ Public Class MenuScreensTests
     Public Sub GoodsReturnShowsNoDeadButton()
         NewMainScreen.mnuGoodsReturn.PerformClick()
         Dim shown As New List(Of String)
-        Answering(Sub() Press(NewgrnreturnList, "btnAdd"),
+        Answering(Sub() Click(NewgrnreturnList, "btnAdd"),
                   Sub(dlg)
                       shown.AddRange(From name In {"cmdGetReorderProducts", "cmdDeletefromqueue", "cmdGetAllProducts"} Where Ctl(dlg, name).Visible)
                       dlg.Close()
@@ -119,13 +107,13 @@ Public Class MenuScreensTests
         box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
         CType(Ctl(frm, "cmbTherapistLinkedToSales"), ComboBox).SelectedIndex = 0
         Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
-        Answering(Sub() Press(frm, "cmdTakePayment"), Sub(dlg)
+        Answering(Sub() Click(frm, "cmdTakePayment"), Sub(dlg)
                                                           If dlg.Name = "frmPaymentForm" Then
-                                                              Press(dlg, "cmdCash")
-                                                              Press(dlg, "cmdDone")
+                                                              Click(dlg, "cmdCash")
+                                                              Click(dlg, "cmdDone")
                                                           Else
                                                               Ctl(dlg, "txtDiscount").Text = "1"
-                                                              Press(dlg, "cmdOK")
+                                                              Click(dlg, "cmdOK")
                                                           End If
                                                       End Sub)
         Dim line As DataRow = ParamTable("Select VatAmount,Vat_Percentage,CostPrice,CostPriceFromMaster from Sales_Dtl where Sales_OrderID=@p0", ref).Rows(0)

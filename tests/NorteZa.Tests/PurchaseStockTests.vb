@@ -17,15 +17,10 @@ Public Class PurchaseStockTests
     Private ReadOnly A As String = "A" & Tag
     Private ReadOnly B As String = "B" & Tag
 
-    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Return ParamTable(sql, values).Rows(0)(0)
-    End Function
-
     ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         SignOut()
     End Sub
-
 
     ''' <summary>The supplier and its products A and B, with stock Physical at the shop floor.</summary>
     Private Sub Seed(Optional ByVal stockA As Decimal = 0, Optional ByVal stockB As Decimal = 0)
@@ -50,10 +45,6 @@ Public Class PurchaseStockTests
 
     Private Function Btn(ByVal frm As Form, ByVal name As String) As Button
         Return CType(Ctl(frm, name), Button)
-    End Function
-
-    Private Function Grid(ByVal frm As Form, ByVal name As String) As C1.Win.C1FlexGrid.C1FlexGrid
-        Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
     End Function
 
     ''' <summary>Chooses the combo's item that starts with text.</summary>

@@ -11,13 +11,6 @@ Public Class ReportsTests
 
     Private ReadOnly Spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
 
-    ''' <summary>Logs in to the back office (unless it is running) and opens Reporting from its menu.</summary>
-    Private Function OpenReports() As frm_AccessReports
-        SignIn()
-        NewMainScreen.mnuReportModule.PerformClick()
-        Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
-    End Function
-
     ''' <summary>Presses a Show/Email button; in the report grid that opens, reads its rows and presses Print.</summary>
     Private Function ShowAndPrint(ByVal button As Control, ByRef gridRows As Integer) As List(Of String)
         Dim rows As Integer

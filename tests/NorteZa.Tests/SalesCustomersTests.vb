@@ -16,30 +16,10 @@ Public Class SalesCustomersTests
         End Sub
     End Class
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
     '''<summary>The number GetMaxID gives the table's next record.</summary>
     Private Function NextID(ByVal table As String) As Integer
         Return CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & table & "'"))
     End Function
-
-    Private Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
-    ''' <summary>Types Enter into a box, as a scanner does.</summary>
-    Private Sub Enter(ByVal box As Control, ByVal text As String)
-        box.Text = text
-        box.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
-    End Sub
-
-    ''' <summary>Keys an amount into a number pad and presses OK.</summary>
-    Private Sub Pad(ByVal dlg As Form, ByVal amount As String)
-        Ctl(dlg, "txtDiscount").Text = amount
-        Click(dlg, "cmdOK")
-    End Sub
 
     ''' <summary>Opens the sales screen with P1001 and P1002 rung up (2.30).</summary>
     Private Function RingUpTwoProducts() As Form

@@ -20,40 +20,16 @@ Public Class SeedDataTests
         SignOut()
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Return ParamTable(sql, values).Rows(0)(0)
-    End Function
-
-    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
-    Private Shared Function Grid(ByVal frm As Form, ByVal name As String) As C1.Win.C1FlexGrid.C1FlexGrid
-        Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
-    End Function
-
     Private Shared Function Column(ByVal frm As Form, ByVal name As String, ByVal col As Integer) As List(Of String)
         Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, name)
         Return Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) CStr(g(r, col))).ToList()
     End Function
-
-    ''' <summary>Types text into a box and presses Enter.</summary>
-    Private Shared Sub Enter(ByVal box As Control, ByVal text As String)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
-    End Sub
 
     ''' <summary>Chooses the combo's first item that starts with text.</summary>
     Private Shared Sub Pick(ByVal frm As Form, ByVal name As String, ByVal text As String)
         Dim cmb As ComboBox = CType(Ctl(frm, name), ComboBox)
         cmb.SelectedIndex = cmb.FindString(text)
     End Sub
-
-    ''' <summary>Opens Reporting from the back office's menu.</summary>
-    Private Shared Function OpenReports() As frm_AccessReports
-        NewMainScreen.mnuReportModule.PerformClick()
-        Return Application.OpenForms.OfType(Of frm_AccessReports)().Last()
-    End Function
 
     ''' <summary>In the sales screen's customer search, finds the account and selects it.</summary>
     Private Shared Sub SelectCustomer(ByVal search As Form, ByVal acc As String)

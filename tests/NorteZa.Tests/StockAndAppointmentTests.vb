@@ -23,31 +23,14 @@ Public Class StockAndAppointmentTests
         SignOut()
     End Sub
 
-    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
-        Return ParamTable(sql, values).Rows(0)(0)
-    End Function
-
-    Private Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
     ''' <summary>Raises a control's Click as a mouse click on it does (also on a control laid out hidden).</summary>
     Private Sub Clicked(ByVal c As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
     End Sub
 
-    Private Sub Enter(ByVal box As Control, ByVal text As String)
-        box.Text = text
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
-    End Sub
-
     Private Sub Pick(ByVal box As ComboBox, ByVal text As String)
         box.SelectedIndex = Enumerable.Range(0, box.Items.Count).First(Function(i) CStr(box.Items(i)).StartsWith(text))
     End Sub
-
-    Private Function Child(Of T As Form)() As T
-        Return NewMainScreen.MdiChildren.OfType(Of T).Last()
-    End Function
 
     Private Function Product(ByVal code As String) As String
         ParamExecute("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Vat_Percentage,Cost_Price,Physical_Qty,PopUpNotes,Is_Deleted) values (@p0,@p0,@p0,20,1,0,'','N')", code)
@@ -174,11 +157,6 @@ Public Class StockAndAppointmentTests
         If failed IsNot Nothing Then Throw failed
         Return seen
     End Function
-
-    Private Sub Pad(ByVal dlg As Form, ByVal amount As String)
-        Ctl(dlg, "txtDiscount").Text = amount
-        Click(dlg, "cmdOK")
-    End Sub
 
     <Fact>
     Public Sub AppointmentWithALineDiscountSavesOnceItsReasonIsPicked()
