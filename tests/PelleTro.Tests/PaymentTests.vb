@@ -24,10 +24,6 @@ Public Class PaymentTests
         HASVOUCHERS = ""
     End Sub
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
     ''' <summary>The payment screen for a bill, shown; the keypad is in pence (cash register on).</summary>
     Private Function PaymentScreen(ByVal total As Decimal) As frmPaymentForm_1
         Dim f As New frmPaymentForm_1
@@ -36,11 +32,6 @@ Public Class PaymentTests
         f.Show()
         Return f
     End Function
-
-    Private Sub Pay(ByVal f As frmPaymentForm_1, ByVal pence As String, ByVal button As String)
-        Ctl(f, "txtNumPad").Text = pence
-        CType(Ctl(f, button), Button).PerformClick()
-    End Sub
 
     ''' <summary>Answers the till's own dialogs: the customer-present question and the voucher number.</summary>
     Private Sub AnswerDialogs(ByVal dlg As Form, Optional ByVal voucher As String = "")

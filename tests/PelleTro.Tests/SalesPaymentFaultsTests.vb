@@ -25,29 +25,8 @@ Public Class SalesPaymentFaultsTests
         PaymentGateway = ""
     End Sub
 
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
-    End Sub
-
-    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
     Private Shared Function NewScreen(ByVal name As String) As Form
         Return CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & name)), Form)
-    End Function
-
-    Private Shared Sub Scan(ByVal frm As Form, ByVal code As String)
-        Ctl(frm, "txtProductCode").Text = code
-        Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
-    End Sub
-
-    Private Shared Function Grid(ByVal frm As Form, Optional ByVal name As String = "grdSales") As C1.Win.C1FlexGrid.C1FlexGrid
-        Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
     End Function
 
     ''' <summary>
@@ -88,11 +67,6 @@ Public Class SalesPaymentFaultsTests
         End Try
         Return seen
     End Function
-
-    Private Shared Sub Pay(ByVal f As frmPaymentForm_1, ByVal pence As String, ByVal button As String)
-        Ctl(f, "txtNumPad").Text = pence
-        Click(f, button)
-    End Sub
 
     Private Shared Function Payments(ByVal id As Decimal) As String
         Return String.Join(",", LoadDataTable("Select PaymentType, PaymentDetails, Payment_Amount from Payment_Details where Sales_OrderID=" & id & " order by Payment_Amount desc").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & getStringValue(r(1), True) & " " & Format(CDec(r(2)), "0.00")))

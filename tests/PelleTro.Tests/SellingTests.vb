@@ -43,29 +43,11 @@ Public Class SellingTests
         Return popups
     End Function
 
-    Private Shared Function Grid(ByVal frm As Form) As C1.Win.C1FlexGrid.C1FlexGrid
-        Return CType(Ctl(frm, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid)
-    End Function
-
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
-    End Sub
-
-    ''' <summary>Types a code into the screen's product box and presses Enter.</summary>
-    Private Shared Sub Scan(ByVal frm As Form, ByVal code As String)
-        Ctl(frm, "txtProductCode").Text = code
-        Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
-    End Sub
-
     ''' <summary>Clicks the sale grid's cell (row, col).</summary>
     Private Shared Sub ClickCell(ByVal frm As Form, ByVal row As Integer, ByVal col As Integer)
         Grid(frm).Row = row
         Grid(frm).Col = col
         Raise(Grid(frm), "OnClick", EventArgs.Empty)
-    End Sub
-
-    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
     End Sub
 
     ''' <summary>Enters value on a number pad dialog (frmNumPad / frmNumPadWithDiscount) and presses OK.</summary>
@@ -78,10 +60,6 @@ Public Class SellingTests
 
     Private Shared Function Nett(ByVal frm As Form) As String
         Return Ctl(frm, "lblNettAmounttoPay").Text
-    End Function
-
-    Private Shared Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
     End Function
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>

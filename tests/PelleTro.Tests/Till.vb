@@ -14,4 +14,32 @@ Public Module Till
         ArrowsBackGround = Path.Combine(RepoRoot(), "037_PelleTro", "src", "Images", "Black")
         gUserID = "1001"
     End Sub
+    Public Function Scalar(ByVal sql As String) As Object
+        Return LoadDataTable(sql).Rows(0)(0)
+    End Function
+
+    ''' <summary>Calls a control's protected On... event raiser, as the control does when the event happens.</summary>
+    Public Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {args})
+    End Sub
+
+    Public Sub Click(ByVal frm As Form, ByVal name As String)
+        CType(Ctl(frm, name), Button).PerformClick()
+    End Sub
+
+    ''' <summary>A code and Enter into the sales screen's product box, as a scanner gives them.</summary>
+    Public Sub Scan(ByVal frm As Form, ByVal code As String)
+        Ctl(frm, "txtProductCode").Text = code
+        Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    ''' <summary>Keys an amount in pence on the payment screen's pad and presses a payment button.</summary>
+    Public Sub Pay(ByVal f As frmPaymentForm_1, ByVal pence As String, ByVal button As String)
+        Ctl(f, "txtNumPad").Text = pence
+        Click(f, button)
+    End Sub
+
+    Public Function Grid(ByVal frm As Form, Optional ByVal name As String = "grdSales") As C1.Win.C1FlexGrid.C1FlexGrid
+        Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
+    End Function
 End Module

@@ -18,14 +18,6 @@ Public Class TillScreensTests
         gCustomer_DetailsQuery = "Select Customers.CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
     End Sub
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
-    Private Shared Sub Click(ByVal frm As Form, ByVal name As String)
-        CType(Ctl(frm, name), Button).PerformClick()
-    End Sub
-
     ''' <summary>Types text into a box and presses Enter, as a scanner does.</summary>
     Private Shared Sub Enter(ByVal box As Control, ByVal text As String)
         box.Text = text

@@ -19,10 +19,6 @@ Public Class TillSessionTests
         DisableCashRegister = False
     End Sub
 
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {args})
-    End Sub
-
     <Fact>
     Public Sub SellingSessionOutlastsTheCollectionOfItsDialogs()
         Dim held As Integer = CInt(LoadDataTable("Select count(*) from HoldSales_Mst").Rows(0)(0))

@@ -11,10 +11,6 @@ Imports Xunit
 Public Class TillTests
     Implements IClassFixture(Of SqlStandInFixture)
 
-    Private Function Scalar(ByVal sql As String) As Object
-        Return LoadDataTable(sql).Rows(0)(0)
-    End Function
-
     Public Sub New()
         If Conn.State = 0 Then OpenConnection()
         If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
