@@ -244,7 +244,7 @@ Partial Public Class frmGoodsReceiptConfirmation
                     Else
                         ParamExecute("insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,Location_Code,br_code,Expiry_Date) values (@p0,@p1,@p2,getdate(),@p3,@p4,@p5)", Code, Units, gUserID, Location, sBranchCode, CDate(IIf(IsDate(grdDeliveryNote(i, 17)), grdDeliveryNote(i, 17), "01/01/2050")))
                     End If
-                    ParamExecute("Exec Sp_GrnConfirmation_DeliveryNote @p0,@p1,0,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,0,0", CLng(getDecimalValue(grdDeliveryNote(i, 0))), Code, Delivered, PurOrderCode, GrnNo, Location, Units, IIf(InList, "T", "N"), gUserID, sBranchCode, getDecimalValue(grdDeliveryNote(i, 19)))
+                    ParamExecute("Exec Sp_GrnConfirmation_DeliveryNote @p0,@p1,0,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,0,0", CLng(getDecimalValue(grdDeliveryNote(i, 0))), Code, Delivered, PurOrderCode, GrnNo, Location, Units, IIf(InList, "T", "N"), gUserID, sBranchCode, getDecimalValue(grdDeliveryNote(i, 19)) / IIf(getDecimalValue(grdDeliveryNote(i, 15)) = 0, 1, getDecimalValue(grdDeliveryNote(i, 15))))
                 Next
             Next
             ParamExecute("Update Purchase_Orders set STATUS=@p0,FINISH_FLAG=@p1,ModifiedBy=@p2,ModifiedDateTime=getdate() where PUR_ORDER_CODE=@p3", Status, IIf(AllReceived, "Y", "N"), gUserID, PurOrderCode)

@@ -38,24 +38,20 @@ Partial Public Class frmImportOldData
     End Sub
 
     ''' <summary>
-    ''' Sets each product's stock in this branch from the stock sheet (product code and stock
-    ''' columns), adding the stock row where the product has none.
+    ''' Sets each product's stock at the shop location from the stock sheet (product code and
+    ''' stock columns): the difference goes into the location's stock, the product's stock and
+    ''' its history, as the stock take does.
     ''' </summary>
     Private Sub ImportStock()
         Try
             ExcelConn()
+            Dim ShopLocation As String = getStringValue(ParamScalar("Select Location_Code from Locations_Master where Is_Deleted='N' and ShopFloor='Y'"), True)
             Dim rsStockFile As New ADODB.Recordset
             rsStockFile.Open("Select [Prod Code] as Code,[Stock] as Qty from [Sheet1$] where [Prod Code] is not null", conntemp, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly)
             Do While rsStockFile.EOF = False
-                Dim cmd As New SqlClient.SqlCommand("Update Product_StockList set Quantity=@qty,ModifiedBy=@user,ModifiedDateTime=getdate() where CentralProductCode=@code and br_code=@br")
-                cmd.Parameters.AddWithValue("@qty", getDecimalValue(rsStockFile.Fields("Qty").Value))
-                cmd.Parameters.AddWithValue("@user", getStringValue(gUserID, True))
-                cmd.Parameters.AddWithValue("@code", getStringValue(rsStockFile.Fields("Code").Value, True))
-                cmd.Parameters.AddWithValue("@br", gBranchCode)
-                If ExcuteNonQueryCount(cmd) = 0 Then
-                    cmd.CommandText = "Insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,br_code) values (@code,@qty,@user,getdate(),@br)"
-                    ExcuteNonQueryCount(cmd)
-                End If
+                Dim Code As String = getStringValue(rsStockFile.Fields("Code").Value, True)
+                Dim Diff As Decimal = getDecimalValue(rsStockFile.Fields("Qty").Value) - getDecimalValue(ParamScalar("Select isNull(sum(Quantity),0) from Product_StockList where CentralProductCode=@p0 and Location_Code=@p1", Code, ShopLocation))
+                If Diff <> 0 Then AddOrDeductStock(Code, Diff, ShopLocation, "Stock Take", "Stock Imported")
                 rsStockFile.MoveNext()
             Loop
             rsStockFile.Close()
@@ -64,14 +60,6 @@ Partial Public Class frmImportOldData
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
-
-    Private Function ExcuteNonQueryCount(ByVal cmd As SqlClient.SqlCommand) As Integer
-        Using con As New SqlClient.SqlConnection(sqlstr)
-            con.Open()
-            cmd.Connection = con
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
 
     ''' <summary>
     ''' Adds a supplier with this code (named by its code) when Supplier_Details has none.

@@ -118,6 +118,26 @@ delete from Till_Category_Linking where CategoryId = @CategoryId and TillNo = @T
 insert into Till_Category_Linking (CategoryId, TillNo, Display, ModifiedBy, ModifiedDateTime) values (@CategoryId, @TillNo, @Display, @UserId, getdate());
 GO
 
+-- Import Old Data's Change Codes: a product's code changed from @OldCode to @NewCode in the product and the lists
+-- kept by its code (bar codes, prices, stock and its history, mixed products, groupings, promotions, quick menus).
+CREATE PROCEDURE UpdateCodes @NewCode nvarchar(50), @OldCode nvarchar(50) AS
+update Product_Master set Central_Product_Code = @NewCode where Central_Product_Code = @OldCode;
+update Product_Supplier_BarCodes set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Product_Qty_PriceList set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Product_Qty_PriceList_Branch set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update CustomerType_Product_Qty_PriceList set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Product_StockList set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Stock_Transactions set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Products_mixedProducts set MainCode = @NewCode where MainCode = @OldCode;
+update Products_mixedProducts set Sub_CentralProductCode = @NewCode where Sub_CentralProductCode = @OldCode;
+update Product_MixedProducts set MainCode = @NewCode where MainCode = @OldCode;
+update Product_MixedProducts set Sub_CentralProductCode = @NewCode where Sub_CentralProductCode = @OldCode;
+update Product_DiscountGrouping_Detail set CentralProductCode = @NewCode where CentralProductCode = @OldCode;
+update Promotions_Detail set Buying_CentralProductCode = @NewCode where Buying_CentralProductCode = @OldCode;
+update Promotions_Detail set Getting_CentralProductCode = @NewCode where Getting_CentralProductCode = @OldCode;
+update QuickMenus set Central_product_code = @NewCode where Central_product_code = @OldCode;
+GO
+
 -- Promotions: one master row per promotion, its kind in Type_Of_Promotion ("Discount on Product/s",
 -- "Bundle For Fixed Price", "Free Less Price Products On Purchase"), details per kind.
 CREATE TABLE PromotionsBundle (

@@ -94,6 +94,26 @@ Public Class PurchaseStockTests
         Return CStr(Scalar("Select PUR_ORDER_CODE from Purchase_Orders where SUPPLIER_CODE=@p0", Supplier))
     End Function
 
+    ''' <summary>Receives every line of the order in full on the goods receipt screen (from the list's Add).</summary>
+    Private Function ReceiveAll(ByVal code As String) As List(Of String)
+        NewMainScreen.mnuGRN.PerformClick()
+        Dim list As Form = NewGRNList
+        Dim seen As List(Of String) = Answering(Sub() Btn(list, "btnAdd").PerformClick(),
+            Sub(dlg)
+                Pick(dlg, "cmbSupplierList", Supplier & "-")
+                Pick(dlg, "cmbPurchaseOrderList", code)
+                Btn(dlg, "cmdConfirm").PerformClick()
+                Dim grd = Grid(dlg, "grdDeliveryNote")
+                For r As Integer = 1 To grd.Rows.Count - 1
+                    Edit(grd, r, 10, CStr(grd(r, 9)))
+                Next
+                Btn(dlg, "cmdSave").PerformClick()
+                If dlg.Visible Then dlg.Close()
+            End Sub)
+        list.Close()
+        Return seen
+    End Function
+
     <Fact>
     Public Sub PurchaseOrderForTwoProductsIsSavedAndListed()
         Seed()
@@ -117,27 +137,12 @@ Public Class PurchaseStockTests
     Public Sub GoodsReceiptOfTheOrderPutsBothProductsIntoStock()
         Seed()
         Dim code As String = MakeOrder()
-        NewMainScreen.mnuGRN.PerformClick()
-        Dim list As Form = NewGRNList
-        Dim seen As List(Of String) = Answering(Sub() Btn(list, "btnAdd").PerformClick(),
-            Sub(dlg)
-                Pick(dlg, "cmbSupplierList", Supplier & "-")
-                Pick(dlg, "cmbPurchaseOrderList", code)
-                Btn(dlg, "cmdConfirm").PerformClick()
-                Dim grd = Grid(dlg, "grdDeliveryNote")
-                For r As Integer = 1 To grd.Rows.Count - 1
-                    Edit(grd, r, 10, CStr(grd(r, 9)))
-                Next
-                Btn(dlg, "cmdSave").PerformClick()
-                If dlg.Visible Then dlg.Close()
-            End Sub)
-        Assert.Equal(New String() {"GRN Process Successfully Done"}, Texts(seen))
+        Assert.Equal(New String() {"GRN Process Successfully Done"}, Texts(ReceiveAll(code)))
         Assert.Equal(24D, Stock(A))
         Assert.Equal(10D, Stock(B))
         Assert.Equal(24D, getDecimalValue(Scalar("Select Quantity from Product_StockList where CentralProductCode=@p0 and Location_Code='SHOP'", A)))
         Assert.Equal("Full Order Received", Scalar("Select STATUS from Purchase_Orders where PUR_ORDER_CODE=@p0", code))
         Assert.Equal(0D, getDecimalValue(Scalar("Select BackOrder_Qty from Product_Master where Central_Product_Code=@p0", A)))
-        list.Close()
     End Sub
 
     <Fact>

@@ -82,28 +82,49 @@ Public Class StockAndAppointmentTests
         Assert.Contains("L" & Tag & " 4", shown)
     End Sub
 
-    <Fact>
-    Public Sub ImportOldDataSetsTheStockOfTwoProductsFromTheWorkbook()
-        Dim a As String = Product("IA" & Tag), b As String = Product("IB" & Tag)
-        ParamExecute("Insert into Product_StockList (CentralProductCode,Quantity,br_code) values (@p0,3,@p1)", a, gBranchCode)
-        ' The ImportStock data source names the workbook, as the form asks the user to set it up.
+    ''' <summary>
+    ''' Runs action with the ImportStock data source (the form asks the user to set it up) naming a workbook of one sheet
+    ''' of these rows.
+    ''' </summary>
+    Private Sub OnWorkbook(ByVal rows As Object()(), ByVal action As Action)
         Dim book As String = Path.Combine(Path.GetTempPath(), "StockFile" & Tag & ".xlsx"), ini As String = Path.GetTempFileName()
-        Workbook.Save(book, New List(Of KeyValuePair(Of String, Object()())) From {New KeyValuePair(Of String, Object()())("Sheet1", New Object()() {
-            New Object() {"Prod Code", "Description", "Stock"}, New Object() {a, "A", 12}, New Object() {b, "B", 7}, New Object() {Nothing, "no code", 9}})})
+        Workbook.Save(book, New List(Of KeyValuePair(Of String, Object()())) From {New KeyValuePair(Of String, Object()())("Sheet1", rows)})
         File.WriteAllText(ini, "[ImportStock]" & vbLf & "Driver=Microsoft Excel Driver (*.xls)" & vbLf & "DBQ=" & book & vbLf)
         Environment.SetEnvironmentVariable("ODBCINI", ini)
         Try
-            NewMainScreen.MenuItem1.PerformClick()
-            Dim frm As frmImportOldData = Child(Of frmImportOldData)()
-            ' The shop's own branch code, so the import's branch change leaves it as it is.
-            Ctl(frm, "txtBrCode").Text = gBranchCode
-            Dim seen As List(Of String) = Answering(Sub() Clicked(Ctl(frm, "Button1")))
-            Assert.Equal(New String() {AppTitle & ": Stock Imported Successfully"}, seen.ToArray())
+            action()
         Finally
             Environment.SetEnvironmentVariable("ODBCINI", Nothing)
         End Try
-        Assert.Equal(12D, getDecimalValue(Scalar("Select sum(Quantity) from Product_StockList where CentralProductCode=@p0 and br_code=@p1", a, gBranchCode)))
-        Assert.Equal(7D, getDecimalValue(Scalar("Select sum(Quantity) from Product_StockList where CentralProductCode=@p0 and br_code=@p1", b, gBranchCode)))
+    End Sub
+
+    <Fact>
+    Public Sub ImportOldDataSetsTheStockOfTwoProductsFromTheWorkbook()
+        Dim a As String = Product("IA" & Tag), b As String = Product("IB" & Tag)
+        AddOrDeductStock(a, 3, "SHOP", "Stock In", "test")
+        OnWorkbook(New Object()() {New Object() {"Prod Code", "Description", "Stock"}, New Object() {a, "A", 12}, New Object() {b, "B", 7}, New Object() {Nothing, "no code", 9}},
+                   Sub()
+                       NewMainScreen.MenuItem1.PerformClick()
+                       Dim frm As frmImportOldData = Child(Of frmImportOldData)()
+                       ' The shop's own branch code, so the import's branch change leaves it as it is.
+                       Ctl(frm, "txtBrCode").Text = gBranchCode
+                       Dim seen As List(Of String) = Answering(Sub() Clicked(Ctl(frm, "Button1")))
+                       Assert.Equal(New String() {AppTitle & ": Stock Imported Successfully"}, seen.ToArray())
+                   End Sub)
+        ' One stock row each, at the shop location, and the stock the product screen shows.
+        NewMainScreen.mnuProducts.PerformClick()
+        Dim list As Form = NewProductsList, rows As C1.Win.C1FlexGrid.C1FlexGrid = Grid(list, "grdProductsList")
+        For Each p As Object() In {New Object() {a, 12D}, New Object() {b, 7D}}
+            Assert.Equal(CDec(p(1)), getDecimalValue(Scalar("Select sum(Quantity) from Product_StockList where CentralProductCode=@p0 and Location_Code='SHOP'", p(0))))
+            Assert.Equal(1, CInt(Scalar("Select count(*) from Product_StockList where CentralProductCode=@p0", p(0))))
+            rows.Select(Enumerable.Range(1, rows.Rows.Count - 1).First(Function(r) CStr(rows(r, 0)) = p(0)), 2)
+            Dim shown As String = ""
+            Answering(Sub() Click(list, "btnModify"), Sub(dlg)
+                                                          shown = Ctl(dlg, "lblCurrentStock").Text
+                                                          dlg.Close()
+                                                      End Sub)
+            Assert.Equal(CDec(p(1)), getDecimalValue(shown))
+        Next
     End Sub
 
     <Fact>
