@@ -402,10 +402,10 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Writes the products to a CSV file for the weighing scale's program to read.
+    ''' Writes the products marked for the weighing scale, with their scale department, to a CSV file for the weighing scale's program to read.
     ''' </summary>
     Private Sub mnuCreateWeighingScaleExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCreateWeighingScaleExport.Click
-        If ExporttoCSV("WeighingScale.csv", "Select * from Product_Master where is_Deleted='N' order by Central_Product_Code", True) Then
+        If ExporttoCSV("WeighingScale.csv", "Select * from Product_Master where is_Deleted='N' and ExporttoWeighingScale=1 order by Central_Product_Code", True) Then
             MsgBox("Weighing scale file created", MsgBoxStyle.Information, AppTitle)
         End If
     End Sub

@@ -62,6 +62,9 @@ ALTER TABLE Promotions_Master ADD COLUMN ModifiedDateTime datetime;
 ALTER TABLE Promotions_Master ADD COLUMN Br_Code nvarchar(20);
 
 INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Each', 'Single item', 'N');
+INSERT INTO Unit_Of_Measure (Unit_Name, Description, Is_Deleted) VALUES ('Kg', 'Kilogram', 'N');
+-- The seeded products' unit of sale: the unit the product screen lists, by the Unit_Id it writes.
+UPDATE Product_Master SET UnitOfSale = (SELECT u.Unit_Id FROM Unit_Of_Measure u WHERE u.Unit_Name = Product_Master.UnitOfProduct);
 
 CREATE TABLE Product_Categories_Level3 (
     Category_Id3 int, Category_Name3 nvarchar(50), Description3 nvarchar(255), Category_ID2 int, Category_ID1 int,

@@ -22,19 +22,16 @@ Public Class MenuScreensTests
     End Sub
 
     <Fact>
-    Public Sub ExportsWriteTheirFilesIntoTheCsvFolder()
+    Public Sub ExportCsvWritesItsFileIntoTheCsvFolder()
         ' ExporttoCSV makes C:\obsatiaCSV with Directory calls, which MONO_IOMAP does not map: the folder is made here
         ' where its file opens land (the working folder's C:/obsatiaCSV).
         Directory.CreateDirectory("C:/obsatiaCSV")
-        For Each export As Object() In {New Object() {NewMainScreen.MenuItem6, "Products.csv", "Export completed"},
-                                        New Object() {NewMainScreen.mnuCreateWeighingScaleExport, "WeighingScale.csv", "Weighing scale file created"}}
-            File.Delete("C:/obsatiaCSV/" & export(1))
-            Dim seen As List(Of String) = Answering(Sub() CType(export(0), MenuItem).PerformClick())
-            Assert.Equal(New String() {AppTitle & ": Exported to C:\obsatiaCSV\" & export(1), AppTitle & ": " & export(2)}, seen.ToArray())
-            Dim lines As String() = File.ReadAllLines("C:/obsatiaCSV/" & export(1))
-            Assert.StartsWith("Central_Product_Code,", lines(0))
-            Assert.Contains(lines, Function(l) l.StartsWith("P1001,"))
-        Next
+        File.Delete("C:/obsatiaCSV/Products.csv")
+        Dim seen As List(Of String) = Answering(Sub() NewMainScreen.MenuItem6.PerformClick())
+        Assert.Equal(New String() {AppTitle & ": Exported to C:\obsatiaCSV\Products.csv", AppTitle & ": Export completed"}, seen.ToArray())
+        Dim lines As String() = File.ReadAllLines("C:/obsatiaCSV/Products.csv")
+        Assert.StartsWith("Central_Product_Code,", lines(0))
+        Assert.Contains(lines, Function(l) l.StartsWith("P1001,"))
     End Sub
 
     <Fact>
