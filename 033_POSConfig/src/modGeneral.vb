@@ -32,6 +32,9 @@ Public Module modGeneral
     ''' says setup is done; Mono then disposes the form before Run shows it, which ends the run here.
     ''' </summary>
     Public Sub Main()
+        ' No WinForms context on this thread: under Mono 6.8 the forms' synchronous WCF licence calls
+        ' post their answer's continuation to it, while this thread is blocked in the call (deadlock).
+        WindowsFormsSynchronizationContext.AutoInstall = False
         Dim frm As New frmPosConfigv2
         Try
             Application.Run(frm)

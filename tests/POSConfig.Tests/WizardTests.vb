@@ -18,6 +18,8 @@ Public Class WizardTests
 
     Private Shared Function NewWizard() As frmPosConfigv2
         SoftwareType = "QUARIREN"
+        ' As modGeneral.Main: no WinForms context, or the licence calls deadlock under Mono.
+        WindowsFormsSynchronizationContext.AutoInstall = False
         Dim frm As New frmPosConfigv2
         Ctl(frm, "txtCompanyName").Text = "Test Shop"
         For i As Integer = 1 To 5
