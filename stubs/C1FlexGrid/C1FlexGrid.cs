@@ -89,6 +89,7 @@ namespace C1.Win.C1FlexGrid
             Column c = cols[col];
             if (value == DBNull.Value) value = null;
             if (value != null && c.DataType != null && row >= rows.Fixed) value = ConvertTo(value, c.DataType);
+            if (value == Unconvertible) return false;
             object old;
             r.Values.TryGetValue(c, out old);
             r.Values[c] = value;
@@ -99,6 +100,9 @@ namespace C1.Win.C1FlexGrid
             }
             return true;
         }
+
+        // What ConvertTo gives for a value the column's DataType can't hold: the cell keeps its value.
+        static readonly object Unconvertible = new object();
 
         static object ConvertTo(object value, Type type)
         {
@@ -116,7 +120,7 @@ namespace C1.Win.C1FlexGrid
             }
             catch (Exception)
             {
-                return value;
+                return Unconvertible;
             }
         }
 
