@@ -351,11 +351,11 @@ Partial Public Class frmPaymentForm_1
             frmdialog.setButtonColors = True
             frmdialog.DIALOGINPUTS("Please select Card Transaction Type?", True, "Customer Present", True, "Customer Not Present", True)
             frmdialog.ShowDialog()
-            If UCase(frmdialog.ReturnedString) = "CANCEL" Then Exit Sub
+            If UCase(frmdialog.ReturnedString) = "CANCEL" Then CC.Timer1.Dispose() : Exit Sub
             If frmdialog.ReturnedString = "Customer Not Present" Then
                 Dim CNP As New frmCustomerNotPresent
                 CNP.ShowDialog()
-                If CNP.VALIDATE1 = False Then Exit Sub
+                If CNP.VALIDATE1 = False Then CC.Timer1.Dispose() : Exit Sub
                 CC.CallingfromCNP = True
                 CC.CNP = "1"
                 CC.Transype = IIf(Refund, "CNPR", "CNPS")
