@@ -216,7 +216,13 @@ Public Class TillScreensTests
                              CType(dlg, frmProductSalesSearch).searchstr = "P1002¬~"
                              dlg.Close()
                          ElseIf TypeOf dlg Is frmLinkBarCodetoProduct AndAlso Ctl(dlg, "txtProductCode").Text = "" Then
-                             dlg.BeginInvoke(Sub() answer(dlg))
+                             ' Again once the search is answered; a BeginInvoke loop would starve the answering timer.
+                             Dim again As New System.Windows.Forms.Timer With {.Interval = 100}
+                             AddHandler again.Tick, Sub()
+                                                        again.Dispose()
+                                                        answer(dlg)
+                                                    End Sub
+                             again.Start()
                          ElseIf TypeOf dlg Is frmLinkBarCodetoProduct Then
                              seen.Add(Ctl(dlg, "txtBarCode").Text & " " & Ctl(dlg, "txtProductCode").Text)
                              Ctl(dlg, "txtNumberOfItems").Text = "1"
