@@ -51,11 +51,18 @@ Public Class CardPaymentTests
     Private Function WorkerBox(Optional ByVal tries As Integer = 400) As String
         For i As Integer = 1 To tries
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If f.GetType().Name = "MessageBoxForm" AndAlso answered.Add(f) Then
+                If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso answered.Add(f) Then
                     Dim box As Form = f
                     Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                    WorkerBox = box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
                     box.BeginInvoke(Sub() If yes IsNot Nothing Then yes.PerformClick() Else box.Close())
-                    Return box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                    ' Off its message loop till the box has gone: polling the display, this thread could take the
+                    ' worker's wake-up for that call under Mono, and the worker would wait on without end.
+                    For j As Integer = 1 To 100
+                        If Not Application.OpenForms.Cast(Of Form).Contains(box) Then Exit For
+                        Threading.Thread.Sleep(50)
+                    Next
+                    Exit Function
                 End If
             Next
             Threading.Thread.Sleep(50)
