@@ -51,7 +51,7 @@ Public Class CardPaymentTests
     Private Function WorkerBox(Optional ByVal tries As Integer = 400) As String
         For i As Integer = 1 To tries
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso answered.Add(f) Then
+                If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso answered.Add(f) Then
                     Dim box As Form = f
                     Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                     WorkerBox = box.Text & ": " & CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
