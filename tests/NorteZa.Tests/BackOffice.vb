@@ -46,6 +46,17 @@ Public Module BackOffice
         Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
     End Function
 
+    ''' <summary>
+    ''' Opens the product code from the products list (Products menu) with Modify; onScreen gets the product screen. The
+    ''' messages shown.
+    ''' </summary>
+    Public Function ModifyProduct(ByVal code As String, ByVal onScreen As Action(Of Form)) As List(Of String)
+        NewMainScreen.mnuProducts.PerformClick()
+        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(NewProductsList, "grdProductsList")
+        g.Select(Enumerable.Range(1, g.Rows.Count - 1).First(Function(r) CStr(g(r, 0)) = code), 2)
+        Return Answering(Sub() Click(NewProductsList, "btnModify"), onScreen)
+    End Function
+
     ''' <summary>The newest of the back office's open child screens of a type.</summary>
     Public Function Child(Of T As Form)() As T
         Return NewMainScreen.MdiChildren.OfType(Of T).Last()

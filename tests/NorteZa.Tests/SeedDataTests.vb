@@ -77,17 +77,14 @@ Public Class SeedDataTests
 
     <Fact>
     Public Sub SeededProductOpensForModifyOnTheMultiCurrencyProductScreen()
-        NewMainScreen.mnuProducts.PerformClick()
-        Dim list As Form = NewProductsList
-        Grid(list, "grdProductsList").Select(Column(list, "grdProductsList", 0).IndexOf("P1001") + 1, 2)
         Dim cost As String = ""
         gMultiCurrency = True
         Try
-            Assert.Empty(Answering(Sub() Click(list, "btnModify"), Sub(dlg)
-                                                                       Assert.IsType(Of frmProducts_MultiCurrency)(dlg)
-                                                                       cost = Ctl(dlg, "txtCostPrice").Text
-                                                                       dlg.Close()
-                                                                   End Sub))
+            Assert.Empty(ModifyProduct("P1001", Sub(dlg)
+                                                    Assert.IsType(Of frmProducts_MultiCurrency)(dlg)
+                                                    cost = Ctl(dlg, "txtCostPrice").Text
+                                                    dlg.Close()
+                                                End Sub))
         Finally
             gMultiCurrency = False
         End Try

@@ -112,17 +112,14 @@ Public Class StockAndAppointmentTests
                        Assert.Equal(New String() {AppTitle & ": Stock Imported Successfully"}, seen.ToArray())
                    End Sub)
         ' One stock row each, at the shop location, and the stock the product screen shows.
-        NewMainScreen.mnuProducts.PerformClick()
-        Dim list As Form = NewProductsList, rows As C1.Win.C1FlexGrid.C1FlexGrid = Grid(list, "grdProductsList")
         For Each p As Object() In {New Object() {a, 12D}, New Object() {b, 7D}}
             Assert.Equal(CDec(p(1)), getDecimalValue(Scalar("Select sum(Quantity) from Product_StockList where CentralProductCode=@p0 and Location_Code='SHOP'", p(0))))
             Assert.Equal(1, CInt(Scalar("Select count(*) from Product_StockList where CentralProductCode=@p0", p(0))))
-            rows.Select(Enumerable.Range(1, rows.Rows.Count - 1).First(Function(r) CStr(rows(r, 0)) = p(0)), 2)
             Dim shown As String = ""
-            Answering(Sub() Click(list, "btnModify"), Sub(dlg)
-                                                          shown = Ctl(dlg, "lblCurrentStock").Text
-                                                          dlg.Close()
-                                                      End Sub)
+            ModifyProduct(p(0), Sub(dlg)
+                                    shown = Ctl(dlg, "lblCurrentStock").Text
+                                    dlg.Close()
+                                End Sub)
             Assert.Equal(CDec(p(1)), getDecimalValue(shown))
         Next
     End Sub

@@ -2,34 +2,16 @@ Imports System.IO
 Imports NorteZa
 Imports Xunit
 
-''' <summary>
-''' Issue 34's weighing-scale export and seeded-product jobs through the back office's screens, on the database as
-''' database/schema builds it, logged in as 1001.
-''' </summary>
-Public Class WeighingScaleExportAndSeededProductTests
-    Implements IClassFixture(Of SqlStandInFixture), IDisposable
+' Issue 34's weighing-scale export, seeded-product and typed-grid-cell jobs through the back office's screens, on the
+' database as database/schema builds it, logged in as 1001 (the other parts of this class).
 
-    Public Sub New()
-        SignIn()
-    End Sub
-
-    ''' <summary>Each test ends with the back office closed and nobody signed in, as the next one expects.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        SignOut()
-    End Sub
-
-    ''' <summary>
-    ''' Opens the product code from the products list on the product screen, which onScreen fills and saves (closed
-    ''' if the save leaves it open); the messages shown.
-    ''' </summary>
+Partial Public Class MenuScreensTests
+    ''' <summary>The product code on the product screen, which onScreen fills and saves (closed if the save leaves it open); the messages shown.</summary>
     Private Shared Function SaveProduct(ByVal code As String, ByVal onScreen As Action(Of Form)) As String()
-        NewMainScreen.mnuProducts.PerformClick()
-        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(NewProductsList, "grdProductsList")
-        g.Select(Enumerable.Range(1, g.Rows.Count - 1).First(Function(r) CStr(g(r, 0)) = code), 2)
-        Return Answering(Sub() Click(NewProductsList, "btnModify"), Sub(dlg)
-                                                                      onScreen(dlg)
-                                                                      If dlg.Visible Then dlg.Close()
-                                                                  End Sub).ToArray()
+        Return ModifyProduct(code, Sub(dlg)
+                                       onScreen(dlg)
+                                       If dlg.Visible Then dlg.Close()
+                                   End Sub).ToArray()
     End Function
 
     <Fact>
@@ -61,5 +43,20 @@ Public Class WeighingScaleExportAndSeededProductTests
         Dim before As Object() = ParamTable(Product).Rows(0).ItemArray
         Assert.Equal({AppTitle & ": " & RecordUpdated}, SaveProduct("P1001", Sub(dlg) Click(dlg, "Button2")))
         Assert.Equal(before, ParamTable(Product).Rows(0).ItemArray)
+    End Sub
+
+    <Fact>
+    Public Sub TextTypedIntoTheDenominationValueLeavesTheOldValueAndSaves()
+        NewMainScreen.mnuDisplayPaymentDenominations.PerformClick()
+        Dim frm As frmPaymentScreenCashDenominations = Child(Of frmPaymentScreenCashDenominations)()
+        Dim grd As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdDenominationGrid")
+        grd.Select(1, 2)
+        grd.StartEditing(1, 2)
+        grd.Editor.Text = "abc"
+        grd.FinishEditing(False)
+        Assert.Equal(50D, CDec(grd(1, 2)))
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdSave"))
+        Assert.Equal(New String() {AppTitle & ": " & RecordUpdated}, seen.ToArray())
+        Assert.Equal(50D, getDecimalValue(Scalar("Select CurrencyValue from Currency_HotKeys where CurrencyID=1")))
     End Sub
 End Class

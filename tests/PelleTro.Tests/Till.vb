@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports PelleTro
 
@@ -31,6 +32,39 @@ Public Module Till
     Public Sub Scan(ByVal frm As Form, ByVal code As String)
         Ctl(frm, "txtProductCode").Text = code
         Raise(Ctl(frm, "txtProductCode"), "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+    End Sub
+
+    ''' <summary>
+    ''' Runs body with the till on the YESPAY gateway in a fresh working folder (where C:\YESEFT lands), answered by the
+    ''' YesPay terminal stand-in; the gateway and the working folder are put back after.
+    ''' </summary>
+    Public Sub OnYesPayTerminal(ByVal body As Action)
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "yespay-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim terminal As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/YesPayTerminal/bin/Debug/YesPayTerminal.exe") & """ --root """ & folder & """") With {.UseShellExecute = False})
+        Dim before As String = Directory.GetCurrentDirectory()
+        Try
+            Directory.SetCurrentDirectory(folder)
+            Threading.Thread.Sleep(1500)
+            ChipandPinActivated = True
+            PaymentGateway = "YESPAY"
+            DONOTASKFORCUSTOMERPRESENTORNOT_YESPAY = ""
+            body()
+        Finally
+            ChipandPinActivated = False
+            PaymentGateway = ""
+            Directory.SetCurrentDirectory(before)
+            If Not terminal.HasExited Then terminal.Kill()
+        End Try
+    End Sub
+
+    ''' <summary>The card screen waits for the terminal without end: its Cancel is pressed after 20 seconds.</summary>
+    Public Sub CancelLater(ByVal cardScreen As Form)
+        Dim wait As New Timer With {.Interval = 20000, .Enabled = True}
+        AddHandler wait.Tick, Sub()
+                                  wait.Stop()
+                                  If cardScreen.Visible Then Click(cardScreen, "Btn_Cancel")
+                              End Sub
     End Sub
 
     ''' <summary>Keys an amount in pence on the payment screen's pad and presses a payment button.</summary>

@@ -55,46 +55,23 @@ Public Class TillSessionTests
 
     <Fact>
     Public Sub TwoYesPayCardPaymentsInARowTakeTheirOwnAuthorisations()
-        ' C:\YESEFT lands in the working folder: a fresh one, answered by the YesPay terminal stand-in.
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "yespay-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
-        Dim terminal As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(RepoRoot(), "stubs/YesPayTerminal/bin/Debug/YesPayTerminal.exe") & """ --root """ & folder & """") With {.UseShellExecute = False})
-        Dim before As String = Directory.GetCurrentDirectory()
-        Directory.SetCurrentDirectory(folder)
         Dim auths As New List(Of String)
-        Try
-            Threading.Thread.Sleep(1500)
-            ChipandPinActivated = True
-            PaymentGateway = "YESPAY"
-            DONOTASKFORCUSTOMERPRESENTORNOT_YESPAY = ""
-            For Each pence As String In New String() {"321", "432"}
-                Dim f As New frmPaymentForm_1 With {.gPaymentCalledFrom = "Sales Payment", .gTotalBillAmt = CDec(pence) / 100}
-                f.Show()
-                Answering(Sub()
-                              Ctl(f, "txtNumPad").Text = pence
-                              CType(Ctl(f, "cmdCard"), Button).PerformClick()
-                          End Sub, Sub(dlg)
-                                       If TypeOf dlg Is frmdialogForm Then
-                                           CType(Ctl(dlg, "cmdYes"), Button).PerformClick()
-                                       Else
-                                           ' The card screen waits for the terminal without end: cancelled after 20 seconds.
-                                           Dim wait As New Timer With {.Interval = 20000, .Enabled = True}
-                                           AddHandler wait.Tick, Sub()
-                                                                     wait.Stop()
-                                                                     If dlg.Visible Then CType(Ctl(dlg, "Btn_CCCancelNow"), Button).PerformClick()
-                                                                 End Sub
-                                       End If
-                                   End Sub)
-                Assert.True(f.gDone)
-                auths.Add(Split(f.gPaymentDetails, "¬¬¬```")(1))
-                f.Dispose()
-            Next
-        Finally
-            ChipandPinActivated = False
-            PaymentGateway = ""
-            Directory.SetCurrentDirectory(before)
-            If Not terminal.HasExited Then terminal.Kill()
-        End Try
+        OnYesPayTerminal(Sub()
+                             For Each pence As String In New String() {"321", "432"}
+                                 Dim f As New frmPaymentForm_1 With {.gPaymentCalledFrom = "Sales Payment", .gTotalBillAmt = CDec(pence) / 100}
+                                 f.Show()
+                                 Answering(Sub() Pay(f, pence, "cmdCard"), Sub(dlg)
+                                                                              If TypeOf dlg Is frmdialogForm Then
+                                                                                  Click(dlg, "cmdYes")
+                                                                              Else
+                                                                                  CancelLater(dlg)
+                                                                              End If
+                                                                          End Sub)
+                                 Assert.True(f.gDone)
+                                 auths.Add(Split(f.gPaymentDetails, "¬¬¬```")(1))
+                                 f.Dispose()
+                             Next
+                         End Sub)
         Assert.Matches("^\d{6}$", auths(0))
         Assert.Matches("^\d{6}$", auths(1))
         Assert.NotEqual(auths(0), auths(1))
