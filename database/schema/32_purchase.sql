@@ -234,11 +234,12 @@ FROM Product_Supplier_BarCodes b INNER JOIN Product_Master p ON p.Central_Produc
 LEFT JOIN Supplier_Details s ON s.Supplier_Code = b.Supplier_Code
 WHERE b.Is_Deleted = 'N' AND p.Is_Deleted = 'N';
 
--- What may be returned to a supplier, one unit at the supplier's price.
+-- What may be returned to a supplier, at the cost of one unit of sale: the supplier's price over its units per case
+-- (times 1.0: SQLite divides two whole numbers to a whole number).
 CREATE VIEW View_GrvProductDtl AS
 SELECT b.Supplier_Code, p.Central_Product_Code, p.Product_Description, b.Supplier_Product_Code, '' AS Notes,
-    coalesce(p.Physical_Qty, 0) AS Physical_Qty, coalesce(b.Purchase_Price, coalesce(p.Cost_Price, 0)) AS CostPrice,
-    0 AS LinePrice, coalesce(b.Vat_Percentage, coalesce(p.Vat_Percentage, 0)) AS Vat_Percentage, 0 AS LineVAT, 0 AS LineIncVAT
+    coalesce(p.Physical_Qty, 0) AS Physical_Qty, coalesce(b.Purchase_Price * 1.0 / CASE WHEN b.Unit_Of_Sale_Equivalent > 0 THEN b.Unit_Of_Sale_Equivalent ELSE 1 END,
+    coalesce(p.Cost_Price, 0)) AS CostPrice, 0 AS LinePrice, coalesce(b.Vat_Percentage, coalesce(p.Vat_Percentage, 0)) AS Vat_Percentage, 0 AS LineVAT, 0 AS LineIncVAT
 FROM Product_Supplier_BarCodes b INNER JOIN Product_Master p ON p.Central_Product_Code = b.CentralProductCode
 WHERE b.Is_Deleted = 'N' AND p.Is_Deleted = 'N';
 

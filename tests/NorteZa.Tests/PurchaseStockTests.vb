@@ -168,20 +168,30 @@ Public Class PurchaseStockTests
 
     <Fact>
     Public Sub GoodsReturnTakesStockBack()
-        Seed(5)
+        Seed(5, 5)
+        ' Issue 37's links: A at 4.80 for a case of 12, B at 5.40 for a case of 6.
+        ParamExecute("Update Product_Supplier_BarCodes set Purchase_Price=@p1,Unit_Of_Sale_Equivalent=@p2 where CentralProductCode=@p0", A, 4.8D, 12)
+        ParamExecute("Update Product_Supplier_BarCodes set Purchase_Price=@p1,Unit_Of_Sale_Equivalent=@p2 where CentralProductCode=@p0", B, 5.4D, 6)
         NewMainScreen.mnuGoodsReturn.PerformClick()
         Dim list As Form = NewgrnreturnList
         Dim seen As List(Of String) = Answering(Sub() Btn(list, "btnAdd").PerformClick(),
             Sub(dlg)
                 Pick(dlg, "cmbSupplierList", Supplier & "-")
                 Btn(dlg, "btnShow").PerformClick()
-                Edit(Grid(dlg, "grdPurchaseOrderList"), 1, 8, "2")
+                Dim grd = Grid(dlg, "grdPurchaseOrderList")
+                Edit(grd, Codes(grd, 2).IndexOf(A) + 1, 8, "3")
+                Edit(grd, Codes(grd, 2).IndexOf(B) + 1, 8, "2")
                 Btn(dlg, "cmdSave").PerformClick()
                 If dlg.Visible Then dlg.Close()
             End Sub)
         Assert.Equal(New String() {"Entry Saved"}, Texts(seen))
-        Assert.Equal(3D, Stock(A))
-        Assert.Equal(3D, getDecimalValue(Scalar("Select Quantity from Product_StockList where CentralProductCode=@p0 and Location_Code='SHOP'", A)))
+        Assert.Equal(2D, Stock(A))
+        Assert.Equal(3D, Stock(B))
+        Assert.Equal(2D, getDecimalValue(Scalar("Select Quantity from Product_StockList where CentralProductCode=@p0 and Location_Code='SHOP'", A)))
+        ' Each unit at its case price over the units per case: 3 x 0.40 and 2 x 0.90, VAT 20% on both.
+        Dim lines As DataTable = ParamTable("Select COST_PRICE,TOTAL_COST from GoodsReturn_Dtl where CENTRALPRODUCTCODE in (@p0,@p1) order by CENTRALPRODUCTCODE", A, B)
+        Assert.Equal({0.4D, 1.2D, 0.9D, 1.8D}, lines.Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray.Select(Function(v) getDecimalValue(v))).ToArray())
+        Assert.Equal({3D, 0.6D, 3.6D}, ParamTable("Select TotalEx_VAT,Total_VAT,TotalInc_VAT from GoodsReturn_Mst where SUPPLIER_CODE=@p0", Supplier).Rows(0).ItemArray.Select(Function(v) getDecimalValue(v)).ToArray())
         Assert.Equal(1, CInt(Scalar("Select count(*) from GoodsReturn_Mst where SUPPLIER_CODE=@p0", Supplier)))
         list.Close()
     End Sub
