@@ -81,12 +81,7 @@ Public Module Support
         Cursor.Position = New Drawing.Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim open As Form()
-                               ' Mono adds and removes forms under this lock, other threads' message boxes too; unlocked it can throw.
-                               SyncLock Application.OpenForms
-                                   open = Application.OpenForms.Cast(Of Form).ToArray()
-                               End SyncLock
-                               For Each f As Form In open
+                               For Each f As Form In OpenForms()
                                    If f.GetType().Name = "MessageBoxForm" Then
                                        Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(f.Text & ": " & CStr(text.GetValue(f)))
@@ -105,6 +100,16 @@ Public Module Support
             t.Dispose()
         End Try
         Return seen
+    End Function
+
+    ''' <summary>
+    ''' The open forms, taken under the lock Mono adds and removes them under: other threads' message boxes (CommServer's
+    ''' worker) come and go meanwhile, and read unlocked the list can change under the reader, which then throws.
+    ''' </summary>
+    Public Function OpenForms() As Form()
+        SyncLock Application.OpenForms
+            Return Application.OpenForms.Cast(Of Form).ToArray()
+        End SyncLock
     End Function
 
     ''' <summary>The control named name anywhere on form.</summary>
