@@ -45,12 +45,22 @@ Public Class CardPaymentTests
     Private ReadOnly answered As New HashSet(Of Form)
 
     ''' <summary>
+    ''' The open forms, copied under the lock Mono's WinForms takes to add or remove one: the worker adds and removes its
+    ''' message boxes meanwhile, and a copy made without it can throw, which the answer's BeginInvoke swallows.
+    ''' </summary>
+    Private Function OpenForms() As Form()
+        SyncLock Application.OpenForms
+            Return Application.OpenForms.Cast(Of Form).ToArray()
+        End SyncLock
+    End Function
+
+    ''' <summary>
     ''' Holding this thread, waits for the message box the card screen's status handler opens on CommServer's worker,
     ''' answers Yes where it asks (else closes it) and returns it as "caption: text"; "" when none came in tries looks.
     ''' </summary>
     Private Function WorkerBox(Optional ByVal tries As Integer = 400) As String
         For i As Integer = 1 To tries
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            For Each f As Form In OpenForms()
                 If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso answered.Add(f) Then
                     Dim box As Form = f
                     Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
@@ -59,7 +69,7 @@ Public Class CardPaymentTests
                     ' Off its message loop till the box has gone: polling the display, this thread could take the
                     ' worker's wake-up for that call under Mono, and the worker would wait on without end.
                     For j As Integer = 1 To 100
-                        If Not Application.OpenForms.Cast(Of Form).Contains(box) Then Exit For
+                        If Not OpenForms().Contains(box) Then Exit For
                         Threading.Thread.Sleep(50)
                     Next
                     Exit Function
