@@ -82,8 +82,10 @@ Public Class CardPaymentTests
 
     ''' <summary>
     ''' Waits till CommServer's worker behind the card screen has done with the status it raised (after a decline it
-    ''' still prints the void copy and sends the rejection) and has parked itself, as it does after each result, for up to
-    ''' 20 seconds; answers any further message box the worker opens meanwhile and returns those boxes.
+    ''' still prints the void copy and sends the rejection; after Yes it has the sale confirmed and shows the result) and
+    ''' has parked itself, as it does after each result, for up to 20 seconds; answers any further message box the worker
+    ''' opens meanwhile and returns those boxes. Off this thread's message loop: under Mono the worker's message boxes
+    ''' change this thread's timer list, which the loop reads unlocked.
     ''' </summary>
     Private Function WorkerParked(ByVal dlg As Form) As String
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -112,7 +114,7 @@ Public Class CardPaymentTests
                                                                                        ElseIf dlg.Name = "frmTakePaymentCardPresent" Then
                                                                                            Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
                                                                                            said = WorkerBox()
-                                                                                           If said.Contains("declined") Then said &= WorkerParked(dlg)
+                                                                                           If said <> "" Then said &= WorkerParked(dlg)
                                                                                            If said = "" OrElse said.Contains("declined") Then dlg.Close()
                                                                                        Else
                                                                                            Ctl(dlg, "txtDiscount").Text = amount
@@ -128,9 +130,9 @@ Public Class CardPaymentTests
     Public Sub SalePaidByCardThroughCommServerRecordsTheAuthCode()
         Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
         Dim said As String = ""
-        Dim seen As List(Of String) = SaleByCard("1.50", said)
+        SaleByCard("1.50", said)
         Assert.StartsWith("Authrisation: Transaction authorised", said)
-        Assert.Contains("Authrisation: Transaction successfull", seen)
+        Assert.Contains("Authrisation: Transaction successfull", said)
         Dim auth As String = CStr(Scalar("Select PaymentDetails from Payment_Details where PaymentType='Card' and Sales_OrderID=" & ref))
         Assert.Matches("^\d{6}$", auth)
     End Sub
