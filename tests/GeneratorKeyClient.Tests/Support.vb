@@ -75,9 +75,18 @@ Public Module Support
     Public Function Answering(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
+        ' The pointer waits in a corner no dialog covers: under Mono a window mapped or unmapped under it starts or stops
+        ' the driver's one hover timer on that window's thread, so CommServer's worker (its message boxes) edited this
+        ' thread's timer list while this thread's loop read it; the loop threw inside an answer, and BeginInvoke drops that.
+        Cursor.Position = New Drawing.Point(Screen.PrimaryScreen.Bounds.Right - 1, Screen.PrimaryScreen.Bounds.Bottom - 1)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                               Dim open As Form()
+                               ' Mono adds and removes forms under this lock, other threads' message boxes too; unlocked it can throw.
+                               SyncLock Application.OpenForms
+                                   open = Application.OpenForms.Cast(Of Form).ToArray()
+                               End SyncLock
+                               For Each f As Form In open
                                    If f.GetType().Name = "MessageBoxForm" Then
                                        Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        seen.Add(f.Text & ": " & CStr(text.GetValue(f)))
