@@ -50,7 +50,7 @@ Public Class CardPaymentTests
     ''' </summary>
     Private Function WorkerBox(Optional ByVal tries As Integer = 400) As String
         For i As Integer = 1 To tries
-            For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            For Each f As Form In OpenForms()
                 If f.GetType().Name = "MessageBoxForm" AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso answered.Add(f) Then
                     Dim box As Form = f
                     Dim yes As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
@@ -59,7 +59,7 @@ Public Class CardPaymentTests
                     ' Off its message loop till the box has gone: polling the display, this thread could take the
                     ' worker's wake-up for that call under Mono, and the worker would wait on without end.
                     For j As Integer = 1 To 100
-                        If Not Application.OpenForms.Cast(Of Form).Contains(box) Then Exit For
+                        If Not OpenForms().Contains(box) Then Exit For
                         Threading.Thread.Sleep(50)
                     Next
                     Exit Function
@@ -72,8 +72,10 @@ Public Class CardPaymentTests
 
     ''' <summary>
     ''' Waits till CommServer's worker behind the card screen has done with the status it raised (after a decline it
-    ''' still prints the void copy and sends the rejection) and has parked itself, as it does after each result, for up to
-    ''' 20 seconds; answers any further message box the worker opens meanwhile and returns those boxes.
+    ''' still prints the void copy and sends the rejection; after Yes it has the sale confirmed and shows the result) and
+    ''' has parked itself, as it does after each result, for up to 20 seconds; answers any further message box the worker
+    ''' opens meanwhile and returns those boxes. Off this thread's message loop: under Mono the worker's message boxes
+    ''' change this thread's timer list, which the loop reads unlocked.
     ''' </summary>
     Private Function WorkerParked(ByVal dlg As Form) As String
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -102,7 +104,7 @@ Public Class CardPaymentTests
                                                                                        ElseIf dlg.Name = "frmTakePaymentCardPresent" Then
                                                                                            Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
                                                                                            said = WorkerBox()
-                                                                                           If said.Contains("declined") Then said &= WorkerParked(dlg)
+                                                                                           If said <> "" Then said &= WorkerParked(dlg)
                                                                                            If said = "" OrElse said.Contains("declined") Then dlg.Close()
                                                                                        Else
                                                                                            Ctl(dlg, "txtDiscount").Text = amount
@@ -118,9 +120,9 @@ Public Class CardPaymentTests
     Public Sub SalePaidByCardThroughCommServerRecordsTheAuthCode()
         Dim ref As Integer = CInt(Scalar("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='Sales_Mst'"))
         Dim said As String = ""
-        Dim seen As List(Of String) = SaleByCard("1.50", said)
+        SaleByCard("1.50", said)
         Assert.StartsWith("Authrisation: Transaction authorised", said)
-        Assert.Contains("Authrisation: Transaction successfull", seen)
+        Assert.Contains("Authrisation: Transaction successfull", said)
         Dim auth As String = CStr(Scalar("Select PaymentDetails from Payment_Details where PaymentType='Card' and Sales_OrderID=" & ref))
         Assert.Matches("^\d{6}$", auth)
     End Sub
