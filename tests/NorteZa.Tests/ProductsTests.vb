@@ -75,7 +75,7 @@ Public Class ProductsTests
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick,
             Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                For Each f As Form In OpenForms()
                     If f.GetType().Name = "MessageBoxForm" Then
                         If handled.Add(f) Then
                             seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
