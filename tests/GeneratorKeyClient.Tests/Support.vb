@@ -73,9 +73,9 @@ Public Module Support
     ''' which must close it.
     ''' </summary>
     Public Function Answering(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
-        ' The fonts of the forms the programs never dispose are freed by Mono's finalizer thread, in libgdiplus and
-        ' fontconfig; done while this thread made new fonts, that now and then corrupted the heap and the test host died
-        ' natively (double free in GdipDeleteFont). They are freed here, while this thread waits.
+        ' The fonts and graphics of the forms the programs never dispose are freed by Mono's finalizer thread in libgdiplus;
+        ' freed while this thread drew, test hosts died now and then of a heap corruption found there (a double free in
+        ' GdipDeleteFont). What is pending is freed here, while this thread waits.
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Dim seen As New List(Of String)
