@@ -343,8 +343,9 @@ namespace C1.Win.C1FlexGrid
             if (moved && row >= 0 && col >= 0 && EnterCell != null) EnterCell(this, EventArgs.Empty);
         }
 
-        // Past the end the cursor goes to the last row (column), or to -1 when only fixed ones are left.
-        int ClampRow(int r) { return r < -1 ? -1 : (r >= rows.Count ? (rows.Count > rows.Fixed ? rows.Count - 1 : -1) : r); }
+        // Past the end the cursor goes to the last row, a fixed one (the header, which the programs read
+        // as no row picked) when only those are left; past the last column to it, or to -1 when only fixed ones are left.
+        int ClampRow(int r) { return r < -1 ? -1 : (r >= rows.Count ? rows.Count - 1 : r); }
         int ClampCol(int c) { return c < -1 ? -1 : (c >= cols.Count ? (cols.Count > cols.Fixed ? cols.Count - 1 : -1) : c); }
 
         /// <summary>The selected cells as text: tabs between cells, line breaks between rows.

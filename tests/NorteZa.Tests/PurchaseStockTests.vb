@@ -193,7 +193,10 @@ Public Class PurchaseStockTests
         Assert.Equal({0.4D, 1.2D, 0.9D, 1.8D}, lines.Rows.Cast(Of DataRow).SelectMany(Function(r) r.ItemArray.Select(Function(v) getDecimalValue(v))).ToArray())
         Assert.Equal({3D, 0.6D, 3.6D}, ParamTable("Select TotalEx_VAT,Total_VAT,TotalInc_VAT from GoodsReturn_Mst where SUPPLIER_CODE=@p0", Supplier).Rows(0).ItemArray.Select(Function(v) getDecimalValue(v)).ToArray())
         Assert.Equal(1, CInt(Scalar("Select count(*) from GoodsReturn_Mst where SUPPLIER_CODE=@p0", Supplier)))
-        list.Close()
+        ' Refilled after the Add, the list has no row picked: Delete asks for one, and Close closes it.
+        Assert.Equal(New String() {"Please Select a row to Delete"}, Texts(Answering(Sub() Btn(list, "btnDelete").PerformClick())))
+        Btn(list, "btnClose").PerformClick()
+        Assert.True(list.IsDisposed)
     End Sub
 
     <Fact>
