@@ -142,7 +142,7 @@ namespace WelroNix
 			}
 			// A running thread is not woken here; it stops only after its current wait or read
 			// completes.
-			if (FileLookupThread.ThreadState==ThreadState.Running)
+			if ((FileLookupThread.ThreadState & ThreadState.Suspended)==0)
 				_IsThreadreadyToclose=true;
 		}
 		
@@ -668,7 +668,10 @@ namespace WelroNix
 			// A second request while one is pending is silently ignored.
 			if(TransProcessed==false) return;
 
-			TransProcessed=false;
+			// Let the worker finish parking itself after the previous result before it is resumed.
+			while(FileLookupThread.ThreadState!=ThreadState.Unstarted
+				&& (FileLookupThread.ThreadState & (ThreadState.Suspended|ThreadState.Stopped))==0)
+				Thread.Sleep(1);
 
 			TransactionMessage mess = new TransactionMessage(TransReason,
 				Track2,	Value);
@@ -681,6 +684,10 @@ namespace WelroNix
 			// OnFileCreated n times. That is harmless only because Set is idempotent.
 			FilWatcher.Created+=new FileSystemEventHandler(OnFileCreated);
 			FilWatcher.EnableRaisingEvents= true;
+
+			// Cleared only once the watcher is set up, so a bad lookup directory leaves later
+			// payments possible.
+			TransProcessed=false;
 			
 			// The watcher is armed before the request is written so that a fast response is not
 			// missed.
@@ -769,6 +776,7 @@ namespace WelroNix
 			{
 				_message="Error occured in the system. Can not process the transaction at this time. Please try again. Error: " + Ex.Message;
 				_TransactionStatus=TranStatus.SystemError;
+				TransProcessed=true;
 				UpdateTransactionStatus();
 			}
 			
@@ -851,20 +859,17 @@ namespace WelroNix
 					}
 					else
 					{
-						// A timeout suspends the thread right after reporting; TransProcessed is
-						// set only once the thread is resumed.
+						// A timeout sets TransProcessed right after reporting, so the thread is
+						// suspended below.
 						_TransactionStatus=TranStatus.TimedOut;
 						UpdateTransactionStatus();
 
 						// Time out reset the flag and return
-						FileLookupThread.Suspend();
-
-						// Thread terminated
 						TransProcessed=true;
 					}
 					// After a final result the thread parks itself until the next payment resumes
 					// it; an interim result keeps it waiting.
-					if(TransProcessed )
+					if(TransProcessed && !_IsThreadreadyToclose)
 					{
 						// Wait form new message
 						FileLookupThread.Suspend();
