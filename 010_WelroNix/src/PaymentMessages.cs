@@ -139,13 +139,13 @@ namespace WelroNix
 			_FileExt=".in";
 
 			// Swipe layout: the Track2 data goes in field 6 and the amount in field 11, using the
-			// current culture's decimal format.
+			// invariant culture's decimal point.
 			this.Fields = new string[]{ "T",
 										  _MerchantId,
 										  GetTransactioType(TransType),
 										  "0000",""
 										  ,Track2 , "","","","",
-										  Amount.ToString(),
+										  Amount.ToString(System.Globalization.CultureInfo.InvariantCulture),
 										  "", "","","","",
 										  "","","","","","",""};
 		}
@@ -160,7 +160,7 @@ namespace WelroNix
 
 			this.Fields = new string[]{ "T",_MerchantId,GetTransactioType(TransType),Modifier,"",
 											CardNumber,CV2,expityDate,Issuenumber, startdate,
-										    Amount.ToString(),
+										    Amount.ToString(System.Globalization.CultureInfo.InvariantCulture),
 											"","","","","","","","","","","",""};
 
 		}
@@ -195,7 +195,7 @@ namespace WelroNix
 
 			this.Fields = new string[]{ "T",_MerchantId,GetTransactioType(TransType),Modifier,"",
 											CardNumber,CV2,expityDate,Issuenumber, startdate,
-										     Amount.ToString(),
+										     Amount.ToString(System.Globalization.CultureInfo.InvariantCulture),
 											"","","","","","",AVSString,"","","","","",""};
 		}
 
