@@ -99,19 +99,24 @@ namespace Resolution
         //-----------Control has controls-----------
         void ResizeControls(Panel pnl, double panelFont)
         {
-            // Recurses only into exact Panel children. A GroupBox inside a panel is scaled but its
-            // own children are not.
+            // Recurses into exact Panel and GroupBox children, and scales grids as the top-level
+            // pass does.
             foreach (Control cntrlPanel in pnl.Controls)
             {
+                if (cntrlPanel.GetType() == typeof(C1.Win.C1FlexGrid.C1FlexGrid))
+                    ResizeDatGridView((C1FlexGrid)cntrlPanel, panelFont);
 
-                if (cntrlPanel.GetType() == typeof(Panel))
+                if (cntrlPanel.GetType() == typeof(Panel) || cntrlPanel.GetType() == typeof(GroupBox))
                 {
                     cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * Cwidth_Size1);
                     cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * CSize);
                     cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * CSize);
                     cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * Cwidth_Size1);
 
-                    ResizeControls((Panel)cntrlPanel, panelFont);
+                    if (cntrlPanel.GetType() == typeof(GroupBox))
+                        ResizeGropBox((GroupBox)cntrlPanel, panelFont);
+                    else
+                        ResizeControls((Panel)cntrlPanel, panelFont);
                 }
                 else
                 {
@@ -135,17 +140,23 @@ namespace Resolution
         //---------GroupBox Controls Resizing------
         void ResizeGropBox(GroupBox GB, double BoxFont)
         {
-            // Recurses only into exact GroupBox children. A Panel inside a group box is scaled but
-            // its own children are not.
+            // Recurses into exact GroupBox and Panel children, and scales grids as the top-level
+            // pass does.
             foreach (Control c in GB.Controls)
             {
-                if (c.GetType() == typeof(GroupBox))
+                if (c.GetType() == typeof(C1.Win.C1FlexGrid.C1FlexGrid))
+                    ResizeDatGridView((C1FlexGrid)c, BoxFont);
+
+                if (c.GetType() == typeof(GroupBox) || c.GetType() == typeof(Panel))
                 {
                     c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
                     c.Top = Convert.ToInt16(c.Top * CSize);
                     c.Height = Convert.ToInt16(c.Height * CSize);
                     c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
-                    ResizeGropBox((GroupBox)c, BoxFont);
+                    if (c.GetType() == typeof(GroupBox))
+                        ResizeGropBox((GroupBox)c, BoxFont);
+                    else
+                        ResizeControls((Panel)c, BoxFont);
                 }
                 else
                 {
@@ -289,9 +300,7 @@ namespace Resolution
 
         void ResizeDatGridView(C1FlexGrid  Grd, double GridFont)
         {
-            // The body runs once for each child control the grid hosts. A grid without child
-            // controls has no column or font changes.
-            foreach (Control c in Grd.Controls)
+            // The body runs once per call, whatever child controls the grid hosts.
             {
                 int colCount = Grd.Cols.Count;
 
@@ -301,14 +310,14 @@ namespace Resolution
                 {
                     // Column width grows by the horizontal factor, so 100 becomes 136.
                     Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * Cwidth_Size1);
-                    // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
-                    // 9 becomes 8.37, which rounds to 8.
-                    Grd.Styles.Fixed.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Fixed.Font.Size * 0.93));
-                    // The Normal and Alternate styles take the Fixed style's font name. After this
-                    // line, they share the header typeface.
-                    Grd.Styles.Normal.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Normal.Font.Size * 0.93));
-                    Grd.Styles.Alternate.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Alternate.Font.Size * 0.93));
                 }
+                // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
+                // 9 becomes 8.37, which rounds to 8.
+                Grd.Styles.Fixed.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Fixed.Font.Size * 0.93));
+                // The Normal and Alternate styles take the Fixed style's font name. After this
+                // line, they share the header typeface.
+                Grd.Styles.Normal.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Normal.Font.Size * 0.93));
+                Grd.Styles.Alternate.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Alternate.Font.Size * 0.93));
             }
         }
     }
