@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Globalization;
 using System.Windows.Forms;
 using System.Timers;
 namespace PrivaVia
@@ -127,8 +128,7 @@ namespace PrivaVia
 			HandleFileChanged(null, null);
 		}
 		/// <summary>
-		/// Runs once the output file exists. On a rejected or undecided parse, the callback can be
-		/// invoked twice: once with Rejected and once more below.
+		/// Runs once the output file exists. An undecided parse is reported once as Rejected.
 		/// </summary>
 		void HandleFileChanged(object sender, FileSystemEventArgs e)
 		{
@@ -148,6 +148,7 @@ namespace PrivaVia
 				{
                     CurrentChipAndPinOutputProcessState = ChipAndPinOutputProcessState.Rejected;
                     DelegateCardTransactionFinishedObj(CurrentChipAndPinOutputProcessState, this);
+                    isProcessedThrown = true;
 				}
 
 				if (isProcessedThrown)
@@ -259,9 +260,8 @@ namespace PrivaVia
 		bool ProcessOutputPath()
 		{
 			System.IO.StreamReader myFile;
-			// Receipts are read from this fixed folder, not from ReceiptDirectory, although
-			// KillFiles deletes them under ReceiptDirectory.
-			string FilePath =@"C:\YESEFT";
+			// Receipts are read from ReceiptDirectory, where KillFiles deletes them.
+			string FilePath = ReceiptDirectory;
 			//Main reciept;
 			myFile = File.OpenText(FilePath + @"\" + MainReceiptFileName.ToString());
 			string s = string.Empty;
@@ -554,9 +554,9 @@ namespace PrivaVia
 			Str.Append(Chr(13));
 			Str.Append("2=" + YESPAYTRANSTYPE.ToString());
 			Str.Append(Chr(13));
-			// The float formats with the current culture, so a comma decimal separator would
-			// appear in the amount.
-			Str.Append("3=" + MoneyToCharge.ToString());
+			// The float formats with the invariant culture, so the decimal separator is always
+			// a point.
+			Str.Append("3=" + MoneyToCharge.ToString(CultureInfo.InvariantCulture));
 			if (CardNotPresent.ToString() == "1")
 			{
 				Str.Append(Chr(13));
