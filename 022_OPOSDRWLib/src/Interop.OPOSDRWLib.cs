@@ -141,7 +141,7 @@ namespace OPOSDRWLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    eventSinkCount = this.m_aEventSinkHelpers.Count;
+                    eventSinkCount = (this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count;
                     for (i = 0; (i < eventSinkCount); i = (i + 1))
                     {
 #pragma warning disable 0420
@@ -215,7 +215,7 @@ namespace OPOSDRWLib
                 System.Threading.Monitor.Enter(this);
                 try
                 {
-                    eventSinkCount = this.m_aEventSinkHelpers.Count;
+                    eventSinkCount = (this.m_aEventSinkHelpers == null) ? 0 : this.m_aEventSinkHelpers.Count;
                     for (i = 0; (i < eventSinkCount); i = (i + 1))
                     {
 #pragma warning disable 0420
