@@ -46,6 +46,10 @@ namespace LINEDISPLAYLib
 		{
 			lock(this)
 			{
+				if (m_aEventSinkHelpers == null)
+				{
+					return;
+				}
 				int count = m_aEventSinkHelpers.Count;
 				for (int index = 0; index < count; index++)
 				{
