@@ -55,7 +55,7 @@ namespace OPOSDISPLib
 			System.Threading.Monitor.Enter(this);
 			try
 			{
-				int len = m_aEventSinkHelpers.Count;
+				int len = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int Index = 0; Index < len; Index++)
 				{
 					_DOPOSDISPEvents_SinkHelper oSinkHelper = (_DOPOSDISPEvents_SinkHelper) m_aEventSinkHelpers[Index];
