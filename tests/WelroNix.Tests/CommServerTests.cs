@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Reflection;
 using System.Threading;
@@ -54,11 +55,27 @@ namespace WelroNix.Tests
             Assert.Equal("DECLINED", server.TransactionMessage);
         }
 
+        // The amount reaches the terminal with a decimal point under a decimal-comma culture too: 23.05 is not read as 23.
+        [Fact]
+        public void DeclinedSaleIsRefusedUnderADecimalComma()
+        {
+            CultureInfo culture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("fr-FR");
+            try { DeclinedSaleIsRefused(); }
+            finally { Thread.CurrentThread.CurrentCulture = culture; }
+        }
+
         [Fact]
         public void SaleWithNoTerminalTimesOut()
         {
             typeof(CommServer).GetField("TimeOutPeriod", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, 1000);
-            try { Assert.Equal(new[] { (int)CommServer.TransactionStatus.DeviceRequestTimedOut }, Pay(23.30m, 1)); }
+            try
+            {
+                Assert.Equal(new[] { (int)CommServer.TransactionStatus.DeviceRequestTimedOut }, Pay(23.30m, 1));
+                // The next payment is taken, not ignored.
+                new CommServerTerminal.Terminal(folder).Start();
+                Assert.Equal(new[] { (int)CommServer.TransactionStatus.DeviceRequestTimedOut, 6, 0 }, Pay(23.30m, 3));
+            }
             finally { typeof(CommServer).GetField("TimeOutPeriod", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, 45000); }
         }
 
