@@ -50,6 +50,14 @@ Public Class ChipAndPinTests
         Assert.Equal("Rejected DECLINED", Pay(12.05F, True))
         Assert.Equal("Rejected CANCELLED", Pay(12.09F, True))
         Assert.Equal("none", Pay(12.34F, False))
+        ' The amount is written with a decimal point under a decimal-comma culture too: 12.05 is not sent as 12,05.
+        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Assert.Equal("Rejected DECLINED", Pay(12.05F, True))
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
