@@ -18,7 +18,13 @@ namespace Resolution.Tests
                 Label inPanel = new Label { Bounds = new Rectangle(20, 10, 50, 20), Font = new Font("Microsoft Sans Serif", 10f) };
                 GroupBox group = new GroupBox { Bounds = new Rectangle(250, 100, 200, 100) };
                 Button inGroup = new Button { Bounds = new Rectangle(50, 20, 50, 25), Font = new Font("Microsoft Sans Serif", 10f) };
+                // A grid in the panel: its columns widen once and its fonts shrink once, whatever its columns.
+                C1.Win.C1FlexGrid.C1FlexGrid grid = new C1.Win.C1FlexGrid.C1FlexGrid { Bounds = new Rectangle(0, 40, 150, 50) };
+                grid.Cols.Count = 3;
+                grid.Cols[1].Width = 100;
+                grid.Styles.Normal.Font = new Font("Microsoft Sans Serif", 9f);
                 panel.Controls.Add(inPanel);
+                panel.Controls.Add(grid);
                 group.Controls.Add(inGroup);
                 form.Controls.AddRange(new Control[] { button, panel, group });
 
@@ -30,6 +36,8 @@ namespace Resolution.Tests
                 Assert.Equal(new Rectangle(14, 164, 272, 164), panel.Bounds);
                 Assert.Equal(new Rectangle(27, 16, 68, 33), inPanel.Bounds);
                 Assert.Equal(8f, inPanel.Font.Size);                         // 10 * 0.78 = 7.8
+                Assert.Equal(136, grid.Cols[1].Width);
+                Assert.Equal(8f, grid.Styles.Normal.Font.Size);              // 9 * 0.93 = 8.37
                 Assert.Equal(new Rectangle(340, 164, 272, 164), group.Bounds);
                 Assert.Equal(new Rectangle(68, 33, 68, 41), inGroup.Bounds);
             }
