@@ -34,7 +34,7 @@ Partial Public Class Frm_CCPAYMENTV2
             Exit Sub
         End If
 
-        Req = "1=" & TransId & Chr(10) & "2=" & YesPayTransCode() & Chr(10) & "3=" & Format(getDecimalValue(txt_AmounttoCharge.Text), "0.00") & Chr(10)
+        Req = "1=" & TransId & Chr(10) & "2=" & YesPayTransCode() & Chr(10) & "3=" & getDecimalValue(txt_AmounttoCharge.Text).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & Chr(10)
         If Transype = "Cash Back" Then Req = Req & "4=" & CashBackAmounts & Chr(10)
         If Transype = "CNPS" Or Transype = "CNPR" Then
             Req = Req & "5=" & CardNumber & Chr(10) & "6=" & ExpiryDate & Chr(10) & "7=" & CVV & Chr(10) & "8=" & Address1 & " " & Address2 & " " & PostCode & Chr(10) & "9=" & PostCode & Chr(10) & "10=" & StartDate & Chr(10) & "11=" & IssueNumber & Chr(10) & "12=1" & Chr(10)
