@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Parameterised SQL for the sales, customers and cash-up screens written for issue 10: the values of a statement are
+''' Parameterised SQL for the sales, customers and cash-up screens: the values of a statement are
 ''' bound in order as @p0, @p1, ... A grid is shown with the first column (the row's ID) hidden.
 ''' </summary>
 Module modSalesCustomersSql

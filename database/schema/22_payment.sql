@@ -1,4 +1,4 @@
--- Taking payment on the till (037 frmPaymentForm_1 and the sales screens' AddSalesItemsDb, issue 14): a sale's lines,
+-- Taking payment on the till (037 frmPaymentForm_1 and the sales screens' AddSalesItemsDb): a sale's lines,
 -- its payments and invoice payment, card transactions and their receipts, gift cards and vouchers, loyalty points, the
 -- cash drawer log, and the views the sales receipt prints from. Sales_Mst itself is in 00_core.sql.
 

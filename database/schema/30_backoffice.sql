@@ -1,4 +1,4 @@
--- Back office (036 NorteZa, issue 7): start, login, main screen, company, employees, till settings, exchange
+-- Back office (036 NorteZa): start, login, main screen, company, employees, till settings, exchange
 -- rates and the utilities, beyond 00_core.sql (branch, till, user 1001 with its access rights, logins) and
 -- 20_till.sql (ObsatiaAds).
 

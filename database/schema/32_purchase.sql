@@ -1,4 +1,4 @@
--- Purchasing and stock of the back office (036_NorteZa, issue 9): purchase orders (and their branch copies and the
+-- Purchasing and stock of the back office (036_NorteZa): purchase orders (and their branch copies and the
 -- handheld order queue), supplier invoices and remittances, goods received notes, goods returns, stock locations,
 -- the stock at each location and the stock transactions, with the views and procedures these screens call.
 -- Procedures in the stand-in's form (see 00_core.sql): plain statements, parameters bound by name.

@@ -1,4 +1,4 @@
--- Back office sales, customers, payments, appointments and cash-up (036 NorteZa, issue 10): customer types and
+-- Back office sales, customers, payments, appointments and cash-up (036 NorteZa): customer types and
 -- customers as the back office adds them, refunds, sales enquiry, customer account history, petty cash, the cash
 -- drawer, end of day balancing and its denominations, loyalty settings, vouchers, recurring deposits, magazines and
 -- their deliveries, appointments. Sales_Mst, Sales_Dtl, Payment_Details, HoldSales_*, Sales_Payment_* are in 21_sales /

@@ -1,2 +1,2 @@
--- Issue 10's account pay-off (036 frmCustomerSalesPayments) writes the branch on each Sales_Payment_Details row.
+-- The account pay-off (036 frmCustomerSalesPayments) writes the branch on each Sales_Payment_Details row.
 ALTER TABLE Sales_Payment_Details ADD COLUMN Br_Code nvarchar(20);

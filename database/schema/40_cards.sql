@@ -1,4 +1,4 @@
--- Card payments by file exchange (012 DrateLio, issue 18) and the nightly backup (023 PellaTor, issue 20).
+-- Card payments by file exchange (012 DrateLio) and the nightly backup (023 PellaTor).
 
 -- 012's card transactions: a row per request written to the card terminal (Status 'Pending' until the terminal's
 -- reply sets the result text, TillStatus Authorised/Declined/Void); IsDeleted 'Y' once cancelled.

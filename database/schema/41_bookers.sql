@@ -1,4 +1,4 @@
--- Booker promotions (018 BookerPromotions, issue 20): ClsBookers.ReadData imports a promotions workbook into these.
+-- Booker promotions (018 BookerPromotions): ClsBookers.ReadData imports a promotions workbook into these.
 
 -- Settings by name (first column) and value (second). Sheets: the workbook's sheets to import, separated by '*'.
 CREATE TABLE BKConfig (ConfigName nvarchar(50), ConfigValue nvarchar(255));

@@ -2,7 +2,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' The back office's start and issue 7's jobs through its own screens, against the SQL Server stand-in,
+''' The back office's start and jobs through its own screens, against the SQL Server stand-in,
 ''' database NorteZaTest (the test host's config). Seeded user: 1001, pass code 1234 (database/schema/00_core.sql).
 ''' </summary>
 Public Class BackOfficeTests

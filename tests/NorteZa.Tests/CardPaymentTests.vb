@@ -4,7 +4,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 10's card payment (the payment screen's Card through frmTakePaymentCardPresent and 010's CommServer, against
+''' The card payment (the payment screen's Card through frmTakePaymentCardPresent and 010's CommServer, against
 ''' the terminal stand-in stubs/CommServerTerminal, started here on the folder of the CommServerFolder setting) and a
 ''' customer's account pay-off, against the SQL Server stand-in (database NorteZaTest).
 ''' </summary>

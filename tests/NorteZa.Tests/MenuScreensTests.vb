@@ -3,7 +3,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 26's menu jobs of the back office (exports, exchange rate, payment denominations, zero out stock, products
+''' The menu jobs of the back office (exports, exchange rate, payment denominations, zero out stock, products
 ''' quick entry, goods return, the sale's VAT), opened from its menus after the seeded user 1001 signs in, against the
 ''' SQL Server stand-in (the test host's database).
 ''' </summary>

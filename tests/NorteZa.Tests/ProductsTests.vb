@@ -4,7 +4,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 8's jobs through the back office's product, category, supplier, unit, promotion and general list screens,
+''' Jobs through the back office's product, category, supplier, unit, promotion and general list screens,
 ''' opened from its menus after the seeded user 1001 signs in, against the SQL Server stand-in (the test host's
 ''' database). Each test works on its own category 900 and names and codes of its own run.
 ''' </summary>

@@ -5,7 +5,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Issue 9's jobs through the back office's purchase and stock screens, against the SQL Server stand-in (the test
+''' Jobs through the back office's purchase and stock screens, against the SQL Server stand-in (the test
 ''' host's database), logged in as the seeded user 1001. Each test puts its own supplier and two products in place:
 ''' A (12 to a case, stock up to 24) and B (single units, stock up to 10), both reordered below 5.
 ''' </summary>
@@ -169,7 +169,7 @@ Public Class PurchaseStockTests
     <Fact>
     Public Sub GoodsReturnTakesStockBack()
         Seed(5, 5)
-        ' Issue 37's links: A at 4.80 for a case of 12, B at 5.40 for a case of 6.
+        ' The supplier links: A at 4.80 for a case of 12, B at 5.40 for a case of 6.
         ParamExecute("Update Product_Supplier_BarCodes set Purchase_Price=@p1,Unit_Of_Sale_Equivalent=@p2 where CentralProductCode=@p0", A, 4.8D, 12)
         ParamExecute("Update Product_Supplier_BarCodes set Purchase_Price=@p1,Unit_Of_Sale_Equivalent=@p2 where CentralProductCode=@p0", B, 5.4D, 6)
         NewMainScreen.mnuGoodsReturn.PerformClick()

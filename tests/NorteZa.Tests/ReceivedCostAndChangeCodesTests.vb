@@ -2,7 +2,7 @@ Imports System.IO
 Imports NorteZa
 Imports Xunit
 
-' Issue 34's jobs 2 and 5: a goods receipt in cases valued at its unit cost, and Import Old Data's Change Codes, each
+' A goods receipt in cases valued at its unit cost, and Import Old Data's Change Codes, each
 ' with the tests of its screens (the other parts of these classes).
 
 Partial Public Class PurchaseStockTests

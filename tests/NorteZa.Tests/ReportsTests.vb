@@ -3,7 +3,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 11's jobs through the back office's report screen (frm_AccessReports) and its report grid, against the
+''' Jobs through the back office's report screen (frm_AccessReports) and its report grid, against the
 ''' SQL Server stand-in (database NorteZaTest). Printed reports land in the Crystal stand-in's spool folder.
 ''' </summary>
 Public Class ReportsTests

@@ -2,7 +2,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 10's jobs through the back office's sales, customers, payment, appointment and cash-up screens, against the
+''' Jobs through the back office's sales, customers, payment, appointment and cash-up screens, against the
 ''' SQL Server stand-in (database NorteZaTest; products P1001 at 0.80 and P1002 at 1.50 from 21_sales.sql).
 ''' </summary>
 Public Class SalesCustomersTests

@@ -3,7 +3,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 25's jobs through the back office's screens on the database as database/schema builds it (the seeded
+''' Jobs through the back office's screens on the database as database/schema builds it (the seeded
 ''' products P1001 Cola, P1002 Orange Juice, W2001 Apples, misc product 9999 and customer C0001), logged in as 1001.
 ''' </summary>
 Public Class SeedDataTests

@@ -4,7 +4,7 @@ Imports NorteZa
 Imports Xunit
 
 ''' <summary>
-''' Issue 26's stock, magazine and appointment jobs (items 6, 8-11) through the back office's menus, signed in as the
+''' The stock, magazine and appointment jobs through the back office's menus, signed in as the
 ''' seeded user 1001, against the SQL Server stand-in (database NorteZaTest). Codes and names are the run's own.
 ''' </summary>
 Public Class StockAndAppointmentTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports NorteZa
 Imports Xunit
 
-' Issue 34's weighing-scale export, seeded-product and typed-grid-cell jobs through the back office's screens, on the
+' The weighing-scale export, seeded-product and typed-grid-cell jobs through the back office's screens, on the
 ' database as database/schema builds it, logged in as 1001 (the other parts of this class).
 
 Partial Public Class MenuScreensTests

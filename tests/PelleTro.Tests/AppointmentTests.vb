@@ -4,7 +4,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' The till's appointment screen (issues 26 item 6 and 27 item 9): the line discount's reason and the sub-service grid's
+''' The till's appointment screen: the line discount's reason and the sub-service grid's
 ''' click, against the SQL Server stand-in (PelleTroTest), behind the licence check as the other till tests start.
 ''' </summary>
 <Collection("Till")>

@@ -5,7 +5,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' Issue 33: a YesPay card payment cancelled at "Customer Present?" (or at a refused Customer Not Present check)
+''' A YesPay card payment cancelled at "Customer Present?" (or at a refused Customer Not Present check)
 ''' leaves no card screen behind to take a later payment's answer; on the till's payment screen behind its licence
 ''' check, against the SQL Server stand-in (database PelleTroTest) and the YesPay terminal stand-in.
 ''' </summary>

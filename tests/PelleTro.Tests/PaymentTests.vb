@@ -5,7 +5,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' Taking payment (issue 14) through the till's own screens, against the SQL Server stand-in
+''' Taking payment through the till's own screens, against the SQL Server stand-in
 ''' (database PelleTroTest) and the card terminal stand-ins in stubs/ (a card is declined when its
 ''' pence are 05).
 ''' </summary>

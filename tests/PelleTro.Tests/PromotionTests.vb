@@ -4,7 +4,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' Issue 25: a discount promotion as the back office's promotion screen (036 frmPromotionProductsDiscount) writes it
+''' A discount promotion as the back office's promotion screen (036 frmPromotionProductsDiscount) writes it
 ''' (detail rows under Promotion_MasterID, dates in Promotion_From/Promotion_To, Is_Deleted left unset) changes the
 ''' price on the till's sales screens, opened behind the licence check as the other till tests open them.
 ''' </summary>

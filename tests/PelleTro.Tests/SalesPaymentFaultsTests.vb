@@ -6,7 +6,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' The till's sales and payment jobs of issue 27 (scale set, cash back on a card, refunds, the payment screen's
+''' The till's sales and payment jobs (scale set, cash back on a card, refunds, the payment screen's
 ''' layout, sales enquiry lines, the gift-card setting, Open Drawer, wholesale VAT), through the till's own screens
 ''' against the SQL Server stand-in (database PelleTroTest): Cola (barcode 5000112548167) 0.80 at 20% VAT, Orange
 ''' Juice (5010029000078) 1.50 at 0%.

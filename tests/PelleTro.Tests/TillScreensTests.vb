@@ -4,7 +4,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' The till's other screens (issue 15): appointments, petty cash, cash drawer and end of day, X and Z readings, sales
+''' The till's other screens: appointments, petty cash, cash drawer and end of day, X and Z readings, sales
 ''' enquiry, till settings, barcode linking and the password change, against the SQL Server stand-in (PelleTroTest).
 ''' </summary>
 <Collection("Till")>

@@ -5,7 +5,7 @@ Imports PelleTro
 Imports Xunit
 
 ''' <summary>
-''' Issue 29: a selling session on the till behind its licence check, long enough for the collector to finalize the
+''' A selling session on the till behind its licence check, long enough for the collector to finalize the
 ''' dialogs the till shows and never disposes (number pads, the hold's message), against the SQL Server stand-in
 ''' (database PelleTroTest); and the Sentinel sign-on and two YesPay payments in a row through the till's own code.
 ''' </summary>
