@@ -14,7 +14,7 @@ Public Class TillScreensTests
     Public Sub New()
         StartBehindTheLicenceCheck()
         If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
-        ' Set by the till's Main before any screen opens (modTeldeNia.2.vb).
+        ' Set by the till's Main before any screen opens (modTeldeNia.Startup.vb).
         gCustomer_DetailsQuery = "Select Customers.CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
     End Sub
 
