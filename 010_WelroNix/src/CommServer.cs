@@ -463,10 +463,9 @@ namespace WelroNix
 				File.Delete(BasePaymentMess.OutPutFileName); 
 				mess.CreateFile();				
 			}
-			catch (System.Exception Ex)
+			catch (System.Exception)
 			{
 				// Write failures are swallowed; the caller learns of them only through a timeout.
-				string r = Ex.Message;
 			}
 		}
 
@@ -881,7 +880,6 @@ namespace WelroNix
 					try
 					{
 						
-						string s =Ex.Message;
 						if(fs !=null) fs.Close();
 						// The read is retried once immediately, because the controller may still
 						// have been writing the file.
@@ -899,10 +897,9 @@ namespace WelroNix
 
 					}
 				}
-				catch(Exception Ex)
+				catch(Exception)
 				{
 					// Other errors are dropped and the loop waits again.
-					string z=Ex.Message;
 					 if(fs !=null) fs.Close();
 				}
 				finally

@@ -89,10 +89,9 @@ namespace Resolution
 
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
                 // The exception is swallowed, so callers cannot tell whether scaling finished.
-                string a = ex.Message;
             }
         }
 
@@ -232,9 +231,8 @@ namespace Resolution
 
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                string a = ex.Message;
             }
         }
 
@@ -292,9 +290,8 @@ namespace Resolution
                     }
                 }
             }
-            catch (Exception ex)
+            catch (Exception)
             {
-                string a = ex.Message;
             }
         }
 
