@@ -33,10 +33,10 @@ namespace OPOSDISPLib
 				}
 
 				_DOPOSDISPEvents_SinkHelper oSinkHelper = new _DOPOSDISPEvents_SinkHelper();
-				int tempWith6 = -1;
-				m_ConnectionPoint.Advise(oSinkHelper, out tempWith6);
+				int cookie = -1;
+				m_ConnectionPoint.Advise(oSinkHelper, out cookie);
 				// The cookie is kept so remove_DirectIOEvent can Unadvise this sink.
-				oSinkHelper.m_dwCookie = tempWith6;
+				oSinkHelper.m_dwCookie = cookie;
 				oSinkHelper.m_DirectIOEventDelegate = handler;
 				m_aEventSinkHelpers.Add(oSinkHelper);
 			}

@@ -68,11 +68,11 @@ namespace DigiCashDrawerLib
         
         /// <summary>
         /// For a COM object, this cast performs a QueryInterface. It throws InvalidCastException if
-        /// obj0 exposes no connection-point container.
+        /// container exposes no connection-point container.
         /// </summary>
-        public _ICashDrawer_SOEvents_EventProvider(object obj0)
+        public _ICashDrawer_SOEvents_EventProvider(object container)
         {
-            m_ConnectionPointContainer = ((UCOMIConnectionPointContainer)(obj0));
+            m_ConnectionPointContainer = ((UCOMIConnectionPointContainer)(container));
         }
 
         public void Dispose()
