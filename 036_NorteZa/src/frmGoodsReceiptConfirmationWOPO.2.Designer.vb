@@ -1,4 +1,0 @@
-Partial Class frmGoodsReceiptConfirmationWOPO
-    Inherits System.Windows.Forms.Form
-
-End Class
