@@ -1,4 +1,0 @@
-Partial Class frmNewAppointment
-    Inherits System.Windows.Forms.Form
-
-End Class
