@@ -1,4 +1,4 @@
-' The returns screen's layout: the controls frmSalesReturns_EV.vb/.2.vb declare, a grid of the order's lines
+' The returns screen's layout: the controls frmSalesReturns_EV.vb/.Totals.vb declare, a grid of the order's lines
 ' (columns as FillSalesDetail selects them) and a Close button.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmSalesReturns_EV

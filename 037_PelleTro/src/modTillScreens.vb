@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' The till's copies of what the back-office screens it shares with 036 call (036: modSalesCustomersSql, modTeldeNia.6/.8):
+''' The till's copies of what the back-office screens it shares with 036 call (036: modSalesCustomersSql, modTeldeNia.SettingsAndSql/.AccessRights):
 ''' parameterised SQL (values bound in order as @p0, @p1, ...), a grid shown with its first column (the row's ID) hidden,
 ''' and the reason-list settings those screens read.
 ''' </summary>
