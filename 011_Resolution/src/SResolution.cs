@@ -297,25 +297,20 @@ namespace Resolution
 
         void ResizeDatGridView(C1FlexGrid  Grd, double GridFont)
         {
-            // The body runs once per call, whatever child controls the grid hosts.
+            int colCount = Grd.Cols.Count;
+
+            for (int x = 0; x <= colCount - 1; x++)
             {
-                int colCount = Grd.Cols.Count;
-
-                int rowCount = Grd.Rows.Count;
-
-                for (int x = 0; x <= colCount - 1; x++)
-                {
-                    // Column width grows by the horizontal factor, so 100 becomes 136.
-                    Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * Cwidth_Size1);
-                }
-                // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
-                // 9 becomes 8.37, which rounds to 8.
-                Grd.Styles.Fixed.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Fixed.Font.Size * 0.93));
-                // The Normal and Alternate styles take the Fixed style's font name. After this
-                // line, they share the header typeface.
-                Grd.Styles.Normal.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Normal.Font.Size * 0.93));
-                Grd.Styles.Alternate.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Alternate.Font.Size * 0.93));
+                // Column width grows by the horizontal factor, so 100 becomes 136.
+                Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * Cwidth_Size1);
             }
+            // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
+            // 9 becomes 8.37, which rounds to 8.
+            Grd.Styles.Fixed.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Fixed.Font.Size * 0.93));
+            // The Normal and Alternate styles take the Fixed style's font name. After this
+            // line, they share the header typeface.
+            Grd.Styles.Normal.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Normal.Font.Size * 0.93));
+            Grd.Styles.Alternate.Font = new Font(Grd.Styles.Fixed.Font.Name, Convert.ToInt16(Grd.Styles.Alternate.Font.Size * 0.93));
         }
     }
 }
