@@ -104,7 +104,7 @@ Module ModConn
         Dim col_cnt As Integer
         Dim rst As New ADODB.Recordset
 
-        rst.Open(sql, ModConn.Conn, ADODB.CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+        rst.Open(sql, ModConn.Conn, ADODB.CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         If rst.EOF = False Then
             col_cnt = rst.Fields.Count
             For J = 1 To rst.RecordCount
@@ -134,7 +134,7 @@ Module ModConn
             Dim col_cnt As Integer
             Dim rst As New ADODB.Recordset
 
-            rst.Open(sql, ModConn.Conn, ADODB.CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+            rst.Open(sql, ModConn.Conn, ADODB.CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             If rst.EOF = False Then
                 col_cnt = rst.Fields.Count
 
