@@ -14,7 +14,8 @@ Public Class ClsBookers
                     myArray = Split(dt.Rows(i).Item(1), "*")
                     For j = 0 To UBound(myArray)
                         If myArray(j) = "Club" Or myArray(j) = "Premier" Or myArray(j) = "Express" Then
-                            ReadData = ReadExcel(Xl, myArray(j))
+                            Dim sRes As String = ReadExcel(Xl, myArray(j))
+                            If sRes <> Nothing Then ReadData = sRes
                         End If
                     Next
                 End If
@@ -32,6 +33,7 @@ Public Class ClsBookers
 
         Dim isRow As Boolean
         Dim SMonth As Integer
+        Try
         objWB = objexcel.Workbooks.Open(Xl)
         objWS = objWB.Worksheets(WB)
         objRG = objWS.UsedRange
@@ -72,6 +74,7 @@ Public Class ClsBookers
                         Case 5
                             strPrmCv = objcell.value
                     End Select
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objcell) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objcell)
                 Next
                 If strPrm <> Nothing Then
                     If LTrim(RTrim(UCase(strPrm))) = "SELLING OUT" Then
@@ -79,11 +82,11 @@ Public Class ClsBookers
                         arr = Split(strPrmExp, "to")
                         arr1 = Split(arr(0), " ")
                         SMonth = mMonth(arr1(1))
-                        datPrmFrm = GetDate(Left(arr1(0), 2) & "/" & SMonth & "/" & arr1(2))
+                        datPrmFrm = DateSerial(arr1(2), SMonth, Left(arr1(0), 2))
                         arr1 = Nothing
                         arr1 = Split(arr(1), " ")
                         SMonth = mMonth(arr1(2))
-                        datPrmTo = GetDate(Left(arr1(1), 2) & "/" & SMonth & "/" & arr1(3))
+                        datPrmTo = DateSerial(arr1(3), SMonth, Left(arr1(1), 2))
                     ElseIf Left(UCase(strPrm), 12) = "PROMOTION NO" Then
                         Dim iarr As Object
                         iarr = Split(strPrm, " ")
@@ -94,6 +97,7 @@ Public Class ClsBookers
                             releaseObject(objexcel)
                             releaseObject(objWB)
                             releaseObject(objWS)
+                            releaseObject(objRG)
                             Return "Duplicate File"
                         End If
                         Me.gUsr = strPrmNo
@@ -132,6 +136,7 @@ Public Class ClsBookers
                         Case 14
                             PkgAmt = IIf(IsDBNull(objcell.value), 0, CDec(objcell.value))
                     End Select
+                    If System.Runtime.InteropServices.Marshal.IsComObject(objcell) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(objcell)
                 Next
                 If isRow = True Then
                     If (iPrmNo = 0 AndAlso PNo = "") Then
@@ -247,11 +252,21 @@ Public Class ClsBookers
 
             End If
         Next
+        Catch ex As Exception
+            If objWB IsNot Nothing Then objWB.Close(False)
+            objexcel.Quit()
+            releaseObject(objRG)
+            releaseObject(objWS)
+            releaseObject(objWB)
+            releaseObject(objexcel)
+            Throw
+        End Try
         objWB.Close()
         objexcel.Quit()
         releaseObject(objexcel)
         releaseObject(objWB)
         releaseObject(objWS)
+        releaseObject(objRG)
     End Function
     Private Sub releaseObject(ByVal obj As Object)
         Try
@@ -308,6 +323,7 @@ Public Class ClsBookers
             CloseSQLConnection()
         Catch ev As Exception
             MsgBox(qry & ev.ToString)
+            Throw
         End Try
 
     End Sub
