@@ -348,6 +348,10 @@ Public Class clsPOS
             objComPort = Nothing
 
         Catch ex As Exception
+            Try
+                objComPort.Close()
+            Catch
+            End Try
             objComPort = Nothing
             MessageBox.Show(ex.Message, "Connection Error", MessageBoxButtons.OK)
         End Try
@@ -378,6 +382,10 @@ Public Class clsPOS
             objComPort = Nothing
 
         Catch ex As Exception
+            Try
+                objComPort.Close()
+            Catch
+            End Try
             objComPort = Nothing
             MessageBox.Show(ex.Message, "Connection Error", MessageBoxButtons.OK)
         End Try
@@ -395,6 +403,6 @@ Public Class clsPOS
     ''' <summary>
     ''' Used to pace the direct port writes for the PartnerPT6900 drawer.
     ''' </summary>
-    Public Declare Function Sleep Lib "kernel32" (ByVal dwMilliseconds As Long) As Long
+    Public Declare Function Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer) As Long
 
 End Class
