@@ -28,8 +28,8 @@ Partial Public Class Form1
         ' With the designer's Opacity of 0, this keeps the window unseen while the backup runs.
         Me.WindowState = System.Windows.Forms.FormWindowState.Minimized
 
+        Dim cn As SqlConnection = Nothing
         Try
-            Dim cn As SqlConnection
             Dim cmd As SqlCommand
             Dim strConn As String
 
@@ -52,6 +52,8 @@ Partial Public Class Form1
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
             Me.Close()
+        Finally
+            If cn IsNot Nothing Then cn.Dispose()
         End Try
     End Sub
 End Class
