@@ -26,14 +26,17 @@ Public Class HospReports
         Recorfind.Open(Sql, dbcon1, 3, 3)
         'Load Report
         Dim r1 As New ReportDocument
+        Dim gReportViewer As frmReportViewer = Nothing
+        Dim subrecords As ADODB.Recordset = Nothing
 
+        Try
         Try
             r1.Load(ReportPath)
         Catch
             MsgBox(String.Format("Failed to find the rpt file '{0}'. Make sure the file exist in bin directory. Error: {1}", ReportPath, Err.Description), MsgBoxStyle.Information)
             Exit Sub
         End Try
-        Dim gReportViewer As frmReportViewer = New frmReportViewer
+        gReportViewer = New frmReportViewer
         gReportViewer.Text = ReportName
 
         If SubReportParam <> "" Then
@@ -42,7 +45,7 @@ Public Class HospReports
             Dim rpt As SubreportObject = r1.ReportDefinition.ReportObjects(SubReportParam)
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
-            Dim subrecords As New ADODB.Recordset
+            subrecords = New ADODB.Recordset
             subrecords.Open(SubReportsql, dbcon1, 3, 3)
 
             sr.SetDataSource(subrecords)
@@ -69,6 +72,13 @@ Public Class HospReports
             r1.PrintToPrinter(Copies, True, 1, 100)
         Catch
             MsgBox(Err.Description)
+        End Try
+        Finally
+            If gReportViewer IsNot Nothing Then gReportViewer.Dispose()
+            r1.Close()
+            r1.Dispose()
+            If subrecords IsNot Nothing AndAlso subrecords.State <> 0 Then subrecords.Close()
+            Recorfind.Close()
         End Try
 
     End Sub
@@ -176,12 +186,12 @@ Public Class HospReports
 
         Dim Sql As String = "Select * from QryTablesReservation  "
         If FromDate <> "" Then
-            Sql = Sql & " where convert(char,ReservationDate,103)>='" & SqlText(FromDate) & "' "
+            Sql = Sql & " where convert(datetime,convert(char,ReservationDate,103),103)>=convert(datetime,'" & SqlText(FromDate) & "',103) "
         End If
         If ToDate <> "" Then
             If InStr(Sql, "where", CompareMethod.Text) > 0 Then
-                Sql = Sql & " and convert(char,ReservationDate,103)<='" & SqlText(ToDate) & "' "
-            Else : Sql = Sql & " where convert(char,ReservationDate,103)<='" & SqlText(ToDate) & "' "
+                Sql = Sql & " and convert(datetime,convert(char,ReservationDate,103),103)<=convert(datetime,'" & SqlText(ToDate) & "',103) "
+            Else : Sql = Sql & " where convert(datetime,convert(char,ReservationDate,103),103)<=convert(datetime,'" & SqlText(ToDate) & "',103) "
             End If
         End If
 
@@ -535,6 +545,10 @@ Public Class HospReports
                 Sql = String.Format("{0}  where datediff(d,convert(datetime,'{1}',103),endid)=0 ", Sql, SqlText(FromDate))
                 ifWhere = True
             End If
+            If ToDate <> "" Then
+                Sql = String.Format("{0}  where datediff(d,convert(datetime,'{1}',103),endid)<=0 ", Sql, SqlText(ToDate))
+                ifWhere = True
+            End If
 
 
         End If
@@ -551,12 +565,12 @@ Public Class HospReports
 
         Dim Sql As String = "Select * from QryEmployeeWorkingHrs "
         If FromDate <> "" Then
-            Sql = Sql & " where convert(char ,ClockInDate,103)>='" & SqlText(FromDate) & "' "
+            Sql = Sql & " where convert(datetime,convert(char ,ClockInDate,103),103)>=convert(datetime,'" & SqlText(FromDate) & "',103) "
         End If
         If ToDate <> "" Then
             If InStr(Sql, "where", CompareMethod.Text) > 0 Then
-                Sql = Sql & " and convert(char ,ClockInDate,103)<='" & SqlText(ToDate) & "' "
-            Else : Sql = Sql & " where convert(char ,ClockInDate,103)<='" & SqlText(ToDate) & "' "
+                Sql = Sql & " and convert(datetime,convert(char ,ClockInDate,103),103)<=convert(datetime,'" & SqlText(ToDate) & "',103) "
+            Else : Sql = Sql & " where convert(datetime,convert(char ,ClockInDate,103),103)<=convert(datetime,'" & SqlText(ToDate) & "',103) "
             End If
         End If
 
@@ -822,6 +836,8 @@ Public Class HospReports
 
         'Load Report
         Dim r1 As New ReportDocument
+        Dim gReportViewer As frmReportViewer = Nothing
+        Try
         r1.Load(ReportPath)
 
         'creating parameter and values
@@ -832,7 +848,7 @@ Public Class HospReports
         pvCol.Add(pvValue)
         r1.DataDefinition.ParameterFields("Message").ApplyCurrentValues(pvCol)
 
-        Dim gReportViewer As frmReportViewer = New frmReportViewer
+        gReportViewer = New frmReportViewer
         gReportViewer.Text = ReportName
 
         r1.SetDataSource(Recorfind)
@@ -854,6 +870,12 @@ Public Class HospReports
         End Try
 
         r1.PrintToPrinter(1, True, 1, 100)
+        Finally
+            If gReportViewer IsNot Nothing Then gReportViewer.Dispose()
+            r1.Close()
+            r1.Dispose()
+            Recorfind.Close()
+        End Try
 
     End Sub
 
