@@ -167,7 +167,7 @@ Public Class ManageTables
         Dim c As Control, h As Integer, j As Integer, rs As ADODB.Recordset
         rs = New ADODB.Recordset
         rs.Open("Select isNull(CodeValue,50) as NoOfTabs from CodeList where CodeType='CompanyDetail' and CodeSubType='NoOfTabs'", conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
-        If rs.EOF = False Then Number = rs.RecordCount() Else rs.Close() : Number = 0 : Exit Sub
+        If rs.EOF = False Then Number = rs.Fields("NoOfTabs").Value() Else rs.Close() : Number = 0 : Exit Sub
         For Each c In Panel1.Controls
             ' h adds up the height of the first button in each row, giving the total height of the
             ' rows actually filled.
@@ -191,16 +191,15 @@ Public Class ManageTables
                 LeftPos = LeftPos + ColCountwidth
                 bt.Width = ColCountwidth
                 bt.Height = ColCountheight
-                bt.Tag = "Tab " & i
+                bt.Tag = i
                 bt.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
                 bt.BackColor = AvailableTableColor
                 bt.Text = "Tab " & i
                 bt.Top = TopPos
                 bt.FlatStyle = FlatStyle.Popup
-                AddHandler bt.Click, AddressOf ClickButton
+                AddHandler bt.Click, AddressOf ClickButton1
                 bt.Name = "bt" + i.ToString
                 Panel1.Controls.Add(bt)
-                rs.MoveNext()
             Next
         End If
         rs.Close()
@@ -412,6 +411,7 @@ Public Class ManageTables
         End If
         ' The Load methods read conn.State, so conn must be assigned again before any of them runs
         ' after this.
+        If conn IsNot Nothing AndAlso conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
         conn = Nothing
         SelectedTables = ""
     End Sub
