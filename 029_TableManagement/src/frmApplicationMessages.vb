@@ -43,6 +43,7 @@ Public Class frmApplicationMessages
         If rs.EOF = False Then
             MsgBox("Message already exists,please enter a different Message", MsgBoxStyle.Information, AppTitle)
             txtReason.Select()
+            rs.Close()
             Exit Sub
         End If
         rs.Close()
