@@ -25,6 +25,7 @@ Public Class frmComplimentReasons
         If Not Rs.EOF Then
             MsgBox("Reason already exists,please enter a different reason", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
             txtReason.Select()
+            Rs.Close()
             Exit Sub
         End If
         Rs.Close()
