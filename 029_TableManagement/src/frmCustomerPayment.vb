@@ -17,12 +17,15 @@ Public Class frmCustomerPayment
     Private Sub LoadCustomerDetails(ByVal CustomerID As Integer)
         Dim rsTemp As New ADODB.Recordset
         rsTemp = FetchRs("Select CompanyName,Address,City,ZipCode,isNull(CreditLimit,0) as CreditLimit,isNull(OutStandingBalance,0) as OutStandingBalance from Customers where CustId=" & gSelectedCustomerID)
-        If rsTemp.EOF = True Then Exit Sub
+        If rsTemp.EOF = True Then
+            rsTemp.Close()
+            Exit Sub
+        End If
 
-        lblName.Text = rsTemp.Fields("CompanyName").Value
-        lblAddress.Text = rsTemp.Fields("Address").Value
-        lblCity.Text = rsTemp.Fields("City").Value
-        lblPostCode.Text = rsTemp.Fields("ZipCode").Value
+        lblName.Text = Convert.ToString(rsTemp.Fields("CompanyName").Value)
+        lblAddress.Text = Convert.ToString(rsTemp.Fields("Address").Value)
+        lblCity.Text = Convert.ToString(rsTemp.Fields("City").Value)
+        lblPostCode.Text = Convert.ToString(rsTemp.Fields("ZipCode").Value)
         lblCreditLimit.Text = Format(rsTemp.Fields("CreditLimit").Value, "0.00")
         ' Nulls were mapped to 0 in the query so this subtraction works. A limit of 1000 with 250
         ' outstanding shows 750.00.
@@ -99,6 +102,7 @@ Public Class frmCustomerPayment
         Dim row As Integer
         Dim RefID As Decimal
         Dim rsTemp As ADODB.Recordset
+        Dim committed As Boolean
         Try
             Me.Cursor = Windows.Forms.Cursors.WaitCursor
             ' The inserts and balance updates below commit or roll back as one unit.
@@ -157,17 +161,23 @@ Public Class frmCustomerPayment
                     End If
                 End If
             Next
+            rsTemp.Close()
 
             grdCustomers.Enabled = True
             cmdSelect.Enabled = True
             Conn.CommitTrans()
+            committed = True
             txtTotal.Text = "0.00"
             ' Reloading drops fully paid orders and refreshes the available credit.
             LoadCustomerDetails(gSelectedCustomerID)
             Me.Cursor = Windows.Forms.Cursors.Default
         Catch ex As Exception
-            ' Nothing from this save is kept after rollback.
-            Conn.RollbackTrans()
+            ' If the save was not committed, nothing from it is kept after rollback.
+            If Not committed Then Conn.RollbackTrans()
+            If Not rsTemp Is Nothing AndAlso rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If rsTemp.EditMode <> ADODB.EditModeEnum.adEditNone Then rsTemp.CancelUpdate()
+                rsTemp.Close()
+            End If
             Me.Cursor = Windows.Forms.Cursors.Default
             grdCustomers.Enabled = True
             cmdSelect.Enabled = True

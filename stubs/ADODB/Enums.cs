@@ -21,6 +21,13 @@ namespace ADODB
         adStateOpen = 1
     }
 
+    public enum EditModeEnum
+    {
+        adEditNone = 0,
+        adEditInProgress = 1,
+        adEditAdd = 2
+    }
+
     public enum ParameterDirectionEnum
     {
         adParamInput = 1

@@ -163,6 +163,27 @@ namespace ADODB
             }
         }
 
+        // adEditAdd for an AddNew row not yet written, adEditInProgress for a row with changed fields; with no current row, adEditNone.
+        public EditModeEnum EditMode
+        {
+            get
+            {
+                if (EOF) return EditModeEnum.adEditNone;
+                DataRow row = Row;
+                if (row.RowState == DataRowState.Added) return EditModeEnum.adEditAdd;
+                return Changed.Count > 0 ? EditModeEnum.adEditInProgress : EditModeEnum.adEditNone;
+            }
+        }
+
+        // Drops the pending changes of the current row: an AddNew row goes, a changed row gets back the values it was read with.
+        public void CancelUpdate()
+        {
+            DataRow row = Row;
+            if (row.RowState == DataRowState.Added) { Table.Rows.Remove(row); position = Table.Rows.Count; }
+            else row.RejectChanges();
+            Changed.Clear();
+        }
+
         public void MoveNext()
         {
             if (EOF) throw new InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted. Requested operation requires a current record.");
