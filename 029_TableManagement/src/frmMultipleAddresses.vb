@@ -26,10 +26,10 @@ Public Class frmMultipleAddresses
             Dim rs As New Recordset
             rs = FetchRs("Select * from Customers where CustId=" & gSelectedCustomerID)
             If rs.EOF = False Then
-                lblName.Text = rs.Fields("CompanyName").Value
-                lblAddress.Text = rs.Fields("Address").Value
-                lblCity.Text = rs.Fields("City").Value
-                lblPostCode.Text = rs.Fields("ZipCode").Value
+                lblName.Text = Convert.ToString(rs.Fields("CompanyName").Value)
+                lblAddress.Text = Convert.ToString(rs.Fields("Address").Value)
+                lblCity.Text = Convert.ToString(rs.Fields("City").Value)
+                lblPostCode.Text = Convert.ToString(rs.Fields("ZipCode").Value)
             End If
             rs.Close()
             FillCustomerGrid()
@@ -37,8 +37,8 @@ Public Class frmMultipleAddresses
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        Dim rs As Recordset = Nothing
         Try
-            Dim rs As Recordset
             rs = New Recordset
             ' SelectedID stays 0 until a row is double-clicked, so saving without one adds a new
             ' record. A second save after that adds another.
@@ -58,6 +58,10 @@ Public Class frmMultipleAddresses
             FillCustomerGrid()
         Catch
             MsgBox("Error in saving Details," & Err.Description, MsgBoxStyle.Information, "Hospitality")
+            If Not rs Is Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then
+                If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
+                rs.Close()
+            End If
         End Try
     End Sub
     Private Sub FillCustomerGrid()
@@ -78,6 +82,7 @@ Public Class frmMultipleAddresses
             SelectedID = grdCustomers.Item(grdCustomers.Row, 0)
             rs = FetchRs("Select * from Customer_MultipleAddresses where CustAddrID=" & SelectedID)
             If rs.EOF Then
+                rs.Close()
                 Exit Sub
             Else
                 TAddress.Text = rs.Fields("CustomerAddress").Value
@@ -98,6 +103,7 @@ Public Class frmMultipleAddresses
             SelectedID = grdCustomers.Item(grdCustomers.Row, 0)
             rs = FetchRs("Select * from Customer_MultipleAddresses where CustAddrID=" & SelectedID)
             If rs.EOF Then
+                rs.Close()
                 Exit Sub
             Else
                 ' The address is handed back as three lines: address, city, post code.
