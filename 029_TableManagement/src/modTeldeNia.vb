@@ -124,7 +124,7 @@ Module modTeldeNia
                             Return False
                         End If
                     Case Else
-                        Return True
+                        If Textbox.Text <> "0" Then Return True
                 End Select
                 If Textbox.Text = "0" Then
                     If KeyChar = "." Then
@@ -271,7 +271,7 @@ Module modTeldeNia
         With txtbox
             Select Case Asc(e.KeyChar)
                 Case 48 To 57 ' Numbers
-                    If (.SelectionLength > 0) Then .Clear()
+                    If (.SelectionLength > 0) Then .SelectedText = ""
                 Case 8 'Backspace
                     e.Handled = False
                     Return
@@ -376,6 +376,7 @@ L0:
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
+            rs.Close()
             Return False
         End If
         Do Until rs.EOF
@@ -394,6 +395,7 @@ L0:
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
+            rs.Close()
             Return False
         End If
         Do Until rs.EOF
@@ -412,6 +414,7 @@ L0:
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
+            rs.Close()
             Return False
         End If
         Do Until rs.EOF
@@ -428,6 +431,7 @@ L0:
         If rs.State = 1 Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
+            rs.Close()
             Return False
         End If
         Do Until rs.EOF
@@ -729,12 +733,13 @@ L0:
                 If ColValues = "" Then
                     ColValues = "|" & rs.Fields(0).Value
                 Else
-                    ColValues = ColValues & "|" & rs.Fields(0).Value & "|"
+                    ColValues = ColValues & "|" & rs.Fields(0).Value
                 End If
                 rs.MoveNext()
             Loop
             FetchColumnValue = ColValues
         End If
+        rs.Close()
         If Len(FetchColumnValue) = 0 Then FetchColumnValue = " "
     End Function
 
@@ -810,14 +815,18 @@ L0:
     End Function
     Public Function GetMaxID(ByVal TableName As String) As Long
         Dim rs As New ADODB.Recordset
-        rs = FetchRs("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & FixQuotes(TableName) & "'")
-        If Not rs.EOF Then
-            GetMaxID = rs.Fields(0).Value
-            Conn.Execute("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName='" & FixQuotes(TableName) & "'")
-        Else
-            GetMaxID = 0
-        End If
-        rs.Close()
+        Dim Affected As Object = 0
+        Do
+            rs = FetchRs("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & FixQuotes(TableName) & "'")
+            If Not rs.EOF Then
+                GetMaxID = rs.Fields(0).Value
+                Conn.Execute("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName='" & FixQuotes(TableName) & "' and UniqueColumnMaxValue=" & GetMaxID, Affected)
+            Else
+                GetMaxID = 0
+                Affected = 1
+            End If
+            rs.Close()
+        Loop Until CLng(Affected) <> 0
     End Function
 
     Public Sub SetGridColors(ByVal grd As C1.Win.C1FlexGrid.C1FlexGrid)
@@ -902,6 +911,7 @@ L0:
         Else
             MsgBox("Please define the VAT Percentage which is standard", 64, AppTitle)
             bresult = False
+            rs.Close()
             Exit Function
         End If
         rs.Close()
@@ -917,6 +927,7 @@ L0:
         Else
             MsgBox("Please define the Branch Code Information", 64, AppTitle)
             bresult = False
+            rs.Close()
             Exit Function
         End If
         rs.Close()

@@ -69,6 +69,13 @@ namespace ADODB
             return rs;
         }
 
+        public Recordset Execute(string CommandText, out object RecordsAffected, int Options = -1)
+        {
+            var rs = new Recordset();
+            RecordsAffected = rs.Load(Query(CommandText), CommandText, this);
+            return rs;
+        }
+
         public int BeginTrans()
         {
             Transaction = Opened().BeginTransaction();

@@ -50,15 +50,17 @@ namespace ADODB
             }
         }
 
-        // Runs the command and keeps the first result that has columns; with none the recordset stays closed.
-        internal void Load(DbCommand command, string sql, Connection conn)
+        // Runs the command and keeps the first result that has columns; with none the recordset stays closed
+        // and the count of rows the statement changed is given back.
+        internal int Load(DbCommand command, string sql, Connection conn)
         {
-            Connection.Run(() => Read(command));
-            if (Table == null) return;
+            int affected = Connection.Run(() => Read(command));
+            if (Table == null) return affected;
             connection = conn;
             baseTable = FromTable(sql);
             position = 0;
             fields = new Fields(this);
+            return affected;
         }
 
         int Read(DbCommand command)
@@ -68,7 +70,7 @@ namespace ADODB
             using (var reader = command.ExecuteReader())
             {
                 while (reader.FieldCount == 0)
-                    if (!reader.NextResult()) return 0;
+                    if (!reader.NextResult()) return reader.RecordsAffected;
                 var table = new DataTable();
                 var schema = reader.GetSchemaTable();
                 for (int i = 0; i < reader.FieldCount; i++)
