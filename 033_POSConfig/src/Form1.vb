@@ -432,6 +432,7 @@ Public Class Form1
 
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, SoftwareType)
 
         End Try
         Timer1.Enabled = False
