@@ -513,7 +513,8 @@ Public Class frmPosConfigv2
                     End If
                 End If
             Next
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, SoftwareType)
         End Try
         Me.Timer1.Enabled = False
         Me.Panel1.Visible = False
@@ -533,7 +534,7 @@ Public Class frmPosConfigv2
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConfigureTill.Click
         If Trim(cmbSqlInstances.Text) = "" Then
             MsgBox("Please Select the Database server Detail", MsgBoxStyle.Information, SoftwareType)
-            cmbTillNo_IpAddress.Focus()
+            cmbSqlInstances.Focus()
             Exit Sub
         End If
         If Trim(cmbTillNo_IpAddress.Text) = "" Then
