@@ -15,9 +15,9 @@ Public Class Customer_GeneralMedicalHistoryList
             Exit Sub
         End If
         FillTitlesList()
-        ' When only the header row remains, the list is empty. Mode only decides which message
-        ' Save shows.
-        If grdTitlesList.Rows.Count = 1 Then
+        ' When the first row is the blank entry row with no MedicalID, the list is empty. Mode only
+        ' decides which message Save shows.
+        If Len(grdTitlesList.Item(grdTitlesList.Rows.Fixed, 0)) = 0 Then
             Mode = "Add"
         Else
             Mode = "Modify"
@@ -45,9 +45,9 @@ Public Class Customer_GeneralMedicalHistoryList
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        Dim rs As New Recordset
+        Dim rs1 As New Recordset
         Try
-            Dim rs As New Recordset
-            Dim rs1 As New Recordset
             ' This recordset is used only for inserts. Saved rows are reopened one at a time by ID
             ' below.
             rs.Open("Select * from CustomerMedicalHistoryList", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -90,7 +90,18 @@ Public Class Customer_GeneralMedicalHistoryList
             FillTitlesList()
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            FillTitlesList()
+        Finally
+            CloseOpenRecordset(rs1)
+            CloseOpenRecordset(rs)
         End Try
+    End Sub
+
+    Private Sub CloseOpenRecordset(ByVal r As Recordset)
+        If (r.State And ObjectStateEnum.adStateOpen) <> 0 Then
+            If r.EditMode <> EditModeEnum.adEditNone Then r.CancelUpdate()
+            r.Close()
+        End If
     End Sub
 
    
