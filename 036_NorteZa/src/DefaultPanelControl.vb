@@ -36,7 +36,7 @@ Public Class DefaultPanelControl
 		W = CType(Math.Floor((V / 6)), Short)
 		T = CType(Math.Floor((H / 6)), Short)
 		Dim RECS As Integer = 6
-		If FILLPANEL Then
+		If FILLPANEL AndAlso Dv.Rows.Count > 0 Then
 			Dim recordcount As Integer = Dv.Rows.Count
 			' With FILLPANEL, the column count is the rounded square root of the row count and
 			' z is the rows needed. For example, 10 rows give 3 columns and 4 rows, so buttons
@@ -60,8 +60,8 @@ Public Class DefaultPanelControl
 			btn.Top = nxtY
 			btn.FlatStyle = FlatStyle.Flat
 			btn.Font = New Font("Arial", fontsize, FontStyle.Regular)
-			' Wrap to a new row after the button that reaches or passes the panel width.
-			If nxt >= V Then
+			' Wrap to a new row when the next button would not fit within the panel width.
+			If nxt + W > V Then
 				nxt = 0
 				nxtY += T
 			End If
