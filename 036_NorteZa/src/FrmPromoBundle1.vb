@@ -7,6 +7,8 @@ Public Class FrmPromoBundle1
     Private rs As New ADODB.Recordset
     Private str, PrevStr As String
     Private products1 As String
+    Private OrigCreatedBy As Object
+    Private OrigCreatedDateTime As Object
 
     Public Sub New()
         MyBase.New()
@@ -100,6 +102,7 @@ Public Class FrmPromoBundle1
     End Function
 
     Private Sub AddNewRecord()
+        Dim rs1 As ADODB.Recordset = Nothing
         Try
 
             ' The next ID is max+1, lifted into the 40000 range when lower. For example, max 120
@@ -136,8 +139,13 @@ Public Class FrmPromoBundle1
             rsMaster.Fields("Promotion_From").Value = dtpFromDate.Value
             rsMaster.Fields("Promotion_To").Value = dtpToDate.Value
             rsMaster.Fields("Type_Of_Promotion").Value = "Bundle For Fixed Price"
-            rsMaster.Fields("CreatedBy").Value = gUserID
-            rsMaster.Fields("CreatedDateTime").Value = Now
+            If cmdSave.Text.Equals("&Update") Then
+                rsMaster.Fields("CreatedBy").Value = OrigCreatedBy
+                rsMaster.Fields("CreatedDateTime").Value = OrigCreatedDateTime
+            Else
+                rsMaster.Fields("CreatedBy").Value = gUserID
+                rsMaster.Fields("CreatedDateTime").Value = Now
+            End If
             rsMaster.Fields("ModifiedBy").Value = gUserID
             rsMaster.Fields("ModifiedDateTime").Value = Now
             rsMaster.Fields("Param1OrAmount").Value = TextBox1.Text
@@ -156,7 +164,7 @@ Public Class FrmPromoBundle1
             rsMaster.Update()
             rsMaster.Close()
 
-            Dim rs1 As ADODB.Recordset = New ADODB.Recordset
+            rs1 = New ADODB.Recordset
             rs1.Open("Select Top 1 * from PromotionProducts", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Dim products As String 'STORE SELECTED ITEM ID HERE
             ' Rows 1 to Count-2 skip the header and the trailing blank entry row. Every loop over
@@ -213,6 +221,10 @@ Public Class FrmPromoBundle1
 
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            If rs1 IsNot Nothing AndAlso rs1.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If rs1.EditMode <> ADODB.EditModeEnum.adEditNone Then rs1.CancelUpdate()
+                rs1.Close()
+            End If
         End Try
     End Sub
 
@@ -351,7 +363,7 @@ Public Class FrmPromoBundle1
                 ' To >= old From). CONVERT style 103 reads day/month/year, so this relies on
                 ' ToString producing that order. The name itself is compared in code, trimmed and
                 ' case-insensitive.
-                Dim dtb As DataTable = LoadDataTable("SELECT Promotion_Name FROM Promotions_Master where  CONVERT(Datetime, '" & dtpFromDate.Value.ToString & "', 103) <=Promotion_To and CONVERT(Datetime, '" & dtpToDate.Value.ToString & "', 103) >= Promotion_From")
+                Dim dtb As DataTable = LoadDataTable("SELECT Promotion_Name FROM Promotions_Master where  CONVERT(Datetime, '" & dtpFromDate.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 103) <=Promotion_To and CONVERT(Datetime, '" & dtpToDate.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 103) >= Promotion_From")
                 If dtb.Rows.Count > 0 Then
                     For i As Integer = 0 To dtb.Rows.Count - 1
                         If CStr(dtb.Rows(i).Item(0)).Trim.ToUpper.Equals(txtPromotionName.Text.Trim.ToUpper) Then
@@ -372,11 +384,13 @@ Public Class FrmPromoBundle1
                 End If
                 ExcuteQry_SqlConn_Scalar("DELETE FROM  [Promotions_Master] where Promotion_Id = " & SelectedID.ToString)
                 ExcuteQry_SqlConn_Scalar("DELETE FROM  [PromotionsBundle] where Promotion_Id = " & SelectedID.ToString)
+                ExcuteQry_SqlConn_Scalar("DELETE FROM  [PromotionProducts] where PromotionId = " & SelectedID.ToString)
                 AddNewRecord()
             End If
 
             Exit Sub
         Catch ex As System.Exception
+            If ex.GetType() IsNot GetType(System.Exception) Then MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End Try
         Exit Sub
@@ -422,8 +436,8 @@ Public Class FrmPromoBundle1
     End Sub
 
     Private Sub BtnAddType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddType.Click
-        ' Tag holds the number of categories added through this button, with a limit of 3.
-        Dim C1 As Integer = Integer.Parse(BtnAddType.Tag)
+        ' C1 is the number of categories already in the grid, with a limit of 3.
+        Dim C1 As Integer = C1flexgrid1.Rows.Count - 2
         If C1 < 3 Then
             Dim str As String = InputBox("Enter Catergory", "Creating New Category", "")
             If str <> "" Then
@@ -432,6 +446,10 @@ Public Class FrmPromoBundle1
                 C1flexgrid1.Item(C1, 1) = C1
                 C1flexgrid1.Item(C1, 2) = str.ToUpper
                 C1flexgrid1.Item(C1, 3) = str1
+                If C1 = C1flexgrid1.Rows.Count - 1 Then
+                    C1flexgrid1.Rows.Add()
+                    C1flexgrid1.Item(C1 + 1, 1) = C1 + 1
+                End If
                 BtnAddType.Tag = C1.ToString
             End If
         Else
@@ -514,11 +532,11 @@ Public Class FrmPromoBundle1
                 If C1FlexGrid3.Item(i, 2) <> Nothing Then
                     If C1FlexGrid3.Item(i, 2) <> "" Then
                         str1 = str1 + "'" + C1FlexGrid3.Item(i, 2) + "',"
-                        i = i + 1
                     End If
                 End If
+                i = i + 1
             End While
-            If i > 1 Then
+            If str1.Length > 0 Then
                 str1 = str1.Trim.Remove(str1.Length - 1, 1)
                 C1flexgrid1.Item(C1flexgrid1.RowSel, 5) = str1
             End If
@@ -569,6 +587,7 @@ Public Class FrmPromoBundle1
             If days = 1 Then
                 If dtpFromDate.Value.Equals(dtpToDate.Value) Then
                     Label9.Text = "1 day"
+                    Label9.ForeColor = Color.Black
                 Else
                     Label9.Text = "INVALID"
                     Label9.ForeColor = Color.Red
@@ -596,6 +615,7 @@ Public Class FrmPromoBundle1
             If days = 1 Then
                 If dtpFromDate.Value.Equals(dtpToDate.Value) Then
                     Label9.Text = "1 day"
+                    Label9.ForeColor = Color.Black
                 Else
                     Label9.Text = "INVALID"
                     Label9.ForeColor = Color.Red
@@ -631,6 +651,8 @@ Public Class FrmPromoBundle1
             dtpFromDate.Value = dtb.Rows(0).Item("Promotion_From")
             dtpToDate.Value = dtb.Rows(0).Item("Promotion_To")
             TextBox1.Text = dtb.Rows(0).Item("Param1OrAmount")
+            OrigCreatedBy = dtb.Rows(0).Item("CreatedBy")
+            OrigCreatedDateTime = dtb.Rows(0).Item("CreatedDateTime")
             ComboBox1.Text = dtb.Rows(0).Item("Param2OrCount")
             dtb = Global.NorteZa.modTeldeNia.LoadDataTable("SELECT * FROM  [PromotionsBundle] where Promotion_Id = " & SelectedID.ToString + "order by Serial_No asc")
             Dim products As String = ""
@@ -808,7 +830,7 @@ Public Class FrmPromoBundle1
                 MsgBox("CATEGORY NOT DEFINED")
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
         End Try
 
     End Sub
