@@ -16,40 +16,36 @@ Module MODEMAIL
     ''' Any bad address, missing attachment or send failure ends up here.
     ''' </summary>
     Public Function sendemail(ByVal ToemailAddress As String, ByVal Subject As String, ByVal EmailBody As String, ByVal attachemnst1 As ArrayList, Optional ByVal BCCEmailAdderess As String = "", Optional ByVal CCEmailAdderess As String = "", Optional ByVal ReportType As String = "") As String
+        Dim MailMsg As New System.Net.Mail.MailMessage 'Instantiate a mail Message
+        Dim SmtpServer As New System.Net.Mail.SmtpClient
         Try
             Dim MESSAGe As String = ""
-            Dim MailMsg As New System.Net.Mail.MailMessage 'Instantiate a mail Message
-            Dim SmtpServer As New System.Net.Mail.SmtpClient
             Dim mailAuthentication As New System.Net.NetworkCredential ' for Mail Authentication
             Dim Toaddress As Object
             Dim i As Integer
             MailMsg.From = New System.Net.Mail.MailAddress(SendingEmailUserName, SendingEmailUserName) 'Mail's FROM Address
-            ' An empty string or a trailing ";" gives an empty entry, which MailAddress rejects,
-            ' so the whole send fails.
+            ' Empty entries, such as from a trailing ";", are skipped.
             Toaddress = Split(ToemailAddress, ";")
             For i = 0 To UBound(Toaddress)
-                MailMsg.To.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
+                If Trim(CStr(Toaddress(i))) <> "" Then
+                    MailMsg.To.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
+                End If
             Next
             If CCEmailAdderess <> "" Then
                 Toaddress = Split(CCEmailAdderess, ";")
                 For i = 0 To UBound(Toaddress)
-                    MailMsg.CC.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
+                    If Trim(CStr(Toaddress(i))) <> "" Then MailMsg.CC.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
                 Next
             End If
             If BCCEmailAdderess <> "" Then
                 Toaddress = Split(BCCEmailAdderess, ";")
                 For i = 0 To UBound(Toaddress)
-                    MailMsg.Bcc.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
+                    If Trim(CStr(Toaddress(i))) <> "" Then MailMsg.Bcc.Add(New MailAddress(Toaddress(i), Toaddress(i))) 'Adding Address to the Mail Message
                 Next
             End If
             For Each attachemnst11 As String In attachemnst1
                 Dim attachedfile As New Attachment(attachemnst11)
                 MailMsg.Attachments.Add(attachedfile)
-                Dim FILENAMEARRY As Object = Split(attachemnst11, "\")
-                ' The log row is written for each attachment before Send, so files are logged as
-                ' sent even if sending later fails. Only the part after the last backslash is
-                ' stored, and single quotes are doubled for the SQL literal.
-                ExcuteQry_SqlConn_Scalar("Insert into EmailSentLog(ReportName,ReportFileName,ToEmailAddresss,CreatedBy,CreatedDateTime) values ('" & Replace(ReportType, "'", "''") & "','" & Replace(CStr(FILENAMEARRY(UBound(FILENAMEARRY))), "'", "''") & "','" & Replace(ToemailAddress, "'", "''") & "','" & gUserID & "',getdate())")
             Next
             MailMsg.Subject = Subject
             MailMsg.Body = EmailBody
@@ -69,13 +65,23 @@ Module MODEMAIL
             End If
             SmtpServer.Host = SMTPHOSTNAME
             SmtpServer.Send(MailMsg)
-            MailMsg.Attachments.Clear()
+            For Each attachemnst11 As String In attachemnst1
+                Dim FILENAMEARRY As Object = Split(attachemnst11, "\")
+                ' The log row is written for each attachment after Send succeeds. Only the part
+                ' after the last backslash is stored, and single quotes are doubled for the SQL literal.
+                ExcuteQry_SqlConn_Scalar("Insert into EmailSentLog(ReportName,ReportFileName,ToEmailAddresss,CreatedBy,CreatedDateTime) values ('" & Replace(ReportType, "'", "''") & "','" & Replace(CStr(FILENAMEARRY(UBound(FILENAMEARRY))), "'", "''") & "','" & Replace(ToemailAddress, "'", "''") & "','" & gUserID & "',getdate())")
+            Next
+            MailMsg.Dispose()
+            SmtpServer.Dispose()
             MailMsg = Nothing
             SmtpServer = Nothing
             Return MESSAGe
         Catch ex As Exception
             MsgBox("EMAIL EXCEPTION, " & ex.Message)
             Return ex.Message
+        Finally
+            If MailMsg IsNot Nothing Then MailMsg.Dispose()
+            If SmtpServer IsNot Nothing Then SmtpServer.Dispose()
         End Try
     End Function
 
@@ -168,7 +174,8 @@ Module MODEMAIL
     Public Function getstringvaluefordatetime() As String
         ' The stamp has 14 digits: two-digit day, month, four-digit year, then hour (24-hour),
         ' minute and second.
-        getstringvaluefordatetime = Now.Day.ToString("00") & Now.Month.ToString("00") & Now.Year.ToString("00") & Now.Hour.ToString("00") & Now.Minute.ToString("00") & Now.Second.ToString("00")
+        Dim d As DateTime = Now
+        getstringvaluefordatetime = d.Day.ToString("00") & d.Month.ToString("00") & d.Year.ToString("00") & d.Hour.ToString("00") & d.Minute.ToString("00") & d.Second.ToString("00")
     End Function
 
 End Module
