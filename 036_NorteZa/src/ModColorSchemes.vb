@@ -71,8 +71,10 @@ Module ModColorSchemes
             ' This table holds the per-control overrides, keyed by FormName and ControlName. It
             ' stays Nothing on the first call if anything above threw.
             dt_ColorScheme_Control = LoadDataTable("select * from View_Color_Scheme_bycontrol")
+            Return True
         Catch ex As Exception
             ex.Message.ToString()
+            Return False
         End Try
     End Function
     ''' <summary>
