@@ -646,6 +646,7 @@ Public Class frmAccessRights
                 UpdateSelectAll()
             Loop
         End If
+        objRSUser.Close()
     End Sub
     ''' <summary>
     ''' Sets item 0 of each list when none of items 1..n is unchecked. It never clears item 0,
