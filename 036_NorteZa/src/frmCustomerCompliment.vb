@@ -106,7 +106,7 @@ Public Class frmCustomerCompliment
             rsCompliment.Open("Select * from CustomerComplimentList where ComplimentID=" & Val(SelectedUnit), Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             rsCompliment.Fields("ComplimentTitle").Value = Me.txtComplimetTitle.Text
             rsCompliment.Fields("ComplimentaryNotes").Value = Me.txtDescription.Text
-            If Len(CmbDay.Text) > 0 Then rsCompliment.Fields("DisplayDateForEveryYear").Value = Me.CmbDay.Text & "/" & Me.cmbMonth.Text
+            If Len(CmbDay.Text) > 0 Then rsCompliment.Fields("DisplayDateForEveryYear").Value = Me.CmbDay.Text & "/" & Me.cmbMonth.Text Else rsCompliment.Fields("DisplayDateForEveryYear").Value = System.DBNull.Value
             rsCompliment.Fields("BirthDay").Value = IIf(chkBirthDay.Checked = True, 1, 0)
             rsCompliment.Update()
             rsCompliment.Close()
@@ -148,6 +148,7 @@ Public Class frmCustomerCompliment
             If Not rs.EOF Then
                 If rs.Fields("ComplimentID").Value <> SelectedUnit Then
                     MsgBox("Already Birthday is checked for " & rs.Fields("ComplimentTitle").Value, MsgBoxStyle.Information, AppTitle)
+                    rs.Close()
                     ValidateForm = False : Exit Function
                 End If
             End If
