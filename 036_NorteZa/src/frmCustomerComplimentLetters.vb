@@ -34,24 +34,24 @@ Public Class frmCustomerComplimentLetters
 
             rsTemp = FetchRs("Select ComplimentID,ComplimentTitle from CustomerComplimentList where Birthday=1")
             If rsTemp.EOF = False Then
-                ' The DOB is moved into the From date's year, then tested against the range. For
+                ' The DOB is moved into the From and To dates' years, then tested against the range. For
                 ' example, DOB 05/03/1980 with From 01/03/2024 becomes 05/03/2024, which falls
                 ' inside 01/03/2024 to 07/03/2024. Column 0 carries ComplimentID and column 5 the
                 ' From year; the letter lookups and the print step rely on both.
-                strSql = "Select '" & rsTemp.Fields("ComplimentID").Value & "' ,'' as SrNo,Customer_AcNo,Customer_Title + ' ' + Customer_FirstName + ' ' + Customer_LastName as CustomerName,'" & FixQuotes(rsTemp.Fields("ComplimentTitle").Value & "") & "',year('" & FormatDate(dtpFromDate.Value) & "'),Customer_DOB from Customers where Is_Deleted='N' and dateadd(year,datediff(year,Customer_DOB,'" & FormatDate(dtpFromDate.Value) & "'),Customer_DOB) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "' order by month(customer_dob),day(customer_dob)"
+                strSql = "Select '" & rsTemp.Fields("ComplimentID").Value & "' ,'' as SrNo,Customer_AcNo,Customer_Title + ' ' + Customer_FirstName + ' ' + Customer_LastName as CustomerName,'" & FixQuotes(rsTemp.Fields("ComplimentTitle").Value & "") & "',year('" & FormatDate(dtpFromDate.Value) & "'),Customer_DOB from Customers where Is_Deleted='N' and (dateadd(year,datediff(year,Customer_DOB,'" & FormatDate(dtpFromDate.Value) & "'),Customer_DOB) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "' or dateadd(year,datediff(year,Customer_DOB,'" & FormatDate(dtpToDate.Value) & "'),Customer_DOB) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "') order by month(customer_dob),day(customer_dob)"
                 FillGrid(strSql, grdComplimentList, True, False)
             End If
             rsTemp.Close()
 
-            ' Yearly occasions use the same projection into the From year, so each stored date
+            ' Yearly occasions use the same projection into the From and To years, so each stored date
             ' matches no matter which year it was entered with.
-            strSql = "Select ComplimentID,DisplayDateForEveryYear,ComplimentTitle from CustomerComplimentList where dateadd(year,datediff(year,DisplayDateForEveryYear,'" & FormatDate(dtpFromDate.Value) & "'),DisplayDateForEveryYear) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "' order by month(DisplayDateForEveryYear),day(DisplayDateForEveryYear)"
+            strSql = "Select ComplimentID,DisplayDateForEveryYear,ComplimentTitle from CustomerComplimentList where dateadd(year,datediff(year,DisplayDateForEveryYear,'" & FormatDate(dtpFromDate.Value) & "'),DisplayDateForEveryYear) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "' or dateadd(year,datediff(year,DisplayDateForEveryYear,'" & FormatDate(dtpToDate.Value) & "'),DisplayDateForEveryYear) between '" & FormatDate(dtpFromDate.Value) & "' and '" & FormatDate(dtpToDate.Value) & "' order by month(DisplayDateForEveryYear),day(DisplayDateForEveryYear)"
             rsTemp = FetchRs(strSql)
             If rsTemp.EOF = False Then
                 While rsTemp.EOF = False
                     ' Every customer who is not deleted gets one row for each occasion that
                     ' matches.
-                    strSql = "Select '" & rsTemp.Fields("ComplimentID").Value & "','' as SrNo,Customer_AcNo,Customer_Title + ' ' + Customer_FirstName + ' ' + Customer_LastName as CustomerName,'" & FixQuotes(rsTemp.Fields("ComplimentTitle").Value & "") & "',year('" & rsTemp.Fields("DisplayDateForEveryYear").Value & "'),'" & rsTemp.Fields("DisplayDateForEveryYear").Value & "' from Customers where Is_Deleted='N' "
+                    strSql = "Select '" & rsTemp.Fields("ComplimentID").Value & "','' as SrNo,Customer_AcNo,Customer_Title + ' ' + Customer_FirstName + ' ' + Customer_LastName as CustomerName,'" & FixQuotes(rsTemp.Fields("ComplimentTitle").Value & "") & "',year('" & FormatDate(dtpFromDate.Value) & "'),'" & rsTemp.Fields("DisplayDateForEveryYear").Value & "' from Customers where Is_Deleted='N' "
                     ' An empty row 1 means the birthday query added nothing, so the grid is filled
                     ' fresh. Otherwise the rows are appended after the birthday rows.
                     If grdComplimentList.Item(1, 0) Is Nothing Then
