@@ -146,9 +146,8 @@ Public Class frmCustomerComplimentList
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         If MsgBox(CloseText, MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) = MsgBoxResult.Yes Then
-            ' Dispose does not raise Closing, so NewCustomerComplimentList is cleared only when
-            ' the form is closed through Close.
-            MyBase.Dispose()
+            ' Close raises Closing, which clears NewCustomerComplimentList.
+            Me.Close()
         End If
     End Sub
 End Class
