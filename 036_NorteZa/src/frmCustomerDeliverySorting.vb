@@ -37,7 +37,7 @@ Public Class frmCustomerDeliverySorting
             valChnaged = True
             listView1.Clear()
             FillDataset()
-            runThread = True
+            runThread = dtcustomers IsNot Nothing
             ThreadStarter()
         Catch ex As Exception
             listView1.Clear()
@@ -54,6 +54,7 @@ Public Class frmCustomerDeliverySorting
             ' ORDER BY shows customers in their last saved sequence.
             dtcustomers = modTeldeNia.LoadDataTable("Select LinkID,isNull(CustomerAccNo,'') as [Acc. No],CompanyName as [Customer],Customer_Address as [Address Line1],isNull(Customer_AddressLine2,'')  as [Address Line2],isNull(Customer_PostCode,'') as [Post Code]  from View_CustomerMagazinesList where DeliveryGroup='" & modTeldeNia.FixQuotes(cmbDeliveryGroup.Text) & "' order by DeliveryOrder")
         Catch ex As Exception
+            dtcustomers = Nothing
             MsgBox(Err.Description, MsgBoxStyle.Information, modTeldeNia.AppTitle)
         End Try
     End Sub
@@ -73,6 +74,14 @@ Public Class frmCustomerDeliverySorting
     End Sub
 
     Private Sub FillMethod()
+        If Me.InvokeRequired Then
+            Try
+                Me.Invoke(New MethodInvoker(AddressOf FillMethod))
+            Catch ex As ObjectDisposedException
+            Catch ex As InvalidOperationException
+            End Try
+            Exit Sub
+        End If
         Try
             lblStatus.Text = ""
             runThread = True
@@ -256,6 +265,10 @@ Public Class frmCustomerDeliverySorting
             mintScrollDirection = 1
         End If
 
+        If Not e.Data.GetDataPresent("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
+            e.Effect = DragDropEffects.None
+            Exit Sub
+        End If
         e.Effect = DragDropEffects.Move
         objPoint.X = e.X
         objPoint.Y = e.Y
