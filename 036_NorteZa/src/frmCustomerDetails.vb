@@ -33,6 +33,7 @@ Public Class frmCustomerDetails
         If rs(0).Value = False Then
             Me.Button1.Visible = False
         End If
+        rs.Close()
         SetFormColors(Me)
     End Sub
 
@@ -86,6 +87,7 @@ Public Class frmCustomerDetails
             rs.Fields("ModifiedBy").Value = gUserID
             rs.Fields("ModifiedDateTime").Value = Now
             rs.Fields("Hear_AboutUs").Value = txtHearAboutUs.Text
+            rs.Fields("Gender").Value = cmbGender.Text
             ' The form closes only after Update succeeds. On an error the form stays open with the
             ' input intact.
             rs.Update()
@@ -269,7 +271,7 @@ Public Class frmCustomerDetails
             rs.Fields("Gender").Value = cmbGender.Text
             Dim c As New Recordset
             c = Conn.Execute("Select Br_Code from Branch_Information")
-            If Not c.EOF Then rs.Fields("Branch_Code_CreatedAt").Value = c(0).Value
+            If Not c.EOF AndAlso IsDBNull(rs.Fields("Branch_Code_CreatedAt").Value) Then rs.Fields("Branch_Code_CreatedAt").Value = c(0).Value
             c.Close()
             rs.Fields("ModifiedBy").Value = gUserID
             rs.Fields("ModifiedDateTime").Value = Now
