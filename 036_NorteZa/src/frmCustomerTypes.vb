@@ -7,6 +7,9 @@ Public Class frmCustomerTypes
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
+    Private Sub frmCustomerTypes_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        If rs.State = 1 Then rs.Close()
+    End Sub
     Private Sub frmCustomerTypes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If GetBranchCodeDefined() = False Then
             Exit Sub
@@ -119,7 +122,7 @@ Public Class frmCustomerTypes
             If rs.State = 1 Then rs.Close()
             ' The form's own row is left out, so saving an unchanged name is not reported as a
             ' duplicate.
-            rs = Conn.Execute("Select Customer_Type from Customer_Types where Customer_Type='" & Replace(txtCustomerType.Text, "'", "''") & "' and Customer_TypeID<>" & SelectedID)
+            rs = Conn.Execute("Select Customer_Type from Customer_Types where Customer_Type='" & Replace(Trim(txtCustomerType.Text), "'", "''") & "' and Customer_TypeID<>" & SelectedID)
             If rs.EOF = False Then
                 MsgBox("Customer Type with same name already Exists,Please enter different Name", MsgBoxStyle.Information, AppTitle)
             Else
@@ -164,6 +167,12 @@ Public Class frmCustomerTypes
         End If
         'Check Whether the flat discount is less than 100
         If Len(Trim(txtFlatDiscount.Text)) > 0 Then
+            If Not IsNumeric(txtFlatDiscount.Text) Then
+                MsgBox("Flat discount must be a number", MsgBoxStyle.Information, AppTitle)
+                txtFlatDiscount.Focus()
+                ValidateForm = False
+                Exit Function
+            End If
             ' Only values below 100 pass; 99.99 fits the five-character limit and is accepted, 100
             ' is rejected. An empty box skips this check.
             If CDbl(txtFlatDiscount.Text) >= 100 Then
