@@ -286,7 +286,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             Dim dtSearch As DataTable
             ' Finds the product by its central code or by a supplier product code. Only the first
             ' match is used below.
-            dtSearch = LoadDataTable("Select Central_Product_Code as CentralProductCode from Product_Master where is_deleted='N' and Central_Product_Code='" & FixQuotes(TextBox1.Text) & "' or Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(TextBox1.Text) & "')")
+            dtSearch = LoadDataTable("Select Central_Product_Code as CentralProductCode from Product_Master where is_deleted='N' and (Central_Product_Code='" & FixQuotes(TextBox1.Text) & "' or Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(TextBox1.Text) & "'))")
             If dtSearch.Rows.Count > 0 Then
                 ' Cutting back to the header and then adding one blank row leaves row 1 with an
                 ' empty first cell. The check after FillGrid reads that cell to tell whether any
