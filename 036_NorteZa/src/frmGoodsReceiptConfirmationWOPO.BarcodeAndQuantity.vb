@@ -66,7 +66,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
         If PostKeyInt = 46 Then
             If grdDeliveryNote.Row > 0 Then
                 grdDeliveryNote.RemoveItem(grdDeliveryNote.Row)
-                If getStringValue((grdDeliveryNote.Rows.Count - 1), True) = "" Then
+                If getStringValue(grdDeliveryNote.Item(grdDeliveryNote.Rows.Count - 1, 2), True) <> "" Then
                     grdDeliveryNote.Rows.Add()
                 End If
                 Fill_GridIndex(grdDeliveryNote)
