@@ -25,6 +25,8 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
         Dim myUnitDetails As Object
         Dim iUOMId As Integer
         Dim i2 As Integer
+        Dim rsAddStockReq As New Recordset
+        Dim rsPrice As New Recordset
 
 
         Try
@@ -77,7 +79,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             '//Audit Fields
             goGrn.Fields("CreatedBy").Value = gUserID
             goGrn.Fields("CreatedDateTime").Value = Date.Now
-            goGrn.Fields("ModifiedBy").Value = Date.Now
+            goGrn.Fields("ModifiedBy").Value = gUserID
             goGrn.Fields("ModifiedDateTime").Value = Date.Now
             '//Audit Fields
 
@@ -103,6 +105,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             Else
                 iUOMId = 0
             End If
+            goLkpTbl.Close()
 
 
             goGrn.Open("Select Top 1  * from Grn_Dtl", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -165,20 +168,20 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
 
             goGrn.Close()
 
-            goGrn = FetchRs("Select Grn_DtlId from Grn_Dtl where GrnMst_No='" & sGrnMstNo & "'")
+            goGrn = FetchRs("Select Grn_DtlId from Grn_Dtl where GrnMst_No='" & sGrnMstNo & "' order by Grn_DtlId")
             iProdCnt = 1
 
             If goGrn.EOF = False Then
                 Do While goGrn.EOF = False
-                    Me.grdDeliveryNote(iProdCnt, 0) = goGrn(0).Value
+                    If grdDeliveryNote(iProdCnt, 10) > 0 Then
+                        Me.grdDeliveryNote(iProdCnt, 0) = goGrn(0).Value
+                        goGrn.MoveNext()
+                    End If
                     iProdCnt = iProdCnt + 1
-                    goGrn.MoveNext()
                 Loop
             End If
             goGrn.Close()
 
-            Dim rsAddStockReq As New Recordset
-            Dim rsPrice As New Recordset
             Dim sqlStr As String
             Dim OOB2 As Decimal
             Dim sDoDetUpt As String
@@ -260,7 +263,9 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
                                     bVat_Percentage2 = 0
                                     If rsPrice.EOF = False Then
                                         bCost_Price2 = rsPrice.Fields("Cost_Price").Value
-                                        bSellingPrice2 = rsPrice.Fields("SellingPrice").Value
+                                        If Not IsDBNull(rsPrice.Fields("SellingPrice").Value) Then
+                                            bSellingPrice2 = rsPrice.Fields("SellingPrice").Value
+                                        End If
                                         bVat_Percentage2 = rsPrice.Fields("Vat_Percentage").Value
                                     End If
                                     rsPrice.Close()
@@ -284,6 +289,9 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             MsgBox("GRN Process Successfully Done", MsgBoxStyle.Information, AppTitle)
             Me.Close()
         Catch ex As Exception
+            If rsAddStockReq.State = ObjectStateEnum.adStateOpen Then rsAddStockReq.Close()
+            If rsPrice IsNot Nothing AndAlso rsPrice.State = ObjectStateEnum.adStateOpen Then rsPrice.Close()
+            If goGrn IsNot Nothing AndAlso goGrn.State = ObjectStateEnum.adStateOpen Then goGrn.Close()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 
