@@ -208,6 +208,7 @@ Partial Public Class frmGoodsReturn
             vSQL = "Select (Select Unit_Name from Unit_Of_Measure where Unit_ID=UOP_ID) as UOPName,COST_PER_UOP,QTY_IN_UOS,QTY_IN_UOP,Vat_Percentage from Purchase_Order_details where POD_ID=" & vPOD_ID
             rsCheck = FetchRs(vSQL)
             GetEquivalentQty = rsCheck.Fields("QTY_IN_UOS").Value / rsCheck.Fields("QTY_IN_UOP").Value
+            rsCheck.Close()
         End If
         Return GetEquivalentQty
     End Function
@@ -239,7 +240,7 @@ Partial Public Class frmGoodsReturn
             vUnitSizeValue = Convert.ToInt32(GetEquivalentQty(vCentralProductCode))
 
             If vUnitSizeValue = 0 Then
-                vQty = lblCaseQty.Text
+                vQty = getDecimalValue(lblCaseQty.Text)
             Else
                 vQty = vUnitSizeValue
             End If
@@ -307,9 +308,12 @@ Partial Public Class frmGoodsReturn
 
     Private Sub cmdDeletequeuefromPDA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeletequeuefromPDA.Click
         Try
-            ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & FixQuotes(gUserID) & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0")
+            ' ExcuteQry_SqlConn_Scalar catches its own errors and returns False.
+            If Not ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & FixQuotes(gUserID) & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0") Then
+                MsgBox("The queue could not be cleared", MsgBoxStyle.Critical, AppTitle)
+            End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
         End Try
     End Sub
 
