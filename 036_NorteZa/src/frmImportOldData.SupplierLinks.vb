@@ -106,7 +106,7 @@ Partial Public Class frmImportOldData
         Dim rsDorrelix As New ADODB.Recordset
 
         ' Rows with an empty product code are filtered out before the loop.
-        rsDorrelix.Open("Select * from [Sheet1$] where ([Prod Code]<>'' or [Prod Code] is not null)", conntemp, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+        rsDorrelix.Open("Select * from [Sheet1$] where ([Prod Code]<>'' and [Prod Code] is not null)", conntemp, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
         Dim rs As New ADODB.Recordset
         Dim i As Integer
         If rsDorrelix.EOF = False Then
@@ -116,10 +116,14 @@ Partial Public Class frmImportOldData
                 ' link supplies the product code for all three updates.
                 rs = FetchRs("Select Product_Supplier_Id,CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(rsDorrelix.Fields("Barcode").Value) & "'")
                 If rs.EOF = False Then
-                    Conn.Execute("Update Product_Supplier_BarCodes set Unit_Of_Sale_Equivalent=" & CDbl(rsDorrelix.Fields("Case size").Value) & ",Purchase_Price=" & CDbl(rsDorrelix.Fields("WSP").Value) & " where Product_Supplier_Id=" & rs.Fields("Product_Supplier_Id").Value)
+                    If IsNumeric(rsDorrelix.Fields("Case size").Value) Then
+                        Conn.Execute("Update Product_Supplier_BarCodes set Unit_Of_Sale_Equivalent=" & CDbl(rsDorrelix.Fields("Case size").Value) & ",Purchase_Price=" & CDbl(rsDorrelix.Fields("WSP").Value) & " where Product_Supplier_Id=" & rs.Fields("Product_Supplier_Id").Value)
+                    End If
                     ' Cost price is the case price split per unit and rounded to two decimals; for
                     ' example, a WSP of 12.00 with a case size of 24 gives 0.50.
-                    Conn.Execute("Update Product_Master  set Cost_Price= " & FormatNumber(rsDorrelix.Fields("WSP").Value / rsDorrelix.Fields("Case size").Value, 2) & " where Central_Product_CODE='" & FixQuotes(Convert.ToString(rs.Fields("CentralProductCode").Value)) & "'")
+                    If IsNumeric(rsDorrelix.Fields("Case size").Value) AndAlso CDbl(rsDorrelix.Fields("Case size").Value) <> 0 Then
+                        Conn.Execute("Update Product_Master  set Cost_Price= " & FormatNumber(CDbl(rsDorrelix.Fields("WSP").Value) / CDbl(rsDorrelix.Fields("Case size").Value), 2, , , TriState.False) & " where Central_Product_CODE='" & FixQuotes(Convert.ToString(rs.Fields("CentralProductCode").Value)) & "'")
+                    End If
                     ' Only the live single-item price row gets the RRP. Multi-buy price rows are
                     ' not touched.
                     Conn.Execute("Update Product_Qty_PriceList  set Price= " & CDbl(rsDorrelix.Fields("RRP").Value) & " where Is_Deleted='N' and Number_Of_Items=1 and CentralProductCODE='" & FixQuotes(Convert.ToString(rs.Fields("CentralProductCode").Value)) & "'")
@@ -132,6 +136,9 @@ Partial Public Class frmImportOldData
                 rsDorrelix.MoveNext()
             Loop
         End If
+        rsDorrelix.Close()
+        conntemp.Close()
+        conntemp = Nothing
     End Sub
 
     ''' <summary>
