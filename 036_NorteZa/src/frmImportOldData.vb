@@ -237,7 +237,7 @@ Partial Public Class frmImportOldData
         'Text1
         '
         Me.Text1.Location = New System.Drawing.Point(39, 8)
-        Me.Text1.MaxLength = 2
+        Me.Text1.MaxLength = 32767
         Me.Text1.Name = "Text1"
         Me.Text1.Size = New System.Drawing.Size(344, 20)
         Me.Text1.TabIndex = 17
