@@ -35,6 +35,7 @@ Public Class frmLocation
             chkExternalBranch.Checked = IIf(rsLocation.Fields("ExternalBranch").Value = True, True, False)
             chkServiceLocation.Checked = IIf(rsLocation.Fields("ServiceLocation").Value = True, True, False)
         End If
+        rsLocation.Close()
     End Sub
 
     Private Sub intialiseAdd()
@@ -61,6 +62,7 @@ Public Class frmLocation
     End Sub
 
     Private Sub AddNewRecord()
+        Dim inTrans As Boolean = False
         Try
             If rsLocation.State = ADODB.ObjectStateEnum.adStateOpen Then rsLocation.Close()
             ' A code that already exists stops the save before any shop floor flag is changed.
@@ -81,6 +83,8 @@ Public Class frmLocation
                     Else
                         ' Every row loses the shop floor flag before this row is saved with 'Y',
                         ' so only one location keeps it.
+                        Conn.BeginTrans()
+                        inTrans = True
                         Conn.Execute("Update Locations_Master set ShopFloor='N'")
                     End If
                 End If
@@ -100,15 +104,19 @@ Public Class frmLocation
             rsLocation.Fields("ServiceLocation").Value = IIf(chkServiceLocation.Checked = True, 1, 0)
             rsLocation.Fields("Br_Code").Value = gBranchCode
             rsLocation.Update()
+            If inTrans Then Conn.CommitTrans()
+            inTrans = False
             rsLocation.Close()
             MsgBox(RecordAdded, MsgBoxStyle.Information, AppTitle)
             Me.Close()
         Catch
+            If inTrans Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
 
     Private Sub UpdateRecord()
+        Dim inTrans As Boolean = False
         Try
             If rsLocation.State = ADODB.ObjectStateEnum.adStateOpen Then rsLocation.Close()
             If chkShopFloor.Checked = True Then
@@ -121,6 +129,8 @@ Public Class frmLocation
                     Else
                         ' Every row loses the shop floor flag before this row is saved with 'Y',
                         ' so only one location keeps it.
+                        Conn.BeginTrans()
+                        inTrans = True
                         Conn.Execute("Update Locations_Master set ShopFloor='N'")
                     End If
                 End If
@@ -138,10 +148,13 @@ Public Class frmLocation
             rsLocation.Fields("Br_Code").Value = gBranchCode
             rsLocation.Fields("ServiceLocation").Value = IIf(chkServiceLocation.Checked = True, 1, 0)
             rsLocation.Update()
+            If inTrans Then Conn.CommitTrans()
+            inTrans = False
             rsLocation.Close()
             MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
             Me.Close()
         Catch
+            If inTrans Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
