@@ -106,6 +106,7 @@ Public Class frmLocationsList
                         If Not RsConfig.EOF Then
                             If RsConfig.Fields("Quantity").Value > 0 Then
                                 MsgBox("Cannot delete the Location as some stock exists in the Location", MsgBoxStyle.Information, AppTitle)
+                                RsConfig.Close()
                                 Exit Sub
                             End If
                         End If
@@ -115,6 +116,7 @@ Public Class frmLocationsList
                         RsConfig = FetchRs("Select PickedLocation,DestinationLocation from Stock_Transactions where PickedLocation='" & Replace(grdCardTypesList.Item(grdCardTypesList.Row, 0) & "", "'", "''") & "' or DestinationLocation='" & Replace(grdCardTypesList.Item(grdCardTypesList.Row, 0) & "", "'", "''") & "'")
                         If Not RsConfig.EOF Then
                             MsgBox("Cannot delete the Location as some Transactions are recorded at this Location", MsgBoxStyle.Information, AppTitle)
+                            RsConfig.Close()
                             Exit Sub
                         End If
                         RsConfig.Close()
