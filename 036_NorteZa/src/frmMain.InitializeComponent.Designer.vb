@@ -165,7 +165,7 @@ Partial Class frmMain
         'mnuExit
         '
         Me.mnuExit.Index = 1
-        Me.mnuExit.Shortcut = System.Windows.Forms.Shortcut.CtrlE
+        Me.mnuExit.Shortcut = System.Windows.Forms.Shortcut.None
         Me.mnuExit.ShowShortcut = False
         Me.mnuExit.Text = "&Exit"
         '
