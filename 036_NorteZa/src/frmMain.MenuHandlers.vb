@@ -333,6 +333,7 @@ Partial Public Class frmMain
         ' child, and the call blocks until it closes.
         Dim openNewForm As New frmSalesReturns()
         openNewForm.ShowDialog()
+        openNewForm.Dispose()
 
     End Sub
 
@@ -409,6 +410,7 @@ Partial Public Class frmMain
         openNewForm.Left = NewMainScreen.lstVwMenu.Width
         ' Modal, so the rest of the program waits until the dialog closes.
         openNewForm.ShowDialog()
+        openNewForm.Dispose()
     End Sub
     Private Sub mnuProductSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductSize.Click
         ' This handler sets MdiParent before TableLinked and the Discount handler sets them the
@@ -482,6 +484,7 @@ Partial Public Class frmMain
         ' Shown modally with no MDI parent, so the main window stays blocked until the dialog
         ' closes.
         i.ShowDialog()
+        i.Dispose()
 
     End Sub
 
@@ -560,6 +563,7 @@ Partial Public Class frmMain
         Dim i As New frmImportBestWay()
         ' Modal like the backup dialog; the main window waits until the import screen closes.
         i.ShowDialog()
+        i.Dispose()
 
     End Sub
     ''' <summary>
