@@ -27,6 +27,7 @@ Public Class frmMultiBranches
             mPassword = rsMulti.Fields("Password").Value
             rsMulti.Close()
             ' An ADODB connection must be closed before it can be opened again with new settings.
+            Dim mOldConn As String = Conn.ConnectionString
             Conn.Close()
             Try
                 Conn.Open("Driver={SQL Server};Server=" & mServer & ";Database=" & mdbname & ";Uid=" & mUserID & ";Pwd=" & mPassword)
@@ -35,6 +36,7 @@ Public Class frmMultiBranches
                 Open_SqlConnection1()
             Catch ex As Exception
                 MsgBox("Error in connecting to selected Branch," & Err.Description, MsgBoxStyle.Information, AppTitle)
+                If Conn.State = ObjectStateEnum.adStateClosed Then Conn.Open(mOldConn)
                 Exit Sub
             End Try
             MsgBox("Connected to " & Me.cmbMultiBranches.Text & " Branch", MsgBoxStyle.Information, AppTitle)
