@@ -115,9 +115,10 @@ Public Class frmMultiPriceUpdate
         If Trim(txtBarCode.Text) <> "" Then
             rsTemp = FetchRs("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(txtBarCode.Text) & "' and is_Deleted='N'")
             If Not rsTemp.EOF Then
-                str = str & " and Central_Product_Code like '%" & FixQuotes(rsTemp.Fields(0).Value) & "%' "
+                str = str & " and Central_Product_Code = '" & FixQuotes(rsTemp.Fields(0).Value) & "' "
             Else
                 MsgBox("Barcode doesn't exist", MsgBoxStyle.Information, AppTitle)
+                rsTemp.Close()
                 Exit Sub
             End If
             rsTemp.Close()
