@@ -38,11 +38,11 @@ Public Class frmNameTitles
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
 
+        Dim rsTitlesList As New ADODB.Recordset
+        Dim rsTitles As New ADODB.Recordset
         Try
 
             cmdSave.Focus()
-            Dim rsTitlesList As New ADODB.Recordset
-            Dim rsTitles As New ADODB.Recordset
             rsTitlesList.Open("Select * from Titles_Master", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             Dim i As Integer
             For i = 1 To grdTitlesList.Rows.Count - 1
@@ -79,7 +79,15 @@ Public Class frmNameTitles
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            CloseRecordset(rsTitles)
+            CloseRecordset(rsTitlesList)
         End Try
+    End Sub
+    Private Sub CloseRecordset(ByVal rs As ADODB.Recordset)
+        If rs.State = ObjectStateEnum.adStateOpen Then
+            If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
+            rs.Close()
+        End If
     End Sub
     Private Sub grdTitlesList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdTitlesList.KeyUp
         If e.KeyValue = 46 Then
