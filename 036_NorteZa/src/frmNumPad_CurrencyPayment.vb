@@ -126,8 +126,8 @@ Public Class frmNumPad_CurrencyPayment
     End Sub
 
     Private Sub cmdDot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDot.Click
-        If InStr(txtDiscount.Text, ".") > 0 Then Exit Sub
-        CtrlDisplayAt.Text = CtrlDisplayAt.Text & "."
+        If InStr(CtrlDisplayAt.Text, ".") > 0 Then Exit Sub
+        CtrlDisplayAt.Text = IIf(Len(CtrlDisplayAt.Text) = 0, "0", CtrlDisplayAt.Text) & "."
 
         Select Case CtrlDisplayAt.Name
             Case "txtExchangeRate"
@@ -144,7 +144,7 @@ Public Class frmNumPad_CurrencyPayment
     End Sub
 
     Private Sub cmd00_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd00.Click
-        If CheckLength(txtDiscount.Text, 2) = False Then Exit Sub
+        If CheckLength(CtrlDisplayAt.Text, 2) = False Then Exit Sub
         CtrlDisplayAt.Text = CtrlDisplayAt.Text & "00"
         Select Case CtrlDisplayAt.Name
             Case "txtExchangeRate"
@@ -233,6 +233,9 @@ Public Class frmNumPad_CurrencyPayment
             MsgBox("Please select the Currency Type before editing the exchange rate", MsgBoxStyle.Information, NorteZa.AppTitle)
             e.Handled = True
         Else
+            ' Only digits, backspace and one dot after a digit go in, so the KeyUp conversion
+            ' cannot fail.
+            If Not (e.KeyChar Like "[0-9]" Or e.KeyChar = ChrW(8) Or (e.KeyChar = "." And InStr(txtExchangeRate.Text, ".") = 0 And Len(txtExchangeRate.Text) > 0)) Then e.Handled = True
             If CheckLength(txtExchangeRate.Text, 4) = False Then e.Handled = True
 
         End If
