@@ -463,7 +463,7 @@
                 If myValue = "" Then
                     myValue = grdPayment.Item(intCounter, intCounter1)
                 Else
-                    If intCounter1 = 6 Or 7 Then
+                    If intCounter1 = 6 OrElse intCounter1 = 7 Then
                         If Len(grdPayment.Item(intCounter, intCounter1)) = 0 Then
                             grdPayment.Item(intCounter, intCounter1) = 0
                         End If
