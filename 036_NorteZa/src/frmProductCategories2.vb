@@ -170,6 +170,13 @@ Public Class frmProductCategories2
             ' The parent id is looked up from the category name shown in the list, so the combo
             ' text must match a live product category.
             rsMax.Open("Select Category_Id1 from Product_Categories_Level1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and Is_Deleted='N' and IsProduct=1", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            If rsMax.EOF Then
+                rsMax.Close()
+                rsCategory.CancelUpdate()
+                rsCategory.Close()
+                MsgBox("Please select a valid Category Level1", MsgBoxStyle.Information, AppTitle)
+                Exit Sub
+            End If
             rsCategory.Fields("Category_ID1").Value = rsMax.Fields(0).Value
             rsMax.Close()
             ' A new row gets both the Created and Modified stamps. An update changes only the
@@ -202,7 +209,7 @@ Public Class frmProductCategories2
 
             ' The record being edited is left out of the check, so saving it with its own name is
             ' not reported as a duplicate.
-            rsCategory = Conn.Execute("Select Category_Name2 from Product_Categories_Level2 where Category_Name2='" & FixQuotes(txtCategoryName.Text) & "' and Is_Deleted='N' and category_Id2<>" & CInt(SelectedCategoryCode) & "  and Category_Id1=(Select Category_Id1 from Product_Categories_Level1 where is_deleted='N' and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "')")
+            rsCategory = Conn.Execute("Select Category_Name2 from Product_Categories_Level2 where Category_Name2='" & FixQuotes(txtCategoryName.Text) & "' and Is_Deleted='N' and category_Id2<>" & CInt(SelectedCategoryCode) & "  and Category_Id1=(Select Category_Id1 from Product_Categories_Level1 where is_deleted='N' and IsProduct=1 and Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "')")
             If Not rsCategory.EOF Then
                 MsgBox(("Category Name already Exists,Please enter different Category Name"), MsgBoxStyle.Information, AppTitle)
                 Exit Sub
@@ -214,6 +221,13 @@ Public Class frmProductCategories2
             rsCategory.Fields("Description2").Value = txtCategoryDescription.Text
             Dim rsMax As New ADODB.Recordset
             rsMax.Open("Select Category_Id1 from Product_Categories_Level1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and Is_Deleted='N' and IsProduct=1", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            If rsMax.EOF Then
+                rsMax.Close()
+                rsCategory.CancelUpdate()
+                rsCategory.Close()
+                MsgBox("Please select a valid Category Level1", MsgBoxStyle.Information, AppTitle)
+                Exit Sub
+            End If
             rsCategory.Fields("Category_ID1").Value = rsMax.Fields(0).Value
             rsMax.Close()
             rsCategory.Fields("ModifiedBy").Value = gUserID
