@@ -65,6 +65,7 @@ Public Class frmProductSalesSearch
             Else
                 ' When no barcode matches, the grid is already cleared and no search runs, so the
                 ' other filters are not tried.
+                rs.Close()
                 Exit Sub
             End If
             rs.Close()
@@ -209,6 +210,7 @@ Public Class frmProductSalesSearch
         Else
             MsgBox("Product quantity is not available", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
         End If
+        rsStock.Close()
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         txtProductQtyStockLocation.Text = ""
