@@ -157,6 +157,7 @@ Public Class frmProductSearch
         cmbCategoryLevel4.SelectedIndex = -1
         cmbSupplierName.SelectedIndex = -1
         cmbUnitOfSale.SelectedIndex = -1
+        cmbAisle.SelectedIndex = -1
         IntializeGrids()
     End Sub
 
@@ -223,6 +224,7 @@ Public Class frmProductSearch
             ' in the box.
             If rstBarcode.EOF And Add0infrontofBarcode = "Yes" And Len(txtBarCode.Text) < 13 Then
                 txtBarCode.Text = txtBarCode.Text.Substring(1)
+                rstBarcode.Close()
                 rstBarcode = FetchRs("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(txtBarCode.Text) & "' and is_Deleted='N'")
             End If
 
@@ -231,7 +233,7 @@ Public Class frmProductSearch
             If Not rstBarcode.EOF Then
                 str = str & " and Central_Product_Code = '" & FixQuotes(rstBarcode.Fields(0).Value) & "' "
                 strQueryForPriceChange = strQueryForPriceChange & " and Central_Product_Code = '" & FixQuotes(rstBarcode.Fields(0).Value) & "' "
-            Else : Exit Sub
+            Else : rstBarcode.Close() : Exit Sub
             End If
             rstBarcode.Close()
         End If
@@ -286,11 +288,14 @@ Public Class frmProductSearch
 
                         If CallingForm = "Products_Main" Then
                             Dim rstProductsMixed As New ADODB.Recordset
-                            rstProductsMixed = FetchRs("Select * from Products_mixedProducts where MainCode='" & FixQuotes(SearchStr) & "'")
+                            rstProductsMixed = FetchRs("Select * from Products_mixedProducts where MainCode='" & FixQuotes(grdProductsList(intloop, 0)) & "'")
                             If Not rstProductsMixed.EOF Then
                                 MsgBox("Cannot have a Mixed Product under Mixed Products,Please add a single Product", MsgBoxStyle.Information, _
                             AppTitle)
-                                ' Leaves the dialog open so another product can be chosen.
+                                rstProductsMixed.Close()
+                                ' Leaves the dialog open so another product can be chosen; the
+                                ' rejected code is dropped so it is not returned with that one.
+                                SearchStr = ""
                                 Exit Sub
                             Else : rstProductsMixed.Close()
                             End If
@@ -298,6 +303,7 @@ Public Class frmProductSearch
                         End If
 
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
 
