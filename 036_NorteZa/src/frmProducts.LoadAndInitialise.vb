@@ -260,7 +260,7 @@ Partial Public Class frmProducts
         grdSupplierCodes.Cols(7).DataType = GetType(System.Decimal)
         grdSupplierCodes.Cols(7).Format = "0.00"
         grdSupplierCodes.Cols(7).TextAlign = TextAlignEnum.CenterCenter
-        grdSupplierCodes.Cols(7).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER", True)
+        grdSupplierCodes.Cols(7).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER where Is_Deleted='N'", True)
 
         grdSupplierCodes.Cols(8).Caption = "Lead Time"
         ' Width 0 together with Visible False keeps the column in the grid data while it takes no
