@@ -160,11 +160,13 @@ Partial Public Class frmProducts
                                 End If
                             End If
                         Next
+                        RsVendors.Close()
                     Else
-                        ' New rows check columns 2 to 12 only, so columns 13 and 14 are not logged
-                        ' for them.
-                        For j = 2 To 12
-                            If (j <> 8) And (j <> 10) Then
+                        ' New rows check columns 2 to 13 only, so column 14 is not logged
+                        ' for them. Column 13 is logged only when it holds the recommended
+                        ' retail price; otherwise it is the worked-out cost per unit.
+                        For j = 2 To 13
+                            If (j <> 8) And (j <> 10) And (j <> 13 Or SHOWRECOMMENDEDRETAILPRICE = "Yes") Then
                                 If Not IsDBNull(.Item(x, j)) And Len(.Item(x, j)) > 0 Then
                                     If lMaxLogId = 0 Then
                                         UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
@@ -206,6 +208,7 @@ Partial Public Class frmProducts
                                 End If
                             End If
                         Next
+                        RsVendors.Close()
                     Else
                         For i = 2 To .Cols.Count - 1
                             If Not IsDBNull(.Item(x, i)) And Len(.Item(x, i)) > 0 Then
@@ -220,11 +223,11 @@ Partial Public Class frmProducts
                     End If
                 Next x
             End With
-            ' This runs only when the whole pass succeeds. After an exception, lMaxLogId keeps its
-            ' value, and the next save attaches its details to that same master id.
+            ' This runs when the whole pass succeeds. After an exception, the Catch below resets
+            ' lMaxLogId too, so the next save starts a new master id.
             lMaxLogId = 0
         Catch ex As Exception
-
+            lMaxLogId = 0
         End Try
     End Sub
     Private Sub UpdateLogDetail(ByVal LogMasterId As Decimal, ByVal ColumnName As String, ByVal PreviousValue As String, ByVal NewValue As String)
@@ -250,6 +253,7 @@ Partial Public Class frmProducts
         If RsTemp.EOF = False Then
             GetBranchCode = RsTemp.Fields(0).Value
         End If
+        RsTemp.Close()
     End Function
 
     Private Function GetMaxLogID() As Decimal
