@@ -69,7 +69,7 @@ Partial Public Class frmProducts
                 Dim d1 As Decimal
                 d1 = 0
                 ' Cost including VAT. For example, cost 2 at 20% gives 2.40.
-                d1 = CDec(txtCostPrice.Text) + (CDec(cmbVatPercentage.Text) * CDec(txtCostPrice.Text)) / 100
+                d1 = getDecimalValue(txtCostPrice.Text) + (getDecimalValue(cmbVatPercentage.Text) * getDecimalValue(txtCostPrice.Text)) / 100
                 grdBranchwisePricing.Item(e.Row, 4) = FormatNumber(getDecimalValue(grdBranchwisePricing.Item(e.Row, 6)) / getDecimalValue(grdBranchwisePricing.Item(e.Row, 3)), 4)
 
 
@@ -97,7 +97,7 @@ Partial Public Class frmProducts
         ' Deleting tiers is possible only in Modify mode.
         If e.KeyData = Keys.Delete And Mode = "Modify" Then
 
-            If getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 4) > 0) And getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 3)) > 1 Then
+            If getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 4)) > 0 And getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 3)) > 1 Then
 
                 Dim sp As Object
                 ' The branch cell holds the branch code before the first "-", which is what
@@ -113,7 +113,7 @@ Partial Public Class frmProducts
 
             Else
                 ' The quantity 1 tier is never deleted here.
-                If getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 4) > 0) And getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 3)) = 1 Then
+                If getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 4)) > 0 And getDecimalValue(grdBranchwisePricing.Item(grdBranchwisePricing.Row, 3)) = 1 Then
                     MsgBox("Cannot delete Record where Quantity is 1", MsgBoxStyle.Information, AppTitle)
                 End If
 
@@ -151,6 +151,7 @@ Partial Public Class frmProducts
                 frmaddproductgrouping.ShowDialog()
             End If
             dtproudctgroup.Dispose()
+            frmaddproductgrouping.Dispose()
         End If
     End Sub
 
