@@ -186,7 +186,7 @@ Partial Public Class frmProducts_MultiCurrency
         grdSupplierCodes.Cols(7).Format = "0.00"
 
         grdSupplierCodes.Cols(7).TextAlign = TextAlignEnum.CenterCenter
-        grdSupplierCodes.Cols(7).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER", True)
+        grdSupplierCodes.Cols(7).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER where Is_Deleted='N'", True)
 
         grdSupplierCodes.Cols(8).Caption = "Lead Time"
         grdSupplierCodes.Cols(8).Width = 90
@@ -340,8 +340,8 @@ Partial Public Class frmProducts_MultiCurrency
 
         For inti = 1 To grdProductPricing.Rows.Count - 1
 
-            ' Rows with no margin, or a zero cost, keep their old price.
-            If grdProductPricing(inti, 5) > 0 And CostPrice > 0 Then
+            ' Rows with no margin, a margin of 100 or more, or a zero cost, keep their old price.
+            If grdProductPricing(inti, 5) > 0 And grdProductPricing(inti, 5) < 100 And CostPrice > 0 Then
                 ' Price = 100 * cost incl. VAT / (100 - margin): 12.00 at a 20% margin gives 1200
                 ' / 80 = 15.00, which Updatemargins1 turns back into 20%.
                 grdProductPricing(inti, 3) = (100 * decInclTax) / (100 - grdProductPricing(inti, 5))
