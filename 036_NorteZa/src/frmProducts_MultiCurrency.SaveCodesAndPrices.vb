@@ -99,10 +99,9 @@ Partial Public Class frmProducts_MultiCurrency
                 End If
 
 
-                ' This check runs even when column 2 is empty. It does not exclude the product
-                ' being edited, so a code equal to this product's own central code is rejected
-                ' here.
-                Rsttemp.Open("Select Central_Product_Code from Product_Master where Central_Product_Code='" & FixQuotes(grdSupplierCodes.Item(lngRow, 2)) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                ' This check runs even when column 2 is empty. The product being edited is
+                ' excluded, so a code may equal this product's own central code.
+                Rsttemp.Open("Select Central_Product_Code from Product_Master where Central_Product_Code='" & FixQuotes(grdSupplierCodes.Item(lngRow, 2)) & "' and Central_Product_Code<>'" & FixQuotes(txtCentralProductCode.Text) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                 If Rsttemp.EOF = False Then
                     MsgBox("Please enter a different Supplier Bar Code as it exists as a Central Product Code for different Product", MsgBoxStyle.Information, AppTitle)
                     grdSupplierCodes.Row = lngRow
