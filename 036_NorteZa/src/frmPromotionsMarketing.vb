@@ -39,10 +39,10 @@ Public Class frmPromotionsMarketing
    Private Sub cmdSelectImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSelectImage.Click
       Try
          ImageDlg.Filter = "Images|*.jpg;*.gif;*.tif;*.png;*.bmp"
-         ImageDlg.ShowDialog()
-         If ImageDlg.FileName <> "" Then
+         If ImageDlg.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso ImageDlg.FileName <> "" Then
             lblImagePath.Text = ImageDlg.FileName
 
+            ReleasePicture()
             PicProduct.Image = Image.FromFile(ImageDlg.FileName)
          End If
       Catch ex As Exception
@@ -59,7 +59,7 @@ Public Class frmPromotionsMarketing
       txtProductName.Text = ""
       txtDescription.Text = ""
       lblImagePath.Text = ""
-      PicProduct.Image = Nothing
+      ReleasePicture()
       ' The new range runs from today to one month later; AddMonths clamps to month end, so 31 Jan
       ' gives 28 or 29 Feb.
       dtpFromDate.Value = System.DateTime.Now.Date
@@ -69,7 +69,13 @@ Public Class frmPromotionsMarketing
 
    Private Sub cmdclearImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdclearImage.Click
       lblImagePath.Text = ""
+      ReleasePicture()
+   End Sub
+
+   Private Sub ReleasePicture()
+      Dim OldImage As Image = PicProduct.Image
       PicProduct.Image = Nothing
+      If OldImage IsNot Nothing Then OldImage.Dispose()
    End Sub
 
    Private Sub grdProductsList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdProductsList.DoubleClick
@@ -77,7 +83,7 @@ Public Class frmPromotionsMarketing
       Try
          ' Cleared first so a record without a picture, or one that fails to load, does not show
          ' the previous image.
-         PicProduct.Image = Nothing
+         ReleasePicture()
          rsTemp = LoadDataTable("Select * from PromotionMarketingList where PromotionMarketingID=" & grdProductsList(grdProductsList.RowSel, 0))
          If rsTemp.Rows.Count > 0 Then
             PromotionMarketingID = grdProductsList(grdProductsList.RowSel, 0)
@@ -85,7 +91,10 @@ Public Class frmPromotionsMarketing
             txtDescription.Text = getStringValue(rsTemp.Rows(0)("MarketingDescription"), True)
             lblImagePath.Text = getStringValue(rsTemp.Rows(0)("MarketingImagePath"), True)
             If lblImagePath.Text <> "" Then
-               PicProduct.Image = Image.FromFile(lblImagePath.Text)
+               Try
+                  PicProduct.Image = Image.FromFile(lblImagePath.Text)
+               Catch
+               End Try
             End If
             dtpFromDate.Value = rsTemp.Rows(0)("DisplayFrom")
             dtpToDate.Value = rsTemp.Rows(0)("DisplayTo")
@@ -99,7 +108,7 @@ Public Class frmPromotionsMarketing
    Private Sub cmdDeleteSelectedLine_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeleteSelectedLine.Click
       ' Row 0 holds no promotion, so it is never deleted.
       If grdProductsList.Row > 0 Then
-         ExcuteQry_SqlConn_Scalar("Delete  from PromotionMarketingList where PromotionMarketingID=" & grdProductsList.Item(grdProductsList.RowSel, 0))
+         ExcuteQry_SqlConn_Scalar("Delete  from PromotionMarketingList where PromotionMarketingID=" & grdProductsList.Item(grdProductsList.Row, 0))
          grdProductsList.RemoveItem(grdProductsList.Row)
          MsgBox("Promotion Deleted Successfully", MsgBoxStyle.Information, AppTitle)
       End If
