@@ -25,7 +25,7 @@ Partial Public Class frmPurchaseOrder
                 For I As Integer = 0 To dt1.Rows.Count - 1
                     Dim Dt2 As DataTable = LoadDataTable("SELECT * FROM PRODUCT_MASTER WHERE CENTRAL_PRODUCT_CODE='" & FixQuotes(getStringValue(dt1.Rows(I)("Barcode"), True)) & "' OR CENTRAL_PRODUCT_CODE IN (SELECT CENTRALPRODUCTCODE FROM PRODUCT_SUPPLIER_BARCODES WHERE SUPPLIER_PRODUCT_CODE='" & FixQuotes(getStringValue(dt1.Rows(I)("Barcode"), True)) & "')")
                     If Dt2.Rows.Count > 0 Then
-                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & DataID & "','" & FixQuotes(Dt2.Rows(0)("Central_product_code")) & "'," & (getDecimalValue(dt1.Rows(I)("Qty")) * IIf(getDecimalValue(dt1.Rows(I)("NoOfItems")) = 0, 1, getDecimalValue(dt1.Rows(I)("NoOfItems")))) & ",'" & gUserID & "'")
+                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & DataID & "','" & FixQuotes(Dt2.Rows(0)("Central_product_code")) & "'," & CDec(getDecimalValue(dt1.Rows(I)("Qty")) * IIf(getDecimalValue(dt1.Rows(I)("NoOfItems")) = 0, 1, getDecimalValue(dt1.Rows(I)("NoOfItems")))).ToString(Globalization.CultureInfo.InvariantCulture) & ",'" & gUserID & "'")
                     Else
                         pnlMissingBarcodes.BringToFront()
                         pnlMissingBarcodes.Visible = True
@@ -71,18 +71,23 @@ Partial Public Class frmPurchaseOrder
             ImportfromPDA = False
             RemoveDuplicateRows()
             UpdateTotals()
-        Catch
+        Catch ex As Exception
             ImportfromPDA = False
             Me.Cursor = Cursors.Default
             Me.Enabled = True
+            UpdateTotals()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
         End Try
 
     End Sub
 
     Private Sub cmdDeletequeuefromPDA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeletequeuefromPDA.Click
         Try
-            ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & gUserID & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0")
-        Catch
+            If ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & gUserID & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0") = False Then
+                MsgBox("The queue from the PDA could not be deleted", MsgBoxStyle.Critical, AppTitle)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
         End Try
     End Sub
     Private Sub txtSupplierRef_KeyDown(ByVal sender As System.Object, _
@@ -120,7 +125,10 @@ Partial Public Class frmPurchaseOrder
                 QTY = EquivalentQty
 
             End If
-            qry = "SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price," & txtQty.Text & ",(" & txtQty.Text & " * Purchase_Price) AS LinePrice,  Vat_percentage as VATPerc, (" & txtQty.Text & " * Purchase_Price) + ((Vat_percentage) * ((" & txtQty.Text & " * Purchase_Price)/100)) as LineTotalIncVAT, case when  " & QTY & "=0 then QtyInUOS else " & QTY & " * " & txtQty.Text & " end, Qtyreceived," & QTY & ",'','','',Reorder_Level,Stock_Max_Level,AvailableStock  FROM View_OrderItems where Supplier_Code='" & FixQuotes(SupplierCode(0)) & "' and central_Product_Code in ('" & FixQuotes(CentralProductCode) & "')"
+            ' Quantities go into the SQL with "." as the decimal separator, whatever the locale.
+            Dim strQty As String = CDec(txtQty.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+            Dim strCaseQty As String = QTY.ToString(Globalization.CultureInfo.InvariantCulture)
+            qry = "SELECT     '', '' AS SrNo, Central_Product_Code AS Expr1, Product_Description, Supplier_Product_Code, LeadTime,'' as Notes,case when Unit_Of_Purchase='' then '' else (Select Unit_Name from Unit_Of_Measure where Unit_Id=Unit_Of_Purchase) end, Purchase_Price," & strQty & ",(" & strQty & " * Purchase_Price) AS LinePrice,  Vat_percentage as VATPerc, (" & strQty & " * Purchase_Price) + ((Vat_percentage) * ((" & strQty & " * Purchase_Price)/100)) as LineTotalIncVAT, case when  " & strCaseQty & "=0 then QtyInUOS else " & strCaseQty & " * " & strQty & " end, Qtyreceived," & strCaseQty & ",'','','',Reorder_Level,Stock_Max_Level,AvailableStock  FROM View_OrderItems where Supplier_Code='" & FixQuotes(SupplierCode(0)) & "' and central_Product_Code in ('" & FixQuotes(CentralProductCode) & "')"
             If lblOrderStatus.Text = "Full Order Received" Then
                 MsgBox("Cannot Add products for Full Order Received Status", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
