@@ -29,7 +29,7 @@ Partial Public Class frmPurchaseOrderincSuggested
                 For i As Integer = 0 To dtStockUpload.Rows.Count - 1
                     Dim qryProducts As DataTable = LoadDataTable("SELECT * FROM PRODUCT_MASTER WHERE CENTRAL_PRODUCT_CODE='" & FixQuotes(getStringValue(dtStockUpload.Rows(i)("Barcode"), True)) & "' OR CENTRAL_PRODUCT_CODE IN (SELECT CENTRALPRODUCTCODE FROM PRODUCT_SUPPLIER_BARCODES WHERE SUPPLIER_PRODUCT_CODE='" & FixQuotes(getStringValue(dtStockUpload.Rows(i)("Barcode"), True)) & "')")
                     If qryProducts.Rows.Count > 0 Then
-                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & StockTakeMasterID & "','" & qryProducts.Rows(0)("Central_product_code") & "'," & getDecimalValue(dtStockUpload.Rows(i)("Qty")) * IIf(getDecimalValue(dtStockUpload.Rows(i)("NoOfItems")) = 0, 1, getDecimalValue(dtStockUpload.Rows(i)("NoOfItems"))) & ",'" & gUserID & "'")
+                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & StockTakeMasterID & "','" & qryProducts.Rows(0)("Central_product_code") & "'," & CDec(getDecimalValue(dtStockUpload.Rows(i)("Qty")) * IIf(getDecimalValue(dtStockUpload.Rows(i)("NoOfItems")) = 0, 1, getDecimalValue(dtStockUpload.Rows(i)("NoOfItems")))).ToString(Globalization.CultureInfo.InvariantCulture) & ",'" & gUserID & "'")
                     Else
                         pnlMissingBarcodes.BringToFront()
                         pnlMissingBarcodes.Visible = True
@@ -84,13 +84,17 @@ Partial Public Class frmPurchaseOrderincSuggested
             ImportfromPDA = False
             Me.Cursor = Cursors.Default
             Me.Enabled = True
+            MsgBox(ex.Message, vbCritical + vbOKOnly, AppTitle)
         End Try
     End Sub
 
     Private Sub cmdDeletequeuefromPDA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeletequeuefromPDA.Click
         Try
-            ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & gUserID & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0")
-        Catch
+            If ExcuteQry_SqlConn_Scalar("Update  POQueue set DeletedBy='" & gUserID & "',DeleteddateTime=getdate(),Deleted=1 where isNull(Deleted,0)=0") = False Then
+                MsgBox("The queue from the PDA could not be deleted", vbCritical + vbOKOnly, AppTitle)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical + vbOKOnly, AppTitle)
         End Try
     End Sub
 
@@ -143,9 +147,9 @@ Partial Public Class frmPurchaseOrderincSuggested
                                    "(" & strOrderQty & " * Purchase_Price) AS LinePrice, " & _
                                    " Vat_percentage as VATPerc, " & _
                                    "(" & strOrderQty & " * Purchase_Price) + ((Vat_percentage) * ((" & strOrderQty & " * Purchase_Price)/100)) as LineTotalIncVAT, " & _
-                                   "case when  " & mCaseQty & "=0 then QtyInUOS else " & mCaseQty & " * " & strOrderQty & " end, " & _
+                                   "case when  " & mCaseQty.ToString(Globalization.CultureInfo.InvariantCulture) & "=0 then QtyInUOS else " & mCaseQty.ToString(Globalization.CultureInfo.InvariantCulture) & " * " & strOrderQty & " end, " & _
                                    "Qtyreceived," & _
-                                   "" & mCaseQty & ",'','','',Reorder_Level,Stock_Max_Level,AvailableStock " & _
+                                   "" & mCaseQty.ToString(Globalization.CultureInfo.InvariantCulture) & ",'','','',Reorder_Level,Stock_Max_Level,AvailableStock " & _
                                    " FROM View_OrderItems" & _
                                    " where Supplier_Code='" & FixQuotes(strSupplierCode(0)) & "'" & _
                                    " and central_Product_Code in ('" & FixQuotes(ProductCode) & "')"
