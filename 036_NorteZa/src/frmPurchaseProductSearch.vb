@@ -120,6 +120,7 @@ Public Class frmPurchaseProductSearch
             ' (12 characters) is retried as "12345678905".
             If rsData.EOF And Add0infrontofBarcode = "Yes" And Len(txtBarCode.Text) < 13 Then
                 txtBarCode.Text = txtBarCode.Text.Substring(1)
+                rsData.Close()
                 rsData = FetchRs("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(txtBarCode.Text) & "' and is_Deleted='N'")
             End If
             If rsData.EOF = False Then
@@ -127,6 +128,7 @@ Public Class frmPurchaseProductSearch
                 str = str & " and Central_Product_Code = '" & FixQuotes(rsData.Fields(0).Value) & "' "
             Else
                 ' No barcode match ends the search with no rows listed.
+                rsData.Close()
                 Exit Sub
             End If
             rsData.Close()
