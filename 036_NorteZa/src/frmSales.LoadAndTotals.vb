@@ -204,14 +204,14 @@ Partial Public Class frmSales
         RsTmp = FetchRs("Sp_GetSpentAmountPromotion " & SpentTotal)
         If RsTmp.EOF = False Then
             ' A promotion applies only when its percentage beats the current one and no discount
-            ' was entered by the user. It is taken off the nett already worked out by FillTotals.
+            ' was entered by the user. It is taken off the nett before any overall discount.
             If RsTmp("OverallDiscountPercentage").Value > CDec(lblServices_OverallDiscount.Text) And UserEntered_Services_OverallDisc = False Then
                 ' A section with a nett of 0 is left without a promotion percentage.
                 If CDec(lblServicesNett.Text) > 0 Then
                     UserEntered_Services_OverallDisc = False
                     lblServices_OverallDiscount.Text = Format(RsTmp("OverallDiscountPercentage").Value, "0.00")
                     PercentageDisc = RsTmp("OverallDiscountPercentage").Value
-                    ptnTotalNettPayable = CDec(lblServicesNett.Text)
+                    ptnTotalNettPayable = CDec(lblServicesTotal.Text) - CDec(lblServices_LineDiscountTotal.Text)
                     lblServicesNett.Text = Format(ptnTotalNettPayable - ((ptnTotalNettPayable * PercentageDisc) / 100), "0.00")
                 End If
             End If
@@ -220,7 +220,7 @@ Partial Public Class frmSales
                     UserEntered_Products_OverallDisc = False
                     lblProducts_OverallDiscount.Text = Format(RsTmp("OverallDiscountPercentage").Value, "0.00")
                     PercentageDisc = RsTmp("OverallDiscountPercentage").Value
-                    ptnTotalNettPayable = CDec(lblProductsNett.Text)
+                    ptnTotalNettPayable = CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)
                     lblProductsNett.Text = Format(ptnTotalNettPayable - ((ptnTotalNettPayable * PercentageDisc) / 100), "0.00")
                 End If
             End If
@@ -296,7 +296,7 @@ Partial Public Class frmSales
             AddNewQty = False
 
             If RsTmp.EOF = False Then
-                If Trim(RsTmp.Fields(1).Value) <> "" Then
+                If Not IsDBNull(RsTmp.Fields(1).Value) AndAlso Trim(RsTmp.Fields(1).Value) <> "" Then
                     MsgBox("Message for Selected Product is " & RsTmp.Fields(1).Value, MsgBoxStyle.Information, AppTitle)
                 End If
                 'Product exists
@@ -313,6 +313,7 @@ Partial Public Class frmSales
             Else
                 MsgBox("Product doesn't exist", MsgBoxStyle.Information, AppTitle)
                 txtProductCode.Text = ""
+                RsTmp.Close()
                 Exit Sub
             End If
             If AddNewQty = False Then
@@ -335,6 +336,9 @@ Partial Public Class frmSales
             RowNum = ExistingRowNum
             AddRow()
         Catch Ex As Exception
+            If RsTmp IsNot Nothing AndAlso RsTmp.State = ObjectStateEnum.adStateOpen Then
+                RsTmp.Close()
+            End If
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 
