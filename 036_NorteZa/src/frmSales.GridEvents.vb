@@ -303,7 +303,7 @@ Partial Public Class frmSales
         For I = 1 To grdSales.Rows.Count - 1
             ' Promotions are checked first. The line discount in col 8 is then applied on top of
             ' the promoted price.
-            If grdSales(I, 0) <> "9999" Or InStr(grdSales(I, 0), "Service", CompareMethod.Text) = 0 Then
+            If grdSales(I, 0) <> "9999" And InStr(grdSales(I, 0), "Service", CompareMethod.Text) = 0 Then
                 rs = FetchRs("Sp_CheckPromotionExists '" & QuoteSql(grdSales(I, 0)) & "'")
                 If Not rs.EOF Then
                     CheckForFreeProductPromotionNew(I, grdSales(I, 0), grdSales(I, 5), grdSales(I, 8))
