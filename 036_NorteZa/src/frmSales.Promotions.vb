@@ -41,6 +41,7 @@ Partial Public Class frmSales
             RS = New ADODB.Recordset
             RS = FetchRs(str)
             If RS.EOF = True Then
+                RS.Close()
                 Exit Sub
             End If
             If RS.EOF = False Then
@@ -153,6 +154,7 @@ Partial Public Class frmSales
             If RS.EOF = False Then
                 UpdateGridForFreeProductPromotion(RS.Fields("Buying_CentralProductCode").Value, RS.Fields("Getting_CentralProductCode").Value, RS.Fields("Buying_Qty").Value, RS.Fields("Getting_Qty").Value, RS.Fields("Discount_Percentage").Value)
             End If
+            RS.Close()
 
         Next
 
@@ -183,6 +185,7 @@ Partial Public Class frmSales
                     grdSales.Item(RowNumber, 9) = (grdSales.Item(RowNumber, 5) * grdSales.Item(RowNumber, 6)) - (ReductionPrice)
                 End If
             End If
+            RS.Close()
         Catch expp As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
 
@@ -252,6 +255,7 @@ Partial Public Class frmSales
 
                 End If
             End If
+            RS.Close()
 
         Catch expp As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
