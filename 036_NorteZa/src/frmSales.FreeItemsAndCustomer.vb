@@ -41,8 +41,8 @@ Partial Public Class frmSales
                     ' j keeps the fewest full buying sets across all buying products, with 0
                     ' meaning not yet set. For example, quantities 6 and 4 with BuyingQty 2 give
                     ' 2.
-                    If j > (grdSales.Item(kk, 5) / BuyingQty) Or j = 0 Then
-                        j = (grdSales.Item(kk, 5) / BuyingQty)
+                    If j > Int(grdSales.Item(kk, 5) / BuyingQty) Or j = 0 Then
+                        j = Int(grdSales.Item(kk, 5) / BuyingQty)
                     End If
                 End If
             Next
@@ -70,7 +70,7 @@ Partial Public Class frmSales
                         grdSales.Item(kk, 7) = ("£" & Format(p, "0.00") & " @ Promotions")
                         grdSales.Item(kk, 8) = ""
                         grdSales.Item(kk, 9) = objRs1.Fields.Item("ProductPrice").Value * grdSales.Item(kk, 5) - p
-                        grdSales.Item(kk, 11) = (grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) _
+                        grdSales.Item(kk, 11) = grdSales.Item(kk, 11) + (grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) _
                         - ((grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) Mod (BuyingQty + gettingQty))
                     End If
                 ElseIf ProductSplitG(jj) = grdSales.Item(kk, 0) Then 'free products that are available in the grid
@@ -185,7 +185,7 @@ Partial Public Class frmSales
     Private Sub cmdDeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDeleteItem.Click
         ' Row 0 is the header.
         If grdSales.RowSel > 0 Then
-            If IsAService(grdSales.Row) Then Exit Sub
+            If IsAService(grdSales.RowSel) Then Exit Sub
             grdSales.RemoveItem(grdSales.RowSel)
         End If
         RefreshGrid()
