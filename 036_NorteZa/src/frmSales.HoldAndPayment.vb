@@ -5,6 +5,7 @@ Partial Public Class frmSales
 
 #Region "Hold Sales"
     Private Sub cmdHoldSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHoldSales.Click
+        Dim lTransStarted As Boolean
         Try
 
             ' Row 0 is the grid's header row, so a count above 1 means at least one item row.
@@ -18,7 +19,9 @@ Partial Public Class frmSales
                 ' Next order number is the highest held ID plus one, or 1 when HoldSales_Mst is
                 ' empty (e.g. max 41 gives 42). The same number links the master row to every
                 ' detail row.
-                lrsTillSales = Conn.Execute("Select isNull(max(Sales_OrderID)+1,1) from HoldSales_Mst")
+                Conn.BeginTrans()
+                lTransStarted = True
+                lrsTillSales = Conn.Execute("Select isNull(max(Sales_OrderID)+1,1) from HoldSales_Mst with (updlock, holdlock)")
                 Dim lSalesOrderId As Decimal
                 Dim lCount As Integer
                 Dim lProductVatCode As Decimal
@@ -27,7 +30,7 @@ Partial Public Class frmSales
                 With lrsTillSales
                     ' With no result row, nothing is saved. CLng drops any fraction before the
                     ' value is stored.
-                    If Not .EOF Then lSalesOrderId = CLng(.Fields(0).Value) Else Exit Sub
+                    If Not .EOF Then lSalesOrderId = CLng(.Fields(0).Value) Else Conn.RollbackTrans() : Exit Sub
                     .Close()
 
                     .Open("Select * from HoldSales_Mst", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -54,6 +57,7 @@ Partial Public Class frmSales
                     .Close()
 
                     .Open("Select * from HoldSales_Dtl", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+                    Try
                     For lCount = 1 To grdSales.Rows.Count - 1
                         lProductVatCode = 0
                         lProductVatCodeType = ""
@@ -83,7 +87,11 @@ Partial Public Class frmSales
                             .Update()
                         End If
                     Next
-                    .Close()
+                    Finally
+                        .Close()
+                    End Try
+                    Conn.CommitTrans()
+                    lTransStarted = False
 
                     MsgBox("Your Holding Sales Order Reference is " & lSalesOrderId, MsgBoxStyle.Information, AppTitle)
 
@@ -100,6 +108,7 @@ Partial Public Class frmSales
             End If
 
         Catch ex As Exception
+            If lTransStarted Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
@@ -152,6 +161,7 @@ Partial Public Class frmSales
                     lfrmPaymentForm.PayDeliveryPostCode, lfrmPaymentForm.gPaymentDetails, lfrmPaymentForm.gChange, lfrmPaymentForm.gDeliveryCharges, lfrmPaymentForm.PayDeliveryAddressSameAsCustomerAddress,
                      lfrmPaymentForm.gTotalBillAmt, lfrmPaymentForm.gTotalPaidAmt, lfrmPaymentForm.PayDeliveryType, lfrmPaymentForm.PayDeliveryDate, lfrmPaymentForm.gGratuity, lfrmPaymentForm.gTotalExcludingCredit)
         End If
+        lfrmPaymentForm.Dispose()
     End Sub
 #End Region
 

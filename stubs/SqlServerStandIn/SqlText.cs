@@ -1,5 +1,5 @@
 // SQL Server stand-in: splits T-SQL text into statements and rewrites the T-SQL forms the project's SQL uses into
-// SQLite: TOP n -> LIMIT n, isnull( -> ifnull(, dbo. and WITH (NOLOCK) dropped, CONVERT/DATEDIFF/DATEADD/DATEPART's
+// SQLite: TOP n -> LIMIT n, isnull( -> ifnull(, dbo. and WITH (NOLOCK) / WITH (UPDLOCK, ..) dropped, CONVERT/DATEDIFF/DATEADD/DATEPART's
 // first argument quoted, LEFT(/RIGHT( -> tsql_left/tsql_right, string + string -> ||, 'True'/'False' -> 1/0,
 // dates written with a month name ('14 December 2026') -> 'yyyy-MM-dd HH:mm:ss', INFORMATION_SCHEMA.X -> a view,
 // text columns of CREATE/ALTER TABLE compared without case (as SQL Server's default collation does),
@@ -231,7 +231,7 @@ namespace SqlServerStandIn
                 }
                 if (w == "dbo" && At(t, n, ".")) { t.RemoveRange(i, n - i + 1); i--; continue; }
                 if (x.K == K.Quoted) continue;
-                if (w == "with" && At(t, n, "(") && At(t, Next(t, n), "nolock")) { t.RemoveRange(i, Close(t, n) - i + 1); i--; continue; }
+                if (w == "with" && At(t, n, "(") && (At(t, Next(t, n), "nolock") || At(t, Next(t, n), "updlock"))) { t.RemoveRange(i, Close(t, n) - i + 1); i--; continue; }
                 if (w == "information_schema" && At(t, n, ".")) { int m = Next(t, n); t[i] = new Tok(K.Word, "INFORMATION_SCHEMA_" + t[m].T); t.RemoveRange(i + 1, m - i); continue; }
                 if (ddl && TextTypes.Contains(w) && Prev(t, i) >= 0 && (t[Prev(t, i)].K == K.Word || t[Prev(t, i)].K == K.Quoted)) { TextCollate(t, i); continue; }
                 if (!At(t, n, "(")) continue;
