@@ -65,7 +65,7 @@ Public Class frmServiceSearch
             str = str & " and ServiceDescription like '%" & FixQuotes(txtDescription.Text) & "%' "
         End If
         If cmbVatPercentage.Text <> "" Then
-            str = str & " and Vat_Percentage =" & cmbVatPercentage.Text
+            str = str & " and Vat_Percentage ='" & FixQuotes(cmbVatPercentage.Text) & "'"
         End If
         If cmbCategoryLevel1.Text <> "" Then
             str = str & " and  Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "'"
@@ -93,6 +93,7 @@ Public Class frmServiceSearch
                 If SelectSingleValue Then
                     If SearchStr <> "" Then
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
             End If
