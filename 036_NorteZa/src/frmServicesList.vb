@@ -101,7 +101,7 @@ Public Class frmServicesList
 
                                     Conn.Execute("Delete from Services_Users_Linking  where Service_Code='" & FixQuotes(grdServicesList.Item(grdServicesList.Row, 0)) & "'")
 
-                                    Conn.Execute("Delete from Services_MixedServices  where IndividualService_Code='" & FixQuotes(grdServicesList.Item(grdServicesList.Row, 0)) & "'")
+                                    Conn.Execute("Delete from Services_MixedServices  where IndividualService_Code='" & FixQuotes(grdServicesList.Item(grdServicesList.Row, 0)) & "' or Service_Code='" & FixQuotes(grdServicesList.Item(grdServicesList.Row, 0)) & "'")
 
                                     Conn.Execute("Delete from Services_Pricing  where Service_Code='" & FixQuotes(grdServicesList.Item(grdServicesList.Row, 0)) & "'")
 
