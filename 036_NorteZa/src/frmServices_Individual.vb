@@ -21,6 +21,7 @@ Public Class frmServices_Individual
             rs = FetchRs("Select count(Service_Code) from Services_MixedServices where Is_Deleted='N' and  Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
             If rs.Fields(0).Value < 2 Then
                 MsgBox("Minimum 2 services has to be defined in Mixed services", MsgBoxStyle.Information, AppTitle)
+                rs.Close()
                 Exit Sub
             End If
             rs.Close()
@@ -338,6 +339,7 @@ Public Class frmServices_Individual
             rsService = Conn.Execute("Select ServiceName,Service_Code  from Services_Master where ServiceName='" & FixQuotes(txtName.Text) & "' and Is_Deleted='N'")
             If Not rsService.EOF Then
                 MsgBox("Service Name already Exists for Service " & rsService.Fields("Service_Code").Value & ",Please enter different Service Name", MsgBoxStyle.Information, AppTitle)
+                rsService.Close()
                 Exit Sub
             End If
             rsService.Close()
@@ -372,6 +374,8 @@ Public Class frmServices_Individual
                 Exit Sub
             End If
             If SaveMixedProducts() = False Then
+                Conn.Execute("Delete from Services_Pricing where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
+                Conn.Execute("Delete from Services_MixedServices where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
                 Conn.Execute("Delete from Services_Master where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
                 Exit Sub
             End If
@@ -447,8 +451,9 @@ Public Class frmServices_Individual
                     rs.Close()
                 End If
             Next
-        Catch
-            ' Any failure returns False without a message, and the callers just stop.
+        Catch ex As Exception
+            ' Any failure shows the error and returns False, and the callers just stop.
+            MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
             SaveMixedProducts = False
         End Try
     End Function
@@ -499,16 +504,17 @@ Public Class frmServices_Individual
     Private Sub UpdateRecord()
         Try
 
+            rsService = Conn.Execute("Select ServiceName,Service_Code  from Services_Master where ServiceName='" & FixQuotes(txtName.Text) & "' and Is_Deleted='N' and Service_Code<>'" & FixQuotes(txtServiceCode.Text) & "'")
+            If Not rsService.EOF Then
+                MsgBox("Service Name already Exists for Service " & rsService.Fields("Service_Code").Value & ",Please enter different Service Name", MsgBoxStyle.Information, AppTitle)
+                rsService.Close()
+                Exit Sub
+            End If
+            rsService.Close()
             ' This must run before the saves below. It compares the grids with what
             ' Services_Pricing and Services_MixedServices still hold, and SaveQtyPrices and
             ' SaveMixedProducts overwrite those rows.
             CheckandUpdateLogFile()
-            rsService = Conn.Execute("Select ServiceName,Service_Code  from Services_Master where ServiceName='" & FixQuotes(txtName.Text) & "' and Is_Deleted='N' and Service_Code<>'" & FixQuotes(txtServiceCode.Text) & "'")
-            If Not rsService.EOF Then
-                MsgBox("Service Name already Exists for Service " & rsService.Fields("Service_Code").Value & ",Please enter different Service Name", MsgBoxStyle.Information, AppTitle)
-                Exit Sub
-            End If
-            rsService.Close()
             rsService.Open("Select * from Services_Master where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             rsService.Fields("Service_Code").Value = txtServiceCode.Text
             rsService.Fields("ServiceName").Value = txtName.Text
@@ -551,12 +557,15 @@ Public Class frmServices_Individual
             If Not rs.EOF Then
                 If MsgBox("Are you sure you want to delete the Mixed Courses,as you are unchecking the Mixed Courses", MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) = MsgBoxResult.Yes Then
                     ' Unticking soft-deletes every mixed row of this code at once, including the
-                    ' self row. Save then writes the self row again.
+                    ' self row, clears the master's mixed flag and writes the self row again.
                     Conn.Execute("Update Services_MixedServices set Is_Deleted='Y',ModifiedBy='" & gUserID & "',ModifiedDateTime=getdate() where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
-                    UpdateLogMaster("Deleted", "MixedServices", "Service_DtlID", grdMixedServices(grdMixedServices.Row, 0))
+                    Conn.Execute("Update Services_Master set MixedCourseYesNo=0,ModifiedBy='" & gUserID & "',ModifiedDateTime=getdate() where Service_Code='" & FixQuotes(txtServiceCode.Text) & "'")
+                    SaveMixedProducts()
+                    UpdateLogMaster("Deleted", "MixedServices", "Service_Code", txtServiceCode.Text)
                 Else
                     ' Re-ticking fires this handler again with Checked = True, which only shows
                     ' the group. Exit Sub is needed so the group is not hidden below.
+                    rs.Close()
                     Me.chkMixedTreatments.Checked = True
                     Exit Sub
                 End If
@@ -659,7 +668,7 @@ Public Class frmServices_Individual
                 If grdProductPricing(grdProductPricing.Row, 0) > 0 Then
                     If MsgBox("Are you sure you want to delete the record Permanently", MsgBoxStyle.YesNo + MsgBoxStyle.Information, AppTitle) = MsgBoxResult.Yes Then 'Record has already been sent
                         Conn.Execute("Update Services_Pricing Set Is_Deleted='Y',ModifiedBy='" & gUserID & "', ModifiedDateTime=getdate()  where Service_PriceID=" & grdProductPricing(grdProductPricing.Row, 0) & "")
-                        UpdateLogMaster("Deleted", "Product_Pricing", "Product_Qty_Id", grdProductPricing(grdProductPricing.Row, 0))
+                        UpdateLogMaster("Deleted", "Services_Pricing", "Service_PriceID", grdProductPricing(grdProductPricing.Row, 0))
                         grdProductPricing.RemoveItem(grdProductPricing.Row)
                     End If
                 Else
@@ -681,6 +690,7 @@ Public Class frmServices_Individual
         If Not rsBr.EOF Then
             GetBranchCode = rsBr.Fields(0).Value
         End If
+        rsBr.Close()
     End Function
 
     Private Function GetMaxLogID() As Decimal
