@@ -68,6 +68,7 @@ Public Class frmServices_Rooms_Linking
                     UpdateCheckAllColumn(I)
                 End If
             Next
+            RsRoms.Close()
             RsTemp.MoveNext()
         Loop
 
@@ -160,6 +161,11 @@ Public Class frmServices_Rooms_Linking
             MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If RsSerRomlink IsNot Nothing AndAlso RsSerRomlink.State = ObjectStateEnum.adStateOpen Then
+                If RsSerRomlink.EditMode <> EditModeEnum.adEditNone Then RsSerRomlink.CancelUpdate()
+                RsSerRomlink.Close()
+            End If
+            MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
         End Try
     End Sub
 
