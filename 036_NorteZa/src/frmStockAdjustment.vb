@@ -39,6 +39,7 @@ Public Class frmStockAdjustment
             str = "Select * from View_ProductListForStockAdjustment where Central_Product_Code in (" & oForm.SearchStr & ")  Order By Central_Product_Code "
             FillGrid(str, grdProductsList, True, False)
         End If
+        oForm.Dispose()
 
     End Sub
     Private Sub cmdAdjustmentByBarCode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdjustmentByBarCode.Click
@@ -69,6 +70,7 @@ Public Class frmStockAdjustment
             oForm.SelectedCode = grdProductsList.Item(grdProductsList.RowSel, 2)
             oForm.Description = grdProductsList.Item(grdProductsList.RowSel, 3)
             oForm.ShowDialog()
+            oForm.Dispose()
             IntializeGrids()
             str = "Select top 100 * from View_ProductListForStockAdjustment Order By Central_Product_Code "
             FillGrid(str, grdProductsList, True, True)
