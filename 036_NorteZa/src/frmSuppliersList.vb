@@ -159,7 +159,7 @@ Public Class frmSuppliersList
                                     Call FillGrid(str, grdSuppliersList, True, False)
                                     ds.Close()
                                 Else
-
+                                    ds.Close()
                                 End If
                             Else
                                 ds.Close()
@@ -259,7 +259,7 @@ Public Class frmSuppliersList
                             Call FillGrid(str, grdSuppliersList, True, False)
                             ds.Close()
                         Else
-
+                            ds.Close()
                         End If
                     Else
                         ds.Close()
