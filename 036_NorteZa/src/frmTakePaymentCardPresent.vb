@@ -60,7 +60,7 @@ Public Class frmTakePaymentCardPresent
         DebitValue = lblamount.Text
         TerminalID = server.TerminalId
         MerchantID = server.MerchantNumber
-        Dim ExpDate = Mid(CardType, 1, 2) & "/" & Mid(CardType, 3, 2)
+        Dim ExpDate = Mid(ExpiryDate, 1, 2) & "/" & Mid(ExpiryDate, 3, 2)
         PrintCardReceipt("..\crptPrintCardReceipt.rpt", "Purchase", CardType, ExpDate, EftSequenceNumber, MerchantID, TerminalID, AutorizationCode, lblamount.Text, "S", CardNumber, "Select * from Branch_Information", "", "", "", 1)
         PrintCardReceipt("..\crptPrintCardReceipt_CustomerCopy.rpt", "Purchase", CardType, ExpDate, EftSequenceNumber, MerchantID, TerminalID, AutorizationCode, lblamount.Text, "S", CardNumber, "Select * from Branch_Information", "", "", "", 1)
 
@@ -219,6 +219,9 @@ Public Class frmTakePaymentCardPresent
             ' again.
             Case WelroNix.CommServer.TransactionStatus.Refused
                 MsgBox("Transaction declined. Error: " & server.TransactionMessage, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Authrisation")
+                txtCardDetails.Clear()
+                txtCardDetails.Visible = True
+                txtCardDetails.Focus()
                 AutorizationCode = server.AuthorisationCode
                 CardNumber = server.CardNumber
                 CardType = server.CardType
@@ -243,8 +246,14 @@ Public Class frmTakePaymentCardPresent
             ' open for another try.
             Case WelroNix.CommServer.TransactionStatus.DeviceRequestTimedOut
                 MsgBox("Transaction Time Out , please try again", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Authrisation")
+                txtCardDetails.Clear()
+                txtCardDetails.Visible = True
+                txtCardDetails.Focus()
             Case WelroNix.CommServer.TransactionStatus.HostError
                 MsgBox("Transaction has some error, please try again. Error Message" & server.TransactionMessage, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Authrisation")
+                txtCardDetails.Clear()
+                txtCardDetails.Visible = True
+                txtCardDetails.Focus()
         End Select
     End Function
 
