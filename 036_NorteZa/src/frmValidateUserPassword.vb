@@ -19,15 +19,17 @@ Public Class frmValidateUserPassword
         If Len(txtUserPassword.Text) = 0 Then MsgBox("Please enter user password", MsgBoxStyle.Information, AppTitle) : txtUserPassword.Focus() : Exit Sub
         Dim lRs As New ADODB.Recordset
         lRs = FetchRs("Select * from User_Logins where usr_code='" & Replace(lblUserCode.Text, "'", "''") & "' and Usr_Password='" & Replace(txtUserPassword.Text, "'", "''") & "' and Is_Deleted='N'")
-        If lRs.EOF = False Then ValidUser = True : Me.Close() : Exit Sub
+        Dim lFound As Boolean = (lRs.EOF = False)
+        lRs.Close()
+        If lFound Then ValidUser = True : Me.Close() : Exit Sub
         MsgBox("Not a valid password,please verify", MsgBoxStyle.Information, AppTitle)
     End Sub
 
     Private Sub txtUserPassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserPassword.Click
         Dim oFrmNumPad As New frmNumPad
         oFrmNumPad.PassWordChar = True
-        oFrmNumPad.ShowDialog()
         oFrmNumPad.CallingForm = "Enter user Password"
+        oFrmNumPad.ShowDialog()
         If oFrmNumPad.ClickedClose = True Then Exit Sub
         If oFrmNumPad.EnteredDiscount > 0 Then txtUserPassword.Text = oFrmNumPad.EnteredDiscount1
     End Sub
