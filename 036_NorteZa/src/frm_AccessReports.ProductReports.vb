@@ -12,7 +12,7 @@ Partial Public Class frm_AccessReports
     ''' settings are passed on, and the selected menu item decides the report.
     ''' </summary>
     Private Sub cmdPrintProductReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintProductReports.Click, cmdProductsEmailReport.Click
-        Dim frm As New frm_AccessDisplayReportGrid
+        Using frm As New frm_AccessDisplayReportGrid
         frm.ShowTree = False
         Dim strsqlchno, strsqlcho, strsqlchn, MessageString As String
         Dim crParameterFieldDefinitions As New ParameterFields()
@@ -32,7 +32,7 @@ Partial Public Class frm_AccessReports
 
                 frm.ReportDisplay = "Products Categories List"
 
-                frm.ReportLabel = "Prdoucts Categories for " & MessageString
+                frm.ReportLabel = "Products Categories List"
                 frm.ZoomPercentage = 55
                 frm.ShowTree = False
                 ' The address check runs after the form is set up. Exiting here shows nothing, and
@@ -163,11 +163,11 @@ Partial Public Class frm_AccessReports
 
                 frm.SqlString = strsqlcho & strsqlchn & " Order By  Product_Description"
                 strsqlchno = strsqlchno & strsqlchn & " Order By  Product_Description"
-                ' Replace acts on every "*" in the string, so the base query must hold only the
-                ' asterisk of "Select *". The filter summary then travels to the report as extra
+                ' Replace acts only on the first "*" in the string, which is the asterisk of
+                ' "Select *". The filter summary then travels to the report as extra
                 ' literal columns named Customer_FirstName, placed before and after the view's own
                 ' columns.
-                frm.ReportSql = Replace(strsqlchno, "*", "'" & FixQuotes(MessageString) & "' as Customer_FirstName,*,'" & FixQuotes(MessageString) & "' as Customer_FirstName")
+                frm.ReportSql = Replace(strsqlchno, "*", "'" & FixQuotes(MessageString) & "' as Customer_FirstName,*,'" & FixQuotes(MessageString) & "' as Customer_FirstName", 1, 1)
                 frm.ReportPath = "..\Reports\Products\crptLogChanges.rpt"
                 ' Line feeds become commas so the label fits on one line.
                 frm.ReportLabel = "Products Changes Log " & Replace(MessageString, vbLf, ",")
@@ -189,8 +189,8 @@ Partial Public Class frm_AccessReports
                 frm.ReportType = "DisplayReport"
                 frm.ShowDialog()
             Case "Shelf Edge Tickets"
+                Dim rsTemp As Recordset = Nothing
                 Try
-                    Dim rsTemp As Recordset
                     Me.Cursor = Cursors.WaitCursor
                     rsTemp = New Recordset
                     ' The table is emptied first so labels from an earlier run are not printed
@@ -504,6 +504,10 @@ Partial Public Class frm_AccessReports
                     ' failure.
                     Me.Cursor = Cursors.Default
                 Catch ex As Exception
+                    If rsTemp IsNot Nothing AndAlso rsTemp.State = ObjectStateEnum.adStateOpen Then
+                        If rsTemp.EditMode = EditModeEnum.adEditAdd Then rsTemp.CancelUpdate()
+                        rsTemp.Close()
+                    End If
                     Me.Cursor = Cursors.Default
                     MsgBox("Error in Printing Labels " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -799,7 +803,7 @@ Partial Public Class frm_AccessReports
 
         End If
 
-
+        End Using
     End Sub
 
 End Class
