@@ -26,7 +26,7 @@ Partial Public Class frm_AccessReports
         ' Both handled controls are Buttons. The button Name is what tells an email click from a
         ' print click in every case below.
         Dim sButtonClick As Button = CType(sender, Button)
-        Dim objStockTakeCount As New frm_AccessDisplayReportGrid
+        Using objStockTakeCount As New frm_AccessDisplayReportGrid
         objStockTakeCount.ShowTree = False
         ' Each Case string must match the menu item text exactly. "Re-order Products List" and
         ' "Reorder Products List" are different items. An item with no matching Case does nothing.
@@ -313,7 +313,7 @@ Partial Public Class frm_AccessReports
                     objStockTakeCount.ReportLabel = "Back Order Products List for " & Replace(sSearchCriteria, vbLf, ",")
 
 
-                    objStockTakeCount.ReportDisplay = "Reorder Products List"
+                    objStockTakeCount.ReportDisplay = "BackOrder Products List"
                     objStockTakeCount.ZoomPercentage = 55
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
@@ -1040,9 +1040,8 @@ Partial Public Class frm_AccessReports
                     strPath = lst_Inventory_Menu.SelectedItem.ToString.Replace("/", "") & MODEMAIL.getstringvaluefordatetime
                 End If
 
-                DisplayReportwithSubReport(sReportSql, "..\Reports\Inventory\crptStockTakeSummary.rpt", "BranchDetails", "Select * from Branch_Information", "", "", "", 60, False, "", "", strPath)
-
                 If strPath <> "" Then
+                    DisplayReportwithSubReport(sReportSql, "..\Reports\Inventory\crptStockTakeSummary.rpt", "BranchDetails", "Select * from Branch_Information", "", "", "", 60, False, "", "", strPath)
                     Dim strAttachments As New ArrayList
                     strAttachments.Add(Application.StartupPath & "\Export\" & strPath & ".pdf")
                     Dim strval As String
@@ -1050,8 +1049,9 @@ Partial Public Class frm_AccessReports
                     If strval = "" Then
                         MsgBox("Email sent Successfully", MsgBoxStyle.Information, AppTitle)
                     End If
+                Else
+                    DisplayReportwithSubReport(sReportSql, "..\Reports\Inventory\crptStockTakeSummary.rpt", "BranchDetails", "Select * from Branch_Information", "", "", "", 60, False, "", "", "")
                 End If
-                DisplayReportwithSubReport(sReportSql, "..\Reports\Inventory\crptStockTakeSummary.rpt", "BranchDetails", "Select * from Branch_Information", "", "", "", 60, False, "", "", "")
 
             Case "Stock Take Variance Details"
 
@@ -1084,6 +1084,7 @@ Partial Public Class frm_AccessReports
                 End If
 
         End Select
+        End Using
     End Sub
 #End Region
 
