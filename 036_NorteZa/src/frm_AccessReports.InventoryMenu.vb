@@ -17,7 +17,7 @@ Partial Public Class frm_AccessReports
 
 
             ' The code is sent as a VarChar parameter sized to 20 characters.
-            cmd.Parameters.Add(New SqlParameter("@Prod_Code", SqlDbType.VarChar, 20)).Value = FixQuotes(ProductCode)
+            cmd.Parameters.Add(New SqlParameter("@Prod_Code", SqlDbType.VarChar, 20)).Value = ProductCode
             cmd.Parameters.Add(New SqlParameter("@AVGCOSTPRICE", SqlDbType.Money)).Direction = ParameterDirection.Output
             Dim returnvalue As Integer
             returnvalue = cmd.ExecuteNonQuery()
@@ -59,6 +59,18 @@ Partial Public Class frm_AccessReports
         Label61.Visible = True
         chkRefundFaultyList.Visible = True
         grp_Inventory_Expiry.Visible = False
+        txt_Inventory_ProductCode.Visible = True
+        txt_Inventory_ProductName.Visible = True
+        txt_Inventory_ProductDecsription.Visible = True
+        cmb_Inventory_Brand.Visible = True
+        cmb_Inventory_SupplierName.Visible = True
+        chk_Inventory_AvailableProducts.Visible = True
+        Label6.Visible = True
+        Label7.Visible = True
+        Label8.Visible = True
+        Label9.Visible = True
+        Label10.Visible = True
+        cmd_Search_Supplier_Products.Visible = True
         ' The expiry pickers default to today through twelve months ahead. The variance reports
         ' below narrow this.
         dt_Inventory_FromExpiry.Value = Date.Now
