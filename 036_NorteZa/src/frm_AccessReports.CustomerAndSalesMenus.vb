@@ -45,6 +45,8 @@ Partial Public Class frm_AccessReports
         dtp_Customers_FromDate.Enabled = True
         dtp_Customers_ToDate.Enabled = True
         grp_CustomersList_DateRange.Visible = False
+        CmbTranType.Visible = False
+        Label75.Visible = False
         ' These three list reports never search by customer, so the search group is hidden.
         If lst_Customers_Menu.SelectedItem = "Customers List" Or lst_Customers_Menu.SelectedItem = "Customers List By Types" Or lst_Customers_Menu.SelectedItem = "Customer Type Products List" Then
             grp_Customers_CustomerSearch.Visible = False
@@ -197,6 +199,7 @@ Partial Public Class frm_AccessReports
                 txt_Customers_CustomerRef.Tag = srch.SelectedID
                 Me.Cursor = Cursors.Default
             End If
+            srch.Dispose()
         Catch
             ' An error after the wait cursor is set would otherwise leave it showing.
             Me.Cursor = Cursors.Default
