@@ -13,7 +13,7 @@ Partial Public Class frm_AccessReports
         btn = CType(sender, Button)
         Dim rstr As String
         rstr = lst_Sales_Menu.SelectedItem
-        Dim frmReport As New frm_AccessDisplayReportGrid
+        Using frmReport As New frm_AccessDisplayReportGrid
         frmReport.ShowTree = False
         Dim xstr, frmstr, frmstr1, xstr3, sstr3, CriteriaStr As String
         ''''' Handel Products Fields
@@ -147,7 +147,7 @@ Partial Public Class frm_AccessReports
                 frmReport.DetailGridVisibilty = False
                 frmReport.RefColumn = 0
                 frmReport.SqlString = xstr3
-                frmReport.ReportSql = Replace(frmstr, "*", "'" & FixQuotes(CriteriaStr) & "' as CompanyName,*,'" & FixQuotes(CriteriaStr) & "' as CompanyName")
+                frmReport.ReportSql = Replace(frmstr, "*", "'" & FixQuotes(CriteriaStr) & "' as CompanyName,*,'" & FixQuotes(CriteriaStr) & "' as CompanyName", 1, 1)
                 frmReport.Report_Ref = "Individual Products List"
                 frmReport.ReportPath = "..\Reports\Sales\crptSoldItemsSummary.rpt"
                 frmReport.ReportDisplay = "Sold Items Summary List"
@@ -428,7 +428,7 @@ Partial Public Class frm_AccessReports
                 End If
                 frmReport.SqlString = xstr3 & sstrorderby
 
-                frmReport.ReportSql = frmstr
+                frmReport.ReportSql = Replace(frmstr, "Select", "Select Top " & CInt(Val(txt_Sales_Number.Text)), 1, 1) & sstrorderby
 
 
                 frmReport.ReportPath = "..\Reports\Sales\crptSoldItems_HitParade.rpt"
@@ -470,7 +470,8 @@ Partial Public Class frm_AccessReports
                 Next
 
                 ExporttoCSV("AccountsSalesCSV " & getstringvaluefordate(dtp_Sales_FromDate.Value.Date) & " " & getstringvaluefordate(dtp_Sales_ToDate.Value.Date) & ".csv", "Post_Transactions_Category '" & FormatDate(dtp_Sales_FromDate.Value) & "','" & FormatDate(dtp_Sales_ToDate.Value) & "'", True, False, xcst, dtp_Sales_FromDate.Value.Date.ToShortDateString & "---" & dtp_Sales_ToDate.Value.Date.ToShortDateString)
-            Catch
+            Catch ex As Exception
+                MsgBox("Error in getting Accounts Sales Report in CSV " & ex.Message, MsgBoxStyle.Information, AppTitle)
             End Try
         End If
 
@@ -698,7 +699,7 @@ Partial Public Class frm_AccessReports
                 If ExcludePayPointPayZonePayOut_SalesCategoriesSummary = "Yes" Then  ' paypoint and zone
                     ModReports.DisplayReportwithSubReport("Select '" & FixQuotes(CriteriaStr) & "' as Criteria, *,'" & FixQuotes(CriteriaStr) & "' as Criteria from View_Sales_GroupingSummary where CentralProductCode not in ('1111','22222222','33333333') ", "..\Reports\Sales\crptWeeklySalesSheet.rpt", "BranchDetails", "Select * from Branch_Information", "CategoryRpt", "Select * from View_Sales_GroupingSummary where  CentralProductCode not in ('1111','22222222','33333333') ", "", 60, False, "TransactionsDtls", "Select * from View_rpt_Transactions_Summary_1 where (paymentfor in ('Sales Payment','Refund Payment','Sales Refund') and Payment_Date>='" & FormatDate(dtfrom) & "' and Payment_Date<'" & FormatDate(dtto) & "')", attchementname)
                 Else
-                    ModReports.DisplayReportwithSubReport("Select '" & FixQuotes(CriteriaStr) & "' as Criteria, *,'" & FixQuotes(CriteriaStr) & "' as Criteria from View_Sales_GroupingSummary", "..\Reports\Sales\crptWeeklySalesSheet.rpt", "BranchDetails", "Select * from Branch_Information", "CategoryRpt", "Select * from View_Sales_GroupingSummary", "", 60, False, "TransactionsDtls", "Select * from View_rpt_Transactions_Summary_1 where (paymentfor in ('Sales Payment','Refund Payment','Sales Refund') and Payment_Date>='" & FormatDate(dtfrom) & "' and Payment_Date<'" & FormatDate(dtto) & "')", attchementname)
+                    ModReports.DisplayReportwithSubReport(Replace(frmstr, "*", "'" & FixQuotes(CriteriaStr) & "' as Criteria, *,'" & FixQuotes(CriteriaStr) & "' as Criteria"), "..\Reports\Sales\crptWeeklySalesSheet.rpt", "BranchDetails", "Select * from Branch_Information", "CategoryRpt", frmstr, "", 60, False, "TransactionsDtls", "Select * from View_rpt_Transactions_Summary_1 where (paymentfor in ('Sales Payment','Refund Payment','Sales Refund') and Payment_Date>='" & FormatDate(dtfrom) & "' and Payment_Date<'" & FormatDate(dtto) & "')", attchementname)
 
                 End If
                 If attchementname <> "" Then
@@ -1311,7 +1312,7 @@ Partial Public Class frm_AccessReports
                         strCriteria1 = IIf(strCriteria1 <> "", strCriteria1 & ",", "") & "" & arr(1) & ""
                     End If
                 Next
-                If Not xall Then
+                If Not xall And strCriteria <> "" Then
                     sstr3 = sstr3 & strBracket & strCriteria & ")"
                     CriteriaStr = CriteriaStr & ", Supplier :- " & strCriteria1
                 End If
@@ -1349,6 +1350,7 @@ Partial Public Class frm_AccessReports
                 MsgBox("Error in getting Transactions Summary", MsgBoxStyle.Information, AppTitle)
             End Try
         End If
+        End Using
     End Sub
 
 End Class
