@@ -136,7 +136,9 @@ Partial Module modTeldeNia
             End If
             dt.Dispose()
             Cursor.Current = Cursors.Default
-        Catch
+        Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MsgBox("Error in Filling the Grid Values, " & ex.Message, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
 
@@ -341,6 +343,7 @@ Partial Module modTeldeNia
             End While
             FetchColumnValue1 = ColumnValues
         End If
+        Rs.Close()
         If Len(FetchColumnValue1) = 0 Then
             FetchColumnValue1 = " "
         End If
@@ -384,7 +387,7 @@ Partial Module modTeldeNia
 
         Rs = New ADODB.Recordset
 
-        Rs = Conn.Execute("Select PopUpNotes from " & TableName & " Where " & ColName & "='" & ID & "'")
+        Rs = Conn.Execute("Select isNull(PopUpNotes,'') as PopUpNotes from " & TableName & " Where " & ColName & "='" & ID & "'")
         If Not Rs.EOF Then
             If Trim(Rs.Fields(0).Value) <> "" Then
                 ' Chr(13) followed by vbLf starts the note on a new line in the message box.
@@ -400,7 +403,7 @@ Partial Module modTeldeNia
 
         Rs = New ADODB.Recordset
 
-        Rs = ExecuteWithTextParameter("Select PopUpNotes from " & TableName & " Where " & ColName & "=?", ID)
+        Rs = ExecuteWithTextParameter("Select isNull(PopUpNotes,'') as PopUpNotes from " & TableName & " Where " & ColName & "=?", ID)
 
         If Not Rs.EOF Then
             If Trim(Rs.Fields(0).Value) <> "" Then
