@@ -373,25 +373,25 @@ Partial Module modTeldeNia
 
     ''' <summary>
     ''' Returns the counter stored for the table and then moves the stored value on by one. For
-    ''' example, if the row holds 57, the caller gets 57 and the row is left at 58. The read and the
-    ''' increment are two separate statements.
+    ''' example, if the row holds 57, the caller gets 57 and the row is left at 58. The increment
+    ''' applies only while the row still holds the value read, so two callers never get the same
+    ''' value; the one that loses reads again.
     ''' </summary>
     Public Function GetMaxID(ByVal TableName As String) As Long
         Dim rs As DataTable
-        ' The table name is put into the query text through FixQuotes. The match is on
-        ' UniqueTableName exactly as it is stored.
-        rs = LoadDataTable("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & FixQuotes(TableName) & "'")
-        If rs.Rows.Count > 0 Then
+        Do
+            ' The table name is put into the query text through FixQuotes. The match is on
+            ' UniqueTableName exactly as it is stored.
+            rs = LoadDataTable("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & FixQuotes(TableName) & "'")
+            If rs.Rows.Count = 0 Then
+                ' A table with no row in PrimaryKeyMax_IDS gets 0. No row is created here, so every
+                ' later call for that table also gets 0 until a row is added elsewhere.
+                rs.Dispose()
+                Return 0
+            End If
             GetMaxID = CLng(rs.Rows(0).Item(0))
-
-            'Excut the Update qry
-            ExcuteQry_SqlConn_Scalar("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName='" & FixQuotes(TableName) & "'")
-        Else
-            ' A table with no row in PrimaryKeyMax_IDS gets 0. No row is created here, so every
-            ' later call for that table also gets 0 until a row is added elsewhere.
-            GetMaxID = 0
-        End If
-        rs.Dispose()
+            rs.Dispose()
+        Loop Until ParamExecute("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName=@p0 and UniqueColumnMaxValue=@p1", TableName, GetMaxID) > 0
     End Function
 
     ''' <summary>
@@ -523,6 +523,7 @@ Partial Module modTeldeNia
         Else
             MsgBox("Please define the VAT Percentage which is standard", MsgBoxStyle.Information, AppTitle)
             GetVATPercentageDefined = False
+            rs.Close()
             Exit Function
         End If
         rs.Close()
