@@ -76,9 +76,10 @@ Partial Module modTeldeNia
         Else
             MsgBox("Please define the Branch Code Information", vbInformation, AppTitle)
             GetBranchCodeDefined = False
+            rs.Close()
             Exit Function
         End If
-        ' The recordset is closed here only on the path where a branch row was found.
+        ' The recordset is closed here on the path where a branch row was found.
         rs.Close()
 
         ' These rows are kept in dteposPrinters for later use. They are not disposed here.
