@@ -267,9 +267,9 @@ Partial Public Module modTeldeNia
 
     Public Property sqlstr As String
     Public Sub Open_SqlConnection1()
-        ' A connection that is not Open is replaced, not reopened. sqlstr must be set first, and
-        ' conn_sql must already exist because its State is read.
-        If conn_sql.State <> ConnectionState.Open Then
+        ' A connection that is missing or not Open is replaced, not reopened. sqlstr must be set
+        ' first.
+        If conn_sql Is Nothing OrElse conn_sql.State <> ConnectionState.Open Then
             conn_sql = Nothing
             conn_sql = New SqlConnection(sqlstr)
             conn_sql.Open()
@@ -299,7 +299,7 @@ Partial Public Module modTeldeNia
         End Try
     End Function
     ''' <summary>
-    ''' Errors are swallowed silently, and the connection is left open.
+    ''' Errors are shown in a message box, and the connection is left open.
     ''' </summary>
     Public Sub ExcuteQry_SqlConn_Scalar_1(ByVal qry As String)
         If conn_sql.State <> ConnectionState.Open Then Open_SqlConnection1()
@@ -308,6 +308,7 @@ Partial Public Module modTeldeNia
             Cmd.CommandTimeout = 60000
             Cmd.ExecuteScalar()
         Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Critical, AppTitle)
         End Try
     End Sub
 
