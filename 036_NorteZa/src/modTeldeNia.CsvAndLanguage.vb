@@ -51,17 +51,19 @@ Partial Module modTeldeNia
                 rs1.Fields("Qty").Value = getDecimalValue(arr(1))
                 rs1.Update()
             Catch ex As Exception
+                If rs1.EditMode <> EditModeEnum.adEditNone Then rs1.CancelUpdate()
             End Try
         Next
+        rs1.Close()
         Return UploadID
     End Function
 
     Public Sub FillGrid_connstr(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid, ByVal connstr As String)
+        Dim CN As ADODB.Connection = New ADODB.Connection
+        Dim rs As ADODB.Recordset = New ADODB.Recordset
         Try
-            Dim CN As ADODB.Connection = New ADODB.Connection
 
             CN.Open(connstr)
-            Dim rs As ADODB.Recordset = New ADODB.Recordset
             ' A keyset cursor is needed so RecordCount returns the real number of rows; a
             ' forward-only cursor reports -1 and the loop below would not run.
             rs.Open(sql, CN, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -90,18 +92,26 @@ Partial Module modTeldeNia
             CN = Nothing
         Catch ex As Exception
             MsgBox("Error in filling the Grid" & Err.Description, MsgBoxStyle.Information, AppTitle)
+        Finally
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If CN IsNot Nothing AndAlso CN.State <> ObjectStateEnum.adStateClosed Then CN.Close()
         End Try
     End Sub
 
     Public Function AddtoPrintQueue(ByVal productcode As String)
         Try
 
-            ' The product is queued with printedref 0. Errors are discarded and no message is
-            ' shown.
-            ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList (ProductCode,printedref) values ('" & FixQuotes(productcode) & "',0)")
+            ' The product is queued with printedref 0. True is returned on success; on an error a
+            ' message is shown and False is returned.
+            If Not ExcuteQry_SqlConn_Scalar("Insert into ShelfEdge_ProductsList (ProductCode,printedref) values ('" & FixQuotes(productcode) & "',0)") Then
+                MsgBox("Error in adding to print queue", MsgBoxStyle.Information, AppTitle)
+                Return False
+            End If
             MsgBox("Added to print queue", MsgBoxStyle.Information, AppTitle)
+            Return True
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
+            Return False
         End Try
     End Function
     ''' <summary>
@@ -164,6 +174,7 @@ Partial Module modTeldeNia
         Return dt.Day.ToString("00") & dt.Month.ToString("00") & dt.Year.ToString("00")
     End Function
     Function ExporttoCSV1(ByVal Filename As String, ByVal qry As String) As Boolean
+        Dim objStreamWriter As System.IO.StreamWriter = Nothing
         Try
             ExporttoCSV1 = False
             Dim dt As DataTable = LoadDataTable(qry)
@@ -171,7 +182,7 @@ Partial Module modTeldeNia
                 System.IO.Directory.CreateDirectory("C:\obsatiaCSV")
             End If
             ' This overwrites any existing file of the same name in the fixed folder.
-            Dim objStreamWriter As New System.IO.StreamWriter("C:\obsatiaCSV\" & Filename)
+            objStreamWriter = New System.IO.StreamWriter("C:\obsatiaCSV\" & Filename)
             Dim iColumn As Integer
             'start writing the cloumns names
             Dim IRow As Integer
@@ -190,8 +201,8 @@ Partial Module modTeldeNia
             For IRow = 0 To dt.Rows.Count - 1
 
                 For iColumn = 0 To dt.Columns.Count - 1
-                    If strCSVStr = "" Then
-                        strCSVStr = dt.Rows(IRow).Item(iColumn)
+                    If iColumn = 0 Then
+                        strCSVStr = "" & dt.Rows(IRow).Item(iColumn)
                     Else
                         strCSVStr = strCSVStr & "," & dt.Rows(IRow).Item(iColumn)
                     End If
@@ -207,6 +218,8 @@ Partial Module modTeldeNia
         Catch ex As Exception
             ExporttoCSV1 = False
             MsgBox(ex.Message, MsgBoxStyle.Information, AppTitle)
+        Finally
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Dispose()
         End Try
     End Function
     Function ExporttoCSV(ByVal Filename As String, ByVal qry As String, Optional ByVal showheader As Boolean = False, Optional ByVal Notnotshowconfirmation As Boolean = False, Optional ByVal ExcludeColumns As String = "", Optional ByVal searchCriteria As String = "", Optional ByVal Values() As Object = Nothing) As Boolean
@@ -250,10 +263,12 @@ Partial Module modTeldeNia
             End If
             'write the data
             For IRow = 0 To dt.Rows.Count - 1
+                Dim isFirstValue As Boolean = True
 
                 For iColumn = 0 To dt.Columns.Count - 1
                     If InStr(ExcludeColumns, dt.Columns(iColumn).ColumnName, CompareMethod.Text) = 0 Then
-                        If strCSVStr = "" Then
+                        If isFirstValue Then
+                            isFirstValue = False
                             ' Data values go through CSVVALUE, but header names do not.
                             strCSVStr = CSVVALUE(getStringValue(dt.Rows(IRow).Item(iColumn), True))
                         Else
@@ -321,8 +336,8 @@ Partial Module modTeldeNia
             If dt.Rows.Count > 0 Then
                 For j = 0 To dt.Rows.Count - 1
                     For i = 0 To dt.Columns.Count - 1
-                        If CsvDataStr = "" Then
-                            CsvDataStr = Replace(dt.Rows(j)(i), ",", " ")
+                        If i = 0 Then
+                            CsvDataStr = Replace("" & dt.Rows(j)(i), ",", " ")
                         Else
                             ' The type test is exact, so only Decimal columns get two decimals,
                             ' for example 12.5 becomes "12.50". Double and Single columns are
@@ -332,7 +347,7 @@ Partial Module modTeldeNia
                                 CsvDataStr = CsvDataStr & "," & Format(dt.Rows(j)(i), "0.00")
                             Else
 
-                                CsvDataStr = CsvDataStr & "," & Replace(dt.Rows(j)(i), ",", " ")
+                                CsvDataStr = CsvDataStr & "," & Replace("" & dt.Rows(j)(i), ",", " ")
                             End If
 
                         End If
