@@ -287,7 +287,9 @@ Partial Module modTeldeNia
             Dim dtColCheck As DataTable = LoadDataTable("SELECT * FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_NAME = '" & Replace(TableName, "'", "''") & "' AND  COLUMN_NAME = '" & Replace(columnName, "'", "''") & "'")
             If dtColCheck.Rows.Count = 0 Then
                 'add column
-                ExcuteQry_SqlConn_Scalar("Alter Table " & TableName & " add " & columnName & " " & DataType)
+                If Not ExcuteQry_SqlConn_Scalar("Alter Table " & TableName & " add " & columnName & " " & DataType) Then
+                    MsgBox("Error in adding the column " & columnName & " to " & TableName, MsgBoxStyle.Information, AppTitle)
+                End If
             End If
             dtColCheck.Dispose()
         Catch ex As Exception
@@ -588,9 +590,10 @@ Partial Module modTeldeNia
         Try
             Dim rs As New ADODB.Recordset
             ' sp_columns returns no rows for a name that does not exist. The check then finds
-            ' nothing, the DROP throws, and qry is never run.
+            ' nothing, the DROP is skipped, and qry is run.
             Rs = conn.Execute("Sp_Columns " & TableName)
             Dim columncheck As Boolean = False
+            Dim viewExists As Boolean = Not Rs.EOF
             If Not Rs.EOF Then
                 While Not Rs.EOF
                     'check column
@@ -608,14 +611,14 @@ Partial Module modTeldeNia
             If columncheck = False Then
 
                 ' If the drop succeeds and qry fails, the view stays dropped. Every error here is
-                ' caught and ignored, so a caller gets no sign of either outcome.
-                Conn.Execute("dROP View " & TableName)
+                ' passed on to the caller.
+                If viewExists Then Conn.Execute("dROP View " & TableName)
 
                 Conn.Execute(qry)
 
             End If
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     'function for changing specific control's back/fore color
