@@ -30,7 +30,7 @@ Public Class DefaultPanelControl
         Dim Y As Decimal
         For i = 0 To Dttable.Rows.Count - 1
             Dim Btn As New Button
-            If (X + Bwidth) >= Pwidth Then
+            If (X + Bwidth) > Pwidth Then
                 X = 0
                 Y = Y + bHeight
             End If
