@@ -32,12 +32,12 @@ Public Class Form2
         Dim g As Graphics
         ' The Base Gradient Brush
         Dim lgb As LinearGradientBrush
-        r = New Rectangle(0, 0, e.ClipRectangle.Width, e.ClipRectangle.Height)
+        r = Me.ClientRectangle
         g = e.Graphics
         ' The -37 angle turns the blend counter-clockwise from horizontal.
         lgb = New LinearGradientBrush(r, Color.FromArgb(17, 102, 161), _
            Color.FromArgb(0, 150, 255), -37)
-        g.FillRectangle(lgb, r)
+        g.FillRectangle(lgb, e.ClipRectangle)
         lgb.Dispose()
         ' Hook the shared handler only once, because Paint runs on every redraw and each extra
         ' AddHandler would stack another call.
