@@ -21,6 +21,7 @@ Public Class Frm_CCPAYMENTV2
             Conn.Execute("Insert into CreditCard_Details(TransactionID) values ('" & FixQuotes(TransId) & "')")
         Else
             Me.Close()
+            Exit Sub
         End If
 
         outputDir_g = "C:\YESEFT\FILE"
