@@ -453,12 +453,14 @@ Module ModColorSchemes
 
             ' And All the Control colours
             dt_ColorScheme_Control = LoadDataTable("select * from View_Color_Scheme_bycontrol")
+            Return True
 
 
         Catch ex As Exception
-            ' Errors are swallowed here. Callers get no sign of failure, and the fields keep
+            ' Errors are swallowed here. Callers get False, and the fields keep
             ' whatever was set before the error.
             ex.Message.ToString()
+            Return False
         End Try
 
     End Function
