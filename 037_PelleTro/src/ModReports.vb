@@ -45,6 +45,7 @@ Module ModReports
 
     Public VoucherReport As New ReportDocument
     Public VoucherSubReport1 As New ReportDocument
+    Public VoucherSubReport2 As New ReportDocument
 
 
     ''' <summary>
@@ -176,9 +177,9 @@ Module ModReports
             report.PrintOptions.PaperSize = ReceiptPaperSize
 
 
-            ' Prints one uncollated copy of pages 1 to 111111, which covers every page a receipt
-            ' can reach.
-            report.PrintToPrinter(1, False, 1, 111111)
+            ' Prints Copies uncollated copies of pages 1 to 111111, which covers every page a
+            ' receipt can reach.
+            report.PrintToPrinter(Copies, False, 1, 111111)
 
 
         Catch ex As Exception
@@ -255,6 +256,7 @@ Module ModReports
     ''' SQL on Conn.
     ''' </summary>
     Public Sub PrintReporttoPrinterSubReport(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal SubReportParam1 As String = "", Optional ByVal SubReportsql1 As String = "", Optional ByVal papersource1 As String = "")
+        Dim OriginalReportPath As String = ReportPath
         Dim rs As New ADODB.Recordset
         rs.Open(Sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Dim report As New ReportDocument
@@ -320,7 +322,7 @@ Module ModReports
             ' Any failure while loading, opening sub-reports or applying log-on hands the whole
             ' job to PrintReporttoPrinterSubReport_New. That routine runs the main query again and
             ' repeats the steps without the card-receipt wait.
-            Call PrintReporttoPrinterSubReport_New(Sql, ReportPath, PrinterName, Copies, SubReportParam, SubReportsql, SubReportParam1, SubReportsql1)
+            Call PrintReporttoPrinterSubReport_New(Sql, OriginalReportPath, PrinterName, Copies, SubReportParam, SubReportsql, SubReportParam1, SubReportsql1)
             Exit Sub
         End Try
 
@@ -424,6 +426,7 @@ Module ModReports
             If ReceiptPaperSize = "" Then
                 ReceiptPaperSize = getDimensions(PrinterName)
             End If
+            report.PrintOptions.PrinterName = PrinterName
             report.PrintOptions.PaperSize = ReceiptPaperSize
 
             report.PrintToPrinter(1, False, 1, 111111)
@@ -532,6 +535,7 @@ Module ModReports
         ' Fill runs outside any Try, so a failing main query raises straight to the caller.
         Adp.Fill(rs, "sql1")
         Adp.Dispose()
+        ReportConn.Close()
 
         Dim report As New ReportDocument
         Dim subReportName As String
@@ -948,6 +952,7 @@ Module ModReports
             ' no SetDataSource and reads its own tables. The query must return a
             ' Central_Product_Code column, and this loop leaves rs at EOF.
             While Not (rs.EOF)
+                myParameterDiscreteValue = New ParameterDiscreteValue
                 ParameterValue = rs.Fields("Central_Product_Code").Value
                 myParameterDiscreteValue.Value = ParameterValue
                 myParameterValues.Add(myParameterDiscreteValue)
@@ -1012,6 +1017,7 @@ Module ModReports
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Exit Sub
         End Try
 
 
@@ -1171,6 +1177,7 @@ Module ModReports
             report.DataDefinition.ParameterFields.Item("StartDate").ApplyCurrentValues(myParameterValues11)
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Exit Sub
         End Try
 
 
@@ -1370,6 +1377,8 @@ Module ModReports
         Catch
             MsgBox(String.Format("Failed to find the rpt file '{0}'. Make sure the file exist in bin directory. Error: {1}", ReportPath, Err.Description), MsgBoxStyle.Information, AppTitle)
             Exit Sub
+        Finally
+            conn_sql.Close()
         End Try
 
 
@@ -1382,8 +1391,7 @@ Module ModReports
         End Try
 
 
-        ' Display-only shows the viewer and neither prints nor exports. conn_sql is closed only on
-        ' the other branch.
+        ' Display-only shows the viewer and neither prints nor exports.
         If DisplayOnly Then
             Dim frm As New frmReportViewer
             frm.CrystalReportViewer2.ReportSource = report
@@ -1539,8 +1547,8 @@ Module ModReports
             If SubReportParam1 <> "" Then
                 Dim Doc1 As New ReportDocument
                 Dim rptobj1 As SubreportObject
-                ' Voucher and kitchen receipts have no case for the second sub-report. A non-empty
-                ' SubReportParam1 with either of them throws on the next line in the same way.
+                ' Kitchen receipts have no case for the second sub-report. A non-empty
+                ' SubReportParam1 with them throws on the next line in the same way.
                 Select Case ReportName
                     Case ReceiptType.Sales
                         rptobj1 = SalesReport.ReportDefinition.ReportObjects.Item(SubReportParam1)
@@ -1552,6 +1560,8 @@ Module ModReports
                         rptobj1 = SalesSummaryorXZReadingsReport.ReportDefinition.ReportObjects.Item(SubReportParam1)
                     Case ReceiptType.EndofDay
                         rptobj1 = EndofDayReport.ReportDefinition.ReportObjects.Item(SubReportParam1)
+                    Case ReceiptType.Voucher
+                        rptobj1 = VoucherReport.ReportDefinition.ReportObjects.Item(SubReportParam1)
                 End Select
 
                 Dim subReportName As String = rptobj1.SubreportName
@@ -1566,6 +1576,8 @@ Module ModReports
                         SalesSummaryorXZReadings_SubReport2 = rptobj1.OpenSubreport(subReportName)
                     Case ReceiptType.EndofDay
                         EndofDay_SubReport2 = rptobj1.OpenSubreport(subReportName)
+                    Case ReceiptType.Voucher
+                        VoucherSubReport2 = rptobj1.OpenSubreport(subReportName)
                 End Select
 
             End If
@@ -1759,11 +1771,13 @@ Module ModReports
             Command = New SqlClient.SqlCommand(Sql, conn_sql)
             Sqladp.SelectCommand = Command
             Sqladp.SelectCommand.CommandTimeout = 60000
-            ' This Try swallows connection and query errors, leaving rs with no table. The failure
-            ' then shows up later, at the latest when rs.Tables(0) is bound below.
+            ' A connection or query error shows its message and stops the print.
             Sqladp.Fill(rs, "sql1")
             Sqladp.Dispose()
         Catch
+            MsgBox("Database error. Error: " + Err.Description, MsgBoxStyle.Information, AppTitle)
+            conn_sql.Close()
+            Exit Sub
         End Try
 
 
@@ -1855,6 +1869,8 @@ Module ModReports
         Catch
             MsgBox(String.Format("Failed to find the rpt file '{0}'. Make sure the file exist in bin directory. Error: {1}", ReportPath, Err.Description), MsgBoxStyle.Information, AppTitle)
             Exit Sub
+        Finally
+            conn_sql.Close()
         End Try
 
 
@@ -1892,8 +1908,8 @@ Module ModReports
             MsgBox("Didn't find the printer " & ex.Message, MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End Try
-        ' Every Exit Sub above returns before this point. The command is disposed, the connection
-        ' closed and the report refreshed only after a print that got through.
+        ' Every Exit Sub above returns before this point. The command is disposed and the report
+        ' refreshed only after a print that got through.
         Command.Dispose()
         conn_sql.Close()
         SalesReport.Refresh()
@@ -1970,6 +1986,7 @@ Module ModReports
 
         Adp.Fill(rs, "sql1")
         Adp.Dispose()
+        ReportConn.Close()
 
         If RefundReport.FilePath = "" Then
             Call IntialiseSalesReport(ReportPath, SubReportParam, SubReportParam1, "", "", "", ReceiptType.Refunds)
@@ -2044,8 +2061,7 @@ Module ModReports
             MsgBox("Didn't find the printer " & ex.Message, MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End Try
-        ' Each earlier Exit Sub skips this close and refresh, so they run only after a successful
-        ' print.
+        ' Each earlier Exit Sub skips this refresh, so it runs only after a successful print.
         Command.Dispose()
         ReportConn.Close()
         RefundReport.Refresh()
@@ -2072,6 +2088,7 @@ Module ModReports
         Dim rs6 As New DataSet
         Adp.Fill(rs, "sql1")
         Adp.Dispose()
+        ReportConn.Close()
         ' The summary report is always initialised from crptSalesSummaryReport.rpt with fixed
         ' sub-report names, whatever ReportPath holds; ReportPath only appears in the error
         ' message. The slots map as BranchInformation to SubReport1, CategoriesSummary to 2,
@@ -2158,8 +2175,7 @@ Module ModReports
             Dim frmview As New frmReportViewer
             frmview.CrystalReportViewer2.ReportSource = SalesSummaryorXZReadingsReport
             frmview.Show()
-            ' Display-only returns here, before the printer is set and before ReportConn is
-            ' closed.
+            ' Display-only returns here, before the printer is set.
             Exit Sub
         End If
 
@@ -2172,7 +2188,7 @@ Module ModReports
 
 
         ' From here on there is no Try. Errors from the printer settings or PrintToPrinter raise
-        ' to the caller, and ReportConn is then not closed.
+        ' to the caller.
         Dim pd As New Printing.PrintDocument
         pd.PrinterSettings.PrinterName = PrinterName
         Dim Copies1 = 0
@@ -2215,6 +2231,7 @@ Module ModReports
         Dim rs6 As New DataSet
         Adp.Fill(rs, "sql1")
         Adp.Dispose()
+        ReportConn.Close()
         ' The end-of-day slip is likewise initialised from a fixed file with fixed names:
         ' BranchDetails goes to EndofDay_SubReport1, PayOut to 2 and SalesVATReport to 3.
         ' SubReportsql, SubReportsql1 and SubReportsql2 must match that order. ReportPath only
@@ -2230,7 +2247,7 @@ Module ModReports
                 Dim ParameterValue As String = Parameter
                 myParameterDiscreteValue.Value = ParameterValue
                 myParameterValues.Add(myParameterDiscreteValue)
-                SalesSummaryorXZReadingsReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
+                EndofDayReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
             If SubReportParam <> "" Then
                 Dim Command1 As New SqlClient.SqlCommand(SubReportsql, conn_sql)
@@ -2303,8 +2320,8 @@ Module ModReports
     End Sub
 
     ''' <summary>
-    ''' Prints a voucher through the shared VoucherReport; at initialisation only SubReportParam
-    ''' opens a voucher sub-report slot.
+    ''' Prints a voucher through the shared VoucherReport; at initialisation SubReportParam and
+    ''' SubReportParam1 open the voucher sub-report slots.
     ''' </summary>
     Public Sub PrintReporttoPrinterSubReport_sqlconn_Voucher(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal SubReportParam1 As String = "", Optional ByVal SubReportsql1 As String = "", Optional ByVal Parameter As String = "", Optional ByVal SubReportParam2 As String = "", Optional ByVal SubReportsql2 As String = "", Optional ByVal SubReportParam3 As String = "", Optional ByVal SubReportsql3 As String = "", Optional ByVal SubReportParam4 As String = "", Optional ByVal SubReportsql4 As String = "")
 
@@ -2323,6 +2340,7 @@ Module ModReports
 
         Adp.Fill(rs, "sql1")
         Adp.Dispose()
+        ReportConn.Close()
 
         ' Only the first call's ReportPath and sub-report names reach initialisation; later calls
         ' reuse the loaded voucher file.
@@ -2357,7 +2375,7 @@ Module ModReports
                 Adp.SelectCommand = Command1
                 Adp.SelectCommand.CommandTimeout = 60000
                 Adp.Fill(rs2, "sql3")
-                RefundSubReport2.SetDataSource(rs2.Tables(0))
+                VoucherSubReport2.SetDataSource(rs2.Tables(0))
                 Command1.Dispose()
                 Adp.Dispose()
             End If
@@ -2388,15 +2406,17 @@ Module ModReports
         Try
             Dim pd As New Printing.PrintDocument
             pd.PrinterSettings.PrinterName = PrinterName
-            ' This routine never fills ReceiptPaperSize itself. It relies on an earlier print
-            ' having cached the size.
+            ' ReceiptPaperSize is filled here when no earlier print has cached the size.
+            If ReceiptPaperSize = "" Then
+                ReceiptPaperSize = getDimensions(PrinterName)
+            End If
             VoucherReport.PrintOptions.PaperSize = ReceiptPaperSize
             VoucherReport.PrintToPrinter(1, False, 1, 111111)
         Catch ex As Exception
             MsgBox("Didn't find the printer " & ex.Message, MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End Try
-        ' The command is disposed and the connection closed only when every step above succeeded.
+        ' The command is disposed only when every step above succeeded.
         Command.Dispose()
         ReportConn.Close()
         VoucherReport.Refresh()
