@@ -32,9 +32,9 @@ Public Class ECRServices
         RaiseEvent OnCancelTransactionOutput(Me, EventArguments)
     End Sub
 
-    Public Event OnCashbackAdditionReq As EventHandler
-    Public Event OnCheckCashbackAddReqState As EventHandler
-    Public Event OnSetCashbackAddSucceed As EventHandler
+    Public Event OnCashbackAdditionReq As EventHandler Implements IPublisher.OnCashbackAdditionReq
+    Public Event OnCheckCashbackAddReqState As EventHandler Implements IPublisher.OnCheckCashbackAddReqState
+    Public Event OnSetCashbackAddSucceed As EventHandler Implements IPublisher.OnSetCashbackAddSucceed
     Public _CashbackAddition As ECRUtilATLLib.CashbackAddition
     Public _CashbackAdditionStatus As CashbackAdditionStatus
     Public CashbackAdditionThread As Thread
@@ -83,7 +83,7 @@ Public Class ECRServices
         RaiseEvent OnRequestOutput(Me, e)
     End Sub
     Public _CheckEligibility As ECRUTILATLLib.CheckEligibilityClass
-    Public Event OnCheckEligibilityOutput As EventHandler
+    Public Event OnCheckEligibilityOutput As EventHandler Implements IPublisher.OnCheckEligibilityOutput
     Public _CheckEligTxnType As String
 
     Public Sub CheckEligibility()
@@ -110,8 +110,8 @@ Public Class ECRServices
         RaiseEvent OnCheckEligibilityOutput(Me, EventArguments)
     End Sub
 
-    Public Event OnCheckSignReqState As EventHandler
-    Public Event OnCheckSignRequest As EventHandler
+    Public Event OnCheckSignReqState As EventHandler Implements IPublisher.OnCheckSignReqState
+    Public Event OnCheckSignRequest As EventHandler Implements IPublisher.OnCheckSignRequest
     Public _CheckSignature As SignatureClass
     Public SignatureStatus As Short
     Public IsSignatureSet As Boolean = False
@@ -235,6 +235,7 @@ Public Class ECRServices
             Form.Lab_DCC_QuotationAttempt.Text = "Attempt: " + _DCCQuotation.CurrentAttemptOut.ToString + "/" + _DCCQuotation.MaximumAttemptsOut.ToString
             Form.TB_DCCQuotationReceipt.Text = FormatDCCQuotation(_DCCQuotation)
             Answer = Form.ShowDialog
+            Form.Dispose()
 
 
             If Answer = Windows.Forms.DialogResult.OK Then
@@ -308,8 +309,8 @@ Public Class ECRServices
         Return buf.ToString()
     End Function
 
-    Public Event OnDoPrintJobOutput As EventHandler
-    Public Event OnPrintMarkerOutput As EventHandler
+    Public Event OnDoPrintJobOutput As EventHandler Implements IPublisher.OnDoPrintJobOutput
+    Public Event OnPrintMarkerOutput As EventHandler Implements IPublisher.OnPrintMarkerOutput
     Public _Font As Integer
     Public _LineToPrint As String = ""
     Private _CriticalPrintJobSection As Boolean = False
@@ -416,12 +417,17 @@ Public Class ECRServices
                         Else
                             PortMsgLength = -1
                         End If
-                        ' A message body is taken in a single receive, so it cannot exceed the socket receive buffer
+                        ' A message body cannot exceed the socket receive buffer
                         If PortMsgLength >= 0 AndAlso PortMsgLength <= Socket.ReceiveBufferSize Then
                             PortData = New Byte(7 + PortMsgLength - 1) {}
                             Array.Copy(PortMsg, 0, PortData, 0, 7)
                             ' Receive Port Message data
-                            DataRead = Socket.Receive(PortData, 7, PortMsgLength, SocketFlags.None)
+                            DataRead = 0
+                            Do
+                                Dim Chunk As Integer = Socket.Receive(PortData, 7 + DataRead, PortMsgLength - DataRead, SocketFlags.None)
+                                If Chunk <= 0 Then Exit Do
+                                DataRead += Chunk
+                            Loop While DataRead < PortMsgLength
                             If DataRead = PortMsgLength Then
                                 Dim PortDataBufferLen As Integer
                                 Dim TagField(1) As Byte
@@ -637,7 +643,7 @@ Public Class ECRServices
 
     End Sub
 
-    Public Event OnTransactionOutput As EventHandler
+    Public Event OnTransactionOutput As EventHandler Implements IPublisher.OnTransactionOutput
     Public _Transaction As ECRUtilATLLib.TransactionClass
 
     Public _TransactionRequest As Defines.TransactionRequest
@@ -760,10 +766,10 @@ Public Class ECRServices
         RaiseEvent OnTransactionOutput(Me, EventArguments)
     End Sub
 
-    Public Event OnRequestOutput As EventHandler
+    Public Event OnRequestOutput As EventHandler Implements IPublisher.OnRequestOutput
     Public RequestOutput As Integer
 
-    Public Event OnNoReceivedData As EventHandler
+    Public Event OnNoReceivedData As EventHandler Implements IPublisher.OnNoReceivedData
 
     Public _GetAcquirerList As ECRUtilATLLib.GetAcquirerList
 
@@ -790,7 +796,7 @@ Public Class ECRServices
 
     Public _GetLastTransactionData As ECRUtilATLLib.GetLastTxnDataClass
 
-    Public Event OnGetLastTransactionOutput As EventHandler
+    Public Event OnGetLastTransactionOutput As EventHandler Implements IPublisher.OnGetLastTransactionOutput
     Public Sub TransactionRecovery()
         Dim EventArguments As EventArgs = New EventArgs()
         Dim ResultInt As Integer
@@ -836,7 +842,7 @@ Public Class ECRServices
 
     Public _TerminalStatus As ECRUtilATLLib.StatusClass
 
-    Public Event OnGetTerminalStatusOutput As EventHandler
+    Public Event OnGetTerminalStatusOutput As EventHandler Implements IPublisher.OnGetTerminalStatusOutput
     Public Sub GetTerminalStatus()
         Dim EventArguments As EventArgs = New EventArgs()
         Dim ResultInt As Integer
@@ -895,7 +901,7 @@ Public Class ECRServices
 
     Public _PEDAuthentication As ECRUtilATLLib.PEDAuthentication
 
-    Public Event OnPEDAuthenticationOutput As EventHandler
+    Public Event OnPEDAuthenticationOutput As EventHandler Implements IPublisher.OnPEDAuthenticationOutput
     Public _PEDSerialNumber As String
 
     Public Sub PEDAthentication()
@@ -941,7 +947,7 @@ Public Class ECRServices
         RaiseEvent OnPrintClessReceiptOutput(Me, EventArguments)
     End Sub
 
-    Public Event OnPrintInformationOutput As EventHandler
+    Public Event OnPrintInformationOutput As EventHandler Implements IPublisher.OnPrintInformationOutput
     Public _PrintInformation As ECRUtilATLLib.PrintInformationsClass
 
     Public _PrintInformationBuffer As String
@@ -967,7 +973,7 @@ Public Class ECRServices
         RaiseEvent OnPrintInformationOutput(Me, EventArguments)
     End Sub
 
-    Public Event OnReadMagCardTracksOutput As EventHandler
+    Public Event OnReadMagCardTracksOutput As EventHandler Implements IPublisher.OnReadMagCardTracksOutput
     Public _ReadMagCardTracks As ECRUTILATLLib.ReadTracksClass
 
     Public Sub ReadMagCardTracks()
@@ -1011,26 +1017,8 @@ Public Class ECRServices
         RaiseEvent OnRequestOutput(Me, EventArguments)
         ' No output
     End Sub
-    Private Event OnCashbackAdditionReq1 As EventHandler Implements IPublisher.OnCashbackAdditionReq
-    Private Event OnCheckCashbackAddReqState1 As EventHandler Implements IPublisher.OnCheckCashbackAddReqState
-    Private Event OnCheckEligibilityOutput1 As EventHandler Implements IPublisher.OnCheckEligibilityOutput
-    Private Event OnCheckSignReqState1 As EventHandler Implements IPublisher.OnCheckSignReqState
-    Private Event OnCheckSignRequest1 As EventHandler Implements IPublisher.OnCheckSignRequest
-    Private Event OnDoPrintJobOutput1 As EventHandler Implements IPublisher.OnDoPrintJobOutput
-    Private Event OnGetLastTransactionOutput1 As EventHandler Implements IPublisher.OnGetLastTransactionOutput
-    Private Event OnGetTerminalStatusOutput1 As EventHandler Implements IPublisher.OnGetTerminalStatusOutput
-    Private Event OnNoReceivedData1 As EventHandler Implements IPublisher.OnNoReceivedData
-    Private Event OnPEDAuthenticationOutput1 As EventHandler Implements IPublisher.OnPEDAuthenticationOutput
-    Private Event OnPrintInformationOutput1 As EventHandler Implements IPublisher.OnPrintInformationOutput
-    Private Event OnPrintMarkerOutput1 As EventHandler Implements IPublisher.OnPrintMarkerOutput
-    Private Event OnReadMagCardTracksOutput1 As EventHandler Implements IPublisher.OnReadMagCardTracksOutput
-    Private Event OnRequestOutput1 As EventHandler Implements IPublisher.OnRequestOutput
-    Private Event OnSetCashbackAddSucceed1 As EventHandler Implements IPublisher.OnSetCashbackAddSucceed
-    Private Event OnTerminalTimeDateOutput1 As EventHandler Implements IPublisher.OnTerminalTimeDateOutput
-    Private Event OnTransactionOutput1 As EventHandler Implements IPublisher.OnTransactionOutput
-    Private Event OnVoiceRefReqState1 As EventHandler Implements IPublisher.OnVoiceRefReqState
     Public _TimeDate As ECRUtilATLLib.TimeDateClass
-    Public Event OnTerminalTimeDateOutput As EventHandler
+    Public Event OnTerminalTimeDateOutput As EventHandler Implements IPublisher.OnTerminalTimeDateOutput
 
     Public _CurrentTimeDate As Defines.TimeAndDate
 
@@ -1071,7 +1059,7 @@ Public Class ECRServices
     Public VoiceRefAuthStatus As Short
     Public VoiceRefAuthCode As String
 
-    Public Event OnVoiceRefReqState As EventHandler
+    Public Event OnVoiceRefReqState As EventHandler Implements IPublisher.OnVoiceRefReqState
     Public Event OnVoiceRefRequest As EventHandler
 
 
