@@ -669,7 +669,7 @@ Public NotInheritable Class ECRUtil
                             idx += PROTOCOL_TLV_LENGTH_SIZE
                             'Take count of the tag length message value to be parsed
                             currMsgLen = currMsgLen - (PROTOCOL_TLV_TAG_SIZE + PROTOCOL_TLV_LENGTH_SIZE)
-                            If String.Compare(Length.ToString(), "0") <> 0 Then
+                            If Length(0) <> 0 OrElse Length(1) <> 0 Then
                                 'copy the message value/data from the buffer
                                 Array.Copy(sourceBuf, idx, msgValBuf, 0, avail - idx)
                             End If
@@ -762,7 +762,7 @@ Public NotInheritable Class ECRUtil
             Amount = Amount.Insert(0, "0,")
         ElseIf Amount.Length = Exponent Then
             Amount = Amount.Insert(Amount.Length - Exponent, "0,")
-        Else
+        ElseIf Exponent > 0 Then
             Amount = Amount.Insert(Amount.Length - Exponent, ",")
         End If
 
