@@ -53,8 +53,8 @@ Public Class frmClockIn
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Dim SelRS As New ADODB.Recordset
         Try
-            Dim SelRS As New ADODB.Recordset
 
             If Len(Trim(txtSwipeID.Text)) > 0 Then
                 SelRS = Conn.Execute("Select Usr_Code,Usr_Password from User_Logins where Is_Deleted='N' and SwipeID='" & FixQuotes(txtSwipeID.Text) & "'")
@@ -121,12 +121,14 @@ Public Class frmClockIn
                 MsgBox("Not a Valid User", MsgBoxStyle.Information, AppTitle)
                 txtPasscode.Text = ""
                 txtUserCode.Focus()
+                SelRS.Close()
                 Exit Sub
             End If
             SelRS.Close()
 
         Catch
             MsgBox(Err().Description)
+            If SelRS.State <> 0 Then SelRS.Close()
         End Try
     End Sub
 
@@ -175,9 +177,9 @@ Public Class frmClockIn
             Dim r As New ADODB.Recordset
 
             If HasResilience And HODBSETTINGS <> "" Then
-                r = FetchRs_otherdb("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(txtUserCode.Text) & "' order by ClockedInDateTime Desc", HODBSETTINGS)
+                r = FetchRs_otherdb("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(UserCode) & "' order by ClockedInDateTime Desc", HODBSETTINGS)
             Else
-                r.Open("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(txtUserCode.Text) & "' order by ClockedInDateTime Desc", Conn, 2, 3)
+                r.Open("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(UserCode) & "' order by ClockedInDateTime Desc", Conn, 2, 3)
             End If
             r.Fields("ClockedOut").Value = True
             r.Fields("ClockedOutDateTime").Value = Now
@@ -233,11 +235,13 @@ Public Class frmClockIn
                 If RSAccess.EOF Then
                     MsgBox(gAccessRights_Command, MsgBoxStyle.Information, AppTitle)
                     RSAccess.Close()
+                    SelRS.Close()
                     Exit Sub
                 Else
                     If RSAccess.Fields(0).Value = 0 Then
                         MsgBox(gAccessRights_Command, MsgBoxStyle.Information, AppTitle)
                         RSAccess.Close()
+                        SelRS.Close()
                         Exit Sub
                     End If
                 End If
