@@ -90,7 +90,8 @@ Partial Public Class frmCustomerDetails_New
     Private Sub txtyear_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtyear.TextChanged
         ' Runs only once four characters are typed, so partial years do not produce an age.
         If Len(txtyear.Text) = 4 Then
-            Dim time As DateTime = Convert.ToDateTime("01/01/" & txtyear.Text)
+            Dim time As DateTime
+            If Not DateTime.TryParse("01/01/" & txtyear.Text, time) Then Exit Sub
 
             ' The age assumes the birthday has not yet come this year, e.g. born 1990 and checked
             ' in 2024 gives a year difference of 34, shown as 33. Day and month are both 01, so
