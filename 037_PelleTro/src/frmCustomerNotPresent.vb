@@ -61,6 +61,7 @@ Public Class frmCustomerNotPresent
         Parent = DirectCast(sender, TextBox)
 
         Parent.Text = obj.EnteredDiscount
+        obj.Dispose()
 
 
     End Sub
@@ -74,8 +75,10 @@ Public Class frmCustomerNotPresent
 
         Parent = DirectCast(sender, TextBox)
 
+        obj.gEnteredText = Parent.Text
         obj.ShowDialog()
         Parent.Text = obj.gEnteredText
+        obj.Dispose()
 
     End Sub
 End Class
