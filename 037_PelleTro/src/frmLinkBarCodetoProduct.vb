@@ -41,13 +41,14 @@ Public Class frmLinkBarCodetoProduct
             Exit Sub
         End If
 
-        barrs.Open("Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(Me.txtBarCode.Text) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        barrs.Open("Select CentralProductCode,Is_Deleted from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(Me.txtBarCode.Text) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If Not barrs.EOF Then
 
-            ' A barcode already linked to this same product (case ignored) is reactivated rather
-            ' than inserted again, so no duplicate link row is created.
-            If UCase(barrs.Fields(0).Value) = UCase(txtProductCode.Text) Then
+            ' A deactivated link of this barcode to this same product (case ignored) is reactivated
+            ' rather than inserted again, and an active one is refused, so no duplicate link row is
+            ' created.
+            If UCase(barrs.Fields(0).Value) = UCase(txtProductCode.Text) And UCase(barrs.Fields(1).Value & "") <> "N" Then
 
                 If MsgBox("This barcode has been deactivated,do you want to activate this barcode", MsgBoxStyle.Information + MsgBoxStyle.YesNo, AppTitle) = MsgBoxResult.Yes Then
                     ' This reactivates every row with this barcode, since the update has no
@@ -156,12 +157,13 @@ Public Class frmLinkBarCodetoProduct
             ' so 100 gives 105. A null supplier code becomes empty, leaving "code¬~".
             str = "SELECT  Central_Product_Code + '¬~' + isNull(SupplierProductCode,''),Central_Product_Code,SupplierProductCode as Code, Product_Name, Product_Description, Physical_Qty, productunitprice as UnitPrice,((productunitprice * Vat_Percentage) / 100) + productunitprice as PriceIncvat,unitofproduct AS UnitOfSale ,  Category_Name1,SupplierName,SubCategoryName,(Cost_Price * 105/100) as [Cost Price],GenETec,BackOrder_Qty as [BackOrder Qty] FROM " & _
                   "ViewProductsSummaryQuery_Calvelor where 1=1 "
-            Dim sqlCon As New SqlClient.SqlConnection("server=" & Appinfo(15) & ";database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
+            Dim datask As New DataSet
+            Using sqlCon As New SqlClient.SqlConnection("server=" & Appinfo(15) & ";database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
             sqlCon.Open()
 
             Dim dataadapter As New SqlClient.SqlDataAdapter(str, sqlCon)
-            Dim datask As New DataSet
             dataadapter.Fill(datask)
+            End Using
             dtPrdSearch.TableName = "Search"
             dtPrdSearch = datask.Tables(0)
 
