@@ -121,6 +121,7 @@ Public Class frmLogin
             rsInsertLoginHistory = Nothing
            
         Else
+            rs.Close()
             MsgBox("Not a Valid User", MsgBoxStyle.Information, AppTitle)
               txtPasscode.Text = ""
             txtUserCode.Focus()
@@ -157,6 +158,8 @@ Public Class frmLogin
             gReports_Sales = False
             gSalesModule_NoSale = False
             gsalesModule_DisableXReading = False
+            gProducts_Products = False
+            gDisableViewingCurrentstocks = False
 
         If Not rs.EOF Then
 
@@ -310,7 +313,7 @@ Public Class frmLogin
         Try
             Dim rows() As DataRow = dt_ColorScheme_Control.Select("FormName='" & Me.Name & "' and ControlName='Formgradient'")
             If rows.Length > 0 Then
-                Dim rect As New Rectangle(0, 0, e.ClipRectangle.Width, e.ClipRectangle.Height)
+                Dim rect As Rectangle = Me.ClientRectangle
                 Dim g As Graphics = e.Graphics
                 Dim linearBrush As New Drawing2D.LinearGradientBrush( _
                     rect, _
@@ -326,17 +329,20 @@ Public Class frmLogin
             Dim img As New Bitmap(fileName)
 
             Dim ratio As Decimal = 1
-            If (Panel1.Top - Me.Top) < img.Height Then
+            If Panel1.Top < img.Height Then
 
-                ratio = (Panel1.Top - Me.Top) / img.Height
+                ratio = Panel1.Top / img.Height
             End If
 
             Dim imgscale As New Bitmap(CInt(img.Width * ratio), CInt(img.Height * ratio))
 
             Dim x As Integer = (Me.Width / 2 - imgscale.Width / 2)
-            Dim y As Integer = ((Panel1.Top - Me.Top) / 2 - imgscale.Height / 2)
+            Dim y As Integer = (Panel1.Top / 2 - imgscale.Height / 2)
             Dim g1 As Graphics = Graphics.FromImage(imgscale)
             e.Graphics.DrawImage(img, x, y, imgscale.Width, imgscale.Height)
+            g1.Dispose()
+            imgscale.Dispose()
+            img.Dispose()
 
         Catch
 
