@@ -6,6 +6,7 @@ Imports System.ComponentModel
 Public Class frmMain
     Dim clientSocket_1 As New System.Net.Sockets.TcpClient
     Dim serverStream As System.Net.Sockets.NetworkStream
+    Private giftCardPostRunning As Integer = 0
 
     Public Sub New()
         MyBase.New()
@@ -147,7 +148,7 @@ Public Class frmMain
                 Try
                     clientSocket_1.Connect("127.0.0.1", 25000)
                 Catch ex As Exception
-                    If ex.Message = "No connection could be made because the target machine actively refused it" Then
+                    If Not clientSocket_1.Connected Then
                         DialogScreen("You need to start Verifone software")
                         Application.Exit()
                         Exit Sub
@@ -244,7 +245,8 @@ Public Class frmMain
             serverStream.Flush()
             inStream = ""
         Catch ex As Exception
-
+            DialogScreen("Unable to log in to the payment terminal. " & ex.Message)
+            Me.Close()
         End Try
     End Sub
 
@@ -457,10 +459,11 @@ Public Class frmMain
 
     Private Sub tmrPostGiftCards_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrPostGiftCards.Tick
         Try
+            If Interlocked.CompareExchange(giftCardPostRunning, 1, 0) <> 0 Then Exit Sub
             Dim tPostGiftCards As New Thread(AddressOf PostGiftCards)
             tPostGiftCards.Start()
         Catch ex As Exception
-
+            Interlocked.Exchange(giftCardPostRunning, 0)
         End Try
     End Sub
     Private Sub PostGiftCards()
@@ -492,6 +495,8 @@ Public Class frmMain
             dt.Dispose()
         Catch ex As Exception
 
+        Finally
+            Interlocked.Exchange(giftCardPostRunning, 0)
         End Try
     End Sub
 
