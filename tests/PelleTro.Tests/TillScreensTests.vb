@@ -259,4 +259,37 @@ Public Class TillScreensTests
         Assert.Equal(New String() {AppTitle & ": Not a valid password,please verify"}, seen.ToArray())
         Assert.Equal("1234", Scalar("Select Usr_Password from User_Logins where Usr_Code='1001'"))
     End Sub
+
+    <Fact>
+    Public Sub SignOutClosesTheShiftOfTheEmployeeWhoLoggedInOnly()
+        ParamExecute("Delete from User_ClockIn_ClockOut where UserCode in ('9001','9002')")
+        ParamExecute("Delete from User_Logins where Usr_Code in ('9001','9002')")
+        For Each code As String In New String() {"9001", "9002"}
+            ParamExecute("Insert into User_Logins(Usr_Code,Usr_Password,Usr_Title,Usr_FName,Usr_MName,Usr_LName,Is_Deleted,Amount,SalaryType) values (@p0,'1234','Mr','Shift','','Worker','N',10,'Hourly')", code)
+            ParamExecute("Insert into User_ClockIn_ClockOut(UserCode,ClockedIn,ClockedInDateTime,ClockedOut,Br_Code) values (@p0,1,getdate(),0,@p1)", code, gBranchCode)
+        Next
+        Dim clock As New frmClockIn
+        clock.Show()
+        Ctl(clock, "txtUserCode").Text = "9001"
+        Ctl(clock, "txtPasscode").Text = "1234"
+        Answering(Sub() Click(clock, "cmdOK"))
+        ' Another employee's code typed into the box after the login.
+        Ctl(clock, "txtUserCode").Text = "9002"
+        Dim seen As List(Of String) = Answering(Sub() Click(clock, "cmdSignOut"))
+        clock.Dispose()
+        Assert.Equal(New String() {AppTitle & ": Successfully Signed Out"}, seen.ToArray())
+        Assert.True(CBool(Scalar("Select ClockedOut from User_ClockIn_ClockOut where UserCode='9001'")))
+        Assert.False(CBool(Scalar("Select ClockedOut from User_ClockIn_ClockOut where UserCode='9002'")))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerNotPresentAddressKeepsItsTextWhenThePadIsCancelled()
+        Dim cnp As New frmCustomerNotPresent
+        cnp.Show()
+        Ctl(cnp, "txt_address1").Text = "1 High Street"
+        Answering(Sub() Raise(Ctl(cnp, "txt_address1"), "OnClick", EventArgs.Empty), Sub(dlg) dlg.Close())
+        Dim address As String = Ctl(cnp, "txt_address1").Text
+        cnp.Dispose()
+        Assert.Equal("1 High Street", address)
+    End Sub
 End Class
