@@ -66,6 +66,32 @@ Public Class ImportTests
         Assert.Equal({"Club P1003 DOP 3 1.20"}, Imported().ToArray())
     End Sub
 
+    <Fact>
+    Public Sub AFirstSheetAlreadyImportedIsStillReportedWhenTheNextIsNot()
+        Save({New Object() {102, "P1003", "Water", "C5", 2.5, "12", 0.6, 0.2, "V1", 20, "Vol A", "DOP", 3, 1.2}},
+             {New Object() {Nothing, Nothing, "Empty"}})
+        Assert.Null(bookers.ReadData(file))
+        Assert.Equal("Duplicate File", bookers.ReadData(file))
+    End Sub
+
+    <Fact>
+    Public Sub SellingOutDatesAreReadDayFirstOnAMonthFirstMachine()
+        Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Save({New Object() {102, "P1003", "Water", "C5", 2.5, "12", 0.6, 0.2, "V1", 20, "Vol A", "DOP", 3, 1.2}},
+             {New Object() {Nothing, Nothing, "Empty"}})
+        bookers.ReadData(file)
+        Assert.Equal({"Club P1003 DOP 3 1.20"}, Imported().ToArray())
+        Using cn As New SqlClient.SqlConnection(bookers.SSQl)
+            cn.Open()
+            Dim cmd As New SqlClient.SqlCommand("Select Promotion_From, Promotion_To From BK_DwdMst Where Period = @p", cn)
+            cmd.Parameters.AddWithValue("@p", period)
+            Using r As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                Assert.True(r.Read())
+                Assert.Equal({New Date(2026, 12, 5), New Date(2026, 12, 11)}, {CDate(r(0)), CDate(r(1))})
+            End Using
+        End Using
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         IO.File.Delete(file)
         server.Dispose()
