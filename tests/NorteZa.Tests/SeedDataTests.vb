@@ -247,6 +247,26 @@ Public Class SeedDataTests
     End Sub
 
     <Fact>
+    Public Sub BundlePromotionUpdatedKeepsItsProductsOnceAndItsCreator()
+        Dim id As Long = 40000 + (CLng(Tag) + 5000) Mod 10000
+        ParamExecute("Insert into Promotions_Master (Promotion_Id,Promotion_Name,Description,Promotion_From,Promotion_To,Type_Of_Promotion,Param1OrAmount,Param2OrCount,CreatedBy) values (@p0,@p1,'Any two juices',getdate(),getdate(),'Bundle For Fixed Price',2.5,2,'999')", id, "Bundle " & Tag)
+        ParamExecute("Insert into PromotionsBundle (Promotion_Id,Serial_No,Quantity,Clasification) values (@p0,1,2,'Juices')", id)
+        ParamExecute("Insert into PromotionProducts (PromotionId,Serial_No,Product_Id) values (@p0,'1','P1002')", id)
+        Try
+            NewMainScreen.mnuPromotions.PerformClick()
+            Dim list As Form = NewPromotionsList
+            Grid(list, "grdPromotionsList").Select(Column(list, "grdPromotionsList", 0).IndexOf(CStr(id)) + 1, 2)
+            Answering(Sub() Click(list, "btnModify"), Sub(dlg) Click(dlg, "cmdSave"))
+            Assert.Equal(1, CInt(Scalar("Select count(*) from PromotionProducts where PromotionId=@p0", id)))
+            Assert.Equal("999", CStr(Scalar("Select CreatedBy from Promotions_Master where Promotion_Id=@p0", id)))
+        Finally
+            ParamExecute("Delete from PromotionProducts where PromotionId=@p0", id)
+            ParamExecute("Delete from PromotionsBundle where Promotion_Id=@p0", id)
+            ParamExecute("Delete from Promotions_Master where Promotion_Id=@p0", id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RoundsScreenListsTheCustomersLinkedToTheRound()
         NewMainScreen.mnuCustomerMagazineLink.PerformClick()
         Dim link As frmCustomer_MagazineList = NewMainScreen.MdiChildren.OfType(Of frmCustomer_MagazineList)().Last()
