@@ -59,6 +59,26 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub NewCustomerIsSavedWithTheChosenGender()
+        SignIn()
+        Dim acc As String = "G" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim dlg As New frmCustomerDetails With {.mode = "Add"}
+        Assert.Empty(Answering(Sub()
+                                   dlg.Show()
+                                   Ctl(dlg, "txtAccNo").Text = acc
+                                   Ctl(dlg, "txtCustomerName").Text = "Ann Lee"
+                                   Ctl(dlg, "txtAddressLine1").Text = "1 Park Road"
+                                   Ctl(dlg, "txtTown").Text = "Leeds"
+                                   Ctl(dlg, "txtPostCode").Text = "LS2 7AA"
+                                   Dim types As ComboBox = CType(Ctl(dlg, "cmbCustomerType"), ComboBox)
+                                   types.SelectedIndex = types.FindStringExact("Staff")
+                                   CType(Ctl(dlg, "cmbGender"), ComboBox).SelectedIndex = 1
+                                   Click(dlg, "cmdSave")
+                               End Sub).Where(Function(m) Not m.Contains(RecordAdded)))
+        Assert.Equal("Female", Scalar("Select Gender from Customers where CUSTOMER_ACNO=@p0", acc))
+    End Sub
+
+    <Fact>
     Public Sub SaleOfTwoProductsPaidInCashGivesChangeAndShowsInSalesEnquiry()
         Dim frm As Form = RingUpTwoProducts()
         Dim ref As Integer = NextID("Sales_Mst")
