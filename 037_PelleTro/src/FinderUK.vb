@@ -32,8 +32,8 @@ Public Class FinderUK
 
 
     ''' <summary>
-    ''' Nothing until Find runs, so Find must be called before FindNext, FindPrevious or a
-    ''' double-click.
+    ''' Nothing until Find runs, so Find must be called before FindNext or FindPrevious. A
+    ''' double-click before then does nothing.
     ''' </summary>
     Public History As ArrayList
     Public SingleStepSearch As Boolean
@@ -109,6 +109,7 @@ Public Class FinderUK
     ''' Double-clicking an entry drills into it.
     ''' </summary>
     Protected Overrides Sub OnDoubleClick(ByVal e As System.EventArgs)
+        If Me.History Is Nothing Then Exit Sub
         FindNext()
     End Sub
 
@@ -346,8 +347,8 @@ Public Class FinderUK
                     ' Only the first address is reported; the list and History are left unchanged.
                     If Results.Results IsNot Nothing AndAlso Results.Results.Length > 0 Then
                         RaiseEvent SelectedAddressChanged(Results.Results(0))
-                        Exit Sub
                     End If
+                    Exit Sub
 
                 End If
 
@@ -357,8 +358,9 @@ Public Class FinderUK
 
         If FoundError(Params) Then Exit Sub
 
-        ' An empty result leaves the previous list shown and this step's Count at 0.
+        ' An empty result leaves the previous list shown and drops this step from History.
         If Params.Tables(0).Rows.Count = 0 Then
+            Me.History.RemoveAt(Me.History.Count - 1)
             MsgBox("No addresses on your search criteria", MsgBoxStyle.Information, AppTitle)
             Exit Sub
         End If
@@ -402,8 +404,10 @@ Public Class FinderUK
                         ' lists never wait for the user. This is why FindPrevious skips Count = 1
                         ' steps.
                         Me.SelectedIndex = 0
+                        Dim intDepth As Integer = Me.History.Count
                         Me.FindNext()
                         Me.Enabled = True
+                        If Me.History.Count > intDepth AndAlso CType(Me.History(Me.History.Count - 1), HistoryItem).Count > 0 Then Exit Sub
                     Case Else
 
                         Me.m_objList.Clear()
