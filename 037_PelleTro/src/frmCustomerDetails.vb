@@ -81,6 +81,7 @@ Public Class frmCustomerDetails
         If rsc(0).Value = False Then
             Me.Button1.Visible = False
         End If
+        rsc.Close()
 
     End Sub
 
@@ -450,7 +451,7 @@ Public Class frmCustomerDetails
             rs("Gender").Value = Me.cmbGender.Text
             Dim RsBranch As New ADODB.Recordset
             RsBranch = Conn.Execute("Select Br_Code from Branch_Information")
-            If Not RsBranch.EOF Then
+            If Not RsBranch.EOF AndAlso IsDBNull(rs("Branch_Code_CreatedAt").Value) Then
                 rs("Branch_Code_CreatedAt").Value = RsBranch(0).Value
             End If
             RsBranch.Close()
@@ -508,7 +509,7 @@ Public Class frmCustomerDetails
 
             Dim RsBranch As New ADODB.Recordset
             RsBranch = cnn.Execute("Select Br_Code from Branch_Information")
-            If Not RsBranch.EOF Then
+            If Not RsBranch.EOF AndAlso IsDBNull(rs("Branch_Code_CreatedAt").Value) Then
                 rs("Branch_Code_CreatedAt").Value = RsBranch(0).Value
             End If
             RsBranch.Close()
