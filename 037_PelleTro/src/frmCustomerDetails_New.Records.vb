@@ -62,6 +62,7 @@ Partial Public Class frmCustomerDetails_New
         If rsc(0).Value = False Then
             Me.Button1.Visible = False
         End If
+        rsc.Close()
 
     End Sub
 
@@ -393,7 +394,7 @@ Partial Public Class frmCustomerDetails_New
             rs("Gender").Value = Me.cmbGender.Text
             Dim RsBranch As New ADODB.Recordset
             RsBranch = Conn.Execute("Select Br_Code from Branch_Information")
-            If Not RsBranch.EOF Then
+            If Not RsBranch.EOF AndAlso IsDBNull(rs("Branch_Code_CreatedAt").Value) Then
                 rs("Branch_Code_CreatedAt").Value = RsBranch(0).Value
             End If
             RsBranch.Close()
@@ -444,7 +445,7 @@ Partial Public Class frmCustomerDetails_New
 
             Dim RsBranch As New ADODB.Recordset
             RsBranch = cnn.Execute("Select Br_Code from Branch_Information")
-            If Not RsBranch.EOF Then
+            If Not RsBranch.EOF AndAlso IsDBNull(rs("Branch_Code_CreatedAt").Value) Then
                 rs("Branch_Code_CreatedAt").Value = RsBranch(0).Value
             End If
             RsBranch.Close()
