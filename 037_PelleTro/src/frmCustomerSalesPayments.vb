@@ -156,9 +156,10 @@ Public Class frmCustomerSalesPayments
             Me.lblToPay.Text = GetGridColTotals(11)
         End If
         If Me.grdRemmits.ColSel = 11 Then
-            ' A typed amount above the row balance is reset to 0. On a refund row the balance is
-            ' negative, so with a balance of -20 an entry of -10 is reset and -20 is kept.
-            If grdRemmits(Me.grdRemmits.Row, 11) > grdRemmits(Me.grdRemmits.Row, 9) Then
+            ' A typed amount larger in size than the row balance, or of the opposite sign, is reset
+            ' to 0. On a refund row the balance is negative, so with a balance of -20 an entry of
+            ' -10 or -20 is kept and -30 is reset.
+            If Math.Abs(CDec(grdRemmits(Me.grdRemmits.Row, 11))) > Math.Abs(CDec(grdRemmits(Me.grdRemmits.Row, 9))) Or Math.Sign(CDec(grdRemmits(Me.grdRemmits.Row, 11))) * Math.Sign(CDec(grdRemmits(Me.grdRemmits.Row, 9))) < 0 Then
                 MsgBox("Payment Amount Cannot be greater than Balance Amount", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
                 grdRemmits(Me.grdRemmits.Row, 11) = "0.00"
             End If
@@ -309,6 +310,7 @@ Public Class frmCustomerSalesPayments
                         rsPaymentSales_Details.Fields("SalesType").Value = "Customer Invoice Payment"
                     End If
                     rsIssueDetails.Update()
+                    rsIssueDetails.Close()
 
                     rsPaymentSales_Details.Fields("Payment_Amount").Value = grdRemmits(i, 11)
                     rsPaymentSales_Details.Fields("InvoiceAmount").Value = grdRemmits(i, 7)
@@ -317,6 +319,8 @@ Public Class frmCustomerSalesPayments
                     rsPaymentSales_Details.Update()
                 End If
             Next
+            rsPaymentSales_Master.Close()
+            rsPaymentSales_Details.Close()
         End If
 
 
