@@ -132,6 +132,7 @@ Public Class frmCustomerSearch
             SEARCHSTR1 = grdCustomerSearch(grdCustomerSearch.RowSel, 2)
             searchstr = grdCustomerSearch(grdCustomerSearch.RowSel, 0)
             Me.Close()
+            Exit Sub
         End If
 
         For i As Integer = 1 To grdCustomerSearch.Rows.Count - 1
