@@ -117,12 +117,14 @@ Public Class frmCustomersList
                         rsTemp.Open("Select Cust_Id from Sales_Mst where Cust_Id='" & FixQuotes(grdCustomers(grdCustomers.Row, 2)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                         If Not rsTemp.EOF Then
                             MsgBox("You cannot delete this record as some Customer records exists in sales", MsgBoxStyle.Information, AppTitle)
+                            rsTemp.Close()
                             Exit Sub
                         End If
                         rsTemp.Close()
                         rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 0)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                         If Not rsTemp.EOF Then
                             MsgBox("You cannot delete this record as some Customer Transactions Exists", MsgBoxStyle.Information, AppTitle)
+                            rsTemp.Close()
                             Exit Sub
                         End If
                         rsTemp.Close()
@@ -183,7 +185,6 @@ Public Class frmCustomersList
 
 
     Private Sub showAll()
-        Dim str As String
         IntializeGrids()
         str = "SELECT CUST_ID, '' AS srno, CUSTOMER_ACNO,CompanyName,CompanyName,CUSTOMER_ADDRESS, Customer_Town, Customer_County, CUSTOMER_POSTCODE, CUSTOMER_TEL, CUSTOMER_FAX,Customer_Type FROM ViewCustomerList Order by Customer_FirstName"
         FillGrid(str, grdCustomers)
@@ -231,12 +232,14 @@ Public Class frmCustomersList
                     rsTemp.Open("Select Cust_Id from Sales_Mst where Cust_Id='" & FixQuotes(grdCustomers(grdCustomers.Row, 2)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     If Not rsTemp.EOF Then
                         MsgBox("You cannot delete this record as some Customer records exists in sales", MsgBoxStyle.Information, AppTitle)
+                        rsTemp.Close()
                         Exit Sub
                     End If
                     rsTemp.Close()
                     rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 0)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     If Not rsTemp.EOF Then
                         MsgBox("You cannot delete this record as some Customer Transactions Exists", MsgBoxStyle.Information, AppTitle)
+                        rsTemp.Close()
                         Exit Sub
                     End If
                     rsTemp.Close()
