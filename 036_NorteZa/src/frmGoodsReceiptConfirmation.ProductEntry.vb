@@ -243,7 +243,7 @@ Partial Public Class frmGoodsReceiptConfirmation
 
     Private Sub GetLinkedItems()
         Dim strSQL As String
-        Dim rs As DataTable = LoadDataTable("Select Central_Product_Code as CentralProductCode from Product_Master where is_deleted='N' and Central_Product_Code='" & FixQuotes(TextBox1.Text) & "' or Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(TextBox1.Text) & "')")
+        Dim rs As DataTable = LoadDataTable("Select Central_Product_Code as CentralProductCode from Product_Master where is_deleted='N' and (Central_Product_Code='" & FixQuotes(TextBox1.Text) & "' or Central_Product_Code in (Select CentralProductCode from Product_Supplier_BarCodes where Supplier_Product_Code='" & FixQuotes(TextBox1.Text) & "'))")
         If rs.Rows.Count > 0 Then
             grdMultipleProducts.Rows.Count = 1
             grdMultipleProducts.Rows.Count = 2
