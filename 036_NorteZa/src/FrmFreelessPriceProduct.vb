@@ -4,6 +4,8 @@ Public Class FrmFreelessPriceProduct
     Dim rs As New ADODB.Recordset
     Dim str As String
     Dim PrevStr As String
+    Dim OrigCreatedBy As Object
+    Dim OrigCreatedDateTime As Object
 
     Public Sub New()
 
@@ -104,6 +106,7 @@ Public Class FrmFreelessPriceProduct
     End Sub
 
     Private Sub AddNewRecord()
+        Dim rs3 As ADODB.Recordset = Nothing
         Try
             rs = Conn.Execute("Select isNull(max(Promotion_Id)+1,1) from Promotions_Master")
             Dim id As Decimal
@@ -132,8 +135,13 @@ Public Class FrmFreelessPriceProduct
             rs1.Fields("Promotion_From").Value = dtpFromDate.Value
             rs1.Fields("Promotion_To").Value = dtpToDate.Value
             rs1.Fields("Type_Of_Promotion").Value = "Free Less Price Products On Purchase"
-            rs1.Fields("CreatedBy").Value = gUserID
-            rs1.Fields("CreatedDateTime").Value = Now
+            If cmdSave.Text.Equals("&Update") Then
+                rs1.Fields("CreatedBy").Value = OrigCreatedBy
+                rs1.Fields("CreatedDateTime").Value = OrigCreatedDateTime
+            Else
+                rs1.Fields("CreatedBy").Value = gUserID
+                rs1.Fields("CreatedDateTime").Value = Now
+            End If
             rs1.Fields("ModifiedBy").Value = gUserID
             rs1.Fields("ModifiedDateTime").Value = Now
             rs1.Fields("Param1OrAmount").Value = ComboBox1.Text
@@ -147,7 +155,7 @@ Public Class FrmFreelessPriceProduct
             rs1.Update()
             rs1.Close()
 
-            Dim rs3 As New ADODB.Recordset
+            rs3 = New ADODB.Recordset
 
             rs3.Open("Select Top 1 * from PromotionProducts", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Dim rowct As Integer
@@ -165,6 +173,10 @@ Public Class FrmFreelessPriceProduct
             Me.Close()
         Catch Ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            If rs3 IsNot Nothing AndAlso rs3.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If rs3.EditMode <> ADODB.EditModeEnum.adEditNone Then rs3.CancelUpdate()
+                rs3.Close()
+            End If
         End Try
     End Sub
 
@@ -288,7 +300,7 @@ Public Class FrmFreelessPriceProduct
             If cmdSave.Text.Equals("&Save") Then
                 Dim strsdate As String = dtpFromDate.Value.Year.ToString & "-" & dtpFromDate.Value.Month.ToString & "-" & dtpFromDate.Value.Day.ToString
                 Dim streddate As String = dtpToDate.Value.Year.ToString & "-" & dtpToDate.Value.Month.ToString & "-" & dtpToDate.Value.Day.ToString
-                Dim rs1 As DataTable = LoadDataTable("SELECT Promotion_Name FROM Promotions_Master where  CONVERT(Datetime, '" & dtpFromDate.Value.ToString & "', 103) <=Promotion_To and CONVERT(Datetime, '" & dtpToDate.Value.ToString & "', 103) >= Promotion_From")
+                Dim rs1 As DataTable = LoadDataTable("SELECT Promotion_Name FROM Promotions_Master where  CONVERT(Datetime, '" & dtpFromDate.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 103) <=Promotion_To and CONVERT(Datetime, '" & dtpToDate.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', 103) >= Promotion_From")
                 If rs1.Rows.Count > 0 Then
                     For jk = 0 To rs1.Rows.Count - 1
                         If CStr(rs1.Rows(jk).Item(0)).Trim.ToUpper.Equals(txtPromotionName.Text.Trim.ToUpper) Then
@@ -303,9 +315,11 @@ Public Class FrmFreelessPriceProduct
                     ExcuteQry_SqlConn_Scalar("DELETE FROM  [PromotionBranchLinking] where PromotionID = " & SelectedID.ToString)
                 End If
                 ExcuteQry_SqlConn_Scalar("DELETE FROM  [Promotions_Master] where Promotion_Id = " & SelectedID.ToString)
+                ExcuteQry_SqlConn_Scalar("DELETE FROM  [PromotionProducts] where PromotionId = " & SelectedID.ToString)
                 AddNewRecord()
             End If
         Catch Ex As Exception
+            If Ex.GetType() IsNot GetType(System.Exception) Then MsgBox(Ex.Message, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
 
@@ -337,6 +351,7 @@ Public Class FrmFreelessPriceProduct
             If daysdiff = 1 Then
                 If dtpFromDate.Value.Equals(dtpToDate.Value) Then
                     Label9.Text = "1 day"
+                    Label9.ForeColor = Color.Black
                 Else
                     Label9.Text = "INVALID"
                     Label9.ForeColor = Color.Red
@@ -360,6 +375,7 @@ Public Class FrmFreelessPriceProduct
             If daysdiff = 1 Then
                 If dtpFromDate.Value.Equals(dtpToDate.Value) Then
                     Label9.Text = "1 day"
+                    Label9.ForeColor = Color.Black
                 Else
                     Label9.Text = "INVALID"
                     Label9.ForeColor = Color.Red
@@ -417,6 +433,8 @@ Public Class FrmFreelessPriceProduct
             dtpToDate.Value = rsTmp.Rows(0).Item("Promotion_To")
             ComboBox1.Text = rsTmp.Rows(0).Item("Param1OrAmount")
             ComboBox2.Text = rsTmp.Rows(0).Item("Param2OrCount")
+            OrigCreatedBy = rsTmp.Rows(0).Item("CreatedBy")
+            OrigCreatedDateTime = rsTmp.Rows(0).Item("CreatedDateTime")
 
             rsTmp = LoadDataTable("SELECT * FROM  [PromotionProducts] where PromotionId = " & SelectedID.ToString)
             Dim ProductStr As String
