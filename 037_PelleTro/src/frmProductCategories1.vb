@@ -145,16 +145,16 @@ Public Class frmProductCategories1
 
             rsCategory.AddNew()
             rsCategory.Fields("Category_Id1").Value = iUID
-            rsCategory.Fields("Category_Name1").Value = FixQuotes(getStringValue(txtCategoryName.Text, True))
-            LastAdded = FixQuotes(getStringValue(txtCategoryName.Text, True))
-            rsCategory.Fields("Description1").Value = FixQuotes(getStringValue(txtCategoryDescription.Text, True))
+            rsCategory.Fields("Category_Name1").Value = getStringValue(txtCategoryName.Text, True)
+            LastAdded = getStringValue(txtCategoryName.Text, True)
+            rsCategory.Fields("Description1").Value = getStringValue(txtCategoryDescription.Text, True)
             rsCategory.Fields("IsProduct").Value = IIf(chkProductBased.Checked = True, 1, 0)
             rsCategory.Fields("CreatedBy").Value = gUserID
             rsCategory.Fields("CreatedDateTime").Value = Now
             rsCategory.Fields("ModifiedBy").Value = gUserID
             rsCategory.Fields("ModifiedDateTime").Value = Now
             rsCategory.Fields("Br_Code").Value = gBranchCode
-            rsCategory.Fields("PopUpMsg").Value = FixQuotes(getStringValue(txtDefaultPopUpMsg.Text, True))
+            rsCategory.Fields("PopUpMsg").Value = getStringValue(txtDefaultPopUpMsg.Text, True)
             rsCategory.Fields("BackColor").Value = cmbBackColor.Text
             rsCategory.Fields("ForeColor").Value = cmbForeColor.Text
             rsCategory.Fields("DoNotApplyDiscount").Value = IIf(chkNoOverallDiscount.Checked = True, 1, 0)
@@ -191,13 +191,13 @@ Public Class frmProductCategories1
             rsCategory.Open("Select * from Product_Categories_Level1 where Category_Id1=" & Val(SelectedCategoryCode), Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
 
-            rsCategory.Fields("Category_Name1").Value = FixQuotes(getStringValue(txtCategoryName.Text, True))
-            rsCategory.Fields("Description1").Value = FixQuotes(getStringValue(txtCategoryDescription.Text, True))
+            rsCategory.Fields("Category_Name1").Value = getStringValue(txtCategoryName.Text, True)
+            rsCategory.Fields("Description1").Value = getStringValue(txtCategoryDescription.Text, True)
             rsCategory.Fields("IsProduct").Value = IIf(chkProductBased.Checked = True, 1, 0)
             rsCategory.Fields("ModifiedBy").Value = gUserID
             rsCategory.Fields("ModifiedDateTime").Value = Now
             rsCategory.Fields("Br_Code").Value = gBranchCode
-            rsCategory.Fields("PopUpMsg").Value = FixQuotes(getStringValue(txtDefaultPopUpMsg.Text, True))
+            rsCategory.Fields("PopUpMsg").Value = getStringValue(txtDefaultPopUpMsg.Text, True)
             rsCategory.Fields("BackColor").Value = cmbBackColor.Text
             rsCategory.Fields("ForeColor").Value = cmbForeColor.Text
             rsCategory.Fields("DoNotApplyDiscount").Value = IIf(chkNoOverallDiscount.Checked = True, 1, 0)
@@ -253,9 +253,9 @@ Public Class frmProductCategories1
         End If
         Dim C As Control
 
-        ' Labels are recoloured on every change, even while cmbForeColor is still empty.
+        ' Labels are recoloured on every change while cmbForeColor has an entry.
         For Each C In Me.GroupBox1.Controls
-            If TypeOf (C) Is Label Then
+            If TypeOf (C) Is Label AndAlso cmbForeColor.Text <> "" Then
                 C.ForeColor = System.Drawing.Color.FromName(cmbForeColor.Text)
             End If
         Next
