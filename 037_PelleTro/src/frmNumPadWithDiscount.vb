@@ -62,7 +62,7 @@ Public Class frmNumPadWithDiscount
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        If Trim(txtDiscount.Text) = "" Then Exit Sub
+        If Trim(txtDiscount.Text) = "" OrElse Not IsNumeric(txtDiscount.Text) Then Exit Sub
         If DiscType = "%" And CDbl(txtDiscount.Text) > 100 Then
             MsgBox("Discount Percentage cannot be greater than 100", MsgBoxStyle.Information, AppTitle)
             txtDiscount.Focus()
