@@ -146,6 +146,17 @@ Public Class ProductsTests
     End Sub
 
     <Fact>
+    Public Sub CategoryNameWithAnApostropheIsStoredAsTyped()
+        NewMainScreen.mnuProductCategory1.PerformClick()
+        Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewProductCastegoriesLevel1List, "btnAdd"), Sub(dlg)
+                Ctl(dlg, "txtCategoryName").Text = "Kid's " & Run
+                Press(dlg, "cmdSave")
+            End Sub)
+        Assert.Equal(New String() {RecordAdded}, seen.ToArray())
+        Assert.Equal(1, Count("Product_Categories_Level1 where Category_Name1='Kid''s " & Run & "'"))
+    End Sub
+
+    <Fact>
     Public Sub SupplierIsAdded()
         NewMainScreen.mnuSuppliers.PerformClick()
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewSuppliersList, "btnAdd"), Sub(dlg)

@@ -174,6 +174,31 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub LonePointOnTheDiscountPadLeavesThePadOpen()
+        SignIn()
+        Dim pad As New frmNumPadWithDiscount With {.DisplayDiscountType = True}
+        pad.Show()
+        Click(pad, "cmdDot")
+        Click(pad, "cmdOK")
+        Assert.True(pad.Visible)
+        pad.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PointKeyOnAnEmptyExchangeRateStartsItWithNought()
+        SignIn()
+        Dim pad As New frmNumPad_CurrencyPayment
+        pad.Show()
+        Ctl(pad, "txtDiscount").Text = "10"
+        Ctl(pad, "txtPaidAmount").Text = "10"
+        Ctl(pad, "txtExchangeRate").Text = ""
+        pad.CtrlDisplayAt = CType(Ctl(pad, "txtExchangeRate"), TextBox)
+        Click(pad, "cmdDot")
+        Assert.Equal("0.", Ctl(pad, "txtExchangeRate").Text)
+        pad.Close()
+    End Sub
+
+    <Fact>
     Public Sub PettyCashCashDrawerAndEndOfDayRecordTheirAmounts()
         SignIn()
         Dim petty As New frmPettyCash
