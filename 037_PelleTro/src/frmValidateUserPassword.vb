@@ -36,14 +36,15 @@ Public Class frmValidateUserPassword
                 MsgBox("Not a valid password,please verify", MsgBoxStyle.Information, AppTitle)
             End If
         End With
+        Rst.Close()
 
     End Sub
 
     Private Sub txtUserPassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserPassword.Click
         Dim ofrm As New frmNumPad
         ofrm.PassWordChar = True
-        ofrm.ShowDialog()
         ofrm.CallingForm = "Enter user Password"
+        ofrm.ShowDialog()
         If ofrm.ClickedClose Then Exit Sub
         If ofrm.EnteredDiscount > 0 Then
             txtUserPassword.Text = ofrm.EnteredDiscount1
