@@ -89,8 +89,11 @@ Public Class CardPaymentTests
         Return more & " (the worker did not park)"
     End Function
 
-    ''' <summary>Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages.</summary>
-    Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String) As List(Of String)
+    ''' <summary>
+    ''' Rings up P1002 (1.50) in the back office's sales screen and pays amount by card; returns the messages. After a
+    ''' decline, declined gets the card screen before it is closed.
+    ''' </summary>
+    Private Function SaleByCard(ByVal amount As String, ByRef workerSaid As String, Optional ByVal declined As Action(Of Form) = Nothing) As List(Of String)
         NewMainScreen.mnuSales.PerformClick()
         Dim frm As Form = NewSalesScreen
         Answering(Sub() Enter(Ctl(frm, "txtProductCode"), "P1002"))
@@ -105,6 +108,7 @@ Public Class CardPaymentTests
                                                                                            Enter(Ctl(dlg, "txtCardDetails"), ";4929123123123=041210100000?")
                                                                                            said = WorkerBox()
                                                                                            If said <> "" Then said &= WorkerParked(dlg)
+                                                                                           If said.Contains("declined") AndAlso declined IsNot Nothing Then declined(dlg)
                                                                                            If said = "" OrElse said.Contains("declined") Then dlg.Close()
                                                                                        Else
                                                                                            Ctl(dlg, "txtDiscount").Text = amount
@@ -135,6 +139,14 @@ Public Class CardPaymentTests
         Assert.True(said = "Authrisation: Transaction declined. Error: DECLINED", said & "|" & String.Join(vbLf, seen))
         Assert.Contains(": Please take the Balance Amount", String.Join(vbLf, seen))
         Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Mst where Sales_OrderID=" & ref)))
+    End Sub
+
+    <Fact>
+    Public Sub DeclinedCardLeavesTheCardBoxOpenForAnotherSwipe()
+        Dim ready As Boolean
+        Dim said As String = ""
+        SaleByCard("1.05", said, Sub(dlg) ready = Ctl(dlg, "txtCardDetails").Visible AndAlso Ctl(dlg, "txtCardDetails").Text = "")
+        Assert.True(ready, said)
     End Sub
 
     <Fact>

@@ -391,4 +391,12 @@ Public Class ReportsTests
             ExcuteQry_SqlConn_Scalar("Delete from CustomerMagazines_DeliveryMaster where DeliveryID=990040")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub CsvExportKeepsTheColumnsOfARowWhoseFirstValueIsEmpty()
+        SignIn()
+        Directory.CreateDirectory("C:/obsatiaCSV")
+        Assert.Empty(Answering(Sub() ExporttoCSV("EmptyFirstValue.csv", "Select '' as Barcode,'Cola' as Product_Name", False, True)))
+        Assert.Equal(",Cola", File.ReadAllLines("C:/obsatiaCSV/EmptyFirstValue.csv")(0))
+    End Sub
 End Class

@@ -247,4 +247,12 @@ Public Class SalesCustomersTests
         Assert.Equal("C0001", Scalar("Select CustomerAccNo from Appointments_Master where AppointmentID=" & id))
         Assert.Equal(1, CInt(Scalar("Select count(*) from Appointments_Sub_Detail where ServiceStatus='Booked' and Appointment_MasterID=" & id)))
     End Sub
+
+    <Fact>
+    Public Sub CustomerWithNoPopUpNoteIsChosenWithoutAMessage()
+        SignIn()
+        Dim acc As String = "NONOTE" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Is_Deleted) values (@p0,'No Note Ltd','N')", acc)
+        Assert.Empty(Answering(Sub() CheckPopUpNotesForCustomerAcNo("Customers", acc, "Customer_AcNo")))
+    End Sub
 End Class
