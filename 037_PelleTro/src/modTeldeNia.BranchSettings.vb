@@ -3,13 +3,17 @@ Partial Module modTeldeNia
     ''' <summary>
     ''' Hands out the next record number for a table from the counter row in PrimaryKeyMax_IDS. It
     ''' returns the stored value as it was before the increment, so the counter always holds the
-    ''' number the next caller will get.
+    ''' number the next caller will get. The counter moves on only while it still holds the value
+    ''' read, so two tills never get the same number; the one that loses reads again.
     ''' </summary>
     Public Function GetMaxID(ByVal TableName As String) As Long
+        Dim done As Boolean
+        Do
         ' If the table has no counter row, the result stays 0 and no row is created or updated.
         GetMaxID = 0
         Dim rs_sql As DataTable = LoadDataTable("Select UniqueColumnMaxValue from PrimaryKeyMax_IDS where UniqueTableName='" & FixQuotes(TableName) & "'")
         Dim intRandomno As Integer = 1
+        done = True
 
         If rs_sql.Rows.Count > 0 Then
             GetMaxID = rs_sql.Rows(0).Item(0)
@@ -30,12 +34,13 @@ Partial Module modTeldeNia
                 ' The counter advances by 1 plus the step, so from 1 to 10. For example, stored
                 ' 500 at second 37 returns 500 and leaves 508. A units digit of 0 gives a plain
                 ' +1.
-                ExcuteQry_SqlConn_Scalar("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1+" & intRandomno & " where UniqueTableName='" & FixQuotes(TableName) & "'")
+                done = ParamExecute("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1+@p2 where UniqueTableName=@p0 and UniqueColumnMaxValue=@p1", TableName, GetMaxID, intRandomno) > 0
             Else
-                ExcuteQry_SqlConn_Scalar("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName='" & FixQuotes(TableName) & "'")
+                done = ParamExecute("Update PrimaryKeyMax_IDS set UniqueColumnMaxValue=UniqueColumnMaxValue+1 where UniqueTableName=@p0 and UniqueColumnMaxValue=@p1", TableName, GetMaxID) > 0
             End If
         End If
         rs_sql.Dispose()
+        Loop Until done
     End Function
     ''' <summary>
     ''' Focus and EmptyArea share the same light blue. The Highlight style only gets a fore colour
