@@ -289,6 +289,7 @@ Partial Public Class frm_AccessReports
             txt_Sales_Services_ServiceCode.Text = srch.SelectedString
             txt_Sales_Services_ServiceCode.Tag = srch.SelectedID
         End If
+        srch.Dispose()
     End Sub
 
     Private Sub cmd_Sales_SelectCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Sales_SelectCustomer.Click
@@ -304,6 +305,7 @@ Partial Public Class frm_AccessReports
             txt_Sales_CustomerName.Text = srch.SelectedString
             txt_Sales_CustomerName.Tag = srch.SelectedID
         End If
+        srch.Dispose()
     End Sub
 
 #End Region

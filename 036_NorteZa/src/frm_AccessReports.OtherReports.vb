@@ -34,6 +34,7 @@ Partial Public Class frm_AccessReports
         End If
         frmReport.ReportType = "DisplayReport"
         frmReport.ShowDialog()
+        frmReport.Dispose()
     End Sub
 
     Private Function DateRange(ByVal Column As String, ByVal FromDate As DateTimePicker, ByVal ToDate As DateTimePicker, ByRef Criteria As String) As String

@@ -239,7 +239,7 @@ Partial Public Class frm_AccessReports
 
 
     Private Sub cmd_Print_ServicesReports_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_Print_ServicesReports.Click
-        Dim frmShowRpt As New frm_AccessDisplayReportGrid
+        Using frmShowRpt As New frm_AccessDisplayReportGrid
         frmShowRpt.ShowTree = False
         Select Case lst_Services_Menu.SelectedItem
             Case "Service Categories"
@@ -328,7 +328,7 @@ Partial Public Class frm_AccessReports
                 End Try
 
         End Select
-
+        End Using
     End Sub
 
 End Class

@@ -42,6 +42,7 @@ cmd_Inventory_SuggestedOrder_Suppliers.Click
                 End If
 
             End If
+            SupplierList.Dispose()
         Catch
             ' Any failure here, including a sender that is not a Button, ends in this one generic
             ' message.
