@@ -150,6 +150,7 @@ Partial Module modTeldeNia
         Else
             MsgBox("Please define the VAT Percentage which is standard", MsgBoxStyle.Information, AppTitle)
             GetVATPercentageDefined = False
+            rs.Close()
             Exit Function
         End If
         rs.Close()

@@ -633,9 +633,11 @@ Partial Module modTeldeNia
 
             If RSCP.Rows.Count = 0 Then
                 ' TableName, columnName and DataType are pasted in as SQL text, so they must be
-                ' plain identifiers and a valid type. Any error, such as a table that does not
-                ' exist, is swallowed and the caller is not told.
-                ExcuteQry_SqlConn_Scalar("Alter Table " & TableName & " add " & columnName & " " & DataType)
+                ' plain identifiers and a valid type. An error, such as a table that does not
+                ' exist, is shown in a message box.
+                If Not ExcuteQry_SqlConn_Scalar("Alter Table " & TableName & " add " & columnName & " " & DataType) Then
+                    MsgBox("Error in adding the column " & columnName & " to " & TableName, MsgBoxStyle.Information, AppTitle)
+                End If
             End If
             RSCP.Dispose()
         Catch ex As Exception
