@@ -102,7 +102,7 @@ Partial Public Class frmSales_V1_EV
                                     sc.CommandTimeout = 60000
 
                                     'insert parameters
-                                    sc.Parameters.Add(New SqlParameter("@CentralProductCode", SqlDbType.VarChar, 50)).Value = FixQuotes(grdSales(RowNumnum, 0))
+                                    sc.Parameters.Add(New SqlParameter("@CentralProductCode", SqlDbType.VarChar, 50)).Value = grdSales(RowNumnum, 0)
                                     sc.Parameters.Add(New SqlParameter("@Quantity", SqlDbType.Int)).Value = Math.Floor(grdSales(RowNumnum, ColumnNum))
                                     sc.Parameters.Add(New SqlParameter("@PreviousTot", SqlDbType.Money)).Value = 0
                                     sc.Parameters.Add(New SqlParameter("@TotP", SqlDbType.VarChar, 50)).Direction = ParameterDirection.Output
