@@ -47,8 +47,8 @@ Module modSalesScreenSteps
                     ' j keeps the fewest full buying sets across all buying products, with 0
                     ' meaning not yet set. For example, quantities 6 and 4 with BuyingQty 2 give
                     ' 2.
-                    If j > (grdSales.Item(kk, 5) / BuyingQty) Or j = 0 Then
-                        j = (grdSales.Item(kk, 5) / BuyingQty)
+                    If j > Int(grdSales.Item(kk, 5) / BuyingQty) Or j = 0 Then
+                        j = Int(grdSales.Item(kk, 5) / BuyingQty)
                     End If
                 End If
             Next
@@ -76,7 +76,7 @@ Module modSalesScreenSteps
                         grdSales.Item(kk, 7) = Format(p, "0.00") & " @ Promotions - " & promotionname
                         grdSales.Item(kk, 8) = ""
                         grdSales.Item(kk, 9) = objRs1.Fields.Item("ProductPrice").Value * grdSales.Item(kk, 5) - p
-                        grdSales.Item(kk, 11) = (grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) _
+                        grdSales.Item(kk, 11) = grdSales.Item(kk, 11) + (grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) _
                         - ((grdSales.Item(kk, 5) - grdSales.Item(kk, 11)) Mod (BuyingQty + gettingQty))
                     End If
                 ElseIf ProductSplitG(jj) = grdSales.Item(kk, 0) Then 'free products that are available in the grid
