@@ -121,6 +121,41 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub HigherSpendBandTakesItsPercentageOffTheUndiscountedNett()
+        SignIn()
+        ParamExecute("Insert into Promotions_Master(Promotion_ID,Promotion_Name,StartDate,EndDate,SpentAmount,OverallDiscountPercentage,Is_Deleted) values (990101,'Spend 1',@p0,@p1,1,5,'N')", Today.AddDays(-1), Today.AddDays(1))
+        ParamExecute("Insert into Promotions_Master(Promotion_ID,Promotion_Name,StartDate,EndDate,SpentAmount,OverallDiscountPercentage,Is_Deleted) values (990102,'Spend 2',@p0,@p1,2,10,'N')", Today.AddDays(-1), Today.AddDays(1))
+        Try
+            NewMainScreen.mnuSales.PerformClick()
+            Dim frm As Form = NewSalesScreen
+            ' 1.50 reaches the 5% band, then 2.30 the 10% band: 10% off 2.30, not off 2.30 less 5%.
+            Assert.Empty(Answering(Sub()
+                                       Enter(Ctl(frm, "txtProductCode"), "P1002")
+                                       Enter(Ctl(frm, "txtProductCode"), "5000112548167")
+                                   End Sub))
+            Assert.Equal("2.07", Ctl(frm, "lblNettAmounttoPay").Text)
+            Answering(Sub() Click(frm, "cmdNewSales"))
+        Finally
+            ParamExecute("Delete from Promotions_Master where Promotion_ID in (990101,990102)")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductWithoutPopUpNotesIsAdded()
+        SignIn()
+        ParamExecute("Update Product_Master set PopUpNotes=NULL where Central_Product_Code='P1002'")
+        Try
+            NewMainScreen.mnuSales.PerformClick()
+            Dim frm As Form = NewSalesScreen
+            Assert.Empty(Answering(Sub() Enter(Ctl(frm, "txtProductCode"), "P1002")))
+            Assert.Equal("P1002", CStr(CType(Ctl(frm, "grdSales"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 0)))
+            Answering(Sub() Click(frm, "cmdNewSales"))
+        Finally
+            ParamExecute("Update Product_Master set PopUpNotes='' where Central_Product_Code='P1002'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RefundOfAReturnedItemIsRecorded()
         Dim frm As Form = RingUpTwoProducts()
         Dim ref As Integer = NextID("Sales_Mst")
