@@ -105,7 +105,7 @@ Partial Public Class frmSales
                     UserEntered_Services_OverallDisc = False
                     lblServices_OverallDiscount.Text = Format(dt.Rows(0).Item("OverallDiscountPercentage"), "0.00")
                     Dim PercentToMinus As Decimal = CDec(dt.Rows(0).Item("OverallDiscountPercentage"))
-                    Dim AmountToMinusFrom As Decimal = CDec(lblServicesNett.Text)
+                    Dim AmountToMinusFrom As Decimal = CDec(lblServicesTotal.Text) - CDec(lblServices_LineDiscountTotal.Text)
                     lblServicesNett.Text = Format(AmountToMinusFrom - ((AmountToMinusFrom * PercentToMinus) / 100), "0.00")
                 End If
             End If
@@ -116,7 +116,7 @@ Partial Public Class frmSales
                     UserEntered_Products_OverallDisc = False
                     lblProducts_OverallDiscount.Text = Format(dt.Rows(0).Item("OverallDiscountPercentage"), "0.00")
                     Dim PercentToMinus As Decimal = CDec(dt.Rows(0).Item("OverallDiscountPercentage"))
-                    Dim AmountToMinusFrom As Decimal = CDec(lblProductsNett.Text)
+                    Dim AmountToMinusFrom As Decimal = CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)
                     lblProductsNett.Text = Format(AmountToMinusFrom - ((AmountToMinusFrom * PercentToMinus) / 100), "0.00")
                 End If
             End If
