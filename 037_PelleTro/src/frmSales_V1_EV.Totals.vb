@@ -375,7 +375,7 @@ Partial Public Class frmSales_V1_EV
                         UserEntered_Services_OverallDisc = False
                         lblServices_OverallDiscount.Text = Format(dtDeal.Rows(0).Item("OverallDiscountPercentage"), "0.00")
                         Percentage = CDec(dtDeal.Rows(0).Item("OverallDiscountPercentage"))
-                        nettamount = CDec(lblServicesNett.Text)
+                        nettamount = CDec(lblServicesTotal.Text) - CDec(lblServices_LineDiscountTotal.Text)
                         lblServicesNett.Text = Format(nettamount - ((nettamount * Percentage) / 100), "0.00")
                     End If
                 End If
@@ -387,7 +387,7 @@ Partial Public Class frmSales_V1_EV
                         lblProducts_OverallDiscount.Text = Format(dtDeal.Rows(0).Item("OverallDiscountPercentage"), "0.00")
                         lblProducts_OverallDiscount.Tag = getStringValue(dtDeal.Rows(0).Item("Promotion_Name"), True)
                         Percentage = CDec(dtDeal.Rows(0).Item("OverallDiscountPercentage"))
-                        nettamount = CDec(lblProductsNett.Text)
+                        nettamount = CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)
                         lblProductsNett.Text = Format(nettamount - ((nettamount * Percentage) / 100), "0.00")
                     End If
                 End If
