@@ -9,6 +9,8 @@ Public Class frmSalesEnquiry_1
     Public SelectedOrderID1 As String
     Public SalesType As String
     Private PrevRow As Integer
+    Private VatColsNarrowed As Boolean
+    Private VatDtlColsNarrowed As Boolean
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
 
@@ -28,7 +30,10 @@ Public Class frmSalesEnquiry_1
         If DisplayVAT_Reconciliation = "Yes" Then
             grdSales.Cols(7).Width = 50
             grdSales.Cols(7).Caption = "VAT Total"
-            grdSales.Cols(2).Width = grdSales.Cols(2).Width - 50
+            If Not VatColsNarrowed Then
+                grdSales.Cols(2).Width = grdSales.Cols(2).Width - 50
+                VatColsNarrowed = True
+            End If
             ' Field order must match grdSales columns 0-13. Later code reads columns 5, 9, 10, 11,
             ' 12 and 13 by position, and update1 fills the Correction checkbox in column 13.
             str = "SELECT AppointmentID,'' as SrNo,Sales_OrderDate,PaymentFor,'',TotalBillAmount,PaidAmount,VATTOTAL ,Cust_ID + '-' + " & _
@@ -152,7 +157,10 @@ Public Class frmSalesEnquiry_1
             Dim str As String
             If DisplayVAT_Reconciliation = "Yes" Then
                 grdSalesDtl.Cols(7).Width = 70
-                grdSalesDtl.Cols(3).Width = grdSalesDtl.Cols(3).Width - 70
+                If Not VatDtlColsNarrowed Then
+                    grdSalesDtl.Cols(3).Width = grdSalesDtl.Cols(3).Width - 70
+                    VatDtlColsNarrowed = True
+                End If
 
                 ' In VAT mode, column 6 carries the VAT percentage instead of the promotional
                 ' discount.
@@ -319,9 +327,9 @@ Public Class frmSalesEnquiry_1
             rsBranchDetails = FetchRs("Select Sales from TillSettings where TillNo='" & Appinfo(4) & "'")
             If Not rsBranchDetails.EOF = True Then
                 If ReportPaperSize = "A5" Then
-                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
+                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 11), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
                 ElseIf ReportPaperSize = "A4" Then
-                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 0), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
+                    PrintReporttoPrinter("Select * from View_DeliveryNote where Sales_OrderID=" & grdSales.Item(grdSales.RowSel, 11), "..\crptDeliveryNote.rpt", rsBranchDetails.Fields(0).Value, 1)
                 End If
                 MsgBox("Report Printed", MsgBoxStyle.Information, AppTitle)
             Else
@@ -368,10 +376,9 @@ Public Class frmSalesEnquiry_1
         frm.DiscType = False
         frm.CallingForm = "Enter Service Ref Number"
         frm.ShowDialog()
-        ' The entered number is written to txtOrderRef, so it filters on Sales_OrderID, not
-        ' AppointmentID.
+        ' The entered number is written to txtServicesRef, so it filters on AppointmentID.
         If frm.EnteredDiscount > 0 Then
-            txtOrderRef.Text = frm.EnteredDiscount
+            txtServicesRef.Text = frm.EnteredDiscount
         End If
 
     End Sub
@@ -401,7 +408,7 @@ Public Class frmSalesEnquiry_1
         Dim i As Integer
 
         Dim conncnt As SqlConnection
-        ' Each ticked sale is deleted outright. A refund row, a row with a non-empty column 9 or
+        ' Each ticked sale is deleted outright. A refund row, a row with a non-empty column 8 or
         ' an outstanding invoice stops the whole loop, and rows already processed above it stay
         ' deleted.
         For i = 1 To grdSales.Rows.Count - 1
@@ -413,7 +420,7 @@ Public Class frmSalesEnquiry_1
                     Exit Sub
                 End If
 
-                If Len(grdSales.Item(i, 9)) > 0 Then
+                If Len(grdSales.Item(i, 8)) > 0 Then
                     MsgBox("Cannot Update sales with customer details", MsgBoxStyle.Information)
                     Exit Sub
                 End If
@@ -458,6 +465,7 @@ Public Class frmSalesEnquiry_1
                         If drr.Length > 0 Then
                             Dim constr As String
                             constr = "server=" & drr(0)("IPAddress") & ";database=" & drr(0)("DbName") & ";Uid=" & drr(0)("UserID") & ";Pwd=" & drr(0)("PWD")
+                            If conncnt IsNot Nothing Then conncnt.Dispose()
                             conncnt = New SqlConnection(constr)
                             conncnt.Open()
 
