@@ -93,6 +93,7 @@ Public Class frmServiceSearch
                 If SelectSingleValue Then
                     If SearchStr <> "" Then
                         Me.Close()
+                        Exit Sub
                     End If
                 End If
             End If
