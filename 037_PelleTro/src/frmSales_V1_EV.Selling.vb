@@ -292,13 +292,19 @@ Partial Public Class frmSales_V1_EV
     End Sub
 
     Private Sub cmdHoldSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHoldSales.Click
+        Dim lTransStarted As Boolean
         Try
             If grdSales.Rows.Count = 1 Then
                 OkMsg("Add Items to Hold the sales Order")
                 txtProductCode.Focus()
                 Exit Sub
             End If
-            Dim lSalesOrderId As Long = CLng(LoadDataTable("Select isNull(max(Sales_OrderID)+1,1) from HoldSales_Mst").Rows(0)(0))
+            ' One transaction, with the table locked, so two tills holding at once cannot take the same number.
+            Conn.BeginTrans()
+            lTransStarted = True
+            Dim rsMax As ADODB.Recordset = Conn.Execute("Select isNull(max(Sales_OrderID)+1,1) from HoldSales_Mst with (updlock, holdlock)")
+            Dim lSalesOrderId As Long = CLng(rsMax.Fields(0).Value)
+            rsMax.Close()
             Dim rs As New ADODB.Recordset
             With rs
                 .Open("Select * from HoldSales_Mst", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -326,10 +332,13 @@ Partial Public Class frmSales_V1_EV
                 .Close()
             End With
             SaveHoldSalesLines(grdSales, lSalesOrderId)
+            Conn.CommitTrans()
+            lTransStarted = False
             OkMsg("Your Holding Sales Order Reference is " & lSalesOrderId)
             IntialiseNewOrder()
             Intailise_AppointmentDetails()
         Catch ex As Exception
+            If lTransStarted Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
