@@ -37,6 +37,7 @@ Partial Public Class frmSales_V1_EV
                  lfrmPaymentForm.PayDeliveryPostCode, lfrmPaymentForm.gPaymentDetails, lfrmPaymentForm.gChange, lfrmPaymentForm.gDeliveryCharges, lfrmPaymentForm.PayDeliveryAddressSameAsCustomerAddress, _
                  lfrmPaymentForm.gTotalBillAmt, lfrmPaymentForm.gTotalPaidAmt, lfrmPaymentForm.PayDeliveryType, lfrmPaymentForm.PayDeliveryDate, lfrmPaymentForm.gGratuity, lfrmPaymentForm.gTotalExcludingCredit)
         End If
+        lfrmPaymentForm.Dispose()
         txtProductCode.Focus()
     End Sub
 
