@@ -58,6 +58,31 @@ Public Class TableManagementTests
     End Sub
 
     <Fact>
+    Public Sub FiveTabsAreAllShownAndAPickedTabIsChosen()
+        Sql("Update TempOrders set OrderStatus='OrderClosed'")
+        OpenOrder(9004, 2, "", 10)
+        Sql("Update CodeList set CodeValue='5' where CodeType='CompanyDetail' and CodeSubType='NoOfTabs'")
+        Try
+            Using host As New Form
+                Dim panel As New Panel With {.AutoSize = True}
+                Dim tabs As New ManageTables With {.Connstr = ConnStr}
+                panel.Controls.Add(tabs)
+                host.Controls.Add(panel)
+                tabs.LoadColors()
+                tabs.LoadTabNumbers()
+                host.Show()
+                Dim bt As Button() = Buttons(tabs)
+                Assert.Equal({"Tab 1", "Tab 2", "Tab 3", "Tab 4", "Tab 5"}, bt.Select(Function(b) b.Text).ToArray())
+                Assert.Equal({"Tab 2"}, bt.Where(Function(b) b.BackColor = Color.Red).Select(Function(b) b.Text).ToArray())
+                bt(3).PerformClick()
+                Assert.Equal(4, tabs.SelectedTab)
+            End Using
+        Finally
+            Sql("Update CodeList set CodeValue='20' where CodeType='CompanyDetail' and CodeSubType='NoOfTabs'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AComplimentReasonIsSavedAndListed()
         Sql("Delete from ComplimentaryReasons where Reason='Wedding'")
         Using frm As New frmComplimentReasons With {.ConnectionStr = ConnStr}
@@ -124,6 +149,19 @@ Public Class TableManagementTests
         End Using
         Assert.Equal(70D, CDec(Sql("Select OutStandingBalance from Customers where CustId=501")))
         Assert.Equal(80D, CDec(Sql("Select AmountPaidExclidingCredit from TempOrders where OrderID=9012")))
+    End Sub
+
+    <Fact>
+    Public Sub ACustomerWithNoAddressOpensForPayment()
+        Sql("Delete from Customers where CustId=503")
+        Sql("Insert into Customers (CustId,CompanyName,CreditLimit,OutStandingBalance) values (503,'Bistro',100,10)")
+        OpenOrder(9013, 0, "1", 10, , 503)
+        Using frm As New frmCustomerPayment With {.ConnectionStr = ConnStr, .gSelectedCustomerID = 503, .gTillNumber = 1, .gEmpID = 1}
+            frm.Show()
+            Assert.Equal("", Ctl(frm, "lblAddress").Text)
+            Assert.Equal("90.00", Ctl(frm, "lblCredirAvailable").Text)
+            Assert.Equal(2, CType(Ctl(frm, "grdCustomers"), C1.Win.C1FlexGrid.C1FlexGrid).Rows.Count)
+        End Using
     End Sub
 
     <Fact>
