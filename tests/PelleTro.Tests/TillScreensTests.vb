@@ -164,6 +164,22 @@ Public Class TillScreensTests
     End Sub
 
     <Fact>
+    Public Sub AVoucherPrintsWhenItIsTheFirstPrintOfTheSession()
+        Dim ref As String = "GV" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        ParamExecute("Delete from GiftCardLog where SalesOrderID=987654")
+        ParamExecute("Insert into GiftCardMaster (GiftCardRef,Balance,Picked,CreatedDate) values (@p0,10,0,getdate())", ref)
+        ParamExecute("Insert into GiftCardLog (GiftCardRef,TransactionValue,SalesOrderID,TransactionType) values (@p0,10,987654,'Buying')", ref)
+        ReceiptPaperSize = ""
+        Dim before As Integer = Printed().Length
+        Assert.Empty(Answering(Sub() CheckandPrintVouchers(987654, "POSPrinter")))
+        Dim files As String() = Printed()
+        Assert.Equal(before + 1, files.Length)
+        Dim voucher As String = File.ReadAllText(files(files.Length - 1))
+        Assert.StartsWith("Printer: POSPrinter", voucher)
+        Assert.Contains(ref, voucher)
+    End Sub
+
+    <Fact>
     Public Sub SalesEnquiryFindsTodaysSaleByNumber()
         Dim ref As Integer = CashSale()
         Dim enquiry As New frmSalesEnquiry
