@@ -172,15 +172,15 @@ Partial Module modTeldeNia
                     Return False
                 End If
             Else
-                ' Once text exists, a digit always returns True here. A dot is accepted only if
-                ' the text has none yet.
+                ' Once text exists, a digit returns True here unless the text is a single zero.
+                ' A dot is accepted only if the text has none yet.
                 Select Case KeyChar
                     Case "."
                         If Textbox.Text.IndexOf(".") >= 0 Then
                             Return False
                         End If
                     Case Else
-                        Return True
+                        If Textbox.Text <> "0" Then Return True
                 End Select
 
                 If Textbox.Text = "0" Then
@@ -374,9 +374,8 @@ Partial Module modTeldeNia
                     e.Handled = True
                 End If
             Else
-                ' Any selection clears the whole box, not just the selected part, before the digit
-                ' goes in.
-                If .SelectionLength > 0 Then .Clear()
+                ' Any selection is removed before the digit goes in.
+                If .SelectionLength > 0 Then .SelectedText = ""
                 ' Blocks a digit once more than two characters follow the dot, wherever the caret
                 ' is. For example "12.34" (5 - 3 = 2) still takes a digit, but "12.345" (6 - 3 =
                 ' 3) does not.
