@@ -209,13 +209,13 @@ Partial Module modTeldeNia
             Else
                 Select Case KeyChar
                     Case "."
-                        ' Once the box has text, a digit is always accepted. Only a second "." is
-                        ' refused.
+                        ' Once the box has text, a digit is accepted unless the text is a single
+                        ' zero. A second "." is refused.
                         If Textbox.Text.IndexOf(".") >= 0 Then
                             Return False
                         End If
                     Case Else
-                        Return True
+                        If Textbox.Text <> "0" Then Return True
                 End Select
                 If Textbox.Text = "0" Then
                     If KeyChar <> "." Then
@@ -402,8 +402,8 @@ Partial Module modTeldeNia
                     e.Handled = True ' since we won't allow anything else
                 End If
             Else
-                ' A digit typed with any selection clears the whole box, not just the selection.
-                If .SelectionLength > 0 Then .Clear()
+                ' A digit typed with any selection removes the selection first.
+                If .SelectionLength > 0 Then .SelectedText = ""
                 If InStr(.Text, ".") > 0 Then
                     ' The whole text is checked, not the caret position. With two decimals, as in
                     ' "12.34" (5 - 3 = 2), every further digit is refused, even before the dot.
