@@ -94,9 +94,9 @@ Module ModReports
             dm = getDimensions1(PrinterName)
 
             sourcereport.PrintOptions.PaperSize = dm
-            ' This prints one copy, uncollated, pages 1 to 111111; the upper bound covers any
+            ' This prints Copies copies, uncollated, pages 1 to 111111; the upper bound covers any
             ' realistic page count.
-            sourcereport.PrintToPrinter(1, False, 1, 111111)
+            sourcereport.PrintToPrinter(Copies, False, 1, 111111)
 
         Catch ex As Exception
             MsgBox("Didn't find the printer " & ex.Message, MsgBoxStyle.Information, AppTitle)
@@ -928,6 +928,7 @@ Module ModReports
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Exit Sub
         End Try
 
         Try
@@ -1125,6 +1126,7 @@ Module ModReports
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Exit Sub
         End Try
 
         Try
