@@ -500,6 +500,7 @@ MyErrorHandler:
 
         If rs.EOF Then
             FillList = False
+            rs.Close()
             Exit Function
         End If
         Do Until rs.EOF
@@ -523,6 +524,7 @@ MyErrorHandler:
 
         If rs.EOF Then
             FillList1 = False
+            rs.Close()
             Exit Function
         End If
         Do Until rs.EOF
