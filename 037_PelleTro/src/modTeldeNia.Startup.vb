@@ -486,6 +486,7 @@ L0:
         RsRecord.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RsRecord.EOF Then
+            RsRecord.Close()
             RsRecord = Nothing
             Return False
         Else
@@ -508,6 +509,7 @@ L0:
         RsRecord.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RsRecord.EOF Then
+            RsRecord.Close()
             RsRecord = Nothing
             Return False
         Else
@@ -529,6 +531,7 @@ L0:
         RsRecord.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
 
         If RsRecord.EOF Then
+            RsRecord.Close()
             RsRecord = Nothing
             Return False
         Else
