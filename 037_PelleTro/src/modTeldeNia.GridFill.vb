@@ -302,9 +302,9 @@ Partial Module modTeldeNia
                 If idlist = "" Then
                     idlist = "|" & rs.Fields(0).Value
                 Else
-                    ' Output shape, with values 5 and 7: AddEmptyValue True gives "||5||7|", False
-                    ' gives "|5|7|".
-                    idlist = idlist & "|" & rs.Fields(0).Value & "|"
+                    ' Output shape, with values 5 and 7: AddEmptyValue True gives "||5|7", False
+                    ' gives "|5|7".
+                    idlist = idlist & "|" & rs.Fields(0).Value
                 End If
                 rs.MoveNext()
             End While
