@@ -27,7 +27,7 @@ Module modPurchaseOrders
     ''' </summary>
     Public Sub LoadOrderBranch(ByVal frm As Form, ByRef BranchName As String, ByRef HOBranchCode As String, ByRef BranchPurchaseFromHeadOffice As Boolean)
         Dim grdIndividualBranches As C1.Win.C1FlexGrid.C1FlexGrid = OrderControl(frm, "grdIndividualBranches")
-        OrderLines(frm).Cols(11).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER", True)
+        OrderLines(frm).Cols(11).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER where Is_Deleted='N'", True)
         grdIndividualBranches.Cols(2).ComboList = FetchColumnValue("Select distinct(BRANCHCODE) FROM Br_Purchase_Orders", True)
         grdIndividualBranches.Cols(2).AllowEditing = True
         Dim RsBr As New ADODB.Recordset
