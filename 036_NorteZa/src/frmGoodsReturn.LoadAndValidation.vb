@@ -6,7 +6,7 @@ Partial Public Class frmGoodsReturn
 
     Private Sub frmPurchaseOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetFormColors(Me)
-        grdPurchaseOrderList.Cols(10).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER", True)
+        grdPurchaseOrderList.Cols(10).ComboList = FetchColumnValue("Select distinct(Vat_Percentage) FROM VAT_MASTER where Is_Deleted='N'", True)
         grdIndividualBranches.Cols(2).ComboList = FetchColumnValue("Select distinct(BRANCHCODE) FROM Br_Purchase_Orders", True)
         grdIndividualBranches.Cols(2).AllowEditing = True
         Dim dtbl As DataTable
