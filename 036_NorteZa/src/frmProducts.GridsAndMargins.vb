@@ -253,8 +253,8 @@ Partial Public Class frmProducts
     End Sub
     ''' <summary>
     ''' This works the other way from Updatemargins1. It sets each price from its margin: 100 × cost
-    ''' / (100 − margin). For example, cost 12 and margin 20 gives 15. A margin of exactly 100 makes
-    ''' the divisor zero.
+    ''' / (100 − margin). For example, cost 12 and margin 20 gives 15. A margin of 100 or more leaves
+    ''' the price as it is.
     ''' </summary>
     Private Sub Updatemargins(ByVal CostPrice As Decimal)
         ' CDec throws on non-numeric VAT or cost text, and this method has no Try block.
@@ -265,7 +265,7 @@ Partial Public Class frmProducts
         End If
         Dim RowCount As Integer
         For RowCount = 1 To grdProductPricing.Rows.Count - 1
-            If grdProductPricing.Item(RowCount, 5) > 0 And CostPrice > 0 Then
+            If grdProductPricing.Item(RowCount, 5) > 0 And grdProductPricing.Item(RowCount, 5) < 100 And CostPrice > 0 Then
                 grdProductPricing.Item(RowCount, 3) = (100 * VatAmount) / (100 - grdProductPricing.Item(RowCount, 5))
             End If
         Next
