@@ -108,7 +108,7 @@ Partial Public Class frmProducts_sizes
 
         Dim costincVat As Decimal
         costincVat = CDbl(txtCostPrice.Text) + (CDec(cmbVatPercentage.Text) * CDec(txtCostPrice.Text)) / 100
-        If (Len(txtMargin.Text) > 0 And CostPrice > 0) Then
+        If (Len(txtMargin.Text) > 0 And CostPrice > 0) And getDecimalValue(txtMargin.Text) < 100 Then
 
             ' This is the reverse of the margin formula, using VAT-inclusive cost. For example,
             ' cost 12.00 including VAT at a 40.00 margin gives 100 * 12 / (100 - 40) = 20.00.
