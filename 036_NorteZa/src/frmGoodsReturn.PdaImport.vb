@@ -187,7 +187,7 @@ Partial Public Class frmGoodsReturn
                     If tblCnp.Rows.Count > 0 Then
                         ' The queued quantity is the scanned count times items per barcode, with 0
                         ' treated as 1. For example, 5 scans of a 6-item code queue 30.
-                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & UploadMasterID & "','" & tblCnp.Rows(0).Item("Central_product_code") & "'," & getDecimalValue(tblBarcodes.Rows(intRow).Item("Qty")) * IIf(getDecimalValue(tblBarcodes.Rows(intRow).Item("NoOfItems")) = 0, 1, getDecimalValue(tblBarcodes.Rows(intRow).Item("NoOfItems"))) & ",'" & gUserID & "'")
+                        ExcuteQry_SqlConn_Scalar("P_POQueue 'Scanpal/" & UploadMasterID & "','" & tblCnp.Rows(0).Item("Central_product_code") & "'," & CDec(getDecimalValue(tblBarcodes.Rows(intRow).Item("Qty")) * IIf(getDecimalValue(tblBarcodes.Rows(intRow).Item("NoOfItems")) = 0, 1, getDecimalValue(tblBarcodes.Rows(intRow).Item("NoOfItems")))).ToString(Globalization.CultureInfo.InvariantCulture) & ",'" & gUserID & "'")
 
                     Else
                         ' Barcodes matching no product are listed as "barcode,qty" lines for
