@@ -248,6 +248,57 @@ Public Class ProductsTests
     End Sub
 
     <Fact>
+    Public Sub MultiCurrencyMarginOf100KeepsThePrice()
+        NewMainScreen.mnuProducts.PerformClick()
+        gMultiCurrency = True
+        Dim price As Object = Nothing
+        Try
+            Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewProductsList, "btnAdd"), Sub(dlg)
+                FillProduct(dlg, "H" & Run, "5096" & Run, "1.20", 2.5D)
+                Dim prices As Object = Ctl(dlg, "grdProductPricing")
+                prices(1, 5) = 100
+                Edited(dlg, "grdProductPricing", 1, 5)
+                price = Cell(dlg, "grdProductPricing", 1, 3)
+                Press(dlg, "Button2")
+            End Sub)
+            Assert.Equal(New String() {RecordAdded}, seen.ToArray())
+        Finally
+            gMultiCurrency = False
+        End Try
+        ' No price sells at a margin of 100 or more, so the price typed in stays.
+        Assert.Equal(2.5D, CDec(price))
+        Assert.Equal(1, Count("Product_Qty_PriceList where CentralProductCode='H" & Run & "' and Number_Of_Items=1 and Price=2.5"))
+    End Sub
+
+    <Fact>
+    Public Sub MultiCurrencyProductWhoseBarcodeIsItsCodeIsModified()
+        NewMainScreen.mnuProducts.PerformClick()
+        Dim list As Form = NewProductsList
+        gMultiCurrency = True
+        Try
+            Dim seen As List(Of String) = AnsweringYes(Sub() Press(list, "btnAdd"), Sub(dlg)
+                FillProduct(dlg, "B" & Run, "B" & Run, "1.20", 2.5D)
+                Press(dlg, "Button2")
+            End Sub)
+            Assert.Equal(New String() {RecordAdded}, seen.ToArray())
+
+            SelectRow(list, "grdProductsList", RowOf(list, "grdProductsList", 0, "B" & Run))
+            ' The screen's load reads the branch settings again, which turn multi-currency off.
+            gMultiCurrency = True
+            seen = AnsweringYes(Sub() Press(list, "btnModify"), Sub(dlg)
+                Dim codes As Object = Ctl(dlg, "grdSupplierCodes")
+                codes(1, 5) = "Cola can"
+                Edited(dlg, "grdSupplierCodes", 1, 5)
+                Press(dlg, "Button2")
+            End Sub)
+            Assert.Equal(New String() {RecordUpdated}, seen.ToArray())
+        Finally
+            gMultiCurrency = False
+        End Try
+        Assert.Equal(1, Count("Product_Supplier_BarCodes where CentralProductCode='B" & Run & "' and Supplier_Product_Code='B" & Run & "' and Supplier_Description='Cola can'"))
+    End Sub
+
+    <Fact>
     Public Sub SizedProductIsSavedOneProductASize()
         ExcuteQry_SqlConn_Scalar("Insert into Supplier_Details (Supplier_Code,Supplier_Name,Is_Deleted) values ('Z" & Run & "','Sizes" & Run & "','N')")
         NewMainScreen.mnuClotingProducts.PerformClick()
