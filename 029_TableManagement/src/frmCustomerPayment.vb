@@ -174,10 +174,7 @@ Public Class frmCustomerPayment
         Catch ex As Exception
             ' If the save was not committed, nothing from it is kept after rollback.
             If Not committed Then Conn.RollbackTrans()
-            If Not rsTemp Is Nothing AndAlso rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then
-                If rsTemp.EditMode <> ADODB.EditModeEnum.adEditNone Then rsTemp.CancelUpdate()
-                rsTemp.Close()
-            End If
+            CloseRecordset(rsTemp)
             Me.Cursor = Windows.Forms.Cursors.Default
             grdCustomers.Enabled = True
             cmdSelect.Enabled = True

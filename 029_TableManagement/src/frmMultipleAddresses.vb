@@ -58,10 +58,7 @@ Public Class frmMultipleAddresses
             FillCustomerGrid()
         Catch
             MsgBox("Error in saving Details," & Err.Description, MsgBoxStyle.Information, "Hospitality")
-            If Not rs Is Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then
-                If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
-                rs.Close()
-            End If
+            CloseRecordset(rs)
         End Try
     End Sub
     Private Sub FillCustomerGrid()

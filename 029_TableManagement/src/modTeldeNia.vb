@@ -92,6 +92,16 @@ Module modTeldeNia
     Public Sub OpenConnection1(Optional ByVal Connstr As String = "")
         Conn.Open(Connstr)
     End Sub
+    ''' <summary>
+    ''' Closes a recordset left open by a failed save, first dropping an edit it still holds.
+    ''' </summary>
+    Public Sub CloseRecordset(ByVal rs As ADODB.Recordset)
+        If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+            rs.Close()
+        End If
+    End Sub
+
     Public Function FetchRs(ByVal str As String) As ADODB.Recordset
         Dim Rs As ADODB.Recordset
         Try

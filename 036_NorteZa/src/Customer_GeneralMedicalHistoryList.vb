@@ -92,16 +92,9 @@ Public Class Customer_GeneralMedicalHistoryList
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
             FillTitlesList()
         Finally
-            CloseOpenRecordset(rs1)
-            CloseOpenRecordset(rs)
+            CloseRecordset(rs1)
+            CloseRecordset(rs)
         End Try
-    End Sub
-
-    Private Sub CloseOpenRecordset(ByVal r As Recordset)
-        If (r.State And ObjectStateEnum.adStateOpen) <> 0 Then
-            If r.EditMode <> EditModeEnum.adEditNone Then r.CancelUpdate()
-            r.Close()
-        End If
     End Sub
 
    

@@ -173,10 +173,7 @@ Public Class FrmFreelessPriceProduct
             Me.Close()
         Catch Ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-            If rs3 IsNot Nothing AndAlso rs3.State = ADODB.ObjectStateEnum.adStateOpen Then
-                If rs3.EditMode <> ADODB.EditModeEnum.adEditNone Then rs3.CancelUpdate()
-                rs3.Close()
-            End If
+            CloseRecordset(rs3)
         End Try
     End Sub
 

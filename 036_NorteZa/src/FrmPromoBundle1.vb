@@ -221,10 +221,7 @@ Public Class FrmPromoBundle1
 
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-            If rs1 IsNot Nothing AndAlso rs1.State = ADODB.ObjectStateEnum.adStateOpen Then
-                If rs1.EditMode <> ADODB.EditModeEnum.adEditNone Then rs1.CancelUpdate()
-                rs1.Close()
-            End If
+            CloseRecordset(rs1)
         End Try
     End Sub
 

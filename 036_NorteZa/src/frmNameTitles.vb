@@ -83,12 +83,6 @@ Public Class frmNameTitles
             CloseRecordset(rsTitlesList)
         End Try
     End Sub
-    Private Sub CloseRecordset(ByVal rs As ADODB.Recordset)
-        If rs.State = ObjectStateEnum.adStateOpen Then
-            If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
-            rs.Close()
-        End If
-    End Sub
     Private Sub grdTitlesList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdTitlesList.KeyUp
         If e.KeyValue = 46 Then
             If grdTitlesList.Row >= 1 Then

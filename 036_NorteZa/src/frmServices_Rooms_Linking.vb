@@ -161,10 +161,7 @@ Public Class frmServices_Rooms_Linking
             MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            If RsSerRomlink IsNot Nothing AndAlso RsSerRomlink.State = ObjectStateEnum.adStateOpen Then
-                If RsSerRomlink.EditMode <> EditModeEnum.adEditNone Then RsSerRomlink.CancelUpdate()
-                RsSerRomlink.Close()
-            End If
+            CloseRecordset(RsSerRomlink)
             MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
         End Try
     End Sub

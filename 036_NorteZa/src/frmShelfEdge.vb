@@ -404,12 +404,7 @@ Public Class frmShelfEdge
             If rsVerify IsNot Nothing AndAlso (rsVerify.State And ObjectStateEnum.adStateOpen) <> 0 Then
                 rsVerify.Close()
             End If
-            If rsBar IsNot Nothing AndAlso (rsBar.State And ObjectStateEnum.adStateOpen) <> 0 Then
-                If rsBar.EditMode <> EditModeEnum.adEditNone Then
-                    rsBar.CancelUpdate()
-                End If
-                rsBar.Close()
-            End If
+            CloseRecordset(rsBar)
             MsgBox("Error in Printing Labels " & ex.Message, MsgBoxStyle.Information, AppTitle)
         End Try
 

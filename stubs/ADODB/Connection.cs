@@ -64,9 +64,8 @@ namespace ADODB
         // Runs a statement; a statement that returns rows gives an open Recordset, any other a closed one.
         public Recordset Execute(string CommandText)
         {
-            var rs = new Recordset();
-            rs.Load(Query(CommandText), CommandText, this);
-            return rs;
+            object affected;
+            return Execute(CommandText, out affected);
         }
 
         public Recordset Execute(string CommandText, out object RecordsAffected, int Options = -1)
