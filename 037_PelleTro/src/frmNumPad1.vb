@@ -7,6 +7,7 @@ Public Class frmNumPad1
 
         ' The limit passed is never below 3: any value up to 3, even 0 or negative, still passes
         ' 3.
+        If Me.CtrlDisplayAt Is Nothing Then Exit Sub
         If NoOfDigitsAfterDot > 3 Then
 
             If CheckLength(CtrlDisplayAt.Text, NoOfDigitsAfterDot) = False Then Exit Sub
@@ -19,7 +20,6 @@ Public Class frmNumPad1
 
         Dim btn As Button = CType(sender, Button)
 
-        If Me.CtrlDisplayAt Is Nothing Then Exit Sub
         ' Appends the key's caption, so each digit key's Text must be its digit alone.
         Me.CtrlDisplayAt.Text = Me.CtrlDisplayAt.Text & btn.Text
 
