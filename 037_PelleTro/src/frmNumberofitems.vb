@@ -78,15 +78,15 @@ Public Class frmNumberofitems
                 ' and 4 rows, so buttons are 97 by 36 on a 292 by 144 panel.
                 rw = CInt(Math.Sqrt(totalCount))
                 p = IIf(totalCount Mod rw > 0, IIf(CInt(totalCount / rw) > rw, totalCount / rw, totalCount / rw + 1), totalCount / rw)
-                btnW = thisRecH / rw
+                btnW = thisRecH \ rw
                 btnH = thisRecW / p
             End If
 
 
             For y = 0 To totalCount - 1
 
-                ' A new row starts once the next left edge reaches the panel width.
-                If nextleft >= thisRecH Then
+                ' A new row starts once the next button would pass the panel width.
+                If nextleft > 0 AndAlso nextleft + btnW > thisRecH Then
                     nextleft = 0
                     nexttop += btnH
                 End If
