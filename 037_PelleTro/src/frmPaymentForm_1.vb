@@ -290,9 +290,9 @@ Partial Public Class frmPaymentForm_1
 
     Private Sub DeleteYesPayFiles()
         Try
-            Kill("C:\YESEFT\FILE\OutPut.txt")
-            Kill("C:\YESEFT\MainReceipt.txt")
-            Kill("C:\YESEFT\CustomerReceipt.txt")
+            If File.Exists("C:\YESEFT\FILE\OutPut.txt") Then Kill("C:\YESEFT\FILE\OutPut.txt")
+            If File.Exists("C:\YESEFT\MainReceipt.txt") Then Kill("C:\YESEFT\MainReceipt.txt")
+            If File.Exists("C:\YESEFT\CustomerReceipt.txt") Then Kill("C:\YESEFT\CustomerReceipt.txt")
 
 
             File.Delete("C:\YESEFT\FILE\OutPut.txt")
@@ -432,7 +432,7 @@ Partial Public Class frmPaymentForm_1
         ' expect.
         If ProcessPaymentonPaymentTypeClick = "Y" Then
             If txtNumPad.Text = "" Then
-                If DisableCashRegister Then
+                If Not PaymentValasCashRegister Then
                     txtNumPad.Text = FormatNumber(getDecimalValue(lblBalanceToPay.Text), 2, , , TriState.False)
                 Else
                     ' This fills the keypad in the same unit that INVOKECOMMIDEAPAYMENTSCREEN
