@@ -176,9 +176,9 @@ Partial Public Class frmSales
     Private Sub CheckForFreeProductPromotionNew(ByVal RowNumber As Integer, _
                                             ByVal CentralProductCode As String, _
                                            ByVal Quantity As Integer, ByVal Discount As String)
+        Dim rs As New Recordset
         Try
             str = "Sp_GetFreeProducts_Multi_Promotion '" & Replace(CentralProductCode, "'", "''") & "'"
-            Dim rs As New Recordset
             rs = FetchRs(str)
             Dim RowArray1
             Dim GettingArray
@@ -194,6 +194,7 @@ Partial Public Class frmSales
             Dim q As Long
 
             If rs.EOF Then
+                rs.Close()
                 rs = Nothing
                 Exit Sub
             End If
@@ -319,7 +320,9 @@ Partial Public Class frmSales
                 End If
 
             End If
-        Catch
+        Catch ex As Exception
+            If rs IsNot Nothing AndAlso rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 
     End Sub
@@ -351,6 +354,7 @@ Partial Public Class frmSales
 
             End If
 
+            rs.Close()
             rs = Nothing
 
         Next
