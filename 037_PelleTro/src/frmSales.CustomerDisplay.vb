@@ -77,7 +77,7 @@ Partial Public Class frmSales
 
 
                 'Compare the Selling Price and the Central Price 
-                If CDec(If(getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct", CDec(grdSales(RowNumber, 6)), CDec(rsTemp.Fields("ProductPrice").Value)) - ReductionAmount) < ProductCentralPrice Then
+                If CDec(If(grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct", CDec(grdSales(RowNumber, 6)), CDec(rsTemp.Fields("ProductPrice").Value)) - ReductionAmount) < ProductCentralPrice Then
                     'Do the Price Reduction
                     ReductionAmount = CDec(ReductionAmount * grdSales(RowNumber, 5))
                     ' ReductionAmount now covers the whole line; e.g. quantity 3 at 4.00 with 10%
@@ -293,6 +293,10 @@ Partial Public Class frmSales
             End With
             p = Nothing
         Catch ex As Exception
+            Try
+                p.Close()
+            Catch
+            End Try
             p = Nothing
             ' Any port failure shows a message box on every display update.
             MessageBox.Show(ex.Message, "Connection Error", MessageBoxButtons.OK)
@@ -333,6 +337,10 @@ Partial Public Class frmSales
                 p = Nothing
             Catch ex As Exception
                 ' Port errors on the second display are ignored without a message.
+                Try
+                    p.Close()
+                Catch
+                End Try
                 p = Nothing
             End Try
         Catch : MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
