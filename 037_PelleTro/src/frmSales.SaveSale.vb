@@ -106,8 +106,9 @@ Partial Public Class frmSales
 
                 If Err.Number = -2147217873 Then
                     Call AddSalesItemsDb(PayDeliveryToTitle, PayDeliveryFirstName, PayDeliveryLastName, PayDeliveryCompany, PayDeliveryAddress, PayDeliveryTown, PayDeliveryCounty, PayDeliveryPostCode, gPaymentDetails, PaymentChange, PaymentDeliveryCharges, DeliveryAddressSameAsCustomerAddress, PayTotalBillAmt, PayPaidAmt, DeliveryType, DeliveryDate, Gratuity, gTotalExcludingCredit)
-
+                    Return
                 End If
+                Throw
 
             End Try
 
@@ -535,6 +536,7 @@ Partial Public Class frmSales
                 CALLWEIGHINGCODE()
                 GetProductDetails()
             End If
+            ss.Dispose()
         Catch ex As System.Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
             Call IntialiseNewOrder()
