@@ -35,6 +35,9 @@ Partial Public Class frmSales
 
             ' The panel is cleared first, so a query that returns no rows leaves it empty and
             ' leaves the current selections unchanged.
+            For k As Integer = pnl.Controls.Count - 1 To 0 Step -1
+                pnl.Controls(k).Dispose()
+            Next
             pnl.Controls.Clear()
 
 
