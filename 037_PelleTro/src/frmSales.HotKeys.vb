@@ -28,7 +28,7 @@ Partial Public Class frmSales
 
         If TotalQty < X Then Exit Sub
 
-        Y = Math.Floor(CDec(TotalQty / X))
+        Y = Math.Floor(CDec(TotalQty / X)) * Y
         Dim dtprices As New DataTable
         dtprices.Columns.Add("Price", Type.GetType("System.Double"))
         dtprices.Columns.Add("RowNum", Type.GetType("System.Double"))
@@ -192,6 +192,12 @@ Partial Public Class frmSales
     End Sub
     Public Sub LoadPanel_datatable(ByVal PanelHeight As Long, ByVal PanelWidth As Long, ByVal dt As DataTable, ByVal pnl As Panel, Optional ByVal Type As String = "")
         Try
+            For k As Integer = pnl.Controls.Count - 1 To 0 Step -1
+                Dim oldCtl As Control = pnl.Controls(k)
+                Dim oldFont As Font = oldCtl.Font
+                oldCtl.Dispose()
+                If oldFont IsNot pnl.Font Then oldFont.Dispose()
+            Next
             pnl.Controls.Clear()
             Dim ItemsCount As Integer = dt.Rows.Count
             If dt.Rows.Count = 0 Then Exit Sub
@@ -254,14 +260,15 @@ Partial Public Class frmSales
                         button.ForeColor = clickedForeColor
                         button.BackColor = clickedColor
                         Clicked_Category = dt.Rows(i - 1)(0)
-                    End If
-                    button.ForeColor = Color.Black
-                    If Not getStringValue(dt.Rows(i - 1)("BackColor"), True) = "" Then
-                        button.BackColor = Color.FromName(dt.Rows(i - 1)("BackColor"))
-                    End If
-                    If Not getStringValue(dt.Rows(i - 1)("ForeColor"), True) = "" Then
-                        button.ForeColor = Color.FromName(dt.Rows(i - 1)("ForeColor"))
+                    Else
+                        button.ForeColor = Color.Black
+                        If Not getStringValue(dt.Rows(i - 1)("BackColor"), True) = "" Then
+                            button.BackColor = Color.FromName(dt.Rows(i - 1)("BackColor"))
+                        End If
+                        If Not getStringValue(dt.Rows(i - 1)("ForeColor"), True) = "" Then
+                            button.ForeColor = Color.FromName(dt.Rows(i - 1)("ForeColor"))
 
+                        End If
                     End If
                     button.Tag = dt.Rows(i - 1)(0)
                     AddHandler button.Click, AddressOf CategoryClicked
@@ -270,8 +277,9 @@ Partial Public Class frmSales
                         button.ForeColor = clickedForeColor
                         button.BackColor = clickedColor
                         Clicked_SubCategory = dt.Rows(i - 1)(0)
+                    Else
+                        button.ForeColor = Color.Black
                     End If
-                    button.ForeColor = Color.Black
 
                     button.Tag = dt.Rows(i - 1)(0)
                     AddHandler button.Click, AddressOf SubCategoryClicked
@@ -329,7 +337,7 @@ Partial Public Class frmSales
             weightProductDescr = weightProductDescr & " (" & lblWeightItemWeight.Text & "kg @ £" & lblWeightItemUnitPrice.Text & "/kg)"
             weightRowNum = GetEmptyRowNumber()
             str = "Select '" & FixQuotes(centralProductCode) & "','','WeightProduct','" & FixQuotes(weightProductDescr) &
- "','Each','1'," & lblWeightItemTotalPrice.Text & ",'','','','','','','',0,'','','',0," & getDecimalValue(CType(weightProductWt, Object))
+ "','Each','1'," & CDec(getDecimalValue(lblWeightItemTotalPrice.Text)).ToString(CultureInfo.InvariantCulture) & ",'','','','','','','',0,'','','',0," & CDec(getDecimalValue(CType(weightProductWt, Object))).ToString(CultureInfo.InvariantCulture)
             FillGridAddFromRow(str, weightRowNum, grdSales, False, "")
             RowNum = weightRowNum
             AddRow()
