@@ -148,7 +148,7 @@ Partial Public Class frmSales_V1
 
         'Check if the total item quantity bought allows for the "get free offer"
 
-        Y = Math.Floor(dblQtyBought \ X)
+        Y = Math.Floor(dblQtyBought \ X) * Y
 
         Dim ProductTable As New DataTable
         ProductTable.Columns.Add("Price", System.Type.GetType("System.Double"))
@@ -286,15 +286,15 @@ Partial Public Class frmSales_V1
         CurrentRowNum = GetEmptyRowNumber()
         Dim SafeDescription As String = Replace(ProductDescription, "'", "''")
         If ClickedHotKeyMenu = "cmdMisc" Then
-            SqlInsert = "Select '9999','','9999','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '9999','','9999','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdMiscNonVAT" Then
-            SqlInsert = "Select '0000','','0000','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '0000','','0000','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayOut" Then
-            SqlInsert = "Select '1111','','1111','" & SafeDescription & "','Each'," & txtQty.Text & "," & -ProductPrice & ""
+            SqlInsert = "Select '1111','','1111','" & SafeDescription & "','Each'," & Quantity & "," & -ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayPoint" Then
-            SqlInsert = "Select '22222222','','22222222','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '22222222','','22222222','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayzone" Then
-            SqlInsert = "Select '33333333','','33333333','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '33333333','','33333333','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         End If
 
         FillGridAddFromRow(SqlInsert, CurrentRowNum, grdSales, False, "")
@@ -373,6 +373,9 @@ Partial Public Class frmSales_V1
             Dim LoadCount As Integer
             Dim ButtonWidth As Integer
             Dim ButtonHeight As Integer
+            Do While pnl.Controls.Count > 0
+                pnl.Controls(0).Dispose()
+            Loop
             pnl.Controls.Clear()
             LoadCount = dt.Rows.Count
 
@@ -451,7 +454,7 @@ Partial Public Class frmSales_V1
 
             For NoInARow = 1 To LoadCount
 
-                If XCo_ord >= PanelWidth Then
+                If XCo_ord > 0 AndAlso Math.Round(XCo_ord + i) > PanelWidth Then
                     XCo_ord = 0
                     YCo_ord = YCo_ord + k
                 End If
@@ -465,6 +468,7 @@ Partial Public Class frmSales_V1
 
                 'CATEGORIES/MENUS
                 If Type = "Category" Then
+                    bt.ForeColor = Color.Black
                     If NoInARow = 1 Then
                         ClickedCat = bt
 
@@ -473,7 +477,6 @@ Partial Public Class frmSales_V1
 
                         Clicked_Category = dt.Rows(NoInARow - 1)(0)
                     End If
-                    bt.ForeColor = Color.Black
                     If getStringValue(dt.Rows(NoInARow - 1).Item("BackColor"), True) <> "" Then bt.BackColor = Color.FromName(dt.Rows(NoInARow - 1)("BackColor"))
                     If getStringValue(dt.Rows(NoInARow - 1).Item("ForeColor"), True) <> "" Then bt.ForeColor = Color.FromName(dt.Rows(NoInARow - 1)("ForeColor"))
                     bt.Tag = dt.Rows(NoInARow - 1)(0)
@@ -481,13 +484,13 @@ Partial Public Class frmSales_V1
 
 
                 ElseIf Type = "Sub Category" Then
+                    bt.ForeColor = Color.Black
                     If NoInARow = 1 Then
                         bt.ForeColor = clickedForeColor
                         bt.BackColor = clickedColor
 
                         Clicked_SubCategory = dt.Rows(NoInARow - 1)(0)
                     End If
-                    bt.ForeColor = Color.Black
                     bt.Tag = dt.Rows(NoInARow - 1)(0)
 
                     AddHandler bt.Click, AddressOf SubCategoryClicked
