@@ -86,7 +86,7 @@ Partial Public Class frmSales_V1
 
             ' Values are positional. The total is inserted unquoted as the line price, and the raw
             ' weight is the last value.
-            str = "Select '" & FixQuotes(CentralProductCode) & "','','WeightProduct','" & FixQuotes(ProductDescription) & "','Each','1'," & lblWeightItemTotalPrice.Text & ",'','','','','','','',0,'','','',0," & getDecimalValue(minus)
+            str = "Select '" & FixQuotes(CentralProductCode) & "','','WeightProduct','" & FixQuotes(ProductDescription) & "','Each','1'," & FormatNumber(getDecimalValue(lblWeightItemTotalPrice.Text), 2, , , TriState.False) & ",'','','','','','','',0,'','','',0," & getDecimalValue(minus)
             FillGridAddFromRow(str, RowNumber, grdSales, False, "")
             RowNum = RowNumber
             AddRow()
@@ -216,6 +216,7 @@ Partial Public Class frmSales_V1
         Else
             lblWeightItemWeight.Text = (newFrm.EnteredDiscount)
         End If
+        lblWeightItemTotalPrice.Text = FormatNumber(getDecimalValue(lblWeightItemUnitPrice.Text) * getDecimalValue(lblWeightItemWeight.Text), 2)
         txtProductCode.Focus()
 
     End Sub
