@@ -140,6 +140,7 @@ Partial Public Class frmSales_V1
             Dim rs As New Recordset
             rs = FetchRs(str)
             If rs.EOF Then
+                rs.Close()
                 rs = Nothing
                 Exit Sub
             End If
@@ -157,7 +158,6 @@ Partial Public Class frmSales_V1
                     Dim gettingsplt As Object
                     buyingsplt = Split(rs.Fields("Buying_CentralProductCode").Value, "¬")
                     gettingsplt = Split(rs.Fields("Getting_CentralProductCode").Value, "¬")
-                    PromotionNam = getStringValue(rs.Fields("Promotion_Name").Value, True)
                     Dim bflg As Boolean
                     For i = 0 To UBound(buyingsplt)
                         bflg = False
@@ -201,6 +201,7 @@ Partial Public Class frmSales_V1
                     If gflg = True And bflg = True Then
                         If PromotionalDetailIds = "" Then
                             PromotionalDetailIds = rs.Fields("Promotion_DetailID").Value
+                            PromotionNam = getStringValue(rs.Fields("Promotion_Name").Value, True)
 
                             BuyingCentralProductCode = rs.Fields("Buying_CentralProductCode").Value
                             BuyingProductCodeQty = rs.Fields("Buying_Qty").Value
@@ -226,6 +227,7 @@ Partial Public Class frmSales_V1
                                 FreeCentralProductQty = rs.Fields("Getting_Qty").Value & "~" & FreeCentralProductQty
                                 Discount_Percentage = rs.Fields("Discount_Percentage").Value & "~" & Discount_Percentage
                                 OkDisc = rs.Fields("Discount_Percentage").Value
+                                PromotionNam = getStringValue(rs.Fields("Promotion_Name").Value, True)
                             End If
                         End If
                     End If
@@ -258,6 +260,7 @@ Partial Public Class frmSales_V1
             If Not rs.EOF Then
                 UpdateGridForFreeProductPromotion(rs.Fields("Buying_CentralProductCode").Value, rs.Fields("Getting_CentralProductCode").Value, rs.Fields("Buying_Qty").Value, rs.Fields("Getting_Qty").Value, rs.Fields("Discount_Percentage").Value, promotionname)
             End If
+            rs.Close()
             rs = Nothing
         Next
     End Sub
@@ -276,16 +279,16 @@ Partial Public Class frmSales_V1
                 ' current nett unit price. A zero quantity makes the division above fail, which
                 ' only shows a message.
                 If rs.Fields("ProductPrice").Value - OldDisAmount1 < OldDisSubTotal Then
-                    ' Column 11 holds the quantity already given this promotion; only the quantity
-                    ' added since then is discounted.
+                    ' Column 11 holds the quantity already given this promotion; the promotion is
+                    ' extended to the quantity added since then.
                     If getDecimalValue(grdSales(RowNumber, 5)) - getDecimalValue(grdSales(RowNumber, 11)) > 0 Then
                         Dim qty As Decimal = getDecimalValue(grdSales(RowNumber, 5)) - getDecimalValue(grdSales(RowNumber, 11))
-                        OldDisAmount1 = qty * (rs.Fields("ProductPrice").Value * rs.Fields("Discount_Percentage").Value / 100)
+                        OldDisAmount1 = (getDecimalValue(grdSales(RowNumber, 11)) + qty) * (rs.Fields("ProductPrice").Value * rs.Fields("Discount_Percentage").Value / 100)
                         grdSales(RowNumber, 6) = rs.Fields("ProductPrice").Value
                         grdSales(RowNumber, 7) = OldDisAmount1 & " @ Promotions - " & getStringValue(rs.Fields("Promotion_name").Value, True)
                         grdSales(RowNumber, 8) = ""
                         ' For example, a price of 10 at 20% with a quantity of 5 and 2 already
-                        ' promoted gives a discount of 6 on 3 units and a line total of 44.
+                        ' promoted gives a discount of 10 on all 5 units and a line total of 40.
                         grdSales(RowNumber, 9) = (grdSales(RowNumber, 5) * grdSales(RowNumber, 6)) - OldDisAmount1
                         grdSales(RowNumber, 11) = getDecimalValue(grdSales(RowNumber, 11)) + qty
                         ' Column 26 is kept equal to column 11.
