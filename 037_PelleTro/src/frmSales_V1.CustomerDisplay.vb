@@ -7,9 +7,9 @@ Partial Public Class frmSales_V1
     ''' The Integer Quantity parameter hides the form's Decimal Quantity field.
     ''' </summary>
     Private Sub CheckForCustomerTypePriceReduction(ByVal RowNumber As Integer, ByVal CentralProductCode As String, ByVal Quantity As Integer, ByVal Discount As String)
+        Dim rs1 As New ADODB.Recordset
         Try
 
-            Dim rs1 As New ADODB.Recordset
             Dim DiscountValue1, DiscountValue2, UnitPrice, CustomerDiscount As Decimal
             Dim ProductHasCustomerPriceList As Boolean = False
             ' Single quotes are doubled because these values are concatenated into SQL text.
@@ -61,7 +61,7 @@ Partial Public Class frmSales_V1
 
                 End If
                 Dim datafrmgrid As Decimal
-                If getStringValue(grdSales.Item(RowNumber, 2), True) = "WeightProduct" Then
+                If grdSales.Item(RowNumber, 0) = "9999" Or grdSales.Item(RowNumber, 0) = "0000" Or getStringValue(grdSales.Item(RowNumber, 2), True) = "WeightProduct" Then
                     datafrmgrid = grdSales.Item(RowNumber, 6)
                 Else
                     datafrmgrid = rs1.Fields("ProductPrice").Value
@@ -88,6 +88,10 @@ Partial Public Class frmSales_V1
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
 
+        Finally
+            If rs1 IsNot Nothing AndAlso rs1.State = ObjectStateEnum.adStateOpen Then
+                rs1.Close()
+            End If
         End Try
 
     End Sub
@@ -274,6 +278,10 @@ Partial Public Class frmSales_V1
             CustomerDisp.Close()
             CustomerDisp = Nothing
         Catch ex As Exception
+            Try
+                CustomerDisp.Close()
+            Catch
+            End Try
             CustomerDisp = Nothing
             MessageBox.Show(ex.Message, "Connection Error", MessageBoxButtons.OK)
         End Try
@@ -306,6 +314,10 @@ Partial Public Class frmSales_V1
                 CustDisplay.Close()
                 CustDisplay = Nothing
             Catch ex As Exception
+                Try
+                    CustDisplay.Close()
+                Catch
+                End Try
                 CustDisplay = Nothing
 
             End Try
