@@ -18,7 +18,7 @@ Partial Public Class frmSales_V1
 
         ' Starts at row 1, so grid row 0 is never collected.
         For intX As Integer = 1 To Me.grdSales.Rows.Count - 1
-            If sProductCode = "" Then
+            If intX = 1 Then
                 sProductCode = Me.grdSales(intX, 0)
                 ' A DBNull sales product code becomes an empty entry, so the row still takes its
                 ' place in the list.
