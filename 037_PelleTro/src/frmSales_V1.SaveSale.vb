@@ -75,7 +75,9 @@ Partial Public Class frmSales_V1
             Catch ex As Exception
                 If Err.Number = -2147217873 Then
                     AddSalesItemsDb(PayDeliveryToTitle, PayDeliveryFirstName, PayDeliveryLastName, PayDeliveryCompany, PayDeliveryAddress, PayDeliveryTown, PayDeliveryCounty, PayDeliveryPostCode, gPaymentDetails, PaymentChange, PaymentDeliveryCharges, DeliveryAddressSameAsCustomerAddress, PayTotalBillAmt, PayPaidAmt, DeliveryType, DeliveryDate, Gratuity, gTotalExcludingCredit)
+                    Exit Sub
                 End If
+                Throw
             End Try
 
 
