@@ -151,6 +151,7 @@ Partial Public Class frmSales_V1_EV
             rs = New ADODB.Recordset
             rs = FetchRs(str)
             If rs.EOF Then
+                rs.Close()
                 rs = Nothing
                 Exit Sub
             Else
@@ -159,7 +160,6 @@ Partial Public Class frmSales_V1_EV
                         Buying_CentralProductArr = Split(rs("Buying_CentralProductCode").Value, "¬")
                         Getting_CentralProductArr = Split(rs("Getting_CentralProductCode").Value, "¬")
 
-                        strPromotionName = getStringValue(rs("Promotion_Name").Value, True)
                         'CHANGE FOR ADDITIONAL GETTING ITEM - 30 Aug
                         For k = 0 To UBound(Buying_CentralProductArr)
                             bTrue = False
@@ -204,6 +204,7 @@ Partial Public Class frmSales_V1_EV
                         Next
 
                         If bTrueGet = True And bTrue = True Then
+                            strPromotionName = getStringValue(rs("Promotion_Name").Value, True)
                             ' The first entry always has the highest discount percentage. A higher
                             ' one is placed in front, and equal or lower ones are appended.
                             If strPromotionalDetailId = "" Then
@@ -262,6 +263,7 @@ Partial Public Class frmSales_V1_EV
                 UpdateGridForFreeProductPromotion(rs("Buying_CentralProductCode").Value, rs("Getting_CentralProductCode").Value, rs("Buying_Qty").Value,
                                                   rs("Getting_Qty").Value, rs("Discount_Percentage").Value, promotionname)
             End If
+            rs.Close()
             rs = Nothing
         Next
     End Sub
