@@ -66,7 +66,7 @@ Partial Public Class frmSales_V1_EV
                 End If
 
                 Dim decPrice As Decimal
-                If getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct" Then
+                If grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct" Then
                     decPrice = grdSales(RowNumber, 6)
                 Else
                     decPrice = rsProductRemovalList.Fields("ProductPrice").Value
@@ -303,6 +303,10 @@ Partial Public Class frmSales_V1_EV
             r = Nothing
         Catch ex As Exception
 
+            Try
+                r.Close()
+            Catch
+            End Try
             r = Nothing
             MessageBox.Show(ex.Message, "Connection Error", MessageBoxButtons.OK)
             'Connection Error...
@@ -351,6 +355,10 @@ Partial Public Class frmSales_V1_EV
                 r = Nothing
             Catch ex As Exception
 
+                Try
+                    r.Close()
+                Catch
+                End Try
                 r = Nothing
                 'Connection Error...
             End Try
