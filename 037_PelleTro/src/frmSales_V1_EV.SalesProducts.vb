@@ -32,7 +32,7 @@ Partial Public Class frmSales_V1_EV
         gDeliveryQty = ""
         ' Starts at 1, so row 0 is skipped.
         For iIndex = 1 To grdSales.Rows.Count - 1
-            If strCentralCode = "" Then
+            If iIndex = 1 Then
                 strCentralCode = grdSales(iIndex, 0)
                 ' A null product code becomes an empty entry, which keeps the lists aligned row
                 ' for row.
