@@ -56,15 +56,23 @@ Public Class frmSecondMonitor
                 lblPromoInfo.Visible = False
                 picPromo.Visible = True
                 Try
-                    Dim bmpReadImage As Bitmap = New Bitmap(Image.FromFile(dt.Rows(i)("MarketingImagePath")))
-                    Dim picHeight As Int32
-                    Dim picWidth As Int32 = IIf(picPromo.Width > bmpReadImage.Width, bmpReadImage.Width, picPromo.Width)
+                    Using bmpReadImage As Image = Image.FromFile(dt.Rows(i)("MarketingImagePath"))
+                        Dim picHeight As Int32
+                        Dim picWidth As Int32 = IIf(picPromo.Width > bmpReadImage.Width, bmpReadImage.Width, picPromo.Width)
 
-                    ' Keeps the aspect ratio. An 800x600 image in a 389-wide box gives 600/800*389
-                    ' = 291.75, stored as 292.
-                    picHeight = CInt(bmpReadImage.Height / bmpReadImage.Width * picWidth)
-                    picPromo.Image = New Bitmap(Image.FromFile(dt.Rows(i)("MarketingImagePath")), New Size(picWidth, picHeight))
+                        ' Keeps the aspect ratio. An 800x600 image in a 389-wide box gives 600/800*389
+                        ' = 291.75, stored as 292.
+                        picHeight = CInt(bmpReadImage.Height / bmpReadImage.Width * picWidth)
+                        Dim oldImage As Image = picPromo.Image
+                        picPromo.Image = New Bitmap(bmpReadImage, New Size(picWidth, picHeight))
+                        If oldImage IsNot Nothing Then oldImage.Dispose()
+                    End Using
                 Catch ex As Exception
+                    lblPromoInfo.Visible = True
+                    picPromo.Visible = False
+                    picPromo.SendToBack()
+                    lblPromoInfo.BringToFront()
+                    lblPromoInfo.Text = getStringValue(dt.Rows(i)("MarketingDescription"), True)
                 End Try
 
             Else
