@@ -9,15 +9,21 @@ Partial Module modTeldeNia
             conn_sql_dt.Open()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
+            If conn_sql_dt IsNot Nothing Then conn_sql_dt.Dispose()
+            Throw
         End Try
         Dim dt_da As New SqlDataAdapter(qry, conn_sql_dt)
         dt_da.SelectCommand.CommandTimeout = 60000
 
         Dim dt_ds As New DataSet
         ' qry must return at least one result set; only the first table is returned.
-        dt_da.Fill(dt_ds)
-        Dim dt As DataTable = dt_ds.Tables(0)
-        conn_sql_dt.Close()
+        Dim dt As DataTable
+        Try
+            dt_da.Fill(dt_ds)
+            dt = dt_ds.Tables(0)
+        Finally
+            conn_sql_dt.Close()
+        End Try
 
         Return dt
     End Function
