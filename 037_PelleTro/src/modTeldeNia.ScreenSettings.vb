@@ -287,7 +287,8 @@ Partial Module modTeldeNia
     Public Function getUniqueDateTime() As String
         ' Gives ddMMyyyyHHmmss, e.g. 5 March 2024 at 09:07:03 gives "05032024090703". Two calls in
         ' the same second return the same value.
-        Return Now.Day.ToString("00") & Now.Month.ToString("00") & Now.Year.ToString("0000") & Now.Hour.ToString("00") & Now.Minute.ToString("00") & Now.Second.ToString("00")
+        Dim dtNow As DateTime = Now
+        Return dtNow.Day.ToString("00") & dtNow.Month.ToString("00") & dtNow.Year.ToString("0000") & dtNow.Hour.ToString("00") & dtNow.Minute.ToString("00") & dtNow.Second.ToString("00")
     End Function
 
     ''' <summary>
@@ -304,9 +305,9 @@ Partial Module modTeldeNia
             While rs.EOF = False
 
                 If list1 = "" Then
-                    list1 = "'" & rs.Fields(0).Value & "'"
+                    list1 = "'" & FixQuotes(rs.Fields(0).Value & "") & "'"
                 Else
-                    list1 = list1 & ",'" & rs.Fields(0).Value & "'"
+                    list1 = list1 & ",'" & FixQuotes(rs.Fields(0).Value & "") & "'"
                 End If
                 rs.MoveNext()
             End While
