@@ -551,7 +551,7 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
 
     Public Function DialogwithOptions(ByVal msg As String, ByVal displayyes As Boolean, ByVal YesCaption As String, ByVal DisplayNo As Boolean, ByVal NoCaption As String, Optional ByVal displayCancel As Boolean = False) As String
         Dim objerror As New frmdialogForm()
-        objerror.DIALOGINPUTS(msg, True, "Yes", True, "No", False)
+        objerror.DIALOGINPUTS(msg, displayyes, YesCaption, DisplayNo, NoCaption, displayCancel)
         objerror.setButtonColors = True
         objerror.ShowDialog()
         Return objerror.ReturnedString
