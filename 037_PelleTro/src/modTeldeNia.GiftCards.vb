@@ -28,9 +28,9 @@ Partial Module modTeldeNia
     End Function
 
     Function VerifyCustomerTypes() As Boolean
+        Dim RsCustomer_Type As New ADODB.Recordset
         Try
             VerifyCustomerTypes = True
-            Dim RsCustomer_Type As New ADODB.Recordset
             Dim DtTbl As DataTable = LoadDataTable_otherdb("Select * from customer_Types Order by ModifiedDateTime Desc", HODBSETTINGS)
             With DtTbl
                 If .Rows.Count > 0 Then
@@ -55,6 +55,10 @@ Partial Module modTeldeNia
                 End If
             End With
         Catch ex As Exception
+            If RsCustomer_Type.State = ObjectStateEnum.adStateOpen Then
+                If RsCustomer_Type.EditMode <> EditModeEnum.adEditNone Then RsCustomer_Type.CancelUpdate()
+                RsCustomer_Type.Close()
+            End If
             MsgBox(ex.ToString)
             VerifyCustomerTypes = False
         End Try
@@ -145,6 +149,7 @@ Partial Module modTeldeNia
             g.Url = URL
             g.Timeout = 14400000
             Dim maxid As String = g.Exy(qry)
+            ExcuteQry_SqlConn_Scalar_webservice = maxid
             g.Dispose()
         Catch ex As Exception
             MsgBox("Error excuting data to Head office," & Err.Description, MsgBoxStyle.Information, AppTitle)
