@@ -306,6 +306,7 @@ Partial Module modTeldeNia
         Dim graphicsHandle As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(newImage)
         graphicsHandle.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.HighQualityBicubic
         graphicsHandle.DrawImage(image, 0, 0, newWidth, newHeight)
+        graphicsHandle.Dispose()
         Return newImage
     End Function
 
@@ -459,7 +460,7 @@ Partial Module modTeldeNia
                     psi.Domain = "."
                     psi.UserName = "tilluser"
                     psi.Password = pwd
-                    psi.UseShellExecute = True
+                    psi.UseShellExecute = False
                     Process.Start(psi)
                 Catch
                     ' Start failures go to the same log and do not stop the reader being killed
