@@ -59,9 +59,11 @@ Partial Public Class frmNewAppointment
                 If (Len(grdMainService.Item(i, 3)) > 0 And Len(grdMainService.Item(k, 3)) > 0) Then
                     SelectedServiceSplit1 = Split(grdMainService(i, 8), "¬¬¬")
                     For j = 0 To UBound(SelectedServiceSplit1)
+                        If Len(SelectedServiceSplit1(j)) = 0 Then Continue For
                         SelectedServiceSplitSub1 = Split(SelectedServiceSplit1(j), "~~~")
                         SelectedServiceSplit2 = Split(grdMainService.Item(k, 8), "¬¬¬")
                         For l = 0 To UBound(SelectedServiceSplit2)
+                            If Len(SelectedServiceSplit2(l)) = 0 Then Continue For
                             SelectedServiceSplitSub2 = Split(SelectedServiceSplit2(l), "~~~")
                             ' Field 11 holds a duration as "h:mm". For example, "1:30" gives 1*60
                             ' + 30 = 90 minutes added to the start.
@@ -74,11 +76,10 @@ Partial Public Class frmNewAppointment
                             AppointmentStartDate2 = FormatDateAlongTime(SelectedServiceSplitSub2(5))
                             AppointmentEndDate2 = FormatDateAlongTime(DateAdd(DateInterval.Minute, TimeCalc1, SelectedServiceSplitSub2(5)))
 
-                            ' A clash is flagged when the second entry's start or end falls
-                            ' strictly inside the first entry's span, and field 6 matches. For
-                            ' example, 10:00–11:00 against 10:30–11:30 clashes.
-                            If ((AppointmentStartDate1 < AppointmentStartDate2 And AppointmentEndDate1 > AppointmentStartDate2) Or _
-                                (AppointmentStartDate1 < AppointmentEndDate2 And AppointmentEndDate1 > AppointmentEndDate2)) And _
+                            ' A clash is flagged when the two entries' spans overlap, and field 6
+                            ' matches. For example, 10:00–11:00 against 10:30–11:30 clashes; spans
+                            ' that only touch, such as 10:00–11:00 and 11:00–12:00, do not.
+                            If (AppointmentStartDate1 < AppointmentEndDate2 And AppointmentStartDate2 < AppointmentEndDate1) And _
                                 SelectedServiceSplitSub1(6) = SelectedServiceSplitSub2(6) Then
                                 ' The line number is the 1-based position of the entry within row
                                 ' i's packed list, not the grid row.
@@ -89,8 +90,7 @@ Partial Public Class frmNewAppointment
                             End If
                             ' This is the same overlap test, applied when the room (field 7)
                             ' matches.
-                            If ((AppointmentStartDate1 < AppointmentStartDate2 And AppointmentEndDate1 > AppointmentStartDate2) Or _
-                              (AppointmentStartDate1 < AppointmentEndDate2 And AppointmentEndDate1 > AppointmentEndDate2)) And _
+                            If (AppointmentStartDate1 < AppointmentEndDate2 And AppointmentStartDate2 < AppointmentEndDate1) And _
                               SelectedServiceSplitSub1(7) = SelectedServiceSplitSub2(7) Then
                                 MsgBox("Appointment Slot is Already defined against " & SelectedServiceSplitSub1(2) & " in line " & CStr(j + 1), MsgBoxStyle.Information, AppTitle)
                                 ValidateForm = False
@@ -219,7 +219,7 @@ Partial Public Class frmNewAppointment
                             DelvStartDate2 = FormatDateAlongTime(grdSubService.Item(grdSubService.RowSel, 5))
                             DelvEndDate2 = FormatDateAlongTime(DateAdd(DateInterval.Minute, TimeCalc1, grdSubService.Item(grdSubService.RowSel, 5)))
 
-                            ' Unlike ValidateForm, equal start times also count as a clash here.
+                            ' Equal start times also count as a clash here.
                             If ((DelvStartDate1 < DelvStartDate2 And DelvEndDate1 > DelvStartDate2) Or _
                                 (DelvStartDate1 < DelvEndDate2 And DelvEndDate1 > DelvEndDate2) Or _
                                  (DelvStartDate1 = DelvStartDate2)) And _
