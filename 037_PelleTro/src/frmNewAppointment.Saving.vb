@@ -75,6 +75,7 @@ Partial Public Class frmNewAppointment
             If GetVATPercentageDefined() = True Then
                 Lrec("Vat_Percentage").Value = StandardVATPercentage
             Else
+                CloseRecordset(Lrec)
                 Exit Sub
             End If
 
@@ -99,6 +100,7 @@ Partial Public Class frmNewAppointment
         Catch ex As Exception
             ' A failure here stops before any detail rows are written.
             MsgBox("Error in AddOrUpdateRecord, " & Err.Description, MsgBoxStyle.Information, AppTitle)
+            CloseRecordset(Lrec)
             Exit Sub
         End Try
 
@@ -163,6 +165,7 @@ Partial Public Class frmNewAppointment
                     ' Rows processed before the failure stay saved, and the VAT total at the end
                     ' is not written.
                     MsgBox("Error in AddOrUpdateRecord for Detail Records, " & Err.Description, MsgBoxStyle.Information, AppTitle)
+                    CloseRecordset(lAppDetailRecord)
                     Exit Sub
                 End Try
                 'SUB DETAIL RECORDS
@@ -241,6 +244,7 @@ Partial Public Class frmNewAppointment
                         lAppSubDetailRecord.Close()
                     Catch
                         MsgBox("Error in AddOrUpdateRecord for Sub Detail Records, " & Err.Description, MsgBoxStyle.Information, AppTitle)
+                        CloseRecordset(lAppSubDetailRecord)
                         Exit Sub
                     End Try
                 Next
@@ -261,6 +265,16 @@ Partial Public Class frmNewAppointment
         ' The deposit path skips the message and leaves the form open.
         If DepositClicked = False Then
             ConfirmUpdate()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Closes a recordset left open by a failed save, first dropping an edit it still holds.
+    ''' </summary>
+    Private Sub CloseRecordset(ByVal rs As ADODB.Recordset)
+        If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+            rs.Close()
         End If
     End Sub
 
