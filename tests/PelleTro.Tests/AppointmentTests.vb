@@ -76,4 +76,17 @@ Public Class AppointmentTests
         Assert.Equal("System Administrator - 1001", servedBy)
         Assert.Contains("~~~System Administrator - 1001~~~", packed)
     End Sub
+
+    <Fact>
+    Public Sub ASecondServiceAtTheSameTimeWithTheSameStaffIsRefused()
+        Dim frm As frmNewAppointment = Booked()
+        Dim box As Control = Ctl(frm, "txtServiceBarCode")
+        box.Text = "S27BC"
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
+        CType(Ctl(frm, "grdSubService"), C1.Win.C1FlexGrid.C1FlexGrid)(1, 7) = "Room 1"
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(frm, "cmdSave"), Button).PerformClick())
+        frm.Dispose()
+        Assert.Equal(New String() {AppTitle & ": Appointment Slot is Already defined against Pedicure in line 1"}, seen.ToArray())
+        Assert.Equal(0, ParamTable("Select AppointmentID from Appointments_Master where CustomerAccNo=@p0", "AT" & Tag).Rows.Count)
+    End Sub
 End Class
