@@ -139,6 +139,7 @@ Partial Public Class frmSalesReturns_EV
         ' When resilience is on and the local database has no payment row, the same query runs
         ' against HODBSETTINGS, and foundreconserver sends the later reads there too.
         If HasResilience = True And rs.EOF = True Then
+            rs.Close()
             rs = FetchRs_otherdb("Select PaymentFor,isNull(AppointmentID,0) as AppointmentID,isNull(Sales_OrderID,0) as Sales_OrderID,Payment_Date,Customer_AccNo,(Select Refund_Days from Branch_Information) as RefundDays from Payment_Details where Sales_OrderID =" & CLng(Val(txtSalesRef.Text)) & "", HODBSETTINGS)
             If rs.EOF = False Then
                 foundreconserver = True
@@ -154,6 +155,7 @@ Partial Public Class frmSalesReturns_EV
                 txtSalesRef.Text = SalesRef
             Else
                 MsgBox("Not a valid reference", MsgBoxStyle.Information, AppTitle)
+                rs.Close()
                 Exit Sub
             End If
             Select Case rs.Fields("PaymentFor").Value
@@ -216,6 +218,7 @@ Partial Public Class frmSalesReturns_EV
             If HasResilience = False Then
                 MsgBox("Please recheck the Order Reference", MsgBoxStyle.Information, AppTitle)
             End If
+            rs.Close()
         End If
 
     End Sub
@@ -305,13 +308,17 @@ Partial Public Class frmSalesReturns_EV
         Try
             If grdSales.Col = 10 Or grdSales.Col = 11 Then
                 Dim frmLogin As New frmNumPad
+                If grdSales.Col = 10 Then
+                    frmLogin.CallingForm = "Return Quantity"
+                Else
+                    frmLogin.CallingForm = "Return Unit Price"
+                End If
+                frmLogin.DisplayDiscountType = False
                 frmLogin.ShowDialog()
                 ' Closing the keypad leaves the row unchanged.
                 If frmLogin.ClickedClose Then Exit Sub
 
                 If grdSales.Col = 10 Then
-                    frmLogin.CallingForm = "Return Quantity"
-                    frmLogin.DisplayDiscountType = False
                     If frmLogin.EnteredDiscount >= 0 Then
                         ' The return quantity is capped at sold minus already refunded. For
                         ' example, sold 5 with 2 refunded allows at most 3.
@@ -325,8 +332,6 @@ Partial Public Class frmSalesReturns_EV
                 End If
 
                 If grdSales.Col = 11 Then
-                    frmLogin.CallingForm = "Return Unit Price"
-                    frmLogin.DisplayDiscountType = False
                     If frmLogin.EnteredDiscount >= 0 Then
 
                         ' A price above LinePrice / Quantity is allowed, but only after the user
