@@ -17,7 +17,7 @@ Partial Public Class frmSalesReturns_EV
         Dim Subtotal As Decimal
         ' Row 0 is the grid's header row, so totals start at row 1.
         For i = 1 To grdSales.Rows.Count - 1
-            totalAmount = totalAmount + grdSales.Item(i, 12)
+            totalAmount = totalAmount + getDecimalValue(grdSales.Item(i, 12))
 
         Next
         lblsubtotal.Text = Format(totalAmount, "0.00")
