@@ -41,14 +41,15 @@ Public Class frmValidateUserPassword
     End Sub
 
     Private Sub txtUserPassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserPassword.Click
-        Dim ofrm As New frmNumPad
-        ofrm.PassWordChar = True
-        ofrm.CallingForm = "Enter user Password"
-        ofrm.ShowDialog()
-        If ofrm.ClickedClose Then Exit Sub
-        If ofrm.EnteredDiscount > 0 Then
-            txtUserPassword.Text = ofrm.EnteredDiscount1
-        End If
+        Using ofrm As New frmNumPad
+            ofrm.PassWordChar = True
+            ofrm.CallingForm = "Enter user Password"
+            ofrm.ShowDialog()
+            If ofrm.ClickedClose Then Exit Sub
+            If ofrm.EnteredDiscount > 0 Then
+                txtUserPassword.Text = ofrm.EnteredDiscount1
+            End If
+        End Using
     End Sub
 
     Private Sub txtUserPassword_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUserPassword.KeyPress
