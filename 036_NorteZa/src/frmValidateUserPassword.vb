@@ -26,12 +26,13 @@ Public Class frmValidateUserPassword
     End Sub
 
     Private Sub txtUserPassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserPassword.Click
-        Dim oFrmNumPad As New frmNumPad
-        oFrmNumPad.PassWordChar = True
-        oFrmNumPad.CallingForm = "Enter user Password"
-        oFrmNumPad.ShowDialog()
-        If oFrmNumPad.ClickedClose = True Then Exit Sub
-        If oFrmNumPad.EnteredDiscount > 0 Then txtUserPassword.Text = oFrmNumPad.EnteredDiscount1
+        Using oFrmNumPad As New frmNumPad
+            oFrmNumPad.PassWordChar = True
+            oFrmNumPad.CallingForm = "Enter user Password"
+            oFrmNumPad.ShowDialog()
+            If oFrmNumPad.ClickedClose = True Then Exit Sub
+            If oFrmNumPad.EnteredDiscount > 0 Then txtUserPassword.Text = oFrmNumPad.EnteredDiscount1
+        End Using
     End Sub
 
     Private Sub txtUserPassword_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUserPassword.KeyPress
