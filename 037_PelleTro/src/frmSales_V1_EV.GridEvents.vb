@@ -19,7 +19,7 @@ Partial Public Class frmSales_V1_EV
                     If gSalesModule_Discount Then
                         Dim OldPrice As Decimal
                         OldPrice = getDecimalValue(grdSales(grdSales.Row, 6))
-                        Dim x2 As New frmNumPad
+                        Using x2 As New frmNumPad
                         x2.DisplayDiscountType = False
                         x2.CallingForm = "Enter the Price"
                         x2.ShowDialog()
@@ -33,7 +33,7 @@ Partial Public Class frmSales_V1_EV
                                 grdSales(grdSales.Row, 6) = x2.EnteredDiscount
                             End If
                         End If
-                        If OldPrice <> x2.EnteredDiscount Then
+                        If OldPrice <> getDecimalValue(grdSales(grdSales.Row, 6)) Then
                             grdSales(grdSales.Row, 18) = 1
                             grdSales(grdSales.Row, 20) = OldPrice
                         End If
@@ -41,6 +41,7 @@ Partial Public Class frmSales_V1_EV
                         FillTotals(False)
                         LineDisplay(grdSales.Row)
                         txtProductCode.Focus()
+                        End Using
                     End If
                 End If
             End If
@@ -55,7 +56,7 @@ Partial Public Class frmSales_V1_EV
                         Exit Sub
                     Else
                         Dim OldQty As Decimal = grdSales(grdSales.Row, 5)
-                        Dim x2 As New frmNumPad
+                        Using x2 As New frmNumPad
                         x2.DisplayDiscountType = False
                         x2.CallingForm = "Quantity of the Product"
                         x2.ShowDialog()
@@ -78,6 +79,7 @@ Partial Public Class frmSales_V1_EV
                                         frm.ShowDialog()
                                         grdSales(RowNumnum, ColumnNum) = x2.EnteredDiscount * frm.selectedqty
                                         Quantity = x2.EnteredDiscount * frm.selectedqty
+                                        frm.Dispose()
 
 
                                     Else
@@ -99,7 +101,7 @@ Partial Public Class frmSales_V1_EV
 
                                     Dim sc As New SqlClient.SqlCommand("getProductUnitPrice", conn_sql)
                                     sc.CommandType = CommandType.StoredProcedure
-                                    sc.CommandTimeout = 60000
+                                    sc.CommandTimeout = 60
 
                                     'insert parameters
                                     sc.Parameters.Add(New SqlParameter("@CentralProductCode", SqlDbType.VarChar, 50)).Value = grdSales(RowNumnum, 0)
@@ -133,13 +135,14 @@ Partial Public Class frmSales_V1_EV
                             AddRow()
                             txtProductCode.Focus()
                         End If
+                        End Using
                     End If
                 Else
                     If ColumnNum = 8 Then
 
                         If gSalesModule_Discount Then
 
-                            Dim x2 As New frmNumPadWithDiscount
+                            Using x2 As New frmNumPadWithDiscount
 
                             If grdSales(RowNumnum, 12) <> "" Then
 
@@ -181,6 +184,7 @@ Partial Public Class frmSales_V1_EV
 
                             LineDisplay(RowNumnum)
                             txtProductCode.Focus()
+                            End Using
                         Else
                             MsgBox(gAccessRights_Command, MsgBoxStyle.Information, AppTitle)
                             Exit Sub
