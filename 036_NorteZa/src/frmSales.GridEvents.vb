@@ -20,7 +20,7 @@ Partial Public Class frmSales
                     If IsAService(grdSales.Row) = True Then
                         Exit Sub
                     End If
-                    Dim frm As New frmNumPad
+                    Using frm As New frmNumPad
                     frm.DisplayDiscountType = False
                     frm.CallingForm = "Quantity of the Product"
                     frm.ShowDialog()
@@ -60,9 +60,10 @@ Partial Public Class frmSales
                             AddRow()
                         End If
                     End If
+                    End Using
                 ElseIf intCol = 8 Then
 
-                    Dim frm As New frmNumPadWithDiscount
+                    Using frm As New frmNumPadWithDiscount
 
                     ' Col 12 keeps the discount reason so it can be shown and edited again.
                     If grdSales(intRow, 12) <> "" Then
@@ -104,6 +105,7 @@ Partial Public Class frmSales
                         grdSales(intRow, 12) = frm.DiscountReason
                         LineDisplay(intRow)
                     End If
+                    End Using
                 End If
             Else
                 Exit Sub
