@@ -185,7 +185,7 @@ Partial Public Class frmSales
         Dim lCount As Integer
 
         For lCount = 1 To grdSales.Rows.Count - 1
-            If lCentralCode = "" Then
+            If lCount = 1 Then
                 lCentralCode = grdSales.Item(lCount, 0)
                 ' A DBNull supplier code becomes "", which keeps its position in the list.
                 lSupplierCode = IIf(IsDBNull(grdSales.Item(lCount, 2)), "", grdSales.Item(lCount, 2))
