@@ -45,6 +45,7 @@ Partial Public Class frmSales
             rs = FetchRs(strSql)
 
             If rs.EOF Then
+                rs.Close()
                 Exit Sub
             End If
 
@@ -127,6 +128,7 @@ Partial Public Class frmSales
                     GetCustomerDetails(rs("Cust_Id").Value)
                 End If
             End If
+            rs.Close()
 
             ' The grid is filled before the held rows are deleted, so a resumed order is loaded
             ' once and then removed from hold; it cannot be resumed again.
