@@ -237,7 +237,7 @@ Partial Public Class frmSales
             Exit Sub
         End If
 
-        Dim frm As New frmNumPadWithDiscount
+        Using frm As New frmNumPadWithDiscount
         ' Only an existing discount above zero is passed to the pad for editing.
         If CDec(lblClicked.Text) > 0 Then
             frm.EnteredDiscount = lblClicked.Text
@@ -323,5 +323,6 @@ Partial Public Class frmSales
             LineDisplay(grdSales.Rows.Count - 1)
             txtProductCode.Focus()
         End If
+        End Using
     End Sub
 End Class
