@@ -115,7 +115,6 @@ Partial Public Class frmSales_V1
     Private Sub lblServices_OverallDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblServices_OverallDiscount.Click, lblProducts_OverallDiscount.Click
         Dim TotalAmt As Double
         Dim CallingLabel1 As Label = sender
-        Dim frmNumPadWithDiscount1 As frmNumPadWithDiscount
         Dim OD As frmActivateDiscount
 
         If gSalesModule_Discount = False Then
@@ -133,7 +132,7 @@ Partial Public Class frmSales_V1
 
         End If
 
-        frmNumPadWithDiscount1 = New frmNumPadWithDiscount
+        Using frmNumPadWithDiscount1 As New frmNumPadWithDiscount
 
         ' An existing discount and its reason are prefilled so they can be edited.
         If CDec(CallingLabel1.Text) > 0 Then
@@ -236,7 +235,7 @@ Partial Public Class frmSales_V1
             LineDisplay(grdSales.Rows.Count - 1)
             Me.txtProductCode.Focus()
         End If
-
+        End Using
     End Sub
 
     Private Sub FillTotals(Optional ByVal OverallDiscClicked As Boolean = False)
