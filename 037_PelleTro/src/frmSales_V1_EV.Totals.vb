@@ -107,7 +107,6 @@ Partial Public Class frmSales_V1_EV
     Private Sub lblServices_OverallDiscount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblServices_OverallDiscount.Click, lblProducts_OverallDiscount.Click
         Dim TotalAmt As Double
         Dim CallingLabel1 As Label = sender
-        Dim frmNumPadWithDiscount1 As frmNumPadWithDiscount
         Dim OD As frmActivateDiscount
 
         If gSalesModule_Discount = False Then
@@ -125,7 +124,7 @@ Partial Public Class frmSales_V1_EV
 
         End If
 
-        frmNumPadWithDiscount1 = New frmNumPadWithDiscount
+        Using frmNumPadWithDiscount1 As New frmNumPadWithDiscount
 
         ' An existing discount and its reason are prefilled so they can be edited.
         If CDec(CallingLabel1.Text) > 0 Then
@@ -228,7 +227,7 @@ Partial Public Class frmSales_V1_EV
             LineDisplay(grdSales.Rows.Count - 1)
             Me.txtProductCode.Focus()
         End If
-
+        End Using
     End Sub
 
     Private Sub FillTotals(Optional ByVal OverallDiscClicked As Boolean = False)
