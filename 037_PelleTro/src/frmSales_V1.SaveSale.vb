@@ -368,6 +368,7 @@ Partial Public Class frmSales_V1
                 CALLWEIGHINGCODE()
                 GetProductDetails()
             End If
+            ps1.Dispose()
         Catch ex As Exception
             CaptureFailedLog(str, "AddSalesItemsdb" & "-" & Me.Name)
             CaptureFailedLog(Err.Description, "AddSalesItemsdb" & "-" & Me.Name)
