@@ -75,6 +75,7 @@ Partial Public Class frmSales_V1_EV
                     AddSalesItemsDb(PayDeliveryToTitle, PayDeliveryFirstName, PayDeliveryLastName, PayDeliveryCompany, PayDeliveryAddress, PayDeliveryTown, PayDeliveryCounty, PayDeliveryPostCode, gPaymentDetails, PaymentChange, PaymentDeliveryCharges, DeliveryAddressSameAsCustomerAddress, PayTotalBillAmt, PayPaidAmt, DeliveryType, DeliveryDate, Gratuity, gTotalExcludingCredit)
                     Exit Sub
                 End If
+                Throw
             End Try
             For x = 1 To grdSales.Rows.Count - 1
                 QD = 0
@@ -344,6 +345,7 @@ Partial Public Class frmSales_V1_EV
                 GetProductDetails()
 
             End If
+            f1.Dispose()
 
         Catch ex As Exception
             CaptureFailedLog(str, "AddSalesItemsdb-" & Me.Name)
