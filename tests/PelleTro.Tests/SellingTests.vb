@@ -108,6 +108,23 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub PriceKeyedAgainUnchangedIsNoOverride(ByVal screen As String)
+        Dim overridden As Boolean = True
+        ParamExecute("Insert into General_ReasonList(Reason,TableLinkedTo) values ('Y','PriceOverride')")
+        Try
+            OnScreen(screen, Sub(frm)
+                                 Scan(frm, "5000112548167")
+                                 ClickCell(frm, 1, 6)
+                                 overridden = GetBooleanValue(Grid(frm)(1, 18))
+                             End Sub, Sub(pad) Me.Pad(pad, "80"))
+        Finally
+            ParamExecute("Delete from General_ReasonList where TableLinkedTo='PriceOverride'")
+        End Try
+        ' 80 pence is the price the line already has, so the line is not marked as a price override.
+        Assert.False(overridden)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub DeletedLineIsLogged(ByVal screen As String)
         Dim logged As Integer = Scalar("Select count(*) from DeletedLines where ProductCode='P1002'")
         Dim lines As Integer = -1
