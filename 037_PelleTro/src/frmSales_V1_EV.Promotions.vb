@@ -281,12 +281,12 @@ Partial Public Class frmSales_V1_EV
                 ' current per-unit amount, so it never makes the line dearer.
                 If rs("ProductPrice").Value - Discount_Value < DiscPerQty Then
                     If getDecimalValue(grdSales.Item(RowNumber, GRDSALES_COLS.QTY)) - getDecimalValue(grdSales.Item(RowNumber, GRDSALES_COLS.PROMO_QTY)) > Decimal.Zero Then
-                        ' Only units not already counted in PROMO_QTY are discounted. For example,
-                        ' with a price of 10, 20%, quantity 5 and promo quantity 2, 3 units get
-                        ' 2.00 off. The discount is 6, DISC_AMT becomes 44 and PROMO_QTY becomes
-                        ' 5.
+                        ' The units not yet counted in PROMO_QTY are added and the whole line is
+                        ' discounted. For example, with a price of 10, 20%, quantity 5 and promo
+                        ' quantity 2, all 5 units get 2.00 off. The discount is 10, DISC_AMT
+                        ' becomes 40 and PROMO_QTY becomes 5.
                         Dim AppliedPromoQuantity = getDecimalValue(grdSales.Item(RowNumber, GRDSALES_COLS.QTY)) - getDecimalValue(grdSales.Item(RowNumber, GRDSALES_COLS.PROMO_QTY))
-                        Discount_Value = AppliedPromoQuantity * ((rs("ProductPrice").Value * rs("Discount_Percentage").Value) / 100)
+                        Discount_Value = (getDecimalValue(grdSales.Item(RowNumber, GRDSALES_COLS.PROMO_QTY)) + AppliedPromoQuantity) * ((rs("ProductPrice").Value * rs("Discount_Percentage").Value) / 100)
                         'Update Disc_Amt Coloumn
                         grdSales.Item(RowNumber, GRDSALES_COLS.PROD_PRICE) = rs("ProductPrice").Value
                         ' The "@ Promotions" text is what CheckForFamilyGroup uses to skip this
