@@ -19,8 +19,8 @@ Partial Public Class frmSales
     ''' than the line already has, so an existing better price is never raised.
     ''' </summary>
     Private Sub CheckForCustomerTypePriceReduction(ByVal RowNumber As Integer, ByVal CentralProductCode As String, ByVal Quantity As Integer, ByVal Discount As String)
+        Dim rsTemp As New Recordset
         Try
-            Dim rsTemp As New Recordset
             Dim ReductionAmount, ProductCentralPrice, ReductionInPerc As Decimal
             Dim TypeExists As Boolean = False
             ' Doubling single quotes keeps a name with an apostrophe from ending the SQL string
@@ -94,6 +94,7 @@ Partial Public Class frmSales
             rsTemp = Nothing
 
         Catch ex As Exception
+            If rsTemp IsNot Nothing AndAlso rsTemp.State = ObjectStateEnum.adStateOpen Then rsTemp.Close()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
