@@ -8,8 +8,8 @@ Partial Public Class frmSales_V1_EV
     Inherits System.Windows.Forms.Form
 
     Private Sub CheckForCustomerTypePriceReduction(ByVal RowNumber As Integer, ByVal CentralProductCode As String, ByVal Quantity As Integer, ByVal Discount As String)
+        Dim rsProductRemovalList As New ADODB.Recordset
         Try
-            Dim rsProductRemovalList As New ADODB.Recordset
             Dim decProposedDiscountPrice As Decimal
             Dim decQualifyingQty As Decimal
             Dim Discpercent As Decimal
@@ -90,6 +90,7 @@ Partial Public Class frmSales_V1_EV
             rsProductRemovalList.Close()
             rsProductRemovalList = Nothing
         Catch ex As Exception
+            If rsProductRemovalList IsNot Nothing AndAlso rsProductRemovalList.State = ADODB.ObjectStateEnum.adStateOpen Then rsProductRemovalList.Close()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
