@@ -34,8 +34,7 @@ Partial Public Class frmSales
         Dim BuyingProductFound As Boolean
         Dim GettingProductFound As Boolean
 
-        ' Any error in the search is dropped by the empty Catch, and no free-product promotion is
-        ' applied.
+        ' Any error in the search shows a message, and no free-product promotion is applied.
         Try
             str = "Sp_GetFreeProducts_Multi_Promotion '" & Replace(CentralProductCode, "'", "''") & "'"
             RS = New ADODB.Recordset
@@ -139,7 +138,9 @@ Partial Public Class frmSales
 
             End If
 
-        Catch
+        Catch ex As Exception
+            If RS IsNot Nothing AndAlso RS.State = ADODB.ObjectStateEnum.adStateOpen Then RS.Close()
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 
     End Sub
