@@ -38,4 +38,28 @@ Public Class PromotionTests
         ' Cola at 0.80 less 10%.
         Assert.Equal("0.72", total)
     End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub DiscountPromotionCoversTheUnitsOfAFreeProductPromotion(ByVal screen As String)
+        ParamExecute("Insert into Promotions_Master(Promotion_Id,Promotion_Name,Description,Promotion_From,Promotion_To,Type_Of_Promotion,CreatedBy,CreatedDateTime) values (990026,'Cola offers','',@p0,@p0,'Discount on Product/s','1001',getdate())", Today.ToString("dd MMMM yyyy"))
+        ParamExecute("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Getting_CentralProductCode,Getting_Qty,Discount_Percentage,CreatedBy,CreatedDateTime) values (990026,'P1001',2,'P1001',1,100,'1001',getdate())")
+        ParamExecute("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,CreatedBy,CreatedDateTime) values (990026,'P1001',1,50,'1001',getdate())")
+        Dim total As String = ""
+        Try
+            Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+            Answering(Sub()
+                          frm.Show()
+                          For i As Integer = 1 To 4
+                              Scan(frm, "5000112548167")
+                          Next
+                          total = Ctl(frm, "lblNettAmounttoPay").Text
+                      End Sub, Sub(dlg) dlg.Close())
+            frm.Dispose()
+        Finally
+            ParamExecute("Delete from Promotions_Detail where Promotion_MasterID=990026")
+            ParamExecute("Delete from Promotions_Master where Promotion_Id=990026")
+        End Try
+        ' Four colas at 0.80: buy 2 get 1 free makes 2.40; half price on all four makes 1.60, the lower.
+        Assert.Equal("1.60", total)
+    End Sub
 End Class
