@@ -197,10 +197,9 @@ Partial Public Class frmSales
 #End Region
 
     Private Sub CheckForCustomerTypePriceReduction(ByVal RowNumber As Integer, ByVal CentralProductCode As String, ByVal Quantity As Integer, ByVal Discount As String)
-
+        Dim RS As New ADODB.Recordset
         Try
 
-            Dim RS As New ADODB.Recordset
             Dim DividedPrice As Decimal
             Dim ReductionPrice As Decimal
             Dim DiscountPercentage As Decimal
@@ -259,6 +258,7 @@ Partial Public Class frmSales
             RS.Close()
 
         Catch expp As Exception
+            If RS IsNot Nothing AndAlso RS.State = ADODB.ObjectStateEnum.adStateOpen Then RS.Close()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
 
         End Try
