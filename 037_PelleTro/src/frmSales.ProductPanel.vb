@@ -147,10 +147,11 @@ Partial Public Class frmSales
                     Try
                         If Not IsDBNull(dt.Rows(i - 1)("Prod_Image")) Then
                             Dim byteBLOBData() As Byte = CType(dt.Rows(i - 1)("Prod_Image"), Byte())
-                            Dim stmBLOBData As New IO.MemoryStream(byteBLOBData)
-                            ' The picture is scaled to 60% of the button so the caption still
-                            ' fits; a 100 x 80 button gets a 60 x 48 image, aligned to the top.
-                            bt.Image = ResizeImage(System.Drawing.Image.FromStream(stmBLOBData), New Size(CInt(bt.Width * 0.6), CInt(bt.Height * 0.6)), True)
+                            Using stmBLOBData As New IO.MemoryStream(byteBLOBData), srcImg As System.Drawing.Image = System.Drawing.Image.FromStream(stmBLOBData)
+                                ' The picture is scaled to 60% of the button so the caption still
+                                ' fits; a 100 x 80 button gets a 60 x 48 image, aligned to the top.
+                                bt.Image = ResizeImage(srcImg, New Size(CInt(bt.Width * 0.6), CInt(bt.Height * 0.6)), True)
+                            End Using
                             bt.ImageAlign = ContentAlignment.TopCenter
                         End If
                     Catch
