@@ -148,7 +148,7 @@ Partial Public Class frmSales_V1_EV
 
         'Check if the total item quantity bought allows for the "get free offer"
 
-        Y = Math.Floor(dblQtyBought \ X)
+        Y = Math.Floor(dblQtyBought \ X) * Y
 
         Dim ProductTable As New DataTable
         ProductTable.Columns.Add("Price", System.Type.GetType("System.Double"))
@@ -286,15 +286,15 @@ Partial Public Class frmSales_V1_EV
         CurrentRowNum = GetEmptyRowNumber()
         Dim SafeDescription As String = Replace(ProductDescription, "'", "''")
         If ClickedHotKeyMenu = "cmdMisc" Then
-            SqlInsert = "Select '9999','','9999','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '9999','','9999','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdMiscNonVAT" Then
-            SqlInsert = "Select '0000','','0000','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '0000','','0000','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayOut" Then
-            SqlInsert = "Select '1111','','1111','" & SafeDescription & "','Each'," & txtQty.Text & "," & -ProductPrice & ""
+            SqlInsert = "Select '1111','','1111','" & SafeDescription & "','Each'," & Quantity & "," & -ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayPoint" Then
-            SqlInsert = "Select '22222222','','22222222','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '22222222','','22222222','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         ElseIf ClickedHotKeyMenu = "cmdPayzone" Then
-            SqlInsert = "Select '33333333','','33333333','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, txtQty.Text, -txtQty.Text) & "," & ProductPrice & ""
+            SqlInsert = "Select '33333333','','33333333','" & SafeDescription & "','Each'," & IIf(Not chkSalesRefund.Checked, Quantity, -Quantity) & "," & ProductPrice & ""
         End If
 
         FillGridAddFromRow(SqlInsert, CurrentRowNum, grdSales, False, "")
