@@ -125,10 +125,10 @@ Partial Public Class frmSales
             End If
         End If
 
-        Quantity = CDec(txtQty.Text)
+        Quantity = IIf(getDecimalValue(txtQty.Text) = 0, 1, getDecimalValue(txtQty.Text))
         miscRowNum = GetEmptyRowNumber()
 
-        Dim miscQty As Decimal = CDec(txtQty.Text)
+        Dim miscQty As Decimal = Quantity
         Dim miscQtyText As String = miscQty.ToString(CultureInfo.InvariantCulture)
         Dim miscSignedQtyText As String = If(chkSalesRefund.Checked = False, miscQty, -miscQty).ToString(CultureInfo.InvariantCulture)
         Dim miscPriceText As String = miscPrice.ToString(CultureInfo.InvariantCulture)
@@ -245,7 +245,7 @@ Partial Public Class frmSales
             End Select
 
             For i = 1 To ItemsCount
-                If a >= PanelWidth Then
+                If a > 0 AndAlso Math.Round(a + ButtonWidth) > PanelWidth Then
                     a = 0
                     Y += ButtonHeight
                 End If
