@@ -27,6 +27,9 @@ Partial Public Class frmSales_V1_EV
             Dim n, c As Integer
             Dim rs As DataTable
             Dim left, Top As Decimal
+            For j As Integer = pnl.Controls.Count - 1 To 0 Step -1
+                pnl.Controls(j).Dispose()
+            Next
             pnl.Controls.Clear()
             If dt_Data IsNot Nothing Then
                 rs = dt_Data
@@ -166,10 +169,13 @@ Partial Public Class frmSales_V1_EV
                         If IsDBNull(rs.Rows(i - 1).Item("Prod_Image")) = False Then
                             Dim arrImage2() As Byte
                             arrImage2 = rs.Rows(i - 1).Item("Prod_Image")
-                            Dim ms2 As New IO.MemoryStream(arrImage2)
-                            ' The image is scaled to 60% of the button, leaving room for the text
-                            ' below it. A 200 x 100 button gets a 120 x 60 image.
-                            btn.Image = ResizeImage(Image.FromStream(ms2), New Size(btn.Width * 0.6, btn.Height * 0.6), True)
+                            Using ms2 As New IO.MemoryStream(arrImage2)
+                                Using srcImg As Image = Image.FromStream(ms2)
+                                    ' The image is scaled to 60% of the button, leaving room for the text
+                                    ' below it. A 200 x 100 button gets a 120 x 60 image.
+                                    btn.Image = ResizeImage(srcImg, New Size(btn.Width * 0.6, btn.Height * 0.6), True)
+                                End Using
+                            End Using
                             btn.ImageAlign = ContentAlignment.TopCenter
                             btn.TextAlign = ContentAlignment.BottomCenter
                         End If
@@ -194,9 +200,11 @@ Partial Public Class frmSales_V1_EV
                     If IsDBNull(rs.Rows(i - 1).Item("Prod_Image")) = False Then
                         Dim arrImage2() As Byte
                         arrImage2 = rs.Rows(i - 1).Item("Prod_Image")
-                        Dim ms2 As New IO.MemoryStream(arrImage2)
-
-                        btn.Image = ResizeImage(Image.FromStream(ms2), New Size(btn.Width * 0.6, btn.Height * 0.6), True)
+                        Using ms2 As New IO.MemoryStream(arrImage2)
+                            Using srcImg As Image = Image.FromStream(ms2)
+                                btn.Image = ResizeImage(srcImg, New Size(btn.Width * 0.6, btn.Height * 0.6), True)
+                            End Using
+                        End Using
                         btn.ImageAlign = ContentAlignment.TopCenter
                         btn.TextAlign = ContentAlignment.BottomCenter
                     End If
