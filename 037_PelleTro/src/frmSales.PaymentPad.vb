@@ -29,6 +29,7 @@ Partial Public Class frmSales
         ' the weight as entered by hand.
         WeightOverwritten = True
         lblWeightItemWeight.Text = frm.EnteredDiscount
+        lblWeightItemTotalPrice.Text = FormatNumber(getDecimalValue(lblWeightItemUnitPrice.Text) * getDecimalValue(lblWeightItemWeight.Text), 2)
         txtProductCode.Focus()
     End Sub
 
