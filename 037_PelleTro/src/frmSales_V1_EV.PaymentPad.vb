@@ -90,7 +90,7 @@ Partial Public Class frmSales_V1_EV
             newRowNum = GetEmptyRowNumber()
             ' This builds a one-row select whose columns fill the new grid row in order. Quantity
             ' is 1, the price is the weighed total, and the last column carries the weight.
-            str = "Select '" & FixQuotes(centralCode) & "','','WeightProduct','" & FixQuotes(tmpDescription) & "','Each','1'," & lblWeightItemTotalPrice.Text & ",'','','','','','','',0,'','','',0," & getDecimalValue(weight) & ""
+            str = "Select '" & FixQuotes(centralCode) & "','','WeightProduct','" & FixQuotes(tmpDescription) & "','Each','1'," & FormatNumber(getDecimalValue(lblWeightItemTotalPrice.Text), 2, , , TriState.False) & ",'','','','','','','',0,'','','',0," & getDecimalValue(weight) & ""
             FillGridAddFromRow(str, newRowNum, grdSales, False, "")
 
             RowNum = newRowNum
@@ -235,6 +235,7 @@ Partial Public Class frmSales_V1_EV
                 lblWeightItemWeight.Text = frmNum.EnteredDiscount
 
             End If
+            lblWeightItemTotalPrice.Text = FormatNumber(getDecimalValue(lblWeightItemUnitPrice.Text) * getDecimalValue(lblWeightItemWeight.Text), 2)
             txtProductCode.Focus()
             Exit Sub
         End If
