@@ -269,6 +269,22 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub BuyFourForTwoGivesTwoFree(ByVal screen As String)
+        Dim total As String = ""
+        OnScreen(screen, Sub(frm)
+                             ' Branch_Information.BuyXForY on (the stand-in gives isNull of a bit column as an int, which the
+                             ' form's "= True" does not take), and a line with a held sale's promotion id, buying and free quantities.
+                             frm.GetType().GetField("BuyXForY", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, True)
+                             Scan(frm, "5000112548167")
+                             Grid(frm)(1, 15) = 7 : Grid(frm)(1, 16) = 2 : Grid(frm)(1, 17) = 2
+                             ClickCell(frm, 1, 5)
+                             total = Nett(frm)
+                         End Sub, Sub(pad) Me.Pad(pad, "4"))
+        ' Four colas at 0.80, two of them free.
+        Assert.Equal("1.60", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub CustomerDisplayShowsTheLastLine(ByVal screen As String)
         Dim log As String = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("DEVICES_LOG", log)
