@@ -285,6 +285,23 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub MiscItemWithAnEmptyQuantityBoxIsOne(ByVal screen As String)
+        Dim qty As Decimal, total As String = ""
+        OnScreen(screen, Sub(frm)
+                             Dim misc As MiscCtrl = CType(Ctl(frm, "MiscCtrl1"), MiscCtrl)
+                             Click(frm, "cmdMisc")
+                             Ctl(frm, "txtQty").Text = ""
+                             misc.txtDescription.Text = "Gift wrap"
+                             misc.txtPrice.Text = "250"
+                             misc.cmdEnter.PerformClick()
+                             qty = CDec(Grid(frm)(1, 5))
+                             total = Nett(frm)
+                         End Sub)
+        Assert.Equal(1D, qty)
+        Assert.Equal("2.50", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub CustomerDisplayShowsTheLastLine(ByVal screen As String)
         Dim log As String = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("DEVICES_LOG", log)
