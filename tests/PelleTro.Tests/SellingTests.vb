@@ -302,6 +302,25 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub WeightKeyedOnThePadPricesTheLine(ByVal screen As String)
+        Dim total As String = ""
+        gHasScaleWeight = "HasScaleWeight"
+        Try
+            OnScreen(screen, Sub(frm)
+                                 Click(frm, "btnWeightProducts")
+                                 Ctl(frm, "pnl_Products2").Controls.OfType(Of Button)().First(Function(b) CStr(b.Tag) = "W2001").PerformClick()
+                                 Raise(Ctl(frm, "Label17"), "OnClick", EventArgs.Empty)
+                                 Click(frm, "cmdConfirmWeighingScale")
+                                 total = Nett(frm)
+                             End Sub, Sub(pad) Me.Pad(pad, "500"))
+        Finally
+            gHasScaleWeight = ""
+        End Try
+        ' 500 kg at 2.40/kg, a total past 1,000.
+        Assert.Equal("1200.00", total)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub CustomerDisplayShowsTheLastLine(ByVal screen As String)
         Dim log As String = Path.GetTempFileName()
         Environment.SetEnvironmentVariable("DEVICES_LOG", log)
