@@ -405,9 +405,9 @@ Partial Module modTeldeNia
                 ' A digit typed with any selection removes the selection first.
                 If .SelectionLength > 0 Then .SelectedText = ""
                 If InStr(.Text, ".") > 0 Then
-                    ' The whole text is checked, not the caret position. With two decimals, as in
-                    ' "12.34" (5 - 3 = 2), every further digit is refused, even before the dot.
-                    If (.Text.Length - InStr(.Text, ".")) > 1 Then
+                    ' With two decimals, as in "12.34" (5 - 3 = 2), a further digit is refused
+                    ' when the caret is after the dot.
+                    If (.Text.Length - InStr(.Text, ".")) > 1 And .SelectionStart >= InStr(.Text, ".") Then
                         e.Handled = True
                     End If
                 End If
