@@ -214,13 +214,21 @@ Partial Module modTeldeNia
                         If Textbox.Text.IndexOf(".") >= 0 Then
                             Return False
                         End If
-                    Case Else
-                        If Textbox.Text <> "0" Then Return True
                 End Select
                 If Textbox.Text = "0" Then
                     If KeyChar <> "." Then
                         Return False
                     End If
+                End If
+            End If
+            ' A digit may take the part before the dot up to MaxLength digits, the part after
+            ' it up to Dcml, by the side of the caret.
+            If Char.IsDigit(KeyChar) Then
+                Dim DotPos As Integer = Textbox.Text.IndexOf(".")
+                If DotPos >= 0 AndAlso Textbox.SelectionStart > DotPos Then
+                    If Textbox.Text.Length - DotPos - 1 >= Dcml Then Return False
+                ElseIf If(DotPos >= 0, DotPos, Textbox.Text.Length) >= MaxLength Then
+                    Return False
                 End If
             End If
             Return True
