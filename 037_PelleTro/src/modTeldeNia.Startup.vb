@@ -567,6 +567,7 @@ L0:
         Catch ex As Exception
             ' On error, Nothing is returned after the message.
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Close_SqlConnection1()
             Exit Function
         End Try
     End Function
