@@ -106,8 +106,8 @@ Partial Module modTeldeNia
     ''' so repeated calls add no duplicates.
     ''' </summary>
     Public Sub CheckCustomerTypeDiscExists(ByVal TableLinked As String, ByVal ReasonValue As String)
+        Dim rs As New ADODB.Recordset
         Try
-            Dim rs As New ADODB.Recordset
             rs = FetchRs("Select * from General_ReasonList where TableLinkedTo='" & FixQuotes(TableLinked) & "' and Reason='" & FixQuotes(ReasonValue) & "'")
             If rs.EOF Then
                 rs.AddNew()
@@ -118,7 +118,11 @@ Partial Module modTeldeNia
             rs.Close()
             rs = Nothing
         Catch ex As Exception
-
+            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+                If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+                rs.Close()
+            End If
+            MsgBox("Error in Checking the Reason", MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     ''' <summary>
