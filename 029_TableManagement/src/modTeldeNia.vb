@@ -315,7 +315,7 @@ Module modTeldeNia
             End Select
 
             If (InStr(.Text, ".") > 0) Then
-                If (.Text.Length - InStr(.Text, ".") > 1) Then
+                If (.Text.Length - InStr(.Text, ".") > 1) And .SelectionStart >= InStr(.Text, ".") Then
                     e.Handled = True
                     Exit Sub
                 End If
