@@ -386,11 +386,11 @@ Partial Module modTeldeNia
             Else
                 ' Any selection is removed before the digit goes in.
                 If .SelectionLength > 0 Then .SelectedText = ""
-                ' Blocks a digit once more than two characters follow the dot, wherever the caret
-                ' is. For example "12.34" (5 - 3 = 2) still takes a digit, but "12.345" (6 - 3 =
-                ' 3) does not.
+                ' Blocks a digit after the dot once more than two characters follow it. For
+                ' example "12.34" (5 - 3 = 2) still takes a digit, but "12.345" (6 - 3 = 3) does
+                ' not; a digit before the dot is always taken.
                 If InStr(.Text, ".") > 0 Then
-                    If .Text.Length - InStr(.Text, ".") > 2 Then
+                    If .Text.Length - InStr(.Text, ".") > 2 And .SelectionStart >= InStr(.Text, ".") Then
                         e.Handled = True
                     End If
                 End If
