@@ -207,8 +207,8 @@ Partial Public Module modTeldeNia
     End Function
 
     ''' <summary>
-    ''' Only the first result set is returned. On any error this returns Nothing and skips the
-    ''' close, so callers must check for Nothing.
+    ''' Only the first result set is returned. On any error this returns Nothing, so callers must
+    ''' check for Nothing.
     ''' </summary>
     Public Function LoadDataTable(ByVal qry As String) As DataTable
         Try
@@ -224,7 +224,7 @@ Partial Public Module modTeldeNia
             ds = Nothing
             Close_SqlConnection1()
         Catch ex As Exception
-
+            If conn_sql IsNot Nothing Then conn_sql.Close()
         End Try
     End Function
 
