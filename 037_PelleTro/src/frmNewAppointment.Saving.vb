@@ -269,16 +269,6 @@ Partial Public Class frmNewAppointment
     End Sub
 
     ''' <summary>
-    ''' Closes a recordset left open by a failed save, first dropping an edit it still holds.
-    ''' </summary>
-    Private Sub CloseRecordset(ByVal rs As ADODB.Recordset)
-        If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
-            If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
-            rs.Close()
-        End If
-    End Sub
-
-    ''' <summary>
     ''' Closes the form whatever the Mode, even when no message is shown.
     ''' </summary>
     Private Sub ConfirmUpdate()

@@ -118,10 +118,7 @@ Partial Module modTeldeNia
             rs.Close()
             rs = Nothing
         Catch ex As Exception
-            If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
-                If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
-                rs.Close()
-            End If
+            CloseRecordset(rs)
             MsgBox("Error in Checking the Reason", MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub

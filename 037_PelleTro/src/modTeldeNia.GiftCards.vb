@@ -55,10 +55,7 @@ Partial Module modTeldeNia
                 End If
             End With
         Catch ex As Exception
-            If RsCustomer_Type.State = ObjectStateEnum.adStateOpen Then
-                If RsCustomer_Type.EditMode <> EditModeEnum.adEditNone Then RsCustomer_Type.CancelUpdate()
-                RsCustomer_Type.Close()
-            End If
+            CloseRecordset(RsCustomer_Type)
             MsgBox(ex.ToString)
             VerifyCustomerTypes = False
         End Try

@@ -155,6 +155,16 @@ Partial Module modTeldeNia
     Public Property MSRNAME() As String
 
 
+    ''' <summary>
+    ''' Closes a recordset left open by a failed save, first dropping an edit it still holds.
+    ''' </summary>
+    Public Sub CloseRecordset(ByVal rs As ADODB.Recordset)
+        If rs IsNot Nothing AndAlso rs.State = ADODB.ObjectStateEnum.adStateOpen Then
+            If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+            rs.Close()
+        End If
+    End Sub
+
     Public Function FetchRs(ByVal str As String) As ADODB.Recordset
         Try
             FetchRs = New ADODB.Recordset
