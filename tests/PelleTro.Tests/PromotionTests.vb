@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Reflection
 Imports PelleTro
 Imports Xunit
 
@@ -23,14 +21,10 @@ Public Class PromotionTests
         ParamExecute("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,CreatedBy,CreatedDateTime) values (990025,'P1001',1,10,'1001',getdate())")
         Dim total As String = ""
         Try
-            Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
-            Answering(Sub()
-                          frm.Show()
-                          Ctl(frm, "txtProductCode").Text = "5000112548167"
-                          GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(frm, "txtProductCode"), New Object() {New KeyPressEventArgs(Chr(13))})
-                          total = Ctl(frm, "lblNettAmounttoPay").Text
-                      End Sub, Sub(dlg) dlg.Close())
-            frm.Dispose()
+            OnScreen(screen, Sub(frm)
+                                 Scan(frm, "5000112548167")
+                                 total = Nett(frm)
+                             End Sub)
         Finally
             ParamExecute("Delete from Promotions_Detail where Promotion_MasterID=990025")
             ParamExecute("Delete from Promotions_Master where Promotion_Id=990025")
@@ -46,15 +40,12 @@ Public Class PromotionTests
         ParamExecute("Insert into Promotions_Detail(Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,CreatedBy,CreatedDateTime) values (990026,'P1001',1,50,'1001',getdate())")
         Dim total As String = ""
         Try
-            Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
-            Answering(Sub()
-                          frm.Show()
-                          For i As Integer = 1 To 4
-                              Scan(frm, "5000112548167")
-                          Next
-                          total = Ctl(frm, "lblNettAmounttoPay").Text
-                      End Sub, Sub(dlg) dlg.Close())
-            frm.Dispose()
+            OnScreen(screen, Sub(frm)
+                                 For i As Integer = 1 To 4
+                                     Scan(frm, "5000112548167")
+                                 Next
+                                 total = Nett(frm)
+                             End Sub)
         Finally
             ParamExecute("Delete from Promotions_Detail where Promotion_MasterID=990026")
             ParamExecute("Delete from Promotions_Master where Promotion_Id=990026")

@@ -21,28 +21,6 @@ Public Class SellingTests
         DisableCashRegister = False
     End Sub
 
-    ''' <summary>Opens the screen, runs steps on it (other dialogs go to onDialog) and returns the texts of the till's pop-ups.</summary>
-    Private Function OnScreen(ByVal screen As String, ByVal steps As Action(Of Form), Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
-        Dim popups As New List(Of String)
-        popups.AddRange(Answering(Sub()
-                                      frm.Show()
-                                      steps(frm)
-                                  End Sub,
-                                  Sub(dlg)
-                                      If TypeOf dlg Is frmPopUpMsg Then
-                                          popups.Add(CType(dlg, frmPopUpMsg).lblMsg.Text)
-                                          dlg.Close()
-                                      ElseIf onDialog IsNot Nothing Then
-                                          onDialog(dlg)
-                                      Else
-                                          dlg.Close()
-                                      End If
-                                  End Sub))
-        frm.Dispose()
-        Return popups
-    End Function
-
     ''' <summary>Clicks the sale grid's cell (row, col).</summary>
     Private Shared Sub ClickCell(ByVal frm As Form, ByVal row As Integer, ByVal col As Integer)
         Grid(frm).Row = row
@@ -57,10 +35,6 @@ Public Class SellingTests
         If reasons.Length > 0 Then CType(reasons(0), ListBox).SelectedIndex = 0
         CType(Ctl(dlg, "cmdOK"), Button).PerformClick()
     End Sub
-
-    Private Shared Function Nett(ByVal frm As Form) As String
-        Return Ctl(frm, "lblNettAmounttoPay").Text
-    End Function
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub ScannedBarcodeBecomesALine(ByVal screen As String)

@@ -76,4 +76,30 @@ Public Module Till
     Public Function Grid(ByVal frm As Form, Optional ByVal name As String = "grdSales") As C1.Win.C1FlexGrid.C1FlexGrid
         Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
     End Function
+
+    ''' <summary>Opens the screen, runs steps on it (other dialogs go to onDialog) and returns the texts of the till's pop-ups.</summary>
+    Public Function OnScreen(ByVal screen As String, ByVal steps As Action(Of Form), Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmPopUpMsg).Assembly.GetType("PelleTro." & screen)), Form)
+        Dim popups As New List(Of String)
+        popups.AddRange(Answering(Sub()
+                                      frm.Show()
+                                      steps(frm)
+                                  End Sub,
+                                  Sub(dlg)
+                                      If TypeOf dlg Is frmPopUpMsg Then
+                                          popups.Add(CType(dlg, frmPopUpMsg).lblMsg.Text)
+                                          dlg.Close()
+                                      ElseIf onDialog IsNot Nothing Then
+                                          onDialog(dlg)
+                                      Else
+                                          dlg.Close()
+                                      End If
+                                  End Sub))
+        frm.Dispose()
+        Return popups
+    End Function
+
+    Public Function Nett(ByVal frm As Form) As String
+        Return Ctl(frm, "lblNettAmounttoPay").Text
+    End Function
 End Module
