@@ -99,8 +99,7 @@ Public Class Customer_GeneralMedicalHistoryList
 
    
     Private Sub grdTitlesList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdTitlesList.KeyUp
-        ' 46 is the Delete key.
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             If grdTitlesList.Row >= 1 Then
                 If grdTitlesList.Row <> grdTitlesList.Rows.Count Then
                     ' The trailing blank row without an ID is never removed, so an entry row
