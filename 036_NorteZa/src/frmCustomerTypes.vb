@@ -31,7 +31,7 @@ Public Class frmCustomerTypes
         If rs.State = 1 Then rs.Close()
         ' Cursor type 2 and lock type 3 are the ADO dynamic cursor and optimistic lock, which keep
         ' the recordset editable for Modify.
-        rs.Open("Select * from Customer_Types where Customer_TypeId=" & SelectedID & "", Conn, 2, 3)
+        rs.Open("Select * from Customer_Types where Customer_TypeId=" & SelectedID & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF = False Then
             txtCustomerType.Text = rs.Fields("Customer_Type").Value
             chkCreditAvailable.Checked = IIf(rs.Fields("Credit_Available").Value = "Y", True, False)
@@ -84,7 +84,7 @@ Public Class frmCustomerTypes
                 ' Execute returns a read-only recordset, so it is closed and reopened with an
                 ' updatable cursor before adding.
                 rs.Close()
-                rs.Open("Select * from Customer_Types", Conn, 2, 3)
+                rs.Open("Select * from Customer_Types", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                 rs.AddNew()
 
                 rs.Fields("Customer_Type").Value = txtCustomerType.Text
@@ -128,7 +128,7 @@ Public Class frmCustomerTypes
             Else
 
                 rs.Close()
-                rs.Open("Select * from Customer_Types where Customer_TypeId=" & SelectedID, Conn, 2, 3)
+                rs.Open("Select * from Customer_Types where Customer_TypeId=" & SelectedID, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                 rs.Fields("Customer_Type").Value = txtCustomerType.Text
                 rs.Fields("Credit_Available").Value = IIf(chkCreditAvailable.Checked, "Y", "N")
                 If Len(txtFlatDiscount.Text) > 0 Then
