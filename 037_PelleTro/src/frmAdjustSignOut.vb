@@ -31,7 +31,7 @@ Public Class frmAdjustSignOut
         End If
         Try
             Dim r As New ADODB.Recordset
-            r.Open(SignedInQuery, Conn, 2, 3)
+            r.Open(SignedInQuery, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             For i As Integer = 1 To lstSignedIn.SelectedIndex
                 r.MoveNext()
             Next

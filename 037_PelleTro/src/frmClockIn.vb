@@ -93,7 +93,7 @@ Public Class frmClockIn
 
                 Dim r As New ADODB.Recordset
 
-                r.Open("Select Top 1 * from Login_History", Conn, 1, 3)
+                r.Open("Select Top 1 * from Login_History", Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 r.AddNew()
                 r.Fields("User_Id").Value = txtUserCode.Text
                 r.Fields("Login_DateTime").Value = Now
@@ -154,7 +154,7 @@ Public Class frmClockIn
             If HasResilience And HODBSETTINGS <> "" Then
                 r = FetchRs_otherdb("Select Top 1 * from User_ClockIn_ClockOut", HODBSETTINGS)
             Else
-                r.Open("Select Top 1 * from User_ClockIn_ClockOut", Conn, 2, 3)
+                r.Open("Select Top 1 * from User_ClockIn_ClockOut", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             End If
             r.AddNew()
             r.Fields("UserCode").Value = UserCode
@@ -179,7 +179,7 @@ Public Class frmClockIn
             If HasResilience And HODBSETTINGS <> "" Then
                 r = FetchRs_otherdb("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(UserCode) & "' order by ClockedInDateTime Desc", HODBSETTINGS)
             Else
-                r.Open("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(UserCode) & "' order by ClockedInDateTime Desc", Conn, 2, 3)
+                r.Open("Select Top 1 * from User_ClockIn_ClockOut where ClockedIn=1 and  UserCode='" & FixQuotes(UserCode) & "' order by ClockedInDateTime Desc", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             End If
             r.Fields("ClockedOut").Value = True
             r.Fields("ClockedOutDateTime").Value = Now
