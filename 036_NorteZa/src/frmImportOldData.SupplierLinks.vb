@@ -26,7 +26,7 @@ Partial Public Class frmImportOldData
             ' Columns the products sheet lacks are filled with constants. The unit is always
             ' 'Each', the sale equivalent is 1 and the prices are 0, so only the barcode, supplier
             ' code and cost come from the sheet.
-            rsProdSupMegCodes.Open("Select [Product Code **] as Code,Barcode,[Supllier Code] as SuppCode,'' as SuppDescription,'0' as SupplierPrice,'0' as ReommendedPrice,'1' as Unit_Of_Sale_Equivalent1,'' as CatalogueDescription,'' as LeadTime1,'Each' as SuppUnitName,[Supplier cost Euro] as supplierCost from [products$]", conntemp, 1, 3)
+            rsProdSupMegCodes.Open("Select [Product Code **] as Code,Barcode,[Supllier Code] as SuppCode,'' as SuppDescription,'0' as SupplierPrice,'0' as ReommendedPrice,'1' as Unit_Of_Sale_Equivalent1,'' as CatalogueDescription,'' as LeadTime1,'Each' as SuppUnitName,[Supplier cost Euro] as supplierCost from [products$]", conntemp, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
             x = 1
             Do While Not rsProdSupMegCodes.EOF
@@ -49,7 +49,7 @@ Partial Public Class frmImportOldData
                             End If
 
                             'Check for existance of product to supplier link in the product supllier table
-                            RStemp.Open("Select * from Product_Supplier_BarCodes where  Supplier_Product_Code='" & FixQuotes(strBarcode) & "'", Conn, 1, 3)
+                            RStemp.Open("Select * from Product_Supplier_BarCodes where  Supplier_Product_Code='" & FixQuotes(strBarcode) & "'", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                             ' A link is only inserted when no row has this supplier product code;
                             ' existing links are left unchanged. Every row with a blank barcode
                             ' uses the same empty code, so only the first such row is linked.
@@ -155,7 +155,7 @@ Partial Public Class frmImportOldData
 
         Try
 
-            rsProdSupMegCodes.Open("Select  as Code,[Bar Code] as BarCode,[Supplier Code] as SuppCode,[Supplier Description] as SuppDescription,[Purchase Price] as SupplierPrice,[Recommended_RetailPrice] as ReommendedPrice,[Unit_Of_Sale_Equivalent] as Unit_Of_Sale_Equivalent1,[Suppliers_Catalogue_PageNumber] as CatalogueDescription,[LeadTime] as LeadTime1,[UnitName] as SuppUnitName from [productssupplierlinkinglist$]", conntemp, 1, 3)
+            rsProdSupMegCodes.Open("Select  as Code,[Bar Code] as BarCode,[Supplier Code] as SuppCode,[Supplier Description] as SuppDescription,[Purchase Price] as SupplierPrice,[Recommended_RetailPrice] as ReommendedPrice,[Unit_Of_Sale_Equivalent] as Unit_Of_Sale_Equivalent1,[Suppliers_Catalogue_PageNumber] as CatalogueDescription,[LeadTime] as LeadTime1,[UnitName] as SuppUnitName from [productssupplierlinkinglist$]", conntemp, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             x = 1
             Do While Not rsProdSupMegCodes.EOF
                 If rsProdSupMegCodes.Fields("Code").Value Is DBNull.Value = False Then
@@ -179,7 +179,7 @@ Partial Public Class frmImportOldData
                             End If
 
                             'Check for existance of product to supplier link in the product supllier table
-                            RStemp.Open("Select * from Product_Supplier_BarCodes where  Supplier_Product_Code='" & FixQuotes(strBarcode) & "'", Conn, 1, 3)
+                            RStemp.Open("Select * from Product_Supplier_BarCodes where  Supplier_Product_Code='" & FixQuotes(strBarcode) & "'", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                             If RStemp.EOF = True Then
                                 RStemp.AddNew()
                                 RStemp.Fields("CentralProductCode").Value = Trim(rsProdSupMegCodes.Fields("Code").Value)
