@@ -29,7 +29,7 @@ Public Class frmCustomerCompliment
     End Sub
 
     Private Sub FillRecord()
-        If rsCompliment.State = 1 Then rsCompliment.Close()
+        If rsCompliment.State = ADODB.ObjectStateEnum.adStateOpen Then rsCompliment.Close()
         ' Val turns the key into a number, so a non-numeric key becomes 0.
         rsCompliment.Open("Select * from CustomerComplimentList where ComplimentID=" & Val(SelectedUnit) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         If rsCompliment.EOF = False Then
@@ -67,7 +67,7 @@ Public Class frmCustomerCompliment
         Try
             ' The shared recordset is closed before it is reused, because Open fails on an already
             ' open recordset.
-            If rsCompliment.State = 1 Then rsCompliment.Close()
+            If rsCompliment.State = ADODB.ObjectStateEnum.adStateOpen Then rsCompliment.Close()
             rsCompliment = Conn.Execute("Select ComplimentTitle from CustomerComplimentList where ComplimentTitle='" & FixQuotes(Me.txtComplimetTitle.Text) & "'")
             If rsCompliment.EOF = False Then
                 MsgBox("Compliment Title already Exists,Please enter different Compliment Title", MsgBoxStyle.Information, AppTitle)
@@ -94,7 +94,7 @@ Public Class frmCustomerCompliment
 
     Private Sub UpdateRecord()
         Try
-            If rsCompliment.State = 1 Then rsCompliment.Close()
+            If rsCompliment.State = ADODB.ObjectStateEnum.adStateOpen Then rsCompliment.Close()
             ' The record being edited is excluded here, so keeping its own title does not count as
             ' a duplicate.
             rsCompliment = Conn.Execute("Select ComplimentTitle from CustomerComplimentList where ComplimentTitle='" & FixQuotes(Me.txtComplimetTitle.Text) & "'and ComplimentID<>" & Val(SelectedUnit))

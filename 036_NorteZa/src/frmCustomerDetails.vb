@@ -46,7 +46,7 @@ Public Class frmCustomerDetails
                 MsgBox("Account Number already Exists,Please enter different Account Number", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
             End If
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             ' A keyset cursor with optimistic locking is what allows AddNew and Update on this
             ' recordset.
             rs.Open("Select * from Customers", Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -204,7 +204,7 @@ Public Class frmCustomerDetails
 
     Private Sub FillRecord()
         Try
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             Dim rsN As New ADODB.Recordset
             ' The view exposes some columns under different names from Customers, for example
             ' Address2, and Customer_Type as the type name rather than its id.
@@ -243,7 +243,7 @@ Public Class frmCustomerDetails
 
     Private Sub UpdateRecord()
         Try
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             ' The row is found by Cust_Id, so the account number is written back as it stands even
             ' though its box is disabled in Modify mode.
             rs.Open("Select * from Customers where Cust_Id=" & SelectedID, Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)

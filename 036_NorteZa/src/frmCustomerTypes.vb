@@ -8,7 +8,7 @@ Public Class frmCustomerTypes
         Me.Close()
     End Sub
     Private Sub frmCustomerTypes_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
     End Sub
     Private Sub frmCustomerTypes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If GetBranchCodeDefined() = False Then
@@ -28,7 +28,7 @@ Public Class frmCustomerTypes
 
     Private Sub FillRecord(ByVal SelectedID As Long)
         ' State 1 means open; reopening an open recordset raises an error.
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         ' Cursor type 2 and lock type 3 are the ADO dynamic cursor and optimistic lock, which keep
         ' the recordset editable for Modify.
         rs.Open("Select * from Customer_Types where Customer_TypeId=" & SelectedID & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -72,7 +72,7 @@ Public Class frmCustomerTypes
         Try
             'check for duplicate entry 
 
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             ' Single quotes are doubled so that a name with an apostrophe still matches its stored
             ' row.
             rs = Conn.Execute("Select Customer_Type from Customer_Types where Customer_Type='" & Replace(Trim(txtCustomerType.Text), "'", "''") & "'")
@@ -119,7 +119,7 @@ Public Class frmCustomerTypes
 
             'check for duplicate entry 
 
-            If rs.State = 1 Then rs.Close()
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             ' The form's own row is left out, so saving an unchanged name is not reported as a
             ' duplicate.
             rs = Conn.Execute("Select Customer_Type from Customer_Types where Customer_Type='" & Replace(Trim(txtCustomerType.Text), "'", "''") & "' and Customer_TypeID<>" & SelectedID)

@@ -42,7 +42,7 @@ Public Class frmClockIn
     End Sub
 
     Private Sub frmLogin_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        If Conn.State = 0 Then OpenConnection()
+        If Conn.State = ADODB.ObjectStateEnum.adStateClosed Then OpenConnection()
         GetBranchCodeDefined()
 
         If gHasSwipeFeature Then
@@ -128,7 +128,7 @@ Public Class frmClockIn
 
         Catch
             MsgBox(Err().Description)
-            If SelRS.State <> 0 Then SelRS.Close()
+            If SelRS.State <> ADODB.ObjectStateEnum.adStateClosed Then SelRS.Close()
         End Try
     End Sub
 
