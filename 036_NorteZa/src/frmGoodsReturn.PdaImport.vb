@@ -87,7 +87,7 @@ Partial Public Class frmGoodsReturn
             Next
 
 
-            FillGridAddFromRow(CStr(strSQL), intMax, grdPurchaseOrderList, False, False)
+            FillGridAddFromRow(strSQL, intMax, grdPurchaseOrderList, False, False)
             txtSupplierRef.Text = ""
             txtQty.Text = ""
             lblCaseQty.Text = ""
@@ -138,7 +138,7 @@ Partial Public Class frmGoodsReturn
             arrSplit = Split(cmbSupplierList.Text, "-")
             Dim strSQL As String = "SELECT     '', '' AS SrNo, Central_Product_Code,Product_Description,Supplier_Product_Code,Notes,Physical_Qty,CostPrice,0,LinePrice,Vat_Percentage,LineVAT,LineIncVAT,Supplier_Code From View_GrvProductDtl where Supplier_Code='" & FixQuotes(arrSplit(0)) & "'"
             Dim intMax As Integer = grdPurchaseOrderList.Rows.Count - 1
-            FillGridAddFromRow(CStr(strSQL), intMax, grdPurchaseOrderList, False, False)
+            FillGridAddFromRow(strSQL, intMax, grdPurchaseOrderList, False, False)
             ' The supplier's lines are appended to rows already in the grid, so repeats are
             ' removed afterwards.
             RemoveDuplicateRows()
