@@ -158,14 +158,14 @@ Public Class frmCustomerDetails
         End Try
     End Sub
     ''' <summary>
-    ''' Writes a new customer through its own connection opened with HTC. Returns False on a
+    ''' Writes a new customer through its own connection opened with ConnectionSettings. Returns False on a
     ''' duplicate account number or any error, after showing a message, and True otherwise.
     ''' </summary>
-    Public Function AddNewRecord_New(ByVal HTC As String, ByVal M1 As Boolean) As Boolean
+    Public Function AddNewRecord_New(ByVal ConnectionSettings As String, ByVal IsTillCopy As Boolean) As Boolean
         Try
             AddNewRecord_New = True
             Dim cnn As New ADODB.Connection
-            cnn.Open("Driver={SQL Server};" & HTC)
+            cnn.Open("Driver={SQL Server};" & ConnectionSettings)
             rs = cnn.Execute("Select CUSTOMER_ACNO from Customers where CUSTOMER_ACNO='" & FixQuotes(txtAccNo.Text) & "'")
             If Not rs.EOF Then
                 MsgBox("Account Number already Exists,Please enter different Account Number", MsgBoxStyle.Information, AppTitle)
@@ -175,7 +175,7 @@ Public Class frmCustomerDetails
             If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             rs.Open("Select top 1 * from Customers", cnn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             rs.AddNew()
-            If M1 Then
+            If IsTillCopy Then
                 ' Copies the head office Cust_ID so both databases hold the customer under the
                 ' same ID. DT.Rows(0) throws if head office has no row for this account, and the
                 ' Catch turns that into a False return.
@@ -199,10 +199,10 @@ Public Class frmCustomerDetails
             rs("Customer_DOB").Value = dtp_DOB.Value
             Dim RsType As New ADODB.Recordset
             RsType = cnn.Execute("Select Customer_TypeId from Customer_Types where Customer_Type='" & FixQuotes(cmbCustomerType.Text) & "' and Is_Deleted='N'")
-            ' When M1 is False, an unknown type leaves CUSTOMER_Type unset. When M1 is True, an
+            ' When IsTillCopy is False, an unknown type leaves CUSTOMER_Type unset. When IsTillCopy is True, an
             ' unknown type reaches the read below on EOF, which throws, and the function returns
             ' False.
-            If RsType.EOF AndAlso Not M1 Then
+            If RsType.EOF AndAlso Not IsTillCopy Then
             Else
                 rs("CUSTOMER_Type").Value = RsType![Customer_TypeId].Value
             End If
@@ -218,9 +218,9 @@ Public Class frmCustomerDetails
             rs("CreatedBy").Value = gUserID
             rs("CreatedDateTime").Value = Now
             rs("ModifiedBy").Value = gUserID
-            ' With M1 True the stamp is 1 January 1900 rather than Now. This applies to every till
+            ' With IsTillCopy True the stamp is 1 January 1900 rather than Now. This applies to every till
             ' copy written from cmdSave_Click and AddRecordfromSearchScreen.
-            rs("ModifiedDateTime").Value = IIf(M1, CDate("01/01/1900"), Now)
+            rs("ModifiedDateTime").Value = IIf(IsTillCopy, CDate("01/01/1900"), Now)
             rs("Hear_AboutUs").Value = txtHearAboutUs.Text
             If HasLoyalty = "Yes" Then
                 rs("LoyaltyBarcode").Value = FixQuotes(txtBarcode.Text)
@@ -469,11 +469,11 @@ Public Class frmCustomerDetails
         'Close the Customer detail screen on click of the Close Button
         Me.Close()
     End Sub
-    Private Function UpdateRecord_New(ByVal HTC As String, ByVal M1 As Boolean) As Boolean
+    Private Function UpdateRecord_New(ByVal ConnectionSettings As String, ByVal IsTillCopy As Boolean) As Boolean
         Try
             UpdateRecord_New = True
             Dim cnn As New ADODB.Connection
-            cnn.Open("Driver={SQL Server};" & HTC)
+            cnn.Open("Driver={SQL Server};" & ConnectionSettings)
             ' Looks up by account number, not Cust_Id, and adds a new row when none matches, so
             ' the same call both inserts and updates.
             rs.Open("Select * from Customers where Customer_AcNo='" & FixQuotes(txtAccNo.Text.Trim()) & "'", cnn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -514,8 +514,8 @@ Public Class frmCustomerDetails
             End If
             RsBranch.Close()
             rs("ModifiedBy").Value = gUserID
-            ' As in AddNewRecord_New, M1 True stamps 1 January 1900 instead of Now.
-            rs("ModifiedDateTime").Value = IIf(M1, CDate("01/01/1900"), Now)
+            ' As in AddNewRecord_New, IsTillCopy True stamps 1 January 1900 instead of Now.
+            rs("ModifiedDateTime").Value = IIf(IsTillCopy, CDate("01/01/1900"), Now)
             rs.Update()
             rs.Close()
             UpdateCustomerMedicalHistory()
