@@ -172,10 +172,10 @@ Public Class frmCustomerSalesPayments
     ''' here.
     ''' </summary>
     Private Function ValidateForm() As Boolean
-        Dim Scode As Boolean = True
+        Dim IsValid As Boolean = True
         Dim IsOneItemOnlySelectedForSales As Boolean = False
         If Vldn_CheckNotNull(txtCustomerRef, "Customer") = False Then
-            Scode = False
+            IsValid = False
         Else
             For i As Integer = 1 To grdRemmits.Rows.Count - 1
                 If grdRemmits(i, 10) = True Then
@@ -185,12 +185,12 @@ Public Class frmCustomerSalesPayments
             Next
             If IsOneItemOnlySelectedForSales = False Then
                 MsgBox("Please select atleast one payment", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, AppTitle)
-                Scode = False
+                IsValid = False
             Else
 
             End If
         End If
-        ValidateForm = Scode
+        ValidateForm = IsValid
     End Function
 
 
