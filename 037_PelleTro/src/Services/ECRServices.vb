@@ -384,7 +384,7 @@ Public Class ECRServices
             Dim PortMsg As Byte()
             Dim PortMsgLength As Int32
             Dim PortData() As Byte
-            Dim TagFieldLen1 As Int16
+            Dim TagFieldValue As Int16
 
             ' Start the port to listen for incoming connection
             ServerSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
@@ -439,8 +439,8 @@ Public Class ECRServices
                                 ActiveCnxt = True
                                 ' Unpack PortData TLV fields - one field at a time
                                 PortData = ECRUtil.TLVFieldUnpack(PortData, PortDataBufferLen, TagField, LenField)
-                                TagFieldLen1 = BitConverter.ToInt16(TagField, 0) ' Validate Tag field
-                                If (TagFieldLen1 = 1026) Then
+                                TagFieldValue = BitConverter.ToInt16(TagField, 0) ' Validate Tag field
+                                If (TagFieldValue = 1026) Then
                                     ' Printing Marker (Reverse Printing) 
                                     If BitConverter.ToInt16(LenField, 0) = 4 Then
                                         DisplayPrintMarker(PortData)
