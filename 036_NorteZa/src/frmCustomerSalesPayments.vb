@@ -173,17 +173,17 @@ Public Class frmCustomerSalesPayments
     ''' </summary>
     Private Function ValidateForm() As Boolean
         Dim IsValid As Boolean = True
-        Dim IsOneItemOnlySelectedForSales As Boolean = False
+        Dim IsAnyPaymentSelected As Boolean = False
         If Vldn_CheckNotNull(txtCustomerRef, "Customer") = False Then
             IsValid = False
         Else
             For i As Integer = 1 To grdRemmits.Rows.Count - 1
                 If grdRemmits(i, 10) = True Then
-                    IsOneItemOnlySelectedForSales = True
+                    IsAnyPaymentSelected = True
                     Exit For
                 End If
             Next
-            If IsOneItemOnlySelectedForSales = False Then
+            If IsAnyPaymentSelected = False Then
                 MsgBox("Please select atleast one payment", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, AppTitle)
                 IsValid = False
             Else
