@@ -65,7 +65,7 @@ Public Class frmComplimentReasons
     End Sub
 
     Private Sub frmComplimentReasons_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Conn.State = ConnectionState.Closed Then OpenConnection1(ConnectionStr)
+        If Conn.State = ObjectStateEnum.adStateClosed Then OpenConnection1(ConnectionStr)
         LoadReasons()
         txtReason.Focus()
     End Sub
