@@ -293,7 +293,7 @@ Public Class frmMain
         cmdLoginHistory.CommandText = "Select * from Login_History where User_Id=? and Login_Id=(Select max(Login_Id) from Login_History where User_Id=?)"
         cmdLoginHistory.Parameters.Append(cmdLoginHistory.CreateParameter("UserId1", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, sUserId.Length), sUserId))
         cmdLoginHistory.Parameters.Append(cmdLoginHistory.CreateParameter("UserId2", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, sUserId.Length), sUserId))
-        rsLoginHistory.Open(cmdLoginHistory, , 1, 3)
+        rsLoginHistory.Open(cmdLoginHistory, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rsLoginHistory.EOF Then
             rsLoginHistory.Fields("LogOut_DateTime").Value = Now
             rsLoginHistory.Update()
