@@ -30,7 +30,7 @@ Partial Public Class frmNewAppointment
             Lrec = New ADODB.Recordset
             ' Dynamic cursor (2) with optimistic locking (3) lets the row be edited and saved with
             ' Update.
-            Lrec.Open("Select * from  Appointments_Master where AppointmentID='" & SelectedAppointmentID & "'", Conn, 2, 3)
+            Lrec.Open("Select * from  Appointments_Master where AppointmentID='" & SelectedAppointmentID & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If Lrec.EOF Then
                 'adding
                 Lrec.AddNew()
@@ -120,7 +120,7 @@ Partial Public Class frmNewAppointment
                 Try
                     ' Column 0 holds the existing detail ID; when no row matches, a new ID is
                     ' allocated and reused by this row's sub-services.
-                    lAppDetailRecord.Open("Select * from  Appointments_Detail where Appointment_DtlID=" & CDec(grdMainService.Item(i, 0)), Conn, 2, 3)
+                    lAppDetailRecord.Open("Select * from  Appointments_Detail where Appointment_DtlID=" & CDec(grdMainService.Item(i, 0)), Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     lTotalTreatmentValue = grdMainService.Item(i, 0)
                     If lAppDetailRecord.EOF = True Then
                         lAppDetailRecord.AddNew()
@@ -181,7 +181,7 @@ Partial Public Class frmNewAppointment
                     lStartTimeSplitArr = Split(CurServiceInfoSplitArr(j), "~~~", -1)
 
                     Try
-                        lAppSubDetailRecord.Open("Select * from Appointments_Sub_Detail where Appointment_SubDtlID=" & CDec(lStartTimeSplitArr(13)), Conn, 2, 3)
+                        lAppSubDetailRecord.Open("Select * from Appointments_Sub_Detail where Appointment_SubDtlID=" & CDec(lStartTimeSplitArr(13)), Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         If lAppSubDetailRecord.EOF = True Then
                             lAppSubDetailRecord.AddNew()
                             lAppSubDetailRecord("Appointment_SubDtlID").Value = CDec(GetMaxID("Appointments_Sub_Detail"))
