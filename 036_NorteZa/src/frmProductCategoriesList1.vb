@@ -102,7 +102,7 @@ Public Class frmProductCategoriesList1
                             ' Cursor type 2 and lock type 3 are adOpenDynamic and
                             ' adLockOptimistic. Only EOF is read, so any live row blocks the
                             ' delete.
-                            .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                            .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         End With
                         ' The checks run in order: brands (Level2), then products, then services.
                         ' The first one that finds a non-deleted row shows its message and stops,
@@ -114,7 +114,7 @@ Public Class frmProductCategoriesList1
                         End If
                         Rs.Close()
                         With Rs
-                            .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                            .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         End With
                         If Not Rs.EOF Then
                             MsgBox("Cannot delete this category as it is linked to Products", MsgBoxStyle.Information, AppTitle)
@@ -123,7 +123,7 @@ Public Class frmProductCategoriesList1
                         End If
                         Rs.Close()
                         With Rs
-                            .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                            .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                         End With
                         If Not Rs.EOF Then
                             MsgBox("Cannot delete this category as it is linked to Services", MsgBoxStyle.Information, AppTitle)
@@ -200,7 +200,7 @@ Public Class frmProductCategoriesList1
                 If grdCategoriesList1(grdCategoriesList1.Row, 0) > 0 Then
                     Dim Rs As New ADODB.Recordset
                     With Rs
-                        .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Brands", MsgBoxStyle.Information, AppTitle)
@@ -209,7 +209,7 @@ Public Class frmProductCategoriesList1
                     End If
                     Rs.Close()
                     With Rs
-                        .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Products", MsgBoxStyle.Information, AppTitle)
@@ -218,7 +218,7 @@ Public Class frmProductCategoriesList1
                     End If
                     Rs.Close()
                     With Rs
-                        .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Services", MsgBoxStyle.Information, AppTitle)
@@ -269,7 +269,7 @@ Public Class frmProductCategoriesList1
                     With Rs
                         ' Same reference checks and soft delete as the Delete branch of
                         ' frmCategoryList1Nvgn.
-                        .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Category_Id2 from Product_Categories_Level2 where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Brands", MsgBoxStyle.Information, AppTitle)
@@ -278,7 +278,7 @@ Public Class frmProductCategoriesList1
                     End If
                     Rs.Close()
                     With Rs
-                        .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Central_Product_Code from Product_Master where Is_Deleted='N' and  Category_Id1=" & CLng(grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Products", MsgBoxStyle.Information, AppTitle)
@@ -287,7 +287,7 @@ Public Class frmProductCategoriesList1
                     End If
                     Rs.Close()
                     With Rs
-                        .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, 2, 3)
+                        .Open("Select Service_Code from Services_Master where Is_Deleted='N' and  Category_Id1=" & CLng(Me.grdCategoriesList1(grdCategoriesList1.Row, 0)) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     End With
                     If Not Rs.EOF Then
                         MsgBox("Cannot delete this category as it is linked to Services", MsgBoxStyle.Information, AppTitle)
