@@ -38,9 +38,9 @@ Public Class frmProductCategories3
     ''' </summary>
     Private Sub FillRecord(ByVal CategoryCode As VariantType)
         ' State 1 means open, and an open recordset must be closed before Open is called again.
-        If rsCategory.State = 1 Then rsCategory.Close()
+        If rsCategory.State = ADODB.ObjectStateEnum.adStateOpen Then rsCategory.Close()
         Dim str As String = "SELECT * from ViewCategories123 "
-        rsCategory.Open(str + " where Category_Id3=" & CLng(SelectedCategoryCode) & "", Conn, 2, 3)
+        rsCategory.Open(str + " where Category_Id3=" & CLng(SelectedCategoryCode) & "", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rsCategory.EOF Then
             txtCategoryName.Text = rsCategory.Fields("Category_Name3").Value
             txtCategoryDescription.Text = rsCategory.Fields("Description3").Value
@@ -114,7 +114,7 @@ Public Class frmProductCategories3
             If Not rsGetSubCategory.EOF Then
                 CategoryL2ID = rsGetSubCategory.Fields(0).Value
             End If
-            If rsCategory.State = 1 Then rsCategory.Close()
+            If rsCategory.State = ADODB.ObjectStateEnum.adStateOpen Then rsCategory.Close()
             ' Names need only be unique among non-deleted rows under the same level-2 parent. A
             ' deleted row with the same name does not block the add.
             rsCategory = Conn.Execute("Select Category_Name3 from Product_Categories_Level3 where Category_Name3='" & FixQuotes(txtCategoryName.Text) & "' and Is_Deleted='N' and Category_Id2=" & CategoryL2ID & "")
@@ -155,7 +155,7 @@ Public Class frmProductCategories3
             If Not rsGetSubCategory.EOF Then
                 CategoryL2ID = rsGetSubCategory.Fields(0).Value
             End If
-            If rsCategory.State = 1 Then rsCategory.Close()
+            If rsCategory.State = ADODB.ObjectStateEnum.adStateOpen Then rsCategory.Close()
             ' The record being edited is excluded, so saving it with its own unchanged name is not
             ' reported as a duplicate.
             rsCategory = Conn.Execute("Select Category_Name3 from Product_Categories_Level3 where Category_Name3='" & FixQuotes(txtCategoryName.Text) & "' and Is_Deleted='N' and category_Id3<>" & CLng(SelectedCategoryCode) & "   and Category_Id2=" & CategoryL2ID & "")
