@@ -51,7 +51,7 @@ Partial Public Class frmPurchaseOrderincSuggested
 
             ' This query only provides an updatable recordset for AddNew. The existing row is left
             ' unchanged.
-            Rs.Open("Select Top 1 * from Purchase_Orders", Conn, 2, 3)
+            Rs.Open("Select Top 1 * from Purchase_Orders", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             Rs.AddNew()
 
             Rs("PURCHASE_ID").Value = PurchaseID
@@ -87,7 +87,7 @@ Partial Public Class frmPurchaseOrderincSuggested
             Rs.Close()
             Dim RsOrderDetails As New ADODB.Recordset
 
-            Rs.Open("Select Top 1 * from Purchase_Order_Details", Conn, 2, 3)
+            Rs.Open("Select Top 1 * from Purchase_Order_Details", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
             Dim UnitId As Long
             For i = 1 To grdPurchaseOrderList.Rows.Count - 1
@@ -205,7 +205,7 @@ Partial Public Class frmPurchaseOrderincSuggested
         Try
             Dim rsBrPurchase As New ADODB.Recordset
 
-            rsBrPurchase.Open("Select * from Br_Purchase_Orders", Conn, 2, 3)
+            rsBrPurchase.Open("Select * from Br_Purchase_Orders", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
             Dim PurchaseID As Decimal
 
