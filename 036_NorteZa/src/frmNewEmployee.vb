@@ -105,7 +105,7 @@
                     Exit Function
                 End If
             End If
-            If rsUser.State = 1 Then
+            If rsUser.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rsUser.Close()
             End If
 
@@ -307,7 +307,7 @@
         cmdFingerPrint1.Enabled = True
         cmdFingerPrint2.Enabled = True
         cmdClearFingerPrints.Enabled = True
-        If rsUser.State = 1 Then
+        If rsUser.State = ADODB.ObjectStateEnum.adStateOpen Then
             rsUser.Close()
         End If
         rsUser.Open("Select * from User_Logins where Usr_Code='" & FixQuotes(SelectedUserCode) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -366,7 +366,7 @@
             End If
 
 
-            If rsUser.State = 1 Then
+            If rsUser.State = ADODB.ObjectStateEnum.adStateOpen Then
                 rsUser.Close()
             End If
             rsUser.Open("Select * from User_Logins where Usr_Code='" & FixQuotes(txtUserName.Text) & "'", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
