@@ -4,7 +4,7 @@ Public Class frmOrdersStatus
 
     Private Sub frmOrdersStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ADODB state 0 is closed, so the shared connection is opened only when closed.
-        If Conn.State = 0 Then OpenConnection1(ConnectionStr)
+        If Conn.State = ADODB.ObjectStateEnum.adStateClosed Then OpenConnection1(ConnectionStr)
         DTDate.Value = Today.Date
         ResetGrid()
         LoadOrders("OpenOrders")
