@@ -84,7 +84,7 @@ Public Class frmNameTitles
         End Try
     End Sub
     Private Sub grdTitlesList_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdTitlesList.KeyUp
-        If e.KeyValue = 46 Then
+        If e.KeyValue = Keys.Delete Then
             If grdTitlesList.Row >= 1 Then
                 If grdTitlesList.Row <> grdTitlesList.Rows.Count Then
                     ' The trailing blank row without an Id is the entry row and is kept, so there
