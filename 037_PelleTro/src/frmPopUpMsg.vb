@@ -29,9 +29,9 @@ Public Class frmPopUpMsg
         Try
             ' The wav file must sit in the folder of the executable.
             Dim SoundFileName1 As String = Application.StartupPath & "\ding.wav"
-            ' Flags 0 is SND_SYNC, so this call blocks until the chime ends and the form shows
-            ' only afterwards. Any exception is ignored so the alert still appears.
-            Call PlaySound(SoundFileName1, IntPtr.Zero, 0)
+            ' SND_SYNC makes this call block until the chime ends, so the form shows only
+            ' afterwards. Any exception is ignored so the alert still appears.
+            Call PlaySound(SoundFileName1, IntPtr.Zero, SND_SYNC)
 
         Catch
         End Try
