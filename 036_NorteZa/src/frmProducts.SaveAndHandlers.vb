@@ -15,7 +15,7 @@ Partial Public Class frmProducts
 
     Private Sub FillRecord()
         Dim cmd As New SqlCommand("Select * from Product_Master where Central_Product_Code=@Code")
-        cmd.Parameters.AddWithValue("@Code", CStr(SelectedProductCode))
+        cmd.Parameters.AddWithValue("@Code", SelectedProductCode)
         Dim dt As DataTable = LoadDataTableParameterised(cmd)
         If dt.Rows.Count = 0 Then Exit Sub
         Dim r As DataRow = dt.Rows(0)
