@@ -30,13 +30,13 @@ Partial Public Class frmPaymentForm_1
             cmdNearestValue.Text = Ceiling(gTotalBillAmt)
             cmdExactAmount.Text = gTotalBillAmt
 
-            cmdDeleteItem.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdCash.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdCard.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdCheque.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdCreditCustomer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdBankTransfer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
-            cmdVoucher.ForeColor = System.Drawing.Color.FromArgb(CType(CType(61, Byte), Integer), CType(CType(117, Byte), Integer), CType(CType(177, Byte), Integer))
+            cmdDeleteItem.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdCash.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdCard.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdCheque.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdCreditCustomer.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdBankTransfer.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
+            cmdVoucher.ForeColor = System.Drawing.Color.FromArgb(61, 117, 177)
 
             cmdExactAmount.BackColor = Color.Green
             cmdExactAmount.ForeColor = Color.White
