@@ -228,7 +228,7 @@ Partial Public Class frmMain
 
     Private Sub mnuRooms_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRooms.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Rooms")
+        i.TableLinked = "Rooms"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
@@ -279,35 +279,35 @@ Partial Public Class frmMain
 
     Private Sub mnuSubTaxLevels_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSubTaxLevels.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("SubTaxLevels")
+        i.TableLinked = "SubTaxLevels"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
 
     Private Sub mnuProductPerUnitDefinition_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductPerUnitDefinition.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Product Per Unit Definition")
+        i.TableLinked = "Product Per Unit Definition"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
 
     Private Sub mnuPayPointDescriptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPayPointDescriptions.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Pay Point Descriptions")
+        i.TableLinked = "Pay Point Descriptions"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
 
     Private Sub mnuPayZoneDescriptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPayZoneDescriptions.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Pay Zone Descriptions")
+        i.TableLinked = "Pay Zone Descriptions"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
 
     Private Sub mnuItemFaultyReasons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuItemFaultyReasons.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Item Faulty Reasons")
+        i.TableLinked = "Item Faulty Reasons"
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub

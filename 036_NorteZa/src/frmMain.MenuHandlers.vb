@@ -257,7 +257,7 @@ Partial Public Class frmMain
         Dim i As New frmGeneralReasonList()
         ' One list form serves several lookup lists; TableLinked picks which one. It is set before
         ' Show so it is in place when the form's Load event runs on first Show.
-        i.TableLinked = CStr("Non Inventory Based Reason List")
+        i.TableLinked = "Non Inventory Based Reason List"
 
         i.MdiParent = NewMainScreen
         i.Show()
@@ -270,7 +270,7 @@ Partial Public Class frmMain
 
     Private Sub mnu_DiscountReasonLists_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_DiscountReasonLists.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Discount Reason List")
+        i.TableLinked = "Discount Reason List"
 
         i.MdiParent = NewMainScreen
         i.Show()
@@ -417,21 +417,21 @@ Partial Public Class frmMain
         ' other way round. Either order works as long as both are set before Show.
         Dim i As New frmGeneralReasonList()
         i.MdiParent = NewMainScreen
-        i.TableLinked = CStr("Products Sizes List")
+        i.TableLinked = "Products Sizes List"
         i.Show()
     End Sub
 
     Private Sub mnuProductColors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductColors.Click
         Dim i As New frmGeneralReasonList()
         i.MdiParent = NewMainScreen
-        i.TableLinked = CStr("Products Colors List")
+        i.TableLinked = "Products Colors List"
         i.Show()
     End Sub
 
     Private Sub mnuProductFittingsList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuProductFittingsList.Click
         Dim i As New frmGeneralReasonList()
         i.MdiParent = NewMainScreen
-        i.TableLinked = CStr("Products Fittings List")
+        i.TableLinked = "Products Fittings List"
         i.Show()
 
     End Sub
@@ -490,7 +490,7 @@ Partial Public Class frmMain
 
     Private Sub mnuDeliveryGroups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeliveryGroups.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Delivery Grouping")
+        i.TableLinked = "Delivery Grouping"
 
         i.MdiParent = NewMainScreen
         i.Show()
@@ -510,14 +510,14 @@ Partial Public Class frmMain
     End Sub
     Private Sub mnuDefaultMiscellaneousDescriptioonsNonVAT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Default Miscellaneous Descriptions Non Vat")
+        i.TableLinked = "Default Miscellaneous Descriptions Non Vat"
 
         i.MdiParent = NewMainScreen
         i.Show()
     End Sub
     Private Sub mnuDefaultMiscellaneousDescriptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Default Miscellaneous Descriptions")
+        i.TableLinked = "Default Miscellaneous Descriptions"
 
         i.MdiParent = NewMainScreen
         i.Show()
@@ -541,7 +541,7 @@ Partial Public Class frmMain
     Private Sub mnuPettyCashReasonsList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPettyCashReasonsList.Click
 
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Petty Cash Reasons List")
+        i.TableLinked = "Petty Cash Reasons List"
 
         i.MdiParent = NewMainScreen
         i.Show()
@@ -550,7 +550,7 @@ Partial Public Class frmMain
 
     Private Sub mnuPayOutDescriptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPayOutDescriptions.Click
         Dim i As New frmGeneralReasonList()
-        i.TableLinked = CStr("Pay Out Descriptions")
+        i.TableLinked = "Pay Out Descriptions"
 
         i.MdiParent = NewMainScreen
         i.Show()
