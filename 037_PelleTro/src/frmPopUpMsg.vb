@@ -28,10 +28,9 @@ Public Class frmPopUpMsg
     Sub PlaySound1()
         Try
             ' The wav file must sit in the folder of the executable.
-            Dim SoundFileName1 As String = Application.StartupPath & "\ding.wav"
             ' SND_SYNC makes this call block until the chime ends, so the form shows only
             ' afterwards. Any exception is ignored so the alert still appears.
-            Call PlaySound(SoundFileName1, IntPtr.Zero, SND_SYNC)
+            Call PlaySound(Application.StartupPath & "\ding.wav", IntPtr.Zero, SND_SYNC)
 
         Catch
         End Try
