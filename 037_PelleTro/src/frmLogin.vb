@@ -325,8 +325,7 @@ Public Class frmLogin
 
 
             End If
-            Dim fileName As String = Application.StartupPath & "\Images\login.png"
-            Dim img As New Bitmap(fileName)
+            Dim img As New Bitmap(Application.StartupPath & "\Images\login.png")
 
             Dim ratio As Decimal = 1
             If Panel1.Top < img.Height Then
