@@ -380,8 +380,7 @@ Partial Public Class frmMain
         Dim dlg As New OpenFileDialog
         dlg.Filter = "Text files (*.txt;*.csv)|*.txt;*.csv|All files (*.*)|*.*"
         If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-        Dim UploadID As Integer = LoadDataFromHandHeld(dlg.FileName)
-        MsgBox("Handheld file uploaded as Upload No " & UploadID, MsgBoxStyle.Information, AppTitle)
+        MsgBox("Handheld file uploaded as Upload No " & LoadDataFromHandHeld(dlg.FileName), MsgBoxStyle.Information, AppTitle)
     End Sub
 
     ''' <summary>
