@@ -36,8 +36,7 @@ Public Class frmProductCategories2
             intialiseAdd()
 
         ElseIf Mode = "Modify" Then
-            Dim sqlstr As String = "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1"
-            FillCombo(cmbCategoryLevel1, sqlstr)
+            FillCombo(cmbCategoryLevel1, "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1")
             FillRecord(SelectedCategoryCode)
             cmbCategoryLevel1.Focus()
         End If
@@ -53,8 +52,7 @@ Public Class frmProductCategories2
             End If
         Next
 
-        Dim sqlstr As String = "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1"
-        FillCombo(cmbCategoryLevel1, sqlstr)
+        FillCombo(cmbCategoryLevel1, "Select Distinct(Category_Name1) from Product_Categories_Level1 where Is_Deleted='N' and IsProduct=1")
         txtCategoryName.Focus()
     End Sub
 
