@@ -126,9 +126,7 @@ Partial Public Class frmProducts_sizes
 
             ' The two subqueries take only the first Product_Master row per variant for
             ' subcategory and non-stockable flag.
-            Dim strcatl As String = "SELECT *,(select Top 1 SubCategoryID from Product_Master where Product_Master.Central_Product_Code=View_ProductSizes_Details.Central_Product_Code) as SubCategoryID,(select Top 1 NonStockableItem from Product_Master where Product_Master.Central_Product_Code=View_ProductSizes_Details.Central_Product_Code) as NonStockableItem from View_ProductSizes_Details "
-
-            SQL = strcatl
+            SQL = "SELECT *,(select Top 1 SubCategoryID from Product_Master where Product_Master.Central_Product_Code=View_ProductSizes_Details.Central_Product_Code) as SubCategoryID,(select Top 1 NonStockableItem from Product_Master where Product_Master.Central_Product_Code=View_ProductSizes_Details.Central_Product_Code) as NonStockableItem from View_ProductSizes_Details "
 
             rsProduct.Open(SQL & " where MainProductCode='" & FixQuotes(SelectedProductCode) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
