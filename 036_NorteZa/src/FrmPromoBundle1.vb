@@ -904,8 +904,7 @@ Public Class FrmPromoBundle1
             ' products remain.
             C1FlexGrid3.Rows.Count = 1
             Dim rs As ADODB.Recordset = New ADODB.Recordset
-            Dim str As String = "SELECT DISTINCT(Central_Product_Code),'' as SrNo,Central_Product_Code,Product_Name,Price from ViewProductsLinktoPricing where Central_Product_Code in (" & QuotedCodeList(productsfrom1) & ") Order By Product_Name"
-            rs.Open(str, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+            rs.Open("SELECT DISTINCT(Central_Product_Code),'' as SrNo,Central_Product_Code,Product_Name,Price from ViewProductsLinktoPricing where Central_Product_Code in (" & QuotedCodeList(productsfrom1) & ") Order By Product_Name", Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If Not rs.EOF Then
                 Dim index2 As Integer
                 Dim p As Integer
