@@ -28,7 +28,7 @@ Partial Public Class frmProducts
                         ' checks it, so one save produces one master row however many fields
                         ' differ.
                         If lMaxLogId = 0 Then
-                            UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                            UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                         End If
 
                         ' The detail is written with whatever id lMaxLogId holds after the master
@@ -48,7 +48,7 @@ Partial Public Class frmProducts
             End If
             If lArrTag(1) <> "" And lArrTag(1) <> lStrValue Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), lStrValue)
             End If
@@ -61,7 +61,7 @@ Partial Public Class frmProducts
             End If
             If lArrTag(1) <> "" And lArrTag(1) <> lStrValue Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), lStrValue)
             End If
@@ -69,7 +69,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbCategoryLevel1.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbCategoryLevel1.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbCategoryLevel1.Text)
             End If
@@ -77,7 +77,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbCategoryLevel2.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbCategoryLevel2.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbCategoryLevel2.Text)
             End If
@@ -85,7 +85,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbCategoryLevel3.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbCategoryLevel3.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbCategoryLevel3.Text)
             End If
@@ -93,7 +93,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbCategoryLevel4.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbCategoryLevel4.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbCategoryLevel4.Text)
             End If
@@ -101,7 +101,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbUnitOfSale.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbUnitOfSale.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbUnitOfSale.Text)
             End If
@@ -109,7 +109,7 @@ Partial Public Class frmProducts
             lArrTag = Split(cmbVatPercentage.Tag, "¬~¬!")
             If lArrTag(1) <> "" And lArrTag(1) <> cmbVatPercentage.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), cmbVatPercentage.Text)
             End If
@@ -119,7 +119,7 @@ Partial Public Class frmProducts
             ' from blank is also logged.
             If lArrTag(1) <> txtCostPrice.Text Then
                 If lMaxLogId = 0 Then
-                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                 End If
                 UpdateLogDetail(lMaxLogId, lArrTag(0), lArrTag(1), txtCostPrice.Text)
             End If
@@ -144,7 +144,7 @@ Partial Public Class frmProducts
                                 If Not IsDBNull(RsVendors.Fields(j).Value) Then
                                     If RsVendors.Fields(j).Value <> .Item(x, j) Then
                                         If lMaxLogId = 0 Then
-                                            UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                            UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                         End If
                                         UpdateLogDetail(lMaxLogId, .Item(0, j), RsVendors.Fields(j).Value, .Item(x, j))
                                     End If
@@ -152,7 +152,7 @@ Partial Public Class frmProducts
                                     If Not IsDBNull(.Item(x, j)) Then
                                         If Len(.Item(x, j)) > 0 Then
                                             If lMaxLogId = 0 Then
-                                                UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                                UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                             End If
                                             UpdateLogDetail(lMaxLogId, .Item(0, j), "", .Item(x, j))
                                         End If
@@ -169,7 +169,7 @@ Partial Public Class frmProducts
                             If (j <> 8) And (j <> 10) And (j <> 13 Or SHOWRECOMMENDEDRETAILPRICE = "Yes") Then
                                 If Not IsDBNull(.Item(x, j)) And Len(.Item(x, j)) > 0 Then
                                     If lMaxLogId = 0 Then
-                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                     End If
                                     UpdateLogDetail(lMaxLogId, .Item(0, j), "", .Item(x, j))
                                 End If
@@ -195,14 +195,14 @@ Partial Public Class frmProducts
                             If Not IsDBNull(RsVendors.Fields(j).Value) Then
                                 If RsVendors.Fields(j).Value <> .Item(x, j) Then
                                     If lMaxLogId = 0 Then
-                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                     End If
                                     UpdateLogDetail(lMaxLogId, .Item(0, j) & " @ " & CStr(RsVendors.Fields(2).Value), RsVendors.Fields(j).Value, .Item(x, j))
                                 End If
                             Else
                                 If (Not IsDBNull(.Item(x, j))) And Len(.Item(x, j)) > 0 Then
                                     If lMaxLogId = 0 Then
-                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                        UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                     End If
                                     UpdateLogDetail(lMaxLogId, .Item(0, j) & " @ " & CStr(RsVendors.Fields(2).Value), "", .Item(x, j))
                                 End If
@@ -213,7 +213,7 @@ Partial Public Class frmProducts
                         For i = 2 To .Cols.Count - 1
                             If Not IsDBNull(.Item(x, i)) And Len(.Item(x, i)) > 0 Then
                                 If lMaxLogId = 0 Then
-                                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", CStr(txtCentralProductCode.Text))
+                                    UpdateLogMaster("Modified", "Product_Master", "Central_Product_Code", txtCentralProductCode.Text)
                                 End If
                                 ' For a new row the quantity comes from grid column 2, because no
                                 ' stored row exists.
