@@ -245,8 +245,8 @@ Partial Public Class frmSales_V1_EV
                 Dim rpShift, rpPay As ADODB.Recordset
                 rpShift = New ADODB.Recordset
                 rpPay = New ADODB.Recordset
-                rpShift.Open("Select top 1 * from Sales_Payment_Master", Conn, 2, 3)
-                rpPay.Open("Select top 1 * from Sales_Payment_Details", Conn, 2, 3)
+                rpShift.Open("Select top 1 * from Sales_Payment_Master", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                rpPay.Open("Select top 1 * from Sales_Payment_Details", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                 rpShift.AddNew()
                 Dim pay_id As Decimal = GetMaxID("Sales_Payment_Master")
                 rpShift.Fields("Payment_Id").Value = pay_id
