@@ -119,9 +119,9 @@ Partial Public Class frmSales
 
         If miscPrice > 0 Then
             If DisableCashRegister Then
-                miscPrice = FormatNumber(CDec(miscPrice), 2)
+                miscPrice = FormatNumber(miscPrice, 2)
             Else
-                miscPrice = FormatNumber(CDec(miscPrice / 100), 2)
+                miscPrice = FormatNumber(miscPrice / 100, 2)
             End If
         End If
 
@@ -332,12 +332,12 @@ Partial Public Class frmSales
         centralProductCode = lblWeightItemProductDescription.Tag
         weightProductDescr = lblWeightItemProductDescription.Text
 
-        If Len(weightProductDescr) > 0 And Len(centralProductCode) > 0 And getDecimalValue(CType(weightProductWt, Object)) > 0 Then
+        If Len(weightProductDescr) > 0 And Len(centralProductCode) > 0 And getDecimalValue(weightProductWt) > 0 Then
             Quantity = 1
             weightProductDescr = weightProductDescr & " (" & lblWeightItemWeight.Text & "kg @ £" & lblWeightItemUnitPrice.Text & "/kg)"
             weightRowNum = GetEmptyRowNumber()
             str = "Select '" & FixQuotes(centralProductCode) & "','','WeightProduct','" & FixQuotes(weightProductDescr) &
- "','Each','1'," & CDec(getDecimalValue(lblWeightItemTotalPrice.Text)).ToString(CultureInfo.InvariantCulture) & ",'','','','','','','',0,'','','',0," & CDec(getDecimalValue(CType(weightProductWt, Object))).ToString(CultureInfo.InvariantCulture)
+ "','Each','1'," & getDecimalValue(lblWeightItemTotalPrice.Text).ToString(CultureInfo.InvariantCulture) & ",'','','','','','','',0,'','','',0," & getDecimalValue(weightProductWt).ToString(CultureInfo.InvariantCulture)
             FillGridAddFromRow(str, weightRowNum, grdSales, False, "")
             RowNum = weightRowNum
             AddRow()

@@ -47,7 +47,7 @@ Partial Public Class frmSales
 
             SalesOrderId = CDec(TillID & GetMaxID("Sales_Mst"))
 
-            gLastTransactionId = CDec(SalesOrderId)
+            gLastTransactionId = SalesOrderId
 
             VatcodeFilter = Split(cmbTherapistLinkedToSales.Text, "-")
 
@@ -216,7 +216,7 @@ Partial Public Class frmSales
                         If InStr(LoyalPtsExcludeCodes, getStringValue(grdSales.Item(II, 0), True), CompareMethod.Text) > 0 Then
 
 
-                            LoyalityPoints = CDec(LoyalityPoints + Math.Abs(CDec(NonStockableItemCalc)))
+                            LoyalityPoints = LoyalityPoints + Math.Abs(NonStockableItemCalc)
 
                         End If
 
@@ -387,7 +387,7 @@ Partial Public Class frmSales
                 Conn.Execute("Update Appointments_Sub_Detail set ActullayServedBy='" & FixQuotes_getstingval(gAppointmentSubDtl_ServedBy) & "',ServiceStatus='" & FixQuotes_getstingval(gAppointmentSubDtlID_Status) & "' where Appointment_SubDtlID=" & getDecimalValue(gAppointmentSubDtlID))
 
             End If
-            If CDec(SalesOrderId) = 0 Then
+            If SalesOrderId = 0 Then
 
                 Call IntialiseNewOrder()
                 Return
