@@ -334,7 +334,7 @@ Partial Public Class frmSales_V1
         Try
             ' The deposit is taken off the combined nett. A deposit larger than the basket gives a
             ' negative amount to pay.
-            lblNettAmounttoPay.Text = CDec(CDec(lblServicesNett.Text) + CDec(lblProductsNett.Text)) - CDec(lblDeposit.Text)
+            lblNettAmounttoPay.Text = CDec(lblServicesNett.Text) + CDec(lblProductsNett.Text) - CDec(lblDeposit.Text)
             cmdExactValue.Text = FormatNumber(lblNettAmounttoPay.Text, 2, , , False)
             ' This rounds up to the next whole unit, so 12.01 gives 13 and 12.00 stays 12.
             cmdNearestValue.Text = Math.Ceiling(CDec(lblNettAmounttoPay.Text))
