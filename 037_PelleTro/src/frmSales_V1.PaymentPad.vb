@@ -60,13 +60,13 @@ Partial Public Class frmSales_V1
     End Sub
 
     Private Sub AddWeightItemLine()
-        Dim minus As Decimal = getDecimalValue(lblWeightItemWeight.Text)
+        Dim weight As Decimal = getDecimalValue(lblWeightItemWeight.Text)
         Quantity = 1
         Dim CentralProductCode As String = lblWeightItemProductDescription.Tag
         Dim ProductDescription As String = lblWeightItemProductDescription.Text
         Dim RowNumber As Integer
 
-        If getDecimalValue(minus) = 0 Then
+        If getDecimalValue(weight) = 0 Then
             DialogScreen("Please check weight")
             txtProductCode.Text = ""
             txtProductCode.Focus()
@@ -76,7 +76,7 @@ Partial Public Class frmSales_V1
 
         ' Negative weights pass the zero check above but fail this test, so no line is added and
         ' no message is shown. A product code and description are also required.
-        If Len(ProductDescription) > 0 And Len(CentralProductCode) > 0 And getDecimalValue(minus) > 0 Then
+        If Len(ProductDescription) > 0 And Len(CentralProductCode) > 0 And getDecimalValue(weight) > 0 Then
             Quantity = 1
             ' The weight and unit price go into the description, e.g. "Item (0.450kg @ £3.20/kg)".
             ' The line quantity stays 1 and the price is the precomputed total.
@@ -86,7 +86,7 @@ Partial Public Class frmSales_V1
 
             ' Values are positional. The total is inserted unquoted as the line price, and the raw
             ' weight is the last value.
-            str = "Select '" & FixQuotes(CentralProductCode) & "','','WeightProduct','" & FixQuotes(ProductDescription) & "','Each','1'," & FormatNumber(getDecimalValue(lblWeightItemTotalPrice.Text), 2, , , TriState.False) & ",'','','','','','','',0,'','','',0," & getDecimalValue(minus)
+            str = "Select '" & FixQuotes(CentralProductCode) & "','','WeightProduct','" & FixQuotes(ProductDescription) & "','Each','1'," & FormatNumber(getDecimalValue(lblWeightItemTotalPrice.Text), 2, , , TriState.False) & ",'','','','','','','',0,'','','',0," & getDecimalValue(weight)
             FillGridAddFromRow(str, RowNumber, grdSales, False, "")
             RowNum = RowNumber
             AddRow()
