@@ -258,14 +258,14 @@ Partial Public Class frmSales
             If grdSales.Rows.Count >= 2 And CStr(grdSales(grdSales.Rows.Count - 1, 0)) <> vbNullString Then
                 ' The price is read before quantity is written. Example: 2.50 at quantity 4 gives
                 ' a line total of 10.00.
-                Dim irice As Decimal = grdSales(RowNum, 6)
+                Dim UnitPrice As Decimal = grdSales(RowNum, 6)
                 If Len(Trim(txtQty.Text)) > 0 Then
                     grdSales(RowNum, 5) = Quantity
                     grdSales(RowNum, 6) = grdSales(RowNum, 6)
                 Else
                     grdSales(RowNum, 5) = 1
                 End If
-                grdSales(RowNum, 9) = irice * Quantity
+                grdSales(RowNum, 9) = UnitPrice * Quantity
                 txtProductCode.Text = ""
                 txtQty.Text = 1
                 txtProductCode.Focus()
