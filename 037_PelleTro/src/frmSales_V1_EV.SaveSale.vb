@@ -242,38 +242,38 @@ Partial Public Class frmSales_V1_EV
 
             '03-Sep-2013
             If Len(lblAddress.Tag) > 0 And gTotalExcludingCredit > 0 Then
-                Dim rpShift, rpPay As ADODB.Recordset
-                rpShift = New ADODB.Recordset
-                rpPay = New ADODB.Recordset
-                rpShift.Open("Select top 1 * from Sales_Payment_Master", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-                rpPay.Open("Select top 1 * from Sales_Payment_Details", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-                rpShift.AddNew()
+                Dim recPayMaster, recPayDetail As ADODB.Recordset
+                recPayMaster = New ADODB.Recordset
+                recPayDetail = New ADODB.Recordset
+                recPayMaster.Open("Select top 1 * from Sales_Payment_Master", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                recPayDetail.Open("Select top 1 * from Sales_Payment_Details", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                recPayMaster.AddNew()
                 Dim pay_id As Decimal = GetMaxID("Sales_Payment_Master")
-                rpShift.Fields("Payment_Id").Value = pay_id
-                rpShift.Fields("PaymentType").Value = "Invoice"
-                rpShift.Fields("Payment_Amount").Value = gTotalExcludingCredit
-                rpShift.Fields("TillNo").Value = Appinfo(4)
-                rpShift.Fields("Payment_Date").Value = Date.Now
-                rpShift.Fields("Payment_UserId").Value = gUserID
-                rpShift.Fields("Notes").Value = ""
-                rpShift.Fields("DiscountPayment_ID").Value = 0
-                rpShift.Fields("Customer_AccNo").Value = lblAddress.Tag
-                rpShift.Fields("Br_Code").Value = gBranchCode
-                rpShift.Update()
-                rpPay.AddNew()
-                rpPay.Fields("Sales_Payment_MasterID").Value = pay_id
-                rpPay.Fields("Payment_Amount").Value = gTotalExcludingCredit
-                rpPay.Fields("SalesType").Value = "Invoice Payment"
-                rpPay.Fields("Sales_Ref").Value = i
-                rpPay.Fields("Appointment_Ref").Value = CDec(AppointmentID)
-                rpPay.Fields("InvoiceAmount").Value = PayTotalBillAmt
-                rpPay.Fields("Already_PaidAmount").Value = CDec(lblDeposit.Text)
-                rpPay.Fields("InvoicedDate").Value = Date.Now
-                rpPay.Update()
-                rpPay.Close()
-                rpShift.Close()
-                rpPay = Nothing
-                rpShift = Nothing
+                recPayMaster.Fields("Payment_Id").Value = pay_id
+                recPayMaster.Fields("PaymentType").Value = "Invoice"
+                recPayMaster.Fields("Payment_Amount").Value = gTotalExcludingCredit
+                recPayMaster.Fields("TillNo").Value = Appinfo(4)
+                recPayMaster.Fields("Payment_Date").Value = Date.Now
+                recPayMaster.Fields("Payment_UserId").Value = gUserID
+                recPayMaster.Fields("Notes").Value = ""
+                recPayMaster.Fields("DiscountPayment_ID").Value = 0
+                recPayMaster.Fields("Customer_AccNo").Value = lblAddress.Tag
+                recPayMaster.Fields("Br_Code").Value = gBranchCode
+                recPayMaster.Update()
+                recPayDetail.AddNew()
+                recPayDetail.Fields("Sales_Payment_MasterID").Value = pay_id
+                recPayDetail.Fields("Payment_Amount").Value = gTotalExcludingCredit
+                recPayDetail.Fields("SalesType").Value = "Invoice Payment"
+                recPayDetail.Fields("Sales_Ref").Value = i
+                recPayDetail.Fields("Appointment_Ref").Value = CDec(AppointmentID)
+                recPayDetail.Fields("InvoiceAmount").Value = PayTotalBillAmt
+                recPayDetail.Fields("Already_PaidAmount").Value = CDec(lblDeposit.Text)
+                recPayDetail.Fields("InvoicedDate").Value = Date.Now
+                recPayDetail.Update()
+                recPayDetail.Close()
+                recPayMaster.Close()
+                recPayDetail = Nothing
+                recPayMaster = Nothing
             End If
 
 
