@@ -434,36 +434,36 @@ Partial Public Class frmSales
             End If
 
             If Len(lblAddress.Tag) > 0 And gTotalExcludingCredit > 0 Then
-                Dim recSales, recSalesPaym As New ADODB.Recordset
-                recSales.Open("Select top 1 * from Sales_Payment_Master", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-                recSalesPaym.Open("Select top 1 * from Sales_Payment_Details", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-                recSales.AddNew()
+                Dim recPayMaster, recPayDetail As New ADODB.Recordset
+                recPayMaster.Open("Select top 1 * from Sales_Payment_Master", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                recPayDetail.Open("Select top 1 * from Sales_Payment_Details", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                recPayMaster.AddNew()
                 Dim Sales_Payment_MasterID As Decimal = CDec(GetMaxID("Sales_Payment_Master"))
-                recSales.Fields("Payment_Id").Value = Sales_Payment_MasterID
-                recSales.Fields("PaymentType").Value = "Invoice"
-                recSales.Fields("Payment_Amount").Value = gTotalExcludingCredit
-                recSales.Fields("TillNo").Value = Appinfo(4)
-                recSales.Fields("Payment_Date").Value = Date.Now
-                recSales.Fields("Payment_UserId").Value = gUserID
-                recSales.Fields("Notes").Value = ""
-                recSales.Fields("DiscountPayment_ID").Value = 0
-                recSales.Fields("Customer_AccNo").Value = lblAddress.Tag
-                recSales.Fields("Br_Code").Value = gBranchCode
-                recSales.Update()
-                recSalesPaym.AddNew()
-                recSalesPaym.Fields("Sales_Payment_MasterID").Value = Sales_Payment_MasterID
-                recSalesPaym.Fields("Payment_Amount").Value = gTotalExcludingCredit
-                recSalesPaym.Fields("SalesType").Value = "Invoice Payment"
-                recSalesPaym.Fields("Sales_Ref").Value = SalesOrderId
-                recSalesPaym.Fields("Appointment_Ref").Value = CDec(AppointmentID)
-                recSalesPaym.Fields("InvoiceAmount").Value = PayTotalBillAmt
-                recSalesPaym.Fields("Already_PaidAmount").Value = CDec(lblDeposit.Text)
-                recSalesPaym.Fields("InvoicedDate").Value = Date.Now
-                recSalesPaym.Update()
-                recSalesPaym.Close()
-                recSales.Close()
-                recSalesPaym = Nothing
-                recSales = Nothing
+                recPayMaster.Fields("Payment_Id").Value = Sales_Payment_MasterID
+                recPayMaster.Fields("PaymentType").Value = "Invoice"
+                recPayMaster.Fields("Payment_Amount").Value = gTotalExcludingCredit
+                recPayMaster.Fields("TillNo").Value = Appinfo(4)
+                recPayMaster.Fields("Payment_Date").Value = Date.Now
+                recPayMaster.Fields("Payment_UserId").Value = gUserID
+                recPayMaster.Fields("Notes").Value = ""
+                recPayMaster.Fields("DiscountPayment_ID").Value = 0
+                recPayMaster.Fields("Customer_AccNo").Value = lblAddress.Tag
+                recPayMaster.Fields("Br_Code").Value = gBranchCode
+                recPayMaster.Update()
+                recPayDetail.AddNew()
+                recPayDetail.Fields("Sales_Payment_MasterID").Value = Sales_Payment_MasterID
+                recPayDetail.Fields("Payment_Amount").Value = gTotalExcludingCredit
+                recPayDetail.Fields("SalesType").Value = "Invoice Payment"
+                recPayDetail.Fields("Sales_Ref").Value = SalesOrderId
+                recPayDetail.Fields("Appointment_Ref").Value = CDec(AppointmentID)
+                recPayDetail.Fields("InvoiceAmount").Value = PayTotalBillAmt
+                recPayDetail.Fields("Already_PaidAmount").Value = CDec(lblDeposit.Text)
+                recPayDetail.Fields("InvoicedDate").Value = Date.Now
+                recPayDetail.Update()
+                recPayDetail.Close()
+                recPayMaster.Close()
+                recPayDetail = Nothing
+                recPayMaster = Nothing
             End If
 
             If HasLoyalty = "Yes" Then
