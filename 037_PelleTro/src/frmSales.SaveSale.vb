@@ -53,9 +53,9 @@ Partial Public Class frmSales
 
 
             Try
-                Dim DiscouStrir As Decimal = 0
-                DiscouStrir = ((((CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)) * CDec(lblProducts_OverallDiscount.Text)) / 100))
-                DiscouStrir = ((getDecimalValue((lblProductsTotal.Text)) - CDec(lblProducts_LineDiscount.Text)) - getDecimalValue(lblProductsNett.Text))
+                Dim ProductsOverallDiscountAmount As Decimal = 0
+                ProductsOverallDiscountAmount = ((((CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)) * CDec(lblProducts_OverallDiscount.Text)) / 100))
+                ProductsOverallDiscountAmount = ((getDecimalValue((lblProductsTotal.Text)) - CDec(lblProducts_LineDiscount.Text)) - getDecimalValue(lblProductsNett.Text))
 
                 ExcuteQry_SqlConn_Scalar("Insert into Sales_mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,DeliveryAmount," &
                                          "DeliveryAddressSameAsCustomerAddress,Delivery_Title,Delivery_FirstName," &
@@ -80,7 +80,7 @@ Partial Public Class frmSales
                                          PayTotalBillAmt + CDec(lblDeposit.Text) & "," & _
                                          CDec(lblDeposit.Text) + PayPaidAmt & "," & _
                                          PaymentChange & "," & AppointmentID & "," & _
-                                         DiscouStrir & "," & _
+                                         ProductsOverallDiscountAmount & "," & _
                                          lblProducts_OverallDiscount.Text & ",'" & _
                                          FixQuotes(lblProducts_OverallDiscount.Tag) & "'," & _
                                          lblProducts_LineDiscount.Text & "," & _

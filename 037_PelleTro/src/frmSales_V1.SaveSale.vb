@@ -33,7 +33,7 @@ Partial Public Class frmSales_V1
             Dim Weight As Decimal
             Dim CostPriceFromMaster As Decimal
             Dim dt As DataTable
-            Dim cashbackvalue As Decimal
+            Dim ProductsOverallDiscountAmount As Decimal
             Dim PreviousPointsBeforeInvoice As Decimal
             rs = New ADODB.Recordset
             a = 0
@@ -62,13 +62,13 @@ Partial Public Class frmSales_V1
             TherapistAssigned = Split(cmbTherapistLinkedToSales.Text, "-")
             Try
                 '>>>>>========Adding Master Info 
-                cashbackvalue = 0
-                cashbackvalue = ((CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)) * CDec(lblProducts_OverallDiscount.Text)) / 100
-                cashbackvalue = getDecimalValue(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text) - getDecimalValue(lblProductsNett.Text)
+                ProductsOverallDiscountAmount = 0
+                ProductsOverallDiscountAmount = ((CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)) * CDec(lblProducts_OverallDiscount.Text)) / 100
+                ProductsOverallDiscountAmount = getDecimalValue(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text) - getDecimalValue(lblProductsNett.Text)
                 ExcuteQry_SqlConn_Scalar("Insert into Sales_mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,DeliveryAmount,DeliveryAddressSameAsCustomerAddress,Delivery_Title,Delivery_FirstName,Delivery_LastName,Delivery_CompanyName,Delivery_AddressLine1,Delivery_Town,Delivery_County,Delivery_Postcode,Sales_Type,vat_Percentage,Cust_Id,DeliveryType,DeliveryDate,ReceiptDisplay,TotalBillAmount,PaidAmount,Change,AppointmentID,Products_OverallDiscountAmount,Products_OverallDiscountPercentage,Products_ReasonForOverallDiscount,Products_OverallUserLineDiscountAmt,Services_OverallDiscountAmount,Services_ReasonForOverallDiscount,Services_OverallUserLineDiscountAmt,NumberOfItems,Br_Code,ZeroRatedVat,DeliveryPhoneNo,Gratuity,ActuallyPaidExcludingCredit,gratuity_To_Employee,isgiftcard) values (" & getDecimalValue(LastTranTotalID) & ",getdate(),'" & lblTillNo.Text & "','" & gUserID & "'," & PaymentDeliveryCharges & ",'" & DeliveryAddressSameAsCustomerAddress & _
                 "','" & FixQuotes(PayDeliveryToTitle) & "','" & FixQuotes(PayDeliveryFirstName) & "','" & FixQuotes(PayDeliveryLastName) & _
                 "','" & FixQuotes(PayDeliveryCompany) & "','" & FixQuotes(PayDeliveryAddress) & "','" & FixQuotes(PayDeliveryTown) & "','" & FixQuotes(PayDeliveryCounty) & "','" & FixQuotes(PayDeliveryPostCode) & "','" & TypeOfCustomer & "'," & StandardVATPercentage & ",'" & FixQuotes(IIf(lblAddress.Tag <> "", lblAddress.Tag, "")) & "','" & FixQuotes(DeliveryType) & "',getdate(),'" & FixQuotes(gReceiptText) & "'," & PayTotalBillAmt + CDec(lblDeposit.Text) & "," & CDec(lblDeposit.Text) + PayPaidAmt & "," & PaymentChange & _
-                "," & AppointmentID & "," & cashbackvalue & "," & lblProducts_OverallDiscount.Text & ",'" & FixQuotes(lblProducts_OverallDiscount.Tag) & "'," & lblProducts_LineDiscount.Text & "," & (CDec(lblServicesTotal.Text) - CDec(lblServices_LineDiscountTotal.Text)) * CDec(lblServices_OverallDiscount.Text) / 100 & ",'" & FixQuotes(lblServices_OverallDiscount.Tag) & "'," & lblServices_LineDiscountTotal.Text & "," & (getDecimalValue(lblNumberOfItems.Text)) & ",'" & gBranchCode & "','" & IIf(ZeroRatedVAT = True, "Y", "0") & "','" & FixQuotes(gDeliveryPhoneNumber) & "'," & PreviousGratuity + Gratuity & "," & getDecimalValue(lblDeposit.Text) + gTotalExcludingCredit & ",'" & gUserID & "'," & chkIsGiftCard.CheckState & ")")
+                "," & AppointmentID & "," & ProductsOverallDiscountAmount & "," & lblProducts_OverallDiscount.Text & ",'" & FixQuotes(lblProducts_OverallDiscount.Tag) & "'," & lblProducts_LineDiscount.Text & "," & (CDec(lblServicesTotal.Text) - CDec(lblServices_LineDiscountTotal.Text)) * CDec(lblServices_OverallDiscount.Text) / 100 & ",'" & FixQuotes(lblServices_OverallDiscount.Tag) & "'," & lblServices_LineDiscountTotal.Text & "," & (getDecimalValue(lblNumberOfItems.Text)) & ",'" & gBranchCode & "','" & IIf(ZeroRatedVAT = True, "Y", "0") & "','" & FixQuotes(gDeliveryPhoneNumber) & "'," & PreviousGratuity + Gratuity & "," & getDecimalValue(lblDeposit.Text) + gTotalExcludingCredit & ",'" & gUserID & "'," & chkIsGiftCard.CheckState & ")")
                 If InvEmailaddr <> "" Then
                     ExcuteQry_SqlConn_Scalar("Insert into InvoiceRefEmail(InvoiceOrRefund,InvoiceRefundRef,EmailAddress,Createddatetime,CreatedBy) values ('Invoice'," & LastTranTotalID & ",'" & FixQuotes(InvEmailaddr) & "',getdate(),'" & gUserID & "')")
                 End If
