@@ -83,9 +83,9 @@ Partial Public Class frmSales_V1
                     CalculateRs = FetchRs(str)
                     ' The row's own quantity is saved and written back, so the row keeps its
                     ' quantity while the price comes from the group total.
-                    Dim UnitPr As Integer = grdSales(rws(RowCtr), 5)
+                    Dim ExistingQ As Integer = grdSales(rws(RowCtr), 5)
                     FillGridAddFromRow(str, rws(RowCtr), grdSales, True, "")
-                    grdSales(rws(RowCtr), 5) = UnitPr
+                    grdSales(rws(RowCtr), 5) = ExistingQ
                     Dim RsFG As New Recordset
                     str = "Sp_GetProductDetails_ProductCode '" & Replace(grdSales(rws(RowCtr), 0) & "", "'", "''") & "', 1 " & ",''"
                     RsFG = FetchRs(str)
