@@ -46,7 +46,7 @@ Partial Public Class frmSales_V1_EV
                     For i = 1 To grdSales.Rows.Count - 1
                         ' Rows already carrying an "@ Promotions" discount are left out, so a
                         ' price-reduction promotion is never overridden by family pricing.
-                        If grdSales.Item(i, 0) = rs1(0).Value And InStr(grdSales.Item(i, GRDSALES_COLS.DISCOUNT), "@ Promotions") = 0 Then
+                        If grdSales.Item(i, GRDSALES_COLS.CENTRAL_PRDCODE) = rs1(0).Value And InStr(grdSales.Item(i, GRDSALES_COLS.DISCOUNT), "@ Promotions") = 0 Then
                             If RNum = "" Then
                                 RNum = i
                                 Qty = grdSales.Item(i, GRDSALES_COLS.QTY)
@@ -179,7 +179,7 @@ Partial Public Class frmSales_V1_EV
                                 ' Any single grid row with enough quantity satisfies the
                                 ' requirement; quantities are not summed across rows. Column 5 is
                                 ' compared directly.
-                                If grdSales.Item(i, 0) = Buying_CentralProductArr(k) And BuyQty <= CLng(grdSales.Item(i, 5)) Then
+                                If grdSales.Item(i, GRDSALES_COLS.CENTRAL_PRDCODE) = Buying_CentralProductArr(k) And BuyQty <= CLng(grdSales.Item(i, GRDSALES_COLS.QTY)) Then
                                     bTrue = True
                                 End If
                             Next
@@ -194,7 +194,7 @@ Partial Public Class frmSales_V1_EV
                         For j = 0 To UBound(Getting_CentralProductArr)
                             bTrueGet = False
                             For i = 1 To grdSales.Rows.Count - 1
-                                If grdSales.Item(i, 0) = Getting_CentralProductArr(j) And CLng(rs("Getting_Qty").Value) <= CLng(grdSales.Item(i, 5)) Then
+                                If grdSales.Item(i, GRDSALES_COLS.CENTRAL_PRDCODE) = Getting_CentralProductArr(j) And CLng(rs("Getting_Qty").Value) <= CLng(grdSales.Item(i, GRDSALES_COLS.QTY)) Then
                                     bTrueGet = True
                                 End If
                             Next
