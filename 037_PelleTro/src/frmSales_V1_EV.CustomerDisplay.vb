@@ -8,7 +8,7 @@ Partial Public Class frmSales_V1_EV
     Inherits System.Windows.Forms.Form
 
     Private Sub CheckForCustomerTypePriceReduction(ByVal RowNumber As Integer, ByVal CentralProductCode As String, ByVal Quantity As Integer, ByVal Discount As String)
-        Dim rsProductRemovalList As New ADODB.Recordset
+        Dim rsTemp As New ADODB.Recordset
         Try
             Dim decProposedDiscountPrice As Decimal
             Dim decQualifyingQty As Decimal
@@ -17,30 +17,30 @@ Partial Public Class frmSales_V1_EV
             ' A matching row means a quantity price tier exists for this customer type at or below
             ' this quantity. That decides the T/F flag sent to the stored procedure and which
             ' discount rule applies.
-            rsProductRemovalList = FetchRs("Select CentralProductCode from CustomerType_Product_Qty_PriceList where CentralProductCode='" & Replace(CentralProductCode, "'", "''") & "' and Number_Of_Items<=" & Quantity & " and CustomerType= (Select Customer_TypeID from Customer_Types where Customer_Type='" & Replace(TypeOfCustomer, "'", "''") & "')")
+            rsTemp = FetchRs("Select CentralProductCode from CustomerType_Product_Qty_PriceList where CentralProductCode='" & Replace(CentralProductCode, "'", "''") & "' and Number_Of_Items<=" & Quantity & " and CustomerType= (Select Customer_TypeID from Customer_Types where Customer_Type='" & Replace(TypeOfCustomer, "'", "''") & "')")
 
-            If rsProductRemovalList.EOF = False Then
+            If rsTemp.EOF = False Then
                 HasQtyPrice = True
 
             End If
-            rsProductRemovalList.Close()
+            rsTemp.Close()
 
             If HasQtyPrice = True Then
 
-                rsProductRemovalList = FetchRs("Sp_GetPriceReductionForCustomers '" & Replace(CentralProductCode, "'", "''") & "'," & Quantity & ",'" & Replace(TypeOfCustomer, "'", "''") & "','" & "T" & "'")
+                rsTemp = FetchRs("Sp_GetPriceReductionForCustomers '" & Replace(CentralProductCode, "'", "''") & "'," & Quantity & ",'" & Replace(TypeOfCustomer, "'", "''") & "','" & "T" & "'")
             Else
 
-                rsProductRemovalList = FetchRs("Sp_GetPriceReductionForCustomers '" & Replace(CentralProductCode, "'", "''") & "'," & Quantity & ",'" & Replace(TypeOfCustomer, "'", "''") & "','" & "F" & "'")
+                rsTemp = FetchRs("Sp_GetPriceReductionForCustomers '" & Replace(CentralProductCode, "'", "''") & "'," & Quantity & ",'" & Replace(TypeOfCustomer, "'", "''") & "','" & "F" & "'")
 
             End If
-            If rsProductRemovalList.EOF = False Then
+            If rsTemp.EOF = False Then
 
                 ' Column 9 divided by column 5 gives the row's current per-unit value, which the
                 ' reduced price is compared against.
                 decQualifyingQty = grdSales(RowNumber, 9) / grdSales(RowNumber, 5)
 
                 If HasQtyPrice = False Then 'Use Customer Flat Discount
-                    Discpercent = getDecimalValue(rsProductRemovalList.Fields("CustomerFlatDisc").Value)
+                    Discpercent = getDecimalValue(rsTemp.Fields("CustomerFlatDisc").Value)
 
                     ' A set column 22 cancels the flat customer discount.
                     If GetBooleanValue(grdSales(RowNumber, 22)) = True Then Discpercent = 0
@@ -49,11 +49,11 @@ Partial Public Class frmSales_V1_EV
                     ' When column 22 is set, only the tier percentage is used. Otherwise the
                     ' larger of the tier and flat percentages wins, e.g. 10 and 12 give 12.
                     If GetBooleanValue(grdSales(RowNumber, 22)) = True Then
-                        Discpercent = getDecimalValue(rsProductRemovalList.Fields("Discount_Percentage").Value)
+                        Discpercent = getDecimalValue(rsTemp.Fields("Discount_Percentage").Value)
 
                     Else
                         'take the bigger between Customer type Discount And Normal Discount
-                        Discpercent = IIf(getDecimalValue(rsProductRemovalList.Fields("Discount_Percentage").Value) > getDecimalValue(rsProductRemovalList.Fields("CustomerFlatDisc").Value), getDecimalValue(rsProductRemovalList.Fields("Discount_Percentage").Value), getDecimalValue(rsProductRemovalList.Fields("CustomerFlatDisc").Value))
+                        Discpercent = IIf(getDecimalValue(rsTemp.Fields("Discount_Percentage").Value) > getDecimalValue(rsTemp.Fields("CustomerFlatDisc").Value), getDecimalValue(rsTemp.Fields("Discount_Percentage").Value), getDecimalValue(rsTemp.Fields("CustomerFlatDisc").Value))
                     End If
                 End If
 
@@ -62,20 +62,20 @@ Partial Public Class frmSales_V1_EV
                 If grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct" Then
                     decProposedDiscountPrice = (grdSales(RowNumber, 6) * Discpercent) / 100
                 Else
-                    decProposedDiscountPrice = (rsProductRemovalList.Fields("ProductPrice").Value * Discpercent) / 100
+                    decProposedDiscountPrice = (rsTemp.Fields("ProductPrice").Value * Discpercent) / 100
                 End If
 
                 Dim decPrice As Decimal
                 If grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct" Then
                     decPrice = grdSales(RowNumber, 6)
                 Else
-                    decPrice = rsProductRemovalList.Fields("ProductPrice").Value
+                    decPrice = rsTemp.Fields("ProductPrice").Value
                 End If
 
                 If (decPrice - decProposedDiscountPrice) < decQualifyingQty Then
                     decProposedDiscountPrice = decProposedDiscountPrice * grdSales(RowNumber, 5)
 
-                    grdSales(RowNumber, 6) = IIf(grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct", grdSales(RowNumber, 6), rsProductRemovalList.Fields("ProductPrice").Value)
+                    grdSales(RowNumber, 6) = IIf(grdSales(RowNumber, 0) = "9999" Or grdSales(RowNumber, 0) = "0000" Or getStringValue(grdSales(RowNumber, 2), True) = "WeightProduct", grdSales(RowNumber, 6), rsTemp.Fields("ProductPrice").Value)
 
                     ' UpdateRowAfterDiscount reads the amount back from the text before "@", so
                     ' this "amount @ Customer Reduction" format must stay as it is.
@@ -87,10 +87,10 @@ Partial Public Class frmSales_V1_EV
 
             End If
 
-            rsProductRemovalList.Close()
-            rsProductRemovalList = Nothing
+            rsTemp.Close()
+            rsTemp = Nothing
         Catch ex As Exception
-            If rsProductRemovalList IsNot Nothing AndAlso rsProductRemovalList.State = ADODB.ObjectStateEnum.adStateOpen Then rsProductRemovalList.Close()
+            If rsTemp IsNot Nothing AndAlso rsTemp.State = ADODB.ObjectStateEnum.adStateOpen Then rsTemp.Close()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
