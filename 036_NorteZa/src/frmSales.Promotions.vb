@@ -203,16 +203,16 @@ Partial Public Class frmSales
             Dim DividedPrice As Decimal
             Dim ReductionPrice As Decimal
             Dim DiscountPercentage As Decimal
-            Dim Tproducts As Boolean = False
+            Dim ProductHasCustomerPriceList As Boolean = False
             ' This checks whether a quantity price list exists for this customer type at this
             ' quantity. The 'T'/'F' flag passed to the procedure follows that result.
             RS = FetchRs("Select CentralProductCode from CustomerType_Product_Qty_PriceList where CentralProductCode='" & Replace(CentralProductCode, "'", "''") & "' and Number_Of_Items<=" & Quantity & " and CustomerType= (Select Customer_TypeID from Customer_Types where Customer_Type='" & Replace(TypeOfCustomer, "'", "''") & "')")
             If Not RS.EOF Then
-                Tproducts = True
+                ProductHasCustomerPriceList = True
             End If
             RS.Close()
 
-            If Tproducts = True Then
+            If ProductHasCustomerPriceList = True Then
 
                 RS = FetchRs("Sp_GetPriceReductionForCustomers '" & Replace(CentralProductCode, "'", "''") & "'," & Quantity & ",'" & Replace(TypeOfCustomer, "'", "''") & "','T'")
             Else
@@ -223,7 +223,7 @@ Partial Public Class frmSales
             If RS.EOF = False Then
                 DividedPrice = (grdSales.Item(RowNumber, 9) / grdSales.Item(RowNumber, 5))
 
-                If Tproducts = False Then
+                If ProductHasCustomerPriceList = False Then
                     DiscountPercentage = RS.Fields("CustomerFlatDisc").Value
                 Else
 
