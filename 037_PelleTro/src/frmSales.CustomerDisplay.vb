@@ -138,7 +138,7 @@ Partial Public Class frmSales
                 ' Line breaks in the description become spaces so the text stays on one display
                 ' line.
                 Dim Line1 As String = CStr(grdSales(RowNumber, 5)) & "*" & Replace(grdSales(RowNumber, 3), vbNewLine, " ") & CStr(Chr(156)) & Format(grdSales(RowNumber, 9), "0.00")
-                Dim Line2 As String = "Total " & CStr(Chr(156)) & lblNettAmounttoPay.Text
+                Dim Line2 As String = "Total " & Chr(156) & lblNettAmounttoPay.Text
 
                 LineDisplayText(Line1, Line2, False)
             End If
