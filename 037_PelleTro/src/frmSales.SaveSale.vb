@@ -171,7 +171,7 @@ Partial Public Class frmSales
 
                         VatCodeValue = CDec(recordset.Fields("Vat_Percentage").Value)
 
-                        vatExcludedValue = CDec(NonStockableItemCalc * 100 / (100 + VatCodeValue))
+                        vatExcludedValue = NonStockableItemCalc * 100 / (100 + VatCodeValue)
                         VatAmount = CDec(FormatNumber((NonStockableItemCalc - vatExcludedValue), 2))
                         ServiceTotalVatExcluded = ServiceTotalVatExcluded + VatAmount
 
@@ -239,7 +239,7 @@ Partial Public Class frmSales
                         End If
 
 
-                        vatExcludedValue = CDec(NonStockableItemCalc * 100 / (100 + VatCodeValue))
+                        vatExcludedValue = NonStockableItemCalc * 100 / (100 + VatCodeValue)
 
                         VatAmount = CDec(FormatNumber((NonStockableItemCalc - vatExcludedValue), 2))
                         VatTotal = VatTotal + VatAmount
