@@ -381,29 +381,29 @@ Partial Public Class frmSales
                 If DTBUYY.Rows(0)(0) = True Then
                     BuyXForY = True
                 End If
-                Dim miscniid As Short
+                Dim RowIndex As Short
                 ' Each flag below is set only to True here, never back to False, and a row can set
                 ' more than one flag when its two codes differ.
                 Dim DT_NonVATProductSettings As DataTable = LoadDataTable("Select isNull(Central_Product_Code,'') as Central_Product_Code,isNull(MainProductCode,'') as MainProductCode from Product_Master where Central_Product_Code in ('9999','0000','1111','22222222','33333333') OR MainProductCode in ('9999','0000','1111','22222222','33333333') and  Is_Deleted='N'")
                 If DT_NonVATProductSettings.Rows.Count > 0 Then
-                    For miscniid = 0 To DT_NonVATProductSettings.Rows.Count - 1
-                        If DT_NonVATProductSettings.Rows(miscniid)("Central_Product_Code") = "9999" Or DT_NonVATProductSettings.Rows(miscniid)("MainProductCode") = "9999" Then
+                    For RowIndex = 0 To DT_NonVATProductSettings.Rows.Count - 1
+                        If DT_NonVATProductSettings.Rows(RowIndex)("Central_Product_Code") = "9999" Or DT_NonVATProductSettings.Rows(RowIndex)("MainProductCode") = "9999" Then
                             MiscProductDefined = True
                         End If
 
 
-                        If DT_NonVATProductSettings.Rows(miscniid)("Central_Product_Code") = "0000" Or DT_NonVATProductSettings.Rows(miscniid)("MainProductCode") = "0000" Then
+                        If DT_NonVATProductSettings.Rows(RowIndex)("Central_Product_Code") = "0000" Or DT_NonVATProductSettings.Rows(RowIndex)("MainProductCode") = "0000" Then
                             NonMiscProductDefined = True
                         End If
 
-                        If DT_NonVATProductSettings.Rows(miscniid)("Central_Product_Code") = "1111" Or DT_NonVATProductSettings.Rows(miscniid)("MainProductCode") = "1111" Then
+                        If DT_NonVATProductSettings.Rows(RowIndex)("Central_Product_Code") = "1111" Or DT_NonVATProductSettings.Rows(RowIndex)("MainProductCode") = "1111" Then
                             PayoutProductDefined = True
                         End If
 
-                        If DT_NonVATProductSettings.Rows(miscniid)("Central_Product_Code") = "22222222" Or DT_NonVATProductSettings.Rows(miscniid)("MainProductCode") = "22222222" Then
+                        If DT_NonVATProductSettings.Rows(RowIndex)("Central_Product_Code") = "22222222" Or DT_NonVATProductSettings.Rows(RowIndex)("MainProductCode") = "22222222" Then
                             PaypointProductDefined = True
                         End If
-                        If DT_NonVATProductSettings.Rows(miscniid)("Central_Product_Code") = "33333333" Or DT_NonVATProductSettings.Rows(miscniid)("MainProductCode") = "33333333" Then
+                        If DT_NonVATProductSettings.Rows(RowIndex)("Central_Product_Code") = "33333333" Or DT_NonVATProductSettings.Rows(RowIndex)("MainProductCode") = "33333333" Then
                             PayzoneProductDefined = True
                         End If
                     Next
