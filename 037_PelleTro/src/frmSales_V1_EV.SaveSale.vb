@@ -17,23 +17,23 @@ Partial Public Class frmSales_V1_EV
     Private Sub AddSalesItemsDb(ByVal PayDeliveryToTitle As String, ByVal PayDeliveryFirstName As String, ByVal PayDeliveryLastName As String, ByVal PayDeliveryCompany As String, ByVal PayDeliveryAddress As String, ByVal PayDeliveryTown As String, ByVal PayDeliveryCounty As String, ByVal PayDeliveryPostCode As String, ByVal gPaymentDetails As String, ByVal PaymentChange As Decimal, ByVal PaymentDeliveryCharges As Decimal, ByVal DeliveryAddressSameAsCustomerAddress As String, ByVal PayTotalBillAmt As Decimal, ByVal PayPaidAmt As Decimal, ByVal DeliveryType As String, ByVal DeliveryDate As Date, ByVal Gratuity As Decimal, ByVal gTotalExcludingCredit As Decimal)
         Try
             Dim rs As Recordset
-            Dim i, xj As Decimal
+            Dim i, QtySold As Decimal
             Dim x As Integer
             Dim str As String
             Dim MultipleP, MultiplePrice As Decimal
             Dim SalesDisType, NonStockable As String
             Dim DefaultVat As Decimal
-            Dim NoOfItems As Decimal
+            Dim CostPriceFromMaster As Decimal
             Dim di As Integer
             Dim DeliveryQ() As String
             Dim DeliveryC() As String
-            Dim QD, PP As Decimal
+            Dim QD, OverallDiscount As Decimal
             Dim TotalWeight, VATP, LocalPrice, PriceExVat As Decimal
             Dim PrevLoyalty As Decimal
             Dim ProductLoyalPts, ServicesVatTotal As Decimal
             rs = New ADODB.Recordset
             PrevLoyalty = 0
-            Dim PROMODISAMT, VatAmtTot As Decimal
+            Dim OverallDiscountPercentage, VatAmtTot As Decimal
 
             If gPaymentDetails = "" Then
                 IntialiseNewOrder()
@@ -79,8 +79,8 @@ Partial Public Class frmSales_V1_EV
             End Try
             For x = 1 To grdSales.Rows.Count - 1
                 QD = 0
-                xj = 0
-                PP = 0
+                QtySold = 0
+                OverallDiscount = 0
                 SalesDisType = ""
                 MultiplePrice = 0
                 VATP = 0
@@ -88,14 +88,14 @@ Partial Public Class frmSales_V1_EV
                 TotalWeight = 0
                 DefaultVat = 0
                 PriceExVat = 0
-                NoOfItems = 0
+                CostPriceFromMaster = 0
                 QD = 0
                 If gDeliveryQty <> "" Then
                     DeliveryQ = Split(gDeliveryQty, "¬~")
                     DeliveryC = Split(gSalesCentralCode, "¬~")
                     For di = 0 To UBound(DeliveryC)
                         If DeliveryC(di) = grdSales.Item(x, 0) Then
-                            xj = DeliveryQ(di)
+                            QtySold = DeliveryQ(di)
                         End If
                     Next
                 End If
@@ -105,11 +105,11 @@ Partial Public Class frmSales_V1_EV
                 End If
                 If InStr(grdSales.Item(x, 8), "V", CompareMethod.Binary) > 0 Or InStr(grdSales.Item(x, 8), "%", CompareMethod.Binary) > 0 Then
                     If InStr(grdSales.Item(x, 8), "V", CompareMethod.Binary) > 0 Then
-                        PP = Replace(grdSales.Item(x, 8), "V", "", , , CompareMethod.Binary)
+                        OverallDiscount = Replace(grdSales.Item(x, 8), "V", "", , , CompareMethod.Binary)
                         SalesDisType = "V"
                     End If
                     If InStr(grdSales.Item(x, 8), "%", CompareMethod.Binary) > 0 Then
-                        PP = Replace(grdSales.Item(x, 8), "%", "", , , CompareMethod.Binary)
+                        OverallDiscount = Replace(grdSales.Item(x, 8), "%", "", , , CompareMethod.Binary)
                         SalesDisType = "P"
                     End If
                 End If
@@ -123,7 +123,7 @@ Partial Public Class frmSales_V1_EV
                     If Not getBooleanValue(grdSales.Item(x, 22)) Then
                         LocalPrice = FormatNumber(CDbl(getDecimalValue(grdSales.Item(x, 9))) - FormatNumber(getDecimalValue((grdSales.Item(x, 9) * CDec(lblProducts_OverallDiscount.Text)) / 100), 2), 2)
                     End If
-                    PROMODISAMT = CDec(lblProducts_OverallDiscount.Text)
+                    OverallDiscountPercentage = CDec(lblProducts_OverallDiscount.Text)
 
                     DefaultVat = getDecimalValue(rsDetails.Rows(0).Item("Vat_Percentage"))
 
@@ -152,7 +152,7 @@ Partial Public Class frmSales_V1_EV
                     PriceExVat = FormatNumber(((LocalPrice * 100) / (100 + DefaultVat)), 2)
                     VATP = FormatNumber(LocalPrice * (getDecimalValue(grdSales.Item(x, 27)) / 100), 2)
                     VatAmtTot = VatAmtTot + VATP
-                    NoOfItems = grdSales.Item(x, 5) * getDecimalValue(rsDetails.Rows(0).Item("Cost_Price"))
+                    CostPriceFromMaster = grdSales.Item(x, 5) * getDecimalValue(rsDetails.Rows(0).Item("Cost_Price"))
                     NonStockable = getStringValue(rsDetails.Rows(0).Item("NonStockableItem"), True)
                     TotalWeight = grdSales.Item(x, 5) * getDecimalValue(rsDetails.Rows(0).Item("Weight"))
 
@@ -162,14 +162,14 @@ Partial Public Class frmSales_V1_EV
                 End If
                 rsDetails.Dispose()
                 If EnableMiscCommission = True Then
-                    str = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(x, 0)) & "'," & grdSales.Item(x, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(x, 3), True)) & "','" & FixQuotes(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes(SalesDisType) & "'," & Format(PP, "0.0000") & ",'" & FixQuotes(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & xj & " ," & VATP & ",'" & FixQuotes(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & PROMODISAMT & "," & NoOfItems & ",'','" & gBranchCode & "'"
+                    str = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(x, 0)) & "'," & grdSales.Item(x, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(x, 3), True)) & "','" & FixQuotes(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
                 ElseIf ManageExpiryDates = "Yes" Then
-                    str = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(PP, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & xj & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & PROMODISAMT & "," & NoOfItems & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
+                    str = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
                 ElseIf VATRELIEFOPTION = "Yes" Then
-                    str = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(PP, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & xj & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & PROMODISAMT & "," & NoOfItems & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19)) & "," & IIf(grdSales.Item(x, 21) = True, 1, 0)
+                    str = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19)) & "," & IIf(grdSales.Item(x, 21) = True, 1, 0)
                 Else
                     ''item 21 is vat Relief column on grid
-                    str = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(PP, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & xj & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & PROMODISAMT & "," & NoOfItems & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
+                    str = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
                 End If
                 ExcuteQry_SqlConn_Scalar(str)
             Next
