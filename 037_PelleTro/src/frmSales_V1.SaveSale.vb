@@ -17,11 +17,11 @@ Partial Public Class frmSales_V1
         Dim Line_Discount As Decimal
         Dim a, qty As Decimal
         Dim TotalLineDiscount As Decimal
-        Dim ServicesPrice, ServicesPriceWithoutVat As Decimal
+        Dim ServicesPrice, VatAmount As Decimal
         Dim ServicesVatTotal As Decimal
         Dim NonStockableitem As String
         Dim VatTotal As Decimal
-        Dim TotalOverAllDiscountAmount As Decimal
+        Dim OverallDiscount As Decimal
         Dim OverallDiscountPercentage As Decimal
         Dim CostPrice As Decimal
         Dim CurrentPoints As Decimal
@@ -85,10 +85,10 @@ Partial Public Class frmSales_V1
             For f = 1 To grdSales.Rows.Count - 1
                 CostPrice = 0
                 qty = 0
-                TotalOverAllDiscountAmount = 0
+                OverallDiscount = 0
                 PromoType = ""
                 Line_Discount = 0
-                ServicesPriceWithoutVat = 0
+                VatAmount = 0
                 NonStockableitem = ""
                 Weight = 0
                 ProductVatValue = 0
@@ -113,11 +113,11 @@ Partial Public Class frmSales_V1
                 End If
                 If InStr(grdSales.Item(f, 8), "V") > 0 Or InStr(grdSales.Item(f, 8), "%") > 0 Then
                     If InStr(grdSales.Item(f, 8), "V") > 0 Then
-                        TotalOverAllDiscountAmount = Replace(grdSales.Item(f, 8), "V", "")
+                        OverallDiscount = Replace(grdSales.Item(f, 8), "V", "")
                         PromoType = "V"
                     End If
                     If InStr(grdSales.Item(f, 8), "%") > 0 Then
-                        TotalOverAllDiscountAmount = Replace(grdSales.Item(f, 8), "%", "")
+                        OverallDiscount = Replace(grdSales.Item(f, 8), "%", "")
                         PromoType = "P"
                     End If
                 End If
@@ -131,9 +131,9 @@ Partial Public Class frmSales_V1
                         OverallDiscountPercentage = (lblServices_OverallDiscount.Text)
                         ProductVatValue = (rs.Fields("Vat_Percentage").Value)
                         ServicesPrice = FormatNumber((UnitCost * 100 / (100 + ProductVatValue)), 2)
-                        ServicesPriceWithoutVat = FormatNumber((UnitCost - ServicesPrice), 2)
-                        VatTotal = VatTotal + ServicesPriceWithoutVat
-                        ServicesVatTotal = ServicesVatTotal + ServicesPriceWithoutVat
+                        VatAmount = FormatNumber((UnitCost - ServicesPrice), 2)
+                        VatTotal = VatTotal + VatAmount
+                        ServicesVatTotal = ServicesVatTotal + VatAmount
                         CostPriceFromMaster = 0
                         NonStockableitem = 0
                         Weight = 0
@@ -167,8 +167,8 @@ Partial Public Class frmSales_V1
                             HASVATRELIEFITEMS = True
                         End If
                         ServicesPrice = FormatNumber((UnitCost * 100 / (100 + ProductVatValue)), 2)
-                        ServicesPriceWithoutVat = FormatNumber((UnitCost - ServicesPrice), 2)
-                        VatTotal = VatTotal + ServicesPriceWithoutVat
+                        VatAmount = FormatNumber((UnitCost - ServicesPrice), 2)
+                        VatTotal = VatTotal + VatAmount
 
                         CostPriceFromMaster = grdSales.Item(f, 5) * getDecimalValue(dt.Rows(0).Item("Cost_Price"))
                         NonStockableitem = getStringValue(dt.Rows(0).Item("NonStockableItem"), True)
@@ -180,15 +180,15 @@ Partial Public Class frmSales_V1
                     dt.Dispose()
                 End If
                 If EnableMiscCommission = True Then
-                    sql = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(f, 0)) & "'," & grdSales.Item(f, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes(grdSales.Item(f, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(f, 3), True)) & "','" & FixQuotes(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes(PromoType) & "'," & Format(TotalOverAllDiscountAmount, "0.0000") & ",'" & FixQuotes(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & ServicesPriceWithoutVat & ",'" & FixQuotes(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
+                    sql = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(f, 0)) & "'," & grdSales.Item(f, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes(grdSales.Item(f, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(f, 3), True)) & "','" & FixQuotes(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
 
                 Else
                     If ManageExpiryDates = "Yes" Then
-                        sql = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(TotalOverAllDiscountAmount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & ServicesPriceWithoutVat & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
+                        sql = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
                     ElseIf VATRELIEFOPTION = "Yes" Then
-                        sql = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(TotalOverAllDiscountAmount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & ServicesPriceWithoutVat & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19)) & "," & IIf(grdSales.Item(f, 21) = True, 1, 0)
+                        sql = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19)) & "," & IIf(grdSales.Item(f, 21) = True, 1, 0)
                     Else
-                        sql = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(TotalOverAllDiscountAmount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & ServicesPriceWithoutVat & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
+                        sql = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
                     End If
 
                 End If
