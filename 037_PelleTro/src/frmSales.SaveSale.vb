@@ -15,9 +15,9 @@ Partial Public Class frmSales
             Dim numlist As Object
             Dim splitstring As Object
             Dim QtySold, VatAmount As Decimal
-            Dim Weight, LineDiscount_Value As Decimal
+            Dim Weight, OverallDiscountPercentage As Decimal
             Dim VatCodeValue As Decimal
-            Dim NonStockableItemCalc, VatCodeItemRemoveDiscountValue, ServiceTotalVatExcluded As Decimal
+            Dim NonStockableItemCalc, CostPriceFromMaster, ServiceTotalVatExcluded As Decimal
             Dim vatExcludedValue As Decimal
             Dim ProductsVatCodeStoring As Decimal
             Dim VatTotal As Decimal
@@ -124,7 +124,7 @@ Partial Public Class frmSales
                 Weight = CDec(0)
                 VatCodeValue = CDec(0)
                 vatExcludedValue = CDec(0)
-                VatCodeItemRemoveDiscountValue = CDec(0)
+                CostPriceFromMaster = CDec(0)
                 ProductsVatCodeStoring = CDec(0)
 
                 If gDeliveryQty <> "" Then
@@ -167,7 +167,7 @@ Partial Public Class frmSales
 
                         NonStockableItemCalc = CDec(grdSales.Item(II, 9) - ((grdSales.Item(II, 9) * CDec(lblServices_OverallDiscount.Text)) / 100))
 
-                        LineDiscount_Value = CDec(lblServices_OverallDiscount.Text)
+                        OverallDiscountPercentage = CDec(lblServices_OverallDiscount.Text)
 
                         VatCodeValue = CDec(recordset.Fields("Vat_Percentage").Value)
 
@@ -177,7 +177,7 @@ Partial Public Class frmSales
 
                         VatTotal = VatTotal + VatAmount
 
-                        VatCodeItemRemoveDiscountValue = 0
+                        CostPriceFromMaster = 0
 
                         vatCode = CStr(0)
                         Weight = CDec(0)
@@ -203,7 +203,7 @@ Partial Public Class frmSales
 
                         End If
 
-                        LineDiscount_Value = CDec(lblProducts_OverallDiscount.Text)
+                        OverallDiscountPercentage = CDec(lblProducts_OverallDiscount.Text)
 
                         VatCodeValue = getDecimalValue(RecordSetProducts1.Rows(0)("Vat_Percentage"))
 
@@ -244,7 +244,7 @@ Partial Public Class frmSales
                         VatAmount = CDec(FormatNumber((NonStockableItemCalc - vatExcludedValue), 2))
                         VatTotal = VatTotal + VatAmount
 
-                        VatCodeItemRemoveDiscountValue = CDec(grdSales.Item(II, 5) * getDecimalValue(RecordSetProducts1.Rows(0)("Cost_Price")))
+                        CostPriceFromMaster = CDec(grdSales.Item(II, 5) * getDecimalValue(RecordSetProducts1.Rows(0)("Cost_Price")))
 
                         vatCode = getStringValue(RecordSetProducts1.Rows(0)("NonStockableItem"), True)
 
@@ -275,7 +275,7 @@ Partial Public Class frmSales
                         ",'" & FixQuotes(grdSales.Item(II, 12)) & "'," & _
                         Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
                                     QtySold & " ," & VatAmount & ",'" & FixQuotes(vatCode) & "'," & ProductsVatCodeStoring & "," & _
-                                    Weight & "," & VatCodeValue & "," & LineDiscount_Value & "," & VatCodeItemRemoveDiscountValue & ",'','" & gBranchCode & "'"
+                                    Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
 
 
                 ElseIf ManageExpiryDates = "Yes" Then
@@ -291,7 +291,7 @@ Partial Public Class frmSales
                         ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
                         Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
                                     QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
-                                    Weight & "," & VatCodeValue & "," & LineDiscount_Value & "," & VatCodeItemRemoveDiscountValue & ",'','" & gBranchCode & "'," & _
+                                    Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                      IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19))
 
 
@@ -307,7 +307,7 @@ Partial Public Class frmSales
                        ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
                        Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
                                    QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
-                                   Weight & "," & VatCodeValue & "," & LineDiscount_Value & "," & VatCodeItemRemoveDiscountValue & ",'','" & gBranchCode & "'," & _
+                                   Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                     IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19)) & "," & _
                                     IIf(grdSales.Item(II, 21) = True, 1, 0)
 
@@ -323,7 +323,7 @@ Partial Public Class frmSales
                         ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
                         Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
                                     QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
-                                    Weight & "," & VatCodeValue & "," & LineDiscount_Value & "," & VatCodeItemRemoveDiscountValue & ",'','" & gBranchCode & "'," & _
+                                    Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                      IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19))
 
                 End If
