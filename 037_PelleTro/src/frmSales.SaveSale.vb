@@ -9,7 +9,7 @@ Partial Public Class frmSales
             Dim InsertingProductsString As String
             Dim recordset As New ADODB.Recordset
             Dim OverallDiscount As Decimal
-            Dim vatCode As String
+            Dim NonStockableItem As String
             Dim OverallDiscountType As String
             Dim LineDiscount, OverallPromotionsDiscAmt, LoyalityPoints As Decimal
             Dim numlist As Object
@@ -17,9 +17,9 @@ Partial Public Class frmSales
             Dim QtySold, VatAmount As Decimal
             Dim Weight, OverallDiscountPercentage As Decimal
             Dim VatCodeValue As Decimal
-            Dim NonStockableItemCalc, CostPriceFromMaster, ServiceTotalVatExcluded As Decimal
+            Dim SellingPrice, CostPriceFromMaster, ServiceTotalVatExcluded As Decimal
             Dim vatExcludedValue As Decimal
-            Dim ProductsVatCodeStoring As Decimal
+            Dim CostPrice As Decimal
             Dim VatTotal As Decimal
             Dim CustomerPointsMaxId As Decimal
             Dim VatcodeFilter As Object
@@ -114,18 +114,18 @@ Partial Public Class frmSales
 
             For II = 1 To grdSales.Rows.Count - 1
 
-                ProductsVatCodeStoring = CDec(0)
+                CostPrice = CDec(0)
                 QtySold = CDec(0)
                 OverallDiscount = CDec(0)
                 OverallDiscountType = ""
                 LineDiscount = CDec(0)
                 VatAmount = CDec(0)
-                vatCode = ""
+                NonStockableItem = ""
                 Weight = CDec(0)
                 VatCodeValue = CDec(0)
                 vatExcludedValue = CDec(0)
                 CostPriceFromMaster = CDec(0)
-                ProductsVatCodeStoring = CDec(0)
+                CostPrice = CDec(0)
 
                 If gDeliveryQty <> "" Then
                     numlist = Split(gDeliveryQty, "¬~")
@@ -163,23 +163,23 @@ Partial Public Class frmSales
                     recordset = FetchRs("Select Vat_Percentage from Services_Master where Service_Code='" & FixQuotes_getstingval(grdSales.Item(II, 2)) & "'")
 
                     If Not recordset.EOF Then
-                        NonStockableItemCalc = CDec(grdSales.Item(II, 9))
+                        SellingPrice = CDec(grdSales.Item(II, 9))
 
-                        NonStockableItemCalc = CDec(grdSales.Item(II, 9) - ((grdSales.Item(II, 9) * CDec(lblServices_OverallDiscount.Text)) / 100))
+                        SellingPrice = CDec(grdSales.Item(II, 9) - ((grdSales.Item(II, 9) * CDec(lblServices_OverallDiscount.Text)) / 100))
 
                         OverallDiscountPercentage = CDec(lblServices_OverallDiscount.Text)
 
                         VatCodeValue = CDec(recordset.Fields("Vat_Percentage").Value)
 
-                        vatExcludedValue = NonStockableItemCalc * 100 / (100 + VatCodeValue)
-                        VatAmount = CDec(FormatNumber((NonStockableItemCalc - vatExcludedValue), 2))
+                        vatExcludedValue = SellingPrice * 100 / (100 + VatCodeValue)
+                        VatAmount = CDec(FormatNumber((SellingPrice - vatExcludedValue), 2))
                         ServiceTotalVatExcluded = ServiceTotalVatExcluded + VatAmount
 
                         VatTotal = VatTotal + VatAmount
 
                         CostPriceFromMaster = 0
 
-                        vatCode = CStr(0)
+                        NonStockableItem = CStr(0)
                         Weight = CDec(0)
 
 
@@ -195,11 +195,11 @@ Partial Public Class frmSales
                     If RecordSetProducts1.Rows.Count > 0 Then
 
 
-                        NonStockableItemCalc = getDecimalValue(grdSales.Item(II, 9))
+                        SellingPrice = getDecimalValue(grdSales.Item(II, 9))
 
                         If GetBooleanValue(grdSales.Item(II, 22)) = False Then
 
-                            NonStockableItemCalc = getDecimalValue(grdSales.Item(II, 9)) - getDecimalValue((grdSales.Item(II, 9) * CDec(lblProducts_OverallDiscount.Text)) / 100)
+                            SellingPrice = getDecimalValue(grdSales.Item(II, 9)) - getDecimalValue((grdSales.Item(II, 9) * CDec(lblProducts_OverallDiscount.Text)) / 100)
 
                         End If
 
@@ -216,7 +216,7 @@ Partial Public Class frmSales
                         If InStr(LoyalPtsExcludeCodes, getStringValue(grdSales.Item(II, 0), True), CompareMethod.Text) > 0 Then
 
 
-                            LoyalityPoints = LoyalityPoints + Math.Abs(NonStockableItemCalc)
+                            LoyalityPoints = LoyalityPoints + Math.Abs(SellingPrice)
 
                         End If
 
@@ -239,14 +239,14 @@ Partial Public Class frmSales
                         End If
 
 
-                        vatExcludedValue = NonStockableItemCalc * 100 / (100 + VatCodeValue)
+                        vatExcludedValue = SellingPrice * 100 / (100 + VatCodeValue)
 
-                        VatAmount = CDec(FormatNumber((NonStockableItemCalc - vatExcludedValue), 2))
+                        VatAmount = CDec(FormatNumber((SellingPrice - vatExcludedValue), 2))
                         VatTotal = VatTotal + VatAmount
 
                         CostPriceFromMaster = CDec(grdSales.Item(II, 5) * getDecimalValue(RecordSetProducts1.Rows(0)("Cost_Price")))
 
-                        vatCode = getStringValue(RecordSetProducts1.Rows(0)("NonStockableItem"), True)
+                        NonStockableItem = getStringValue(RecordSetProducts1.Rows(0)("NonStockableItem"), True)
 
                         Weight = CDec((grdSales.Item(II, 5) * getDecimalValue(RecordSetProducts1.Rows(0)("Weight"))))
 
@@ -273,8 +273,8 @@ Partial Public Class frmSales
                         grdSales.Item(II, 6) & ",'" & _
                         FixQuotes(OverallDiscountType) & "'," & Format(OverallDiscount, "0.0000") & _
                         ",'" & FixQuotes(grdSales.Item(II, 12)) & "'," & _
-                        Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
-                                    QtySold & " ," & VatAmount & ",'" & FixQuotes(vatCode) & "'," & ProductsVatCodeStoring & "," & _
+                        Format(SellingPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
+                                    QtySold & " ," & VatAmount & ",'" & FixQuotes(NonStockableItem) & "'," & CostPrice & "," & _
                                     Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
 
 
@@ -289,8 +289,8 @@ Partial Public Class frmSales
                         grdSales.Item(II, 6) & ",'" & _
                         FixQuotes_getstingval(OverallDiscountType) & "'," & Format(OverallDiscount, "0.0000") & _
                         ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
-                        Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
-                                    QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
+                        Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
+                                    QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableItem) & "'," & CostPrice & "," & _
                                     Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                      IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19))
 
@@ -305,8 +305,8 @@ Partial Public Class frmSales
                        grdSales.Item(II, 6) & ",'" & _
                        FixQuotes_getstingval(OverallDiscountType) & "'," & Format(OverallDiscount, "0.0000") & _
                        ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
-                       Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
-                                   QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
+                       Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
+                                   QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableItem) & "'," & CostPrice & "," & _
                                    Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                     IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19)) & "," & _
                                     IIf(grdSales.Item(II, 21) = True, 1, 0)
@@ -321,8 +321,8 @@ Partial Public Class frmSales
                         grdSales.Item(II, 6) & ",'" & _
                         FixQuotes_getstingval(OverallDiscountType) & "'," & Format(OverallDiscount, "0.0000") & _
                         ",'" & FixQuotes_getstingval(grdSales.Item(II, 12)) & "'," & _
-                        Format(NonStockableItemCalc, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
-                                    QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(vatCode) & "'," & ProductsVatCodeStoring & "," & _
+                        Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(II, 7)) & "'," & Format(LineDiscount, "0.0000") & "," & _
+                                    QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableItem) & "'," & CostPrice & "," & _
                                     Weight & "," & VatCodeValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & _
                                      IIf(grdSales.Item(II, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(II, 19))
 
