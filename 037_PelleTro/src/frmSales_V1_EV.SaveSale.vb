@@ -27,8 +27,8 @@ Partial Public Class frmSales_V1_EV
             Dim di As Integer
             Dim DeliveryQ() As String
             Dim DeliveryC() As String
-            Dim QD, OverallDiscount As Decimal
-            Dim TotalWeight, VATP, LocalPrice, PriceExVat As Decimal
+            Dim CostPrice, OverallDiscount As Decimal
+            Dim TotalWeight, VatAmount, SellingPrice, PriceExVat As Decimal
             Dim PrevLoyalty As Decimal
             Dim ProductLoyalPts, ServicesVatTotal As Decimal
             rs = New ADODB.Recordset
@@ -78,18 +78,18 @@ Partial Public Class frmSales_V1_EV
                 Throw
             End Try
             For x = 1 To grdSales.Rows.Count - 1
-                QD = 0
+                CostPrice = 0
                 QtySold = 0
                 OverallDiscount = 0
                 SalesDisType = ""
                 MultiplePrice = 0
-                VATP = 0
+                VatAmount = 0
                 NonStockable = ""
                 TotalWeight = 0
                 DefaultVat = 0
                 PriceExVat = 0
                 CostPriceFromMaster = 0
-                QD = 0
+                CostPrice = 0
                 If gDeliveryQty <> "" Then
                     DeliveryQ = Split(gDeliveryQty, "¬~")
                     DeliveryC = Split(gSalesCentralCode, "¬~")
@@ -119,9 +119,9 @@ Partial Public Class frmSales_V1_EV
                 rsDetails = LoadDataTable("Select (Select Count(*) from Products_mixedProducts where MainCode='" & FixQuotes(grdSales.Item(x, 0)) & "') as Multipleproducts, Vat_Percentage,NonStockableItem,isNull(Weight,0) as Weight,Cost_Price from Product_Master where Central_Product_Code='" & FixQuotes(grdSales.Item(x, 0)) & "'")
                 If rsDetails.Rows.Count > 0 Then
 
-                    LocalPrice = getDecimalValue(grdSales.Item(x, 9))
+                    SellingPrice = getDecimalValue(grdSales.Item(x, 9))
                     If Not getBooleanValue(grdSales.Item(x, 22)) Then
-                        LocalPrice = FormatNumber(CDbl(getDecimalValue(grdSales.Item(x, 9))) - FormatNumber(getDecimalValue((grdSales.Item(x, 9) * CDec(lblProducts_OverallDiscount.Text)) / 100), 2), 2)
+                        SellingPrice = FormatNumber(CDbl(getDecimalValue(grdSales.Item(x, 9))) - FormatNumber(getDecimalValue((grdSales.Item(x, 9) * CDec(lblProducts_OverallDiscount.Text)) / 100), 2), 2)
                     End If
                     OverallDiscountPercentage = CDec(lblProducts_OverallDiscount.Text)
 
@@ -135,7 +135,7 @@ Partial Public Class frmSales_V1_EV
 
                     ''loyaty ponits on product to be excluded cpa samples,giftcards,consultation,hair extension fee
                     If InStr(LoyalPtsExcludeCodes, getStringValue(grdSales.Item(x, 0), True), CompareMethod.Text) > 0 Then
-                        PrevLoyalty = PrevLoyalty + Math.Abs(LocalPrice)
+                        PrevLoyalty = PrevLoyalty + Math.Abs(SellingPrice)
                     End If
                     ''''
 
@@ -149,9 +149,9 @@ Partial Public Class frmSales_V1_EV
                     If grdSales.Item(x, 21) = True Then
                         HASVATRELIEFITEMS = True
                     End If
-                    PriceExVat = FormatNumber(((LocalPrice * 100) / (100 + DefaultVat)), 2)
-                    VATP = FormatNumber(LocalPrice * (getDecimalValue(grdSales.Item(x, 27)) / 100), 2)
-                    VatAmtTot = VatAmtTot + VATP
+                    PriceExVat = FormatNumber(((SellingPrice * 100) / (100 + DefaultVat)), 2)
+                    VatAmount = FormatNumber(SellingPrice * (getDecimalValue(grdSales.Item(x, 27)) / 100), 2)
+                    VatAmtTot = VatAmtTot + VatAmount
                     CostPriceFromMaster = grdSales.Item(x, 5) * getDecimalValue(rsDetails.Rows(0).Item("Cost_Price"))
                     NonStockable = getStringValue(rsDetails.Rows(0).Item("NonStockableItem"), True)
                     TotalWeight = grdSales.Item(x, 5) * getDecimalValue(rsDetails.Rows(0).Item("Weight"))
@@ -162,14 +162,14 @@ Partial Public Class frmSales_V1_EV
                 End If
                 rsDetails.Dispose()
                 If EnableMiscCommission = True Then
-                    str = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(x, 0)) & "'," & grdSales.Item(x, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(x, 3), True)) & "','" & FixQuotes(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
+                    str = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(x, 0)) & "'," & grdSales.Item(x, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(x, 3), True)) & "','" & FixQuotes(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(x, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VatAmount & ",'" & FixQuotes(NonStockable) & "'," & CostPrice & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
                 ElseIf ManageExpiryDates = "Yes" Then
-                    str = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
+                    str = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockable) & "'," & CostPrice & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
                 ElseIf VATRELIEFOPTION = "Yes" Then
-                    str = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19)) & "," & IIf(grdSales.Item(x, 21) = True, 1, 0)
+                    str = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockable) & "'," & CostPrice & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19)) & "," & IIf(grdSales.Item(x, 21) = True, 1, 0)
                 Else
                     ''item 21 is vat Relief column on grid
-                    str = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(LocalPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VATP & ",'" & FixQuotes_getstingval(NonStockable) & "'," & QD & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
+                    str = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(x, 0)) & "'," & getDecimalValue(grdSales.Item(x, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & i & ",'" & FixQuotes_getstingval(grdSales.Item(x, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(x, 4)) & "'," & grdSales.Item(x, 6) & ",'" & FixQuotes_getstingval(SalesDisType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(x, 7)) & "'," & Format(MultiplePrice, "0.0000") & "," & QtySold & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockable) & "'," & CostPrice & "," & TotalWeight & "," & DefaultVat & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(x, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(x, 19))
                 End If
                 ExcuteQry_SqlConn_Scalar(str)
             Next
