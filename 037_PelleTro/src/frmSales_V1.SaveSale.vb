@@ -11,7 +11,7 @@ Partial Public Class frmSales_V1
         Static str As String
         Dim rs As ADODB.Recordset
         Dim ProductVatValue As Decimal
-        Dim UnitCost As Decimal
+        Dim SellingPrice As Decimal
         Dim ArrayOfQty, ArrayOfCentral_Code
         Dim PromoType As String
         Dim Line_Discount As Decimal
@@ -126,12 +126,12 @@ Partial Public Class frmSales_V1
                 If InStr(grdSales.Item(f, 0), "SERVICEcd212") > 0 Then
                     rs = FetchRs("Select Vat_Percentage from Services_Master where Service_Code='" & FixQuotes(grdSales.Item(f, 2)) & "'")
                     If rs.EOF = False Then
-                        UnitCost = grdSales.Item(f, 9)
-                        UnitCost = FormatNumber(grdSales.Item(f, 9) - FormatNumber((grdSales.Item(f, 9) * CDec(lblServices_OverallDiscount.Text) / 100), 2), 2)
+                        SellingPrice = grdSales.Item(f, 9)
+                        SellingPrice = FormatNumber(grdSales.Item(f, 9) - FormatNumber((grdSales.Item(f, 9) * CDec(lblServices_OverallDiscount.Text) / 100), 2), 2)
                         OverallDiscountPercentage = (lblServices_OverallDiscount.Text)
                         ProductVatValue = (rs.Fields("Vat_Percentage").Value)
-                        ServicesPrice = FormatNumber((UnitCost * 100 / (100 + ProductVatValue)), 2)
-                        VatAmount = FormatNumber((UnitCost - ServicesPrice), 2)
+                        ServicesPrice = FormatNumber((SellingPrice * 100 / (100 + ProductVatValue)), 2)
+                        VatAmount = FormatNumber((SellingPrice - ServicesPrice), 2)
                         VatTotal = VatTotal + VatAmount
                         ServicesVatTotal = ServicesVatTotal + VatAmount
                         CostPriceFromMaster = 0
@@ -143,9 +143,9 @@ Partial Public Class frmSales_V1
                     dt = LoadDataTable("Select (Select Count(*) from Products_mixedProducts where MainCode='" & FixQuotes(grdSales.Item(f, 0)) & "') as Multipleproducts, Vat_Percentage,NonStockableItem,isNull(Weight,0) as Weight,Cost_Price from Product_Master where Central_Product_Code='" & FixQuotes(grdSales.Item(f, 0)) & "'")
                     If (dt.Rows.Count > 0) Then
 
-                        UnitCost = getDecimalValue(grdSales.Item(f, 9))
+                        SellingPrice = getDecimalValue(grdSales.Item(f, 9))
                         If GetBooleanValue(grdSales.Item(f, 22)) = False Then
-                            UnitCost = FormatNumber(getDecimalValue(grdSales.Item(f, 9)) - FormatNumber(getDecimalValue(grdSales.Item(f, 9) * CDec(lblProducts_OverallDiscount.Text) / 100), 2), 2)
+                            SellingPrice = FormatNumber(getDecimalValue(grdSales.Item(f, 9)) - FormatNumber(getDecimalValue(grdSales.Item(f, 9) * CDec(lblProducts_OverallDiscount.Text) / 100), 2), 2)
                         End If
 
                         OverallDiscountPercentage = (lblProducts_OverallDiscount.Text)
@@ -155,7 +155,7 @@ Partial Public Class frmSales_V1
                             ProductVatValue = 0
                         End If
                         If InStr(LoyalPtsExcludeCodes, getStringValue(grdSales.Item(f, 0), True), CompareMethod.Text) > 0 Then
-                            a = a + (Math.Abs(UnitCost))
+                            a = a + (Math.Abs(SellingPrice))
                         End If
                         If USE_STANDARDVAT_PRODUCTVAT = "Yes" And ProductVatValue > 0 Then
                             ProductVatValue = StandardVATPerc
@@ -166,8 +166,8 @@ Partial Public Class frmSales_V1
                         If grdSales.Item(f, 21) = True Then
                             HASVATRELIEFITEMS = True
                         End If
-                        ServicesPrice = FormatNumber((UnitCost * 100 / (100 + ProductVatValue)), 2)
-                        VatAmount = FormatNumber((UnitCost - ServicesPrice), 2)
+                        ServicesPrice = FormatNumber((SellingPrice * 100 / (100 + ProductVatValue)), 2)
+                        VatAmount = FormatNumber((SellingPrice - ServicesPrice), 2)
                         VatTotal = VatTotal + VatAmount
 
                         CostPriceFromMaster = grdSales.Item(f, 5) * getDecimalValue(dt.Rows(0).Item("Cost_Price"))
@@ -180,15 +180,15 @@ Partial Public Class frmSales_V1
                     dt.Dispose()
                 End If
                 If EnableMiscCommission = True Then
-                    sql = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(f, 0)) & "'," & grdSales.Item(f, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes(grdSales.Item(f, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(f, 3), True)) & "','" & FixQuotes(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
+                    sql = "UpdateSalesDetail_MiscCommission '" & FixQuotes(grdSales.Item(f, 0)) & "'," & grdSales.Item(f, 5) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes(grdSales.Item(f, 2)) & "','" & FixQuotes(getStringValue(grdSales.Item(f, 3), True)) & "','" & FixQuotes(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes(grdSales.Item(f, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'"
 
                 Else
                     If ManageExpiryDates = "Yes" Then
-                        sql = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
+                        sql = "UpdateSalesDetail_ExpiryDate '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
                     ElseIf VATRELIEFOPTION = "Yes" Then
-                        sql = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19)) & "," & IIf(grdSales.Item(f, 21) = True, 1, 0)
+                        sql = "UpdateSalesDetail_VATRelief '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19)) & "," & IIf(grdSales.Item(f, 21) = True, 1, 0)
                     Else
-                        sql = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(UnitCost, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
+                        sql = "UpdateSalesDetail '" & FixQuotes_getstingval(grdSales.Item(f, 0)) & "'," & getDecimalValue(grdSales.Item(f, 5)) & ",'" & gUserID & "','" & FixQuotes(ShopLocation) & "'," & "" & LastTranTotalID & ",'" & FixQuotes_getstingval(grdSales.Item(f, 2)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 3)) & "','" & FixQuotes_getstingval(grdSales.Item(f, 4)) & "'," & grdSales.Item(f, 6) & ",'" & FixQuotes_getstingval(PromoType) & "'," & Format(OverallDiscount, "0.0000") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 12)) & "'," & Format(SellingPrice, "0.00") & ",'" & FixQuotes_getstingval(grdSales.Item(f, 7)) & "'," & Format((Line_Discount), "0.0000") & "," & qty & " ," & VatAmount & ",'" & FixQuotes_getstingval(NonStockableitem) & "'," & CostPrice & "," & Weight & "," & ProductVatValue & "," & OverallDiscountPercentage & "," & CostPriceFromMaster & ",'','" & gBranchCode & "'," & IIf(grdSales.Item(f, 18) = True, 1, 0) & "," & getDecimalValue(grdSales.Item(f, 19))
                     End If
 
                 End If
