@@ -15,7 +15,7 @@ Partial Public Class frmSales_V1
         Dim ArrayOfQty, ArrayOfCentral_Code
         Dim PromoType As String
         Dim Line_Discount As Decimal
-        Dim a, qty As Decimal
+        Dim PrevLoyalty, qty As Decimal
         Dim TotalLineDiscount As Decimal
         Dim ServicesPrice, VatAmount As Decimal
         Dim ServicesVatTotal As Decimal
@@ -36,7 +36,7 @@ Partial Public Class frmSales_V1
             Dim ProductsOverallDiscountAmount As Decimal
             Dim PreviousPointsBeforeInvoice As Decimal
             rs = New ADODB.Recordset
-            a = 0
+            PrevLoyalty = 0
 
             rstax = New ADODB.Recordset
 
@@ -155,7 +155,7 @@ Partial Public Class frmSales_V1
                             ProductVatValue = 0
                         End If
                         If InStr(LoyalPtsExcludeCodes, getStringValue(grdSales.Item(f, 0), True), CompareMethod.Text) > 0 Then
-                            a = a + (Math.Abs(SellingPrice))
+                            PrevLoyalty = PrevLoyalty + (Math.Abs(SellingPrice))
                         End If
                         If USE_STANDARDVAT_PRODUCTVAT = "Yes" And ProductVatValue > 0 Then
                             ProductVatValue = StandardVATPerc
@@ -214,7 +214,7 @@ Partial Public Class frmSales_V1
             If HasLoyalty = "Yes" Then
                 If grdSales.Rows.Count > 1 And ValueFor1Point > 0 Then
                     If lblAddress.Tag <> "" Then
-                        CurrentPoints = Math.Floor(((PayTotalBillAmt + CDec(lblDeposit.Text)) + a) / ValueFor1Point)
+                        CurrentPoints = Math.Floor(((PayTotalBillAmt + CDec(lblDeposit.Text)) + PrevLoyalty) / ValueFor1Point)
                         PreviousPointsBeforeInvoice = GetLoyaltyPts(lblAddress.Tag)
                     Else
                         CurrentPoints = 0
