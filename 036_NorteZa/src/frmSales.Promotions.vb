@@ -30,7 +30,7 @@ Partial Public Class frmSales
         Dim DiscountValues As String
         Dim DiscountPercentage As Decimal
         Dim rowFound As Long
-        Dim RowsFound As Long
+        Dim BuyQty As Long
         Dim BuyingProductFound As Boolean
         Dim GettingProductFound As Boolean
 
@@ -53,21 +53,21 @@ Partial Public Class frmSales
                     Split_strGetting = Split(RS.Fields("Getting_CentralProductCode").Value, "¬")
                     For i = 0 To UBound(Split_str)
                         BuyingProductFound = False
-                        RowsFound = 0
+                        BuyQty = 0
                         For j = 0 To UBound(Split_strGetting)
                             If (Split_str(i) = Split_strGetting(j)) Then
                                 ' A code that is both bought and given must cover both quantities,
                                 ' so with Buying_Qty 2 and Getting_Qty 1 for the same code the
                                 ' grid line needs at least 3.
-                                RowsFound = CLng(RS.Fields("Buying_Qty").Value) + CLng(RS.Fields("Getting_Qty").Value)
+                                BuyQty = CLng(RS.Fields("Buying_Qty").Value) + CLng(RS.Fields("Getting_Qty").Value)
                             End If
                         Next
-                        If RowsFound = 0 Then
-                            RowsFound = RS.Fields("Buying_Qty").Value
+                        If BuyQty = 0 Then
+                            BuyQty = RS.Fields("Buying_Qty").Value
                         End If
 
                         For m = 1 To (grdSales.Rows.Count - 1)
-                            If (grdSales.Item(m, 0) = Split_str(i) And RowsFound <= CLng(grdSales.Item(m, 5))) Then
+                            If (grdSales.Item(m, 0) = Split_str(i) And BuyQty <= CLng(grdSales.Item(m, 5))) Then
                                 BuyingProductFound = True
                             End If
                         Next
