@@ -161,22 +161,22 @@ Partial Public Class frmSales_V1
                     Dim bflg As Boolean
                     For i = 0 To UBound(buyingsplt)
                         bflg = False
-                        Dim pval As Long = 0
+                        Dim BuyQty As Long = 0
                         For j = 0 To UBound(gettingsplt)
                             If buyingsplt(i) = gettingsplt(j) Then
                                 ' When the same product is both bought and given, the row must
                                 ' hold both quantities, e.g. buy 2 get 1 of one code needs a
                                 ' quantity of 3 or more.
-                                pval = CLng(rs.Fields("Buying_Qty").Value) + CLng(rs.Fields("Getting_Qty").Value)
+                                BuyQty = CLng(rs.Fields("Buying_Qty").Value) + CLng(rs.Fields("Getting_Qty").Value)
                             End If
                         Next
-                        If pval = 0 Then
-                            pval = rs.Fields("Buying_Qty").Value
+                        If BuyQty = 0 Then
+                            BuyQty = rs.Fields("Buying_Qty").Value
                         End If
                         For x As Integer = 1 To grdSales.Rows.Count - 1
                             ' The required quantity must sit on a single grid row; quantities of
                             ' the same code split over several rows are not added together here.
-                            If (grdSales(x, 0) = buyingsplt(i)) And (pval <= CLng(grdSales(x, 5))) Then
+                            If (grdSales(x, 0) = buyingsplt(i)) And (BuyQty <= CLng(grdSales(x, 5))) Then
                                 bflg = True
                             End If
                         Next
