@@ -180,7 +180,7 @@ Partial Public Class frmSales
         Try
             str = "Sp_GetFreeProducts_Multi_Promotion '" & Replace(CentralProductCode, "'", "''") & "'"
             rs = FetchRs(str)
-            Dim RowArray1
+            Dim BuyingArray
             Dim GettingArray
             Dim j As Integer, i As Integer, k As Integer
             Dim PromotionalDetailIds As String = ""
@@ -191,7 +191,7 @@ Partial Public Class frmSales
             Dim Discount_Percentage As String = ""
             Dim highestDiscount As Decimal
             Dim rowNum1 As Long
-            Dim q As Long
+            Dim BuyQty As Long
 
             If rs.EOF Then
                 rs.Close()
@@ -200,48 +200,48 @@ Partial Public Class frmSales
             End If
 
 
-            Dim B As Boolean
-            Dim G As Boolean
+            Dim BuyingProductFound As Boolean
+            Dim GettingProductFound As Boolean
 
             If Not rs.EOF Then
 
                 Do While Not rs.EOF
 
-                    RowArray1 = Split(rs.Fields("Buying_CentralProductCode").Value, "¬")
+                    BuyingArray = Split(rs.Fields("Buying_CentralProductCode").Value, "¬")
                     GettingArray = Split(rs.Fields("Getting_CentralProductCode").Value, "¬")
 
                     '-----------------------PART 1 -- CHECK IF BUYING ITEMS IN INVOICE--------------------
-                    For j = 0 To UBound(RowArray1)
+                    For j = 0 To UBound(BuyingArray)
 
-                        B = False
-                        q = 0
+                        BuyingProductFound = False
+                        BuyQty = 0
 
                         ' When a product is both bought and given, its line must hold both
                         ' amounts. Buy 2 get 1 of the same item needs quantity 3.
                         For k = 0 To UBound(GettingArray)
-                            If RowArray1(j) = GettingArray(k) Then
-                                q = CLng(rs.Fields("Buying_Qty").Value) + CLng(rs.Fields("Getting_Qty").Value)
+                            If BuyingArray(j) = GettingArray(k) Then
+                                BuyQty = CLng(rs.Fields("Buying_Qty").Value) + CLng(rs.Fields("Getting_Qty").Value)
                             End If
                         Next
 
-                        If q = 0 Then
-                            q = CLng(rs.Fields("Buying_Qty").Value)
+                        If BuyQty = 0 Then
+                            BuyQty = CLng(rs.Fields("Buying_Qty").Value)
                         End If
 
                         For i = 1 To Me.grdSales.Rows.Count - 1
 
-                            If (Me.grdSales(i, 0) = RowArray1(j) _
-                          And q <= CLng(Me.grdSales(i, 5))) Then
+                            If (Me.grdSales(i, 0) = BuyingArray(j) _
+                          And BuyQty <= CLng(Me.grdSales(i, 5))) Then
 
                                 'THESE PRODUCTS ARE PART OF ADMIN EXISTING PROMOTION
-                                B = True
+                                BuyingProductFound = True
 
                             End If
 
                         Next
-                        ' Stops at the first buying code not found, which leaves B False for this
+                        ' Stops at the first buying code not found, which leaves BuyingProductFound False for this
                         ' promotion.
-                        If B = False Then
+                        If BuyingProductFound = False Then
                             Exit For
                         End If
                     Next
@@ -250,7 +250,7 @@ Partial Public Class frmSales
                     'THE MAXIMUM DISCOUNT Is FOUND HERE
                     For j = 0 To UBound(GettingArray)
 
-                        G = False
+                        GettingProductFound = False
 
                         For i = 1 To Me.grdSales.Rows.Count - 1
 
@@ -258,17 +258,17 @@ Partial Public Class frmSales
                           And CLng(rs.Fields("Getting_Qty").Value) <= CLng(Me.grdSales(i, 5))) Then
 
                                 'THESE PRODUCTS ARE PART OF ADMIN EXISTING PROMOTION
-                                G = True
+                                GettingProductFound = True
 
                             End If
 
                         Next
-                        If G = False Then
+                        If GettingProductFound = False Then
                             Exit For
                         End If
                     Next
 
-                    If G = True And B = True Then
+                    If GettingProductFound = True And BuyingProductFound = True Then
 
                         If PromotionalDetailIds = "" Then
 
