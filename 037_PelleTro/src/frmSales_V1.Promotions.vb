@@ -158,9 +158,9 @@ Partial Public Class frmSales_V1
                     Dim gettingsplt As Object
                     buyingsplt = Split(rs.Fields("Buying_CentralProductCode").Value, "¬")
                     gettingsplt = Split(rs.Fields("Getting_CentralProductCode").Value, "¬")
-                    Dim bflg As Boolean
+                    Dim BuyingProductFound As Boolean
                     For i = 0 To UBound(buyingsplt)
-                        bflg = False
+                        BuyingProductFound = False
                         Dim BuyQty As Long = 0
                         For j = 0 To UBound(gettingsplt)
                             If buyingsplt(i) = gettingsplt(j) Then
@@ -177,28 +177,28 @@ Partial Public Class frmSales_V1
                             ' The required quantity must sit on a single grid row; quantities of
                             ' the same code split over several rows are not added together here.
                             If (grdSales(x, 0) = buyingsplt(i)) And (BuyQty <= CLng(grdSales(x, 5))) Then
-                                bflg = True
+                                BuyingProductFound = True
                             End If
                         Next
-                        If bflg = False Then
+                        If BuyingProductFound = False Then
                             Exit For
                         End If
                     Next
-                    Dim gflg As Boolean = False
+                    Dim GettingProductFound As Boolean = False
                     For g = 0 To UBound(gettingsplt)
-                        gflg = False
+                        GettingProductFound = False
                         For h = 1 To grdSales.Rows.Count - 1
                             If (grdSales(h, 0) = gettingsplt(g)) And (CLng(rs.Fields("Getting_Qty").Value) <= CLng(grdSales(h, 5))) Then
-                                gflg = True
+                                GettingProductFound = True
                             End If
                         Next
-                        If gflg = False Then
+                        If GettingProductFound = False Then
                             Exit For
                         End If
                     Next
                     ' A promotion qualifies only when every buying code and every getting code is
                     ' present in enough quantity.
-                    If gflg = True And bflg = True Then
+                    If GettingProductFound = True And BuyingProductFound = True Then
                         If PromotionalDetailIds = "" Then
                             PromotionalDetailIds = rs.Fields("Promotion_DetailID").Value
                             PromotionNam = getStringValue(rs.Fields("Promotion_Name").Value, True)

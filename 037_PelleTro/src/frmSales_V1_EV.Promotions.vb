@@ -141,8 +141,8 @@ Partial Public Class frmSales_V1_EV
         strGettingQty As String
         Dim dblDisc_Per1 As Decimal
         Dim BuyQty As Long
-        Dim bTrue As Boolean
-        Dim bTrueGet As Boolean
+        Dim BuyingProductFound As Boolean
+        Dim GettingProductFound As Boolean
         Dim strPromotionName As String
 
 
@@ -162,7 +162,7 @@ Partial Public Class frmSales_V1_EV
 
                         'CHANGE FOR ADDITIONAL GETTING ITEM - 30 Aug
                         For k = 0 To UBound(Buying_CentralProductArr)
-                            bTrue = False
+                            BuyingProductFound = False
                             BuyQty = 0
                             For j = 0 To UBound(Getting_CentralProductArr)
                                 ' When a product is both bought and given, one line must cover
@@ -180,30 +180,30 @@ Partial Public Class frmSales_V1_EV
                                 ' requirement; quantities are not summed across rows. Column 5 is
                                 ' compared directly.
                                 If grdSales.Item(i, GRDSALES_COLS.CENTRAL_PRDCODE) = Buying_CentralProductArr(k) And BuyQty <= CLng(grdSales.Item(i, GRDSALES_COLS.QTY)) Then
-                                    bTrue = True
+                                    BuyingProductFound = True
                                 End If
                             Next
-                            ' One missing buying product disqualifies the promotion, and bTrue
+                            ' One missing buying product disqualifies the promotion, and BuyingProductFound
                             ' stays False.
-                            If bTrue = False Then
+                            If BuyingProductFound = False Then
                                 Exit For
                             End If
                         Next
 
                         'CHECK IF GETTING PRODUCTS ARE IN THE GRID AND IF THE QTY ALLOWS FOR PR - 30 Aug
                         For j = 0 To UBound(Getting_CentralProductArr)
-                            bTrueGet = False
+                            GettingProductFound = False
                             For i = 1 To grdSales.Rows.Count - 1
                                 If grdSales.Item(i, GRDSALES_COLS.CENTRAL_PRDCODE) = Getting_CentralProductArr(j) And CLng(rs("Getting_Qty").Value) <= CLng(grdSales.Item(i, GRDSALES_COLS.QTY)) Then
-                                    bTrueGet = True
+                                    GettingProductFound = True
                                 End If
                             Next
-                            If bTrueGet = False Then
+                            If GettingProductFound = False Then
                                 Exit For
                             End If
                         Next
 
-                        If bTrueGet = True And bTrue = True Then
+                        If GettingProductFound = True And BuyingProductFound = True Then
                             strPromotionName = getStringValue(rs("Promotion_Name").Value, True)
                             ' The first entry always has the highest discount percentage. A higher
                             ' one is placed in front, and equal or lower ones are appended.
