@@ -307,43 +307,43 @@ Partial Public Class frmSalesReturns_EV
     Private Sub grdSales_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdSales.Click
         Try
             If grdSales.Col = 10 Or grdSales.Col = 11 Then
-                Dim frmLogin As New frmNumPad
+                Dim frmNumPadObj As New frmNumPad
                 If grdSales.Col = 10 Then
-                    frmLogin.CallingForm = "Return Quantity"
+                    frmNumPadObj.CallingForm = "Return Quantity"
                 Else
-                    frmLogin.CallingForm = "Return Unit Price"
+                    frmNumPadObj.CallingForm = "Return Unit Price"
                 End If
-                frmLogin.DisplayDiscountType = False
-                frmLogin.ShowDialog()
+                frmNumPadObj.DisplayDiscountType = False
+                frmNumPadObj.ShowDialog()
                 ' Closing the keypad leaves the row unchanged.
-                If frmLogin.ClickedClose Then Exit Sub
+                If frmNumPadObj.ClickedClose Then Exit Sub
 
                 If grdSales.Col = 10 Then
-                    If frmLogin.EnteredDiscount >= 0 Then
+                    If frmNumPadObj.EnteredDiscount >= 0 Then
                         ' The return quantity is capped at sold minus already refunded. For
                         ' example, sold 5 with 2 refunded allows at most 3.
-                        If (frmLogin.EnteredDiscount > (grdSales.Item(grdSales.Row, 5) - grdSales.Item(grdSales.Row, 13))) Then
+                        If (frmNumPadObj.EnteredDiscount > (grdSales.Item(grdSales.Row, 5) - grdSales.Item(grdSales.Row, 13))) Then
                             MsgBox("Return Quantity is greater than the sold Quantity", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        grdSales.Item(grdSales.Row, 10) = frmLogin.EnteredDiscount
-                        UpdateRowValue(grdSales.Row, grdSales.Col, frmLogin.EnteredDiscount)
+                        grdSales.Item(grdSales.Row, 10) = frmNumPadObj.EnteredDiscount
+                        UpdateRowValue(grdSales.Row, grdSales.Col, frmNumPadObj.EnteredDiscount)
                     End If
                 End If
 
                 If grdSales.Col = 11 Then
-                    If frmLogin.EnteredDiscount >= 0 Then
+                    If frmNumPadObj.EnteredDiscount >= 0 Then
 
                         ' A price above LinePrice / Quantity is allowed, but only after the user
                         ' confirms. It is not blocked.
-                        If (frmLogin.EnteredDiscount > (grdSales.Item(grdSales.Row, 9) / grdSales.Item(grdSales.Row, 5))) Then
+                        If (frmNumPadObj.EnteredDiscount > (grdSales.Item(grdSales.Row, 9) / grdSales.Item(grdSales.Row, 5))) Then
                             If MsgBox("Are you sure you want to put this price as return Unit Price is greater than the Sales Unit Price", MsgBoxStyle.YesNo + MsgBoxStyle.Question, AppTitle) = MsgBoxResult.No Then
                                 Exit Sub
                             End If
                         End If
 
-                        grdSales.Item(grdSales.Row, 11) = frmLogin.EnteredDiscount
-                        UpdateRowValue(grdSales.Row, grdSales.Col, frmLogin.EnteredDiscount)
+                        grdSales.Item(grdSales.Row, 11) = frmNumPadObj.EnteredDiscount
+                        UpdateRowValue(grdSales.Row, grdSales.Col, frmNumPadObj.EnteredDiscount)
                     End If
                 End If
             End If
