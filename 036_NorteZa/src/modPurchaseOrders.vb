@@ -223,7 +223,7 @@ Module modPurchaseOrders
         PurchaseCode = BranchCode & "/POD/" & Today.Date & "/" & PurchaseID
         Rs.Close()
 
-        Rs.Open("Select Top 1 * from Purchase_Orders", Conn, 2, 3)
+        Rs.Open("Select Top 1 * from Purchase_Orders", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         Rs.AddNew()
         Rs("PURCHASE_ID").Value = PurchaseID
         Rs("PUR_ORDER_CODE").Value = PurchaseCode
@@ -282,7 +282,7 @@ Module modPurchaseOrders
     Private Sub SaveOrderLines(ByVal grdPurchaseOrderList As C1.Win.C1FlexGrid.C1FlexGrid, ByVal PurchaseCode As String, ByVal BranchPurchaseFromHeadOffice As Boolean, ByVal Currency As Boolean)
         Dim Rs As New ADODB.Recordset
         Dim UnitId As Long
-        Rs.Open("Select Top 1 * from Purchase_Order_Details", Conn, 2, 3)
+        Rs.Open("Select Top 1 * from Purchase_Order_Details", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         For i As Integer = 1 To grdPurchaseOrderList.Rows.Count - 1
             If Len(grdPurchaseOrderList.Item(i, 2)) > 0 And Len(grdPurchaseOrderList.Item(i, 0)) = 0 Then
                 UnitId = getDecimalValue(ParamScalar("Select Unit_Id from unit_Of_Measure where Unit_Name=@p0", grdPurchaseOrderList.Item(i, 7) & ""))
