@@ -85,7 +85,7 @@ Partial Module modTeldeNia
     Function FillFieldValues_Combo(ByVal ComboBox As ComboBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
         If rs.State = 1 Then rs.Close()
-        rs.Open(sql, Conn, 3, 1)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         ' Adds the column names, not the values, and only when the query returns at least one row.
         If Not rs.EOF Then
             Dim I As Integer
@@ -137,7 +137,7 @@ Partial Module modTeldeNia
 
     Sub FillColumnHeaders(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
         Dim rs As New ADODB.Recordset
-        rs.Open(sql, Conn, 1, 3)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Ctrl.Clear()
         Ctrl.Cols.Count = 1
         ' Leaves one header row and one empty data row, which the fill routines write into first.
@@ -160,7 +160,7 @@ Partial Module modTeldeNia
 
     Sub FillGridNoIndex(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
         Dim rs As New ADODB.Recordset
-        rs.Open(sql, Conn, 1, 3)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rs.EOF Then
             Dim I As Integer, J As Integer
             Dim TotalCount As Integer
@@ -181,7 +181,7 @@ Partial Module modTeldeNia
 
     Sub FillGridFirstEmptyRow(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
         Dim rs As New ADODB.Recordset
-        rs.Open(sql, Conn, 1, 3)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rs.EOF Then
             Dim I As Integer, J As Integer
             Dim TotalCount As Integer
@@ -209,7 +209,7 @@ Partial Module modTeldeNia
 
     Sub FillGridFromRow(ByVal sql As String, ByVal RowStart As Long, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
         Dim rs As New ADODB.Recordset
-        rs.Open(sql, Conn, 1, 3)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rs.EOF Then
             Dim I As Integer, J As Integer
             Dim TotalCount As Integer
@@ -300,7 +300,7 @@ Partial Module modTeldeNia
     Function FetchColumnValue(ByVal sql As String, Optional ByVal AddEmptyValue As Boolean = True) As String
         Dim rs As New ADODB.Recordset
         If rs.State = 1 Then rs.Close()
-        rs.Open(sql, Conn, 3, 1)
+        rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         Dim idlist As String
         If Not rs.EOF Then
             If AddEmptyValue = True Then idlist = "|"
@@ -324,7 +324,7 @@ Partial Module modTeldeNia
 
     Function FetchID(ByVal str As String) As Long
         Dim rs As New ADODB.Recordset
-        rs.Open(str, Conn, 3, 1)
+        rs.Open(str, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             ' Only the first column of the first row is read; no row gives 0.
             FetchID = rs.Fields(0).Value
