@@ -85,7 +85,7 @@ Module modTeldeNia
                 GetLineDisplayText = str
             End If
         Catch
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Function
 
@@ -110,7 +110,7 @@ Module modTeldeNia
             oRs.Open(str, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Rs = oRs
         Catch
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
         Return Rs
     End Function
@@ -160,62 +160,62 @@ Module modTeldeNia
         Select Case strText.Length
             Case Is = 1
                 If strText = "0" Or strText = "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be  '0'  or  '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be  '0'  or  '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
             Case Is = 2
                 If strText.Substring(0, 1) = "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "0" And strText.Substring(1, 1) = "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "Enter Number after  '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "Enter Number after  '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "0" And strText.Substring(1, 1) <> "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
 
                 End If
             Case Is = 3
                 If strText.Substring(0, 1) = "0" And strText.Substring(1, 1) <> "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "0" And strText.Substring(2, 1) = "0" Then
-                    MsgBox(Name & " - Please enter numeric value." & vbCrLf & "Enter any number other then  '0'  after  '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter numeric value." & vbCrLf & "Enter any number other then  '0'  after  '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
             Case Is > 3
                 If strText.Substring(0, 1) = "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '.'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "0" And strText.Substring(1, 1) <> "." Then
-                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter correct numeric value." & vbCrLf & "First Character can't be   '0'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.Substring(0, 1) = "0" And strText.Substring(2, 1) = "0" And strText.Substring(3, 1) = "0" Then
-                    MsgBox(Name & " - Please enter numeric value." & vbCrLf & "Last Character can't be   '0'  in this case.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter numeric value." & vbCrLf & "Last Character can't be   '0'  in this case.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
                 If strText.IndexOf(".") >= 0 Then
                     If strText.Substring(strText.IndexOf(".") + 1).Length > 2 Then
-                        MsgBox(Name & " - Only two numbers are allowed after decimal point.", 64, AppTitle)
+                        MsgBox(Name & " - Only two numbers are allowed after decimal point.", MsgBoxStyle.Information, AppTitle)
                         TextBox.Focus()
                         Return False
                     End If
@@ -224,7 +224,7 @@ Module modTeldeNia
         For chrIterator = 1 To strText.Length
             If strText.Substring(chrIterator - 1, 1) <> "." Then
                 If Not Char.IsNumber(strText.Substring(chrIterator - 1, 1)) Then
-                    MsgBox(Name & " - Please enter numeric value.", 64, AppTitle)
+                    MsgBox(Name & " - Please enter numeric value.", MsgBoxStyle.Information, AppTitle)
                     TextBox.Focus()
                     Return False
                 End If
@@ -333,7 +333,7 @@ Module modTeldeNia
             Case "Name"
                 For x As Integer = 0 To UBound(arr1)
                     If Text.IndexOf(arr1(x)) >= 0 Then
-                        MsgBox(ControlName & " - Character (" & arr1(x) & ") is not allowed.", 64, AppTitle)
+                        MsgBox(ControlName & " - Character (" & arr1(x) & ") is not allowed.", MsgBoxStyle.Information, AppTitle)
                         TextBoxName.Focus()
                         Return False
                     End If
@@ -341,7 +341,7 @@ Module modTeldeNia
             Case "Rmks"
                 For x As Integer = 0 To UBound(arr2)
                     If Text.IndexOf(arr2(x)) >= 0 Then
-                        MsgBox(ControlName & " - Character (" & arr2(x) & ") is not allowed.", 64, AppTitle)
+                        MsgBox(ControlName & " - Character (" & arr2(x) & ") is not allowed.", MsgBoxStyle.Information, AppTitle)
                         Return False
                     End If
                 Next
@@ -351,12 +351,12 @@ Module modTeldeNia
 
     Public Function Vldn_CheckNotNull(ByVal ctrl As Control, ByVal Name As String) As Boolean
         If Trim(ctrl.Text) = "" Then
-            MsgBox(Name & " cannot be Empty ", 64, AppTitle)
+            MsgBox(Name & " cannot be Empty ", MsgBoxStyle.Information, AppTitle)
             ctrl.Focus()
             Return False
         Else
             If ctrl.Text.Substring(0, 1) = " " Then
-                MsgBox("First character must have some letter", 64, AppTitle)
+                MsgBox("First character must have some letter", MsgBoxStyle.Information, AppTitle)
                 ctrl.Focus()
                 Return False
             End If
@@ -499,7 +499,7 @@ L0:
             oRs.Close()
 
         Catch
-            MsgBox("Error in filling the Grid" & Err.Description, 64, AppTitle)
+            MsgBox("Error in filling the Grid" & Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 
     End Sub
@@ -580,7 +580,7 @@ L0:
             rs.Close()
 
         Catch ex As Exception
-            MsgBox("Error in Filling the Grid Values, " & Err.Description, 64, AppTitle)
+            MsgBox("Error in Filling the Grid Values, " & Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     Public Sub FillGridNoIndex(ByVal sql As String, ByVal Ctrl As C1.Win.C1FlexGrid.C1FlexGrid)
@@ -780,7 +780,7 @@ L0:
         rs = Conn.Execute("Select PopUpNotes from " & TableName & " Where " & ColName & "='" & ID & "'")
         If Not rs.EOF Then
             If Trim(rs.Fields(0).Value) <> "" Then
-                MsgBox("Message For Selected Customer" & vbCrLf & rs.Fields(0).Value, 64, AppTitle)
+                MsgBox("Message For Selected Customer" & vbCrLf & rs.Fields(0).Value, MsgBoxStyle.Information, AppTitle)
             End If
         End If
         rs.Close()
@@ -791,7 +791,7 @@ L0:
         rs = Conn.Execute("Select PopUpNotes from " & TableName & " Where " & ColName & "='" & FixQuotes(ID) & "'")
         If Not rs.EOF Then
             If Trim(rs.Fields(0).Value) <> "" Then
-                MsgBox("Message For Selected Customer" & vbCrLf & rs.Fields(0).Value, 64, AppTitle)
+                MsgBox("Message For Selected Customer" & vbCrLf & rs.Fields(0).Value, MsgBoxStyle.Information, AppTitle)
             End If
         End If
         rs.Close()
@@ -802,7 +802,7 @@ L0:
         rs = Conn.Execute("Select PopUpNotes from " & TableName & " Where " & ColName & "='" & FixQuotes(code) & "'")
         If Not rs.EOF Then
             If Trim(rs.Fields(0).Value) <> "" Then
-                MsgBox("Message For Selected " & Type & vbCrLf & rs.Fields(0).Value, 64, AppTitle)
+                MsgBox("Message For Selected " & Type & vbCrLf & rs.Fields(0).Value, MsgBoxStyle.Information, AppTitle)
             End If
         End If
         rs.Close()
@@ -860,7 +860,7 @@ L0:
                 grd.Item(n, 1) = n
             Next
         Catch
-            MsgBox("Error in Intialising the Grid", 64, AppTitle)
+            MsgBox("Error in Intialising the Grid", MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
 
@@ -868,20 +868,20 @@ L0:
         Check_Null_Grid = True
         Try
             If grd.Rows.Count = 1 Then
-                MsgBox("Atleast one " & GridType & " has to be defined", 64, AppTitle)
+                MsgBox("Atleast one " & GridType & " has to be defined", MsgBoxStyle.Information, AppTitle)
                 Check_Null_Grid = False
                 Exit Function
             End If
             If grd.Rows.Count = 2 Then
                 If Len(grd.Item(1, ColNum)) = 0 Then
-                    MsgBox("Atleast one " & GridType & " has to be defined", 64, AppTitle)
+                    MsgBox("Atleast one " & GridType & " has to be defined", MsgBoxStyle.Information, AppTitle)
                     Check_Null_Grid = False
                     Exit Function
                 End If
             End If
 
         Catch
-            MsgBox("Error in Validating Null", 64, AppTitle)
+            MsgBox("Error in Validating Null", MsgBoxStyle.Information, AppTitle)
         End Try
     End Function
 
@@ -905,7 +905,7 @@ L0:
         Dim rs As New ADODB.Recordset
         rs = FetchRs(Qry)
         If rs.EOF Then
-            MsgBox("Plesae select the defined values", 64, AppTitle)
+            MsgBox("Plesae select the defined values", MsgBoxStyle.Information, AppTitle)
             AlreadyEdited = True
         End If
         rs.Close()
@@ -919,7 +919,7 @@ L0:
         If Not rs.EOF Then
             StandardVATPercentage = rs.Fields(0).Value
         Else
-            MsgBox("Please define the VAT Percentage which is standard", 64, AppTitle)
+            MsgBox("Please define the VAT Percentage which is standard", MsgBoxStyle.Information, AppTitle)
             bresult = False
             rs.Close()
             Exit Function
@@ -935,7 +935,7 @@ L0:
         If Not rs.EOF Then
             gBranchCode = rs.Fields(0).Value
         Else
-            MsgBox("Please define the Branch Code Information", 64, AppTitle)
+            MsgBox("Please define the Branch Code Information", MsgBoxStyle.Information, AppTitle)
             bresult = False
             rs.Close()
             Exit Function
