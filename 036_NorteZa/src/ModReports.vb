@@ -151,8 +151,7 @@ Module ModReports
         ParameterPrintField = New CrystalDecisions.Shared.ParameterDiscreteValue
         ' One discrete value is applied. An empty Parameter still sets the field, so the report is
         ' not left with a prompt.
-        Dim CuttsOfValue As String = Parameter
-        ParameterPrintField.Value = CuttsOfValue
+        ParameterPrintField.Value = Parameter
 
         rsprint = New ADODB.Recordset
 
@@ -331,8 +330,7 @@ Module ModReports
         Dim ParameterPrintField As CrystalDecisions.Shared.ParameterDiscreteValue
         ParameterPrint = New CrystalDecisions.Shared.ParameterValues
         ParameterPrintField = New CrystalDecisions.Shared.ParameterDiscreteValue
-        Dim CuttsOfValue As String = Parameter
-        ParameterPrintField.Value = CuttsOfValue
+        ParameterPrintField.Value = Parameter
 
 
         rsprint = New ADODB.Recordset
@@ -458,7 +456,6 @@ Module ModReports
         Dim crtableLogoninfo As TableLogOnInfo
         Dim crParameterValues As ParameterValues
         Dim crParamterDiscreteValue As ParameterDiscreteValue
-        Dim CuttsOfValue As String
         ' Built from Appinfo items 15 (server), 16 (database), 2 and 3. The same four values are
         ' applied to the report login below, so the data and the report tables refer to the same
         ' database.
@@ -480,8 +477,7 @@ Module ModReports
                 If Parameter <> "" Then
                     crParameterValues = New ParameterValues
                     crParamterDiscreteValue = New ParameterDiscreteValue
-                    CuttsOfValue = Parameter
-                    crParamterDiscreteValue.Value = CuttsOfValue
+                    crParamterDiscreteValue.Value = Parameter
                     crParameterValues.Add(crParamterDiscreteValue)
                     sourcerReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(crParameterValues)
                 End If
@@ -750,8 +746,7 @@ Module ModReports
         Dim ParameterPrintField As CrystalDecisions.Shared.ParameterDiscreteValue
         ParameterPrint = New CrystalDecisions.Shared.ParameterValues
         ParameterPrintField = New CrystalDecisions.Shared.ParameterDiscreteValue
-        Dim CuttsOfValue As String = Parameter
-        ParameterPrintField.Value = CuttsOfValue
+        ParameterPrintField.Value = Parameter
 
         rsprint = New ADODB.Recordset
 
