@@ -819,7 +819,7 @@ Module ModReports
         Dim ParameterPrintField As CrystalDecisions.Shared.ParameterDiscreteValue
         ParameterPrint = New CrystalDecisions.Shared.ParameterValues
         ParameterPrintField = New CrystalDecisions.Shared.ParameterDiscreteValue
-        Dim CuttsOfValue As String
+        Dim ProductCode As String
 
         rsprint = New ADODB.Recordset
         rsprint.Open(Sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic, -1)
@@ -861,8 +861,8 @@ Module ModReports
             ParameterPrintField = New CrystalDecisions.Shared.ParameterDiscreteValue
             ' The query must return a Central_Product_Code column. A missing column throws here,
             ' outside any Try.
-            CuttsOfValue = rsprint.Fields("Central_Product_Code").Value
-            ParameterPrintField.Value = CuttsOfValue
+            ProductCode = rsprint.Fields("Central_Product_Code").Value
+            ParameterPrintField.Value = ProductCode
             ParameterPrint.Add(ParameterPrintField)
             rsprint.MoveNext()
         End While
