@@ -2,13 +2,13 @@ Module modBarclays
     ''' <summary>
     ''' One shared value for the whole application; Nothing until first set.
     ''' </summary>
-    Private _SALESpRINTERnME As String
+    Private _SalesPrinterName As String
     Public Property SalesPrinterName() As String
         Get
-            Return _SALESpRINTERnME
+            Return _SalesPrinterName
         End Get
         Set(ByVal value As String)
-            _SALESpRINTERnME = value
+            _SalesPrinterName = value
         End Set
     End Property
 End Module
