@@ -382,7 +382,7 @@ L0:
 
         ComboBox.Items.Clear()
         ComboBox.Items.Add("")
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
@@ -401,7 +401,7 @@ L0:
     Public Function FillList(ByVal ComboBox As ListBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
         ComboBox.Items.Clear()
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
@@ -420,7 +420,7 @@ L0:
 
     Public Function FillList1(ByVal ComboBox As ListBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
 
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
@@ -438,7 +438,7 @@ L0:
 
     Public Function FillCombo1(ByVal ComboBox As ComboBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If rs.EOF Then
             rs.Close()
@@ -456,7 +456,7 @@ L0:
     Public Function FillFieldValues_Combo(ByVal ComboBox As ComboBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
         Dim i As Integer
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             For i = 0 To rs.Fields.Count - 1
@@ -715,7 +715,7 @@ L0:
             rs.Close()
         Catch ex As Exception
             If Not rs Is Nothing Then
-                If rs.State = 1 Then rs.Close()
+                If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
             End If
             MsgBox("Error filling data into grid. Error: " & ex.Message)
         End Try
@@ -735,7 +735,7 @@ L0:
     Public Function FetchColumnValue(ByVal sql As String, Optional ByVal AddEmptyValue As Boolean = True) As String
         Dim rs As New ADODB.Recordset
         Dim ColValues As String
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         If Not rs.EOF Then
             If AddEmptyValue = True Then ColValues = "|"

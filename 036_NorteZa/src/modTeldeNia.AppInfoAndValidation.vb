@@ -504,7 +504,7 @@ MyErrorHandler:
         'populates the given list box with the query result
         Dim rs As New ADODB.Recordset
         ComboBox.Items.Clear()
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         ' This has no error handling, so a failing query raises to the caller.
         rs.Open(sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly)
 
@@ -529,7 +529,7 @@ MyErrorHandler:
         'populates the given list box with the query result
         Dim rs As New ADODB.Recordset
         ' Unlike FillList, this appends to the items already in the list.
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly)
 
         If rs.EOF Then

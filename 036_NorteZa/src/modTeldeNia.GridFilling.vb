@@ -323,7 +323,7 @@ Partial Module modTeldeNia
 
         Rs = New ADODB.Recordset
 
-        If Rs.State = 1 Then Rs.Close()
+        If Rs.State = ADODB.ObjectStateEnum.adStateOpen Then Rs.Close()
         Rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
 
         If Not Rs.EOF Then

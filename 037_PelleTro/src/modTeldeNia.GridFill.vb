@@ -84,7 +84,7 @@ Partial Module modTeldeNia
 
     Function FillFieldValues_Combo(ByVal ComboBox As ComboBox, ByVal sql As String) As Boolean
         Dim rs As New ADODB.Recordset
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         ' Adds the column names, not the values, and only when the query returns at least one row.
         If Not rs.EOF Then
@@ -299,7 +299,7 @@ Partial Module modTeldeNia
 
     Function FetchColumnValue(ByVal sql As String, Optional ByVal AddEmptyValue As Boolean = True) As String
         Dim rs As New ADODB.Recordset
-        If rs.State = 1 Then rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         rs.Open(sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockReadOnly)
         Dim idlist As String
         If Not rs.EOF Then

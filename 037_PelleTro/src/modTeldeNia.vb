@@ -648,9 +648,9 @@ Partial Module modTeldeNia
     End Sub
 
     Public Sub OpenConnection1()
-        ' 1 is the ADO open state. An open connection is closed and replaced, so every call ends
-        ' with a fresh connection built from Appinfo.
-        If Conn.State = 1 Then
+        ' An open connection is closed and replaced, so every call ends with a fresh connection
+        ' built from Appinfo.
+        If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn.Close()
             Conn = Nothing
         End If
