@@ -196,8 +196,7 @@ Module ModReports
     Public Sub PrintReporttoPrinter_DisplayParameters(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal Parameter As String = "")
         Dim myParameterValues As New ParameterValues
         Dim myParameterDiscreteValue As New ParameterDiscreteValue
-        Dim ParameterValue As String = Parameter
-        myParameterDiscreteValue.Value = ParameterValue
+        myParameterDiscreteValue.Value = Parameter
         Dim rs As New ADODB.Recordset
 
         rs.Open(Sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
@@ -445,8 +444,7 @@ Module ModReports
     Public Sub PrintReporttoPrinterSubReport_DisplayParameters(ByVal Sql As String, ByVal ReportPath As String, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "", Optional ByVal Parameter As String = "")
         Dim myParameterValues As New ParameterValues
         Dim myParameterDiscreteValue As New ParameterDiscreteValue
-        Dim ParameterValue As String = Parameter
-        myParameterDiscreteValue.Value = ParameterValue
+        myParameterDiscreteValue.Value = Parameter
         Dim rs As New ADODB.Recordset
         rs.Open(Sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Dim report As New ReportDocument
@@ -660,8 +658,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 ' SearchCriteria is set only when Parameter is non-empty; the print variants apply
                 ' it even when empty.
@@ -853,8 +850,7 @@ Module ModReports
     Public Sub DisplayReportwithParameters(ByVal Sql As String, ByVal ReportPath As String, ByVal ShowTree As Boolean, ByVal ZoomPercentage As Integer, ByVal ReportDisplay As String, Optional ByVal Parameter As String = "")
         Dim myParameterValues As New ParameterValues
         Dim myParameterDiscreteValue As New ParameterDiscreteValue
-        Dim ParameterValue As String = Parameter
-        myParameterDiscreteValue.Value = ParameterValue
+        myParameterDiscreteValue.Value = Parameter
         Dim rs As New ADODB.Recordset
         rs.Open(Sql, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF Then
@@ -1794,8 +1790,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 SalesReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
@@ -1996,8 +1991,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 RefundReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
@@ -2102,8 +2096,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 SalesSummaryorXZReadingsReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
@@ -2244,8 +2237,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 EndofDayReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
@@ -2352,8 +2344,7 @@ Module ModReports
             If Parameter <> "" Then
                 Dim myParameterValues As New ParameterValues
                 Dim myParameterDiscreteValue As New ParameterDiscreteValue
-                Dim ParameterValue As String = Parameter
-                myParameterDiscreteValue.Value = ParameterValue
+                myParameterDiscreteValue.Value = Parameter
                 myParameterValues.Add(myParameterDiscreteValue)
                 VoucherReport.DataDefinition.ParameterFields.Item("SearchCriteria").ApplyCurrentValues(myParameterValues)
             End If
