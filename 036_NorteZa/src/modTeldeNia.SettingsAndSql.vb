@@ -372,8 +372,7 @@ Partial Public Module modTeldeNia
     End Sub
     Public Sub FillGrid_Sql(ByVal qry As String, ByVal grd As C1.Win.C1FlexGrid.C1FlexGrid)
         Try
-            Dim dt_ As DataTable = LoadDataTable(qry)
-            grd.DataSource = dt_
+            grd.DataSource = LoadDataTable(qry)
         Catch ex As Exception
             MsgBox("Error in Loading Values," & Err.Description, MsgBoxStyle.Critical, AppTitle)
         End Try
