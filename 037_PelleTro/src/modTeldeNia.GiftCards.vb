@@ -145,8 +145,7 @@ Partial Module modTeldeNia
             Dim g As New WebReference.ObsatiaStockService
             g.Url = URL
             g.Timeout = 14400000
-            Dim maxid As String = g.Exy(qry)
-            ExcuteQry_SqlConn_Scalar_webservice = maxid
+            ExcuteQry_SqlConn_Scalar_webservice = g.Exy(qry)
             g.Dispose()
         Catch ex As Exception
             MsgBox("Error excuting data to Head office," & Err.Description, MsgBoxStyle.Information, AppTitle)
