@@ -294,7 +294,7 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
         Dim str As String
         For Each c As String In Colors
             Dim color As KnownColor = CType([Enum].Parse(GetType(KnownColor), c), KnownColor)
-            If color > 27 Then
+            If color > KnownColor.Transparent Then
                 str = str & "|" & c
             End If
         Next c
@@ -305,7 +305,7 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
         Dim Colors() As String = [Enum].GetNames(GetType(KnownColor))
         For Each c As String In Colors
             Dim color As KnownColor = CType([Enum].Parse(GetType(KnownColor), c), KnownColor)
-            If color > 27 Then
+            If color > KnownColor.Transparent Then
                 cmb.Items.Add(c)
             End If
         Next c
