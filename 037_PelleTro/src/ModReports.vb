@@ -2279,9 +2279,9 @@ Module ModReports
         End Try
         Try
             EndofDayReport.PrintOptions.PrinterName = PrinterName
-            ' PaperSize 0 is Crystal's default paper size. It holds while the slip is only viewed;
-            ' the print path below replaces it with ReceiptPaperSize.
-            EndofDayReport.PrintOptions.PaperSize = 0
+            ' Crystal's default paper size holds while the slip is only viewed; the print path below
+            ' replaces it with ReceiptPaperSize.
+            EndofDayReport.PrintOptions.PaperSize = CrystalDecisions.Shared.PaperSize.DefaultPaperSize
         Catch
             MsgBox("Didn't find the printer " & PrinterName, MsgBoxStyle.Information, AppTitle)
             Exit Sub
