@@ -312,20 +312,20 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
     End Sub
     Public Sub PlaySound1()
         Try
-            Dim lob As String
-            lob = Application.StartupPath() & "\ding.wav"
+            Dim SoundFile As String
+            SoundFile = Application.StartupPath() & "\ding.wav"
 
             ' Errors are ignored so a missing or failing sound never interrupts the caller.
-            Call PlaySound(lob, 0&, 0&)
+            Call PlaySound(SoundFile, 0&, 0&)
         Catch
         End Try
     End Sub
     Public Sub PlaySound_Error()
         Try
-            Dim lob As String
-            lob = Application.StartupPath() & "\error.wav"
+            Dim SoundFile As String
+            SoundFile = Application.StartupPath() & "\error.wav"
 
-            Call PlaySound(lob, 0&, 0&)
+            Call PlaySound(SoundFile, 0&, 0&)
         Catch
         End Try
     End Sub
