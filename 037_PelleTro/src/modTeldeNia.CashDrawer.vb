@@ -316,7 +316,7 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
             SoundFile = Application.StartupPath() & "\ding.wav"
 
             ' Errors are ignored so a missing or failing sound never interrupts the caller.
-            Call PlaySound(SoundFile, 0&, 0&)
+            Call PlaySound(SoundFile, 0&, SND_SYNC)
         Catch
         End Try
     End Sub
@@ -325,7 +325,7 @@ Public Function RemoveSwipeCardSpecialCharacters(ByVal str As String) As String
             Dim SoundFile As String
             SoundFile = Application.StartupPath() & "\error.wav"
 
-            Call PlaySound(SoundFile, 0&, 0&)
+            Call PlaySound(SoundFile, 0&, SND_SYNC)
         Catch
         End Try
     End Sub
