@@ -7,7 +7,6 @@ Imports System.Runtime.InteropServices
 Imports System.IO
 Partial Module modTeldeNia
 
-    Private Const SND_NOSTOP As Integer = &H10
 
 
 
@@ -104,9 +103,9 @@ Partial Module modTeldeNia
 
     Public Sub OpenConnection()
         GetAppInfo()
-        ' Conn must already hold an ADODB.Connection; this line only opens it. Appinfo(SND_NOSTOP)
-        ' is slot 16 (&H10), which GetAppInfo fills with the database name.
-        Conn.Open("Driver={SQL Server};Server=" & Appinfo(15) & ";Database=" & Appinfo(SND_NOSTOP) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
+        ' Conn must already hold an ADODB.Connection; this line only opens it. Appinfo(16) is the
+        ' database name GetAppInfo fills in.
+        Conn.Open("Driver={SQL Server};Server=" & Appinfo(15) & ";Database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
         ' ADO counts CommandTimeout in seconds, so 60000 is about 16.7 hours per command.
         Conn.CommandTimeout = 60000
     End Sub
@@ -123,7 +122,7 @@ Partial Module modTeldeNia
         Appinfo = Split("```````````````````````````````````````````````````````````", "`")
         AppTitle = appSettings.Get("ApplicationTitle")
         Appinfo(15) = appSettings.Get("ServerName")
-        Appinfo(SND_NOSTOP) = appSettings.Get("DBName")
+        Appinfo(16) = appSettings.Get("DBName")
         ' The comparison is binary, so the title must contain the upper-case text exactly for the
         ' first login to be chosen.
         If InStr(AppTitle, "WOWPOS", CompareMethod.Binary) > 0 Then
@@ -147,7 +146,7 @@ Partial Module modTeldeNia
         dbUserName = Appinfo(2)
         dbserverName = Appinfo(15)
         dbPwd = Appinfo(3)
-        dbDatabase = Appinfo(SND_NOSTOP)
+        dbDatabase = Appinfo(16)
         MSRNAME = appSettings.Get("SwipeCardDeviceName")
     End Function
 
