@@ -222,7 +222,7 @@ Partial Module modTeldeNia
             If objStreamWriter IsNot Nothing Then objStreamWriter.Dispose()
         End Try
     End Function
-    Function ExporttoCSV(ByVal Filename As String, ByVal qry As String, Optional ByVal showheader As Boolean = False, Optional ByVal Notnotshowconfirmation As Boolean = False, Optional ByVal ExcludeColumns As String = "", Optional ByVal searchCriteria As String = "", Optional ByVal Values() As Object = Nothing) As Boolean
+    Function ExporttoCSV(ByVal Filename As String, ByVal qry As String, Optional ByVal showheader As Boolean = False, Optional ByVal DoNotShowConfirmation As Boolean = False, Optional ByVal ExcludeColumns As String = "", Optional ByVal searchCriteria As String = "", Optional ByVal Values() As Object = Nothing) As Boolean
         Try
 
             ExporttoCSV = False
@@ -282,7 +282,7 @@ Partial Module modTeldeNia
             objStreamWriter.Close()
             objStreamWriter.Dispose()
             objStreamWriter = Nothing
-            If Notnotshowconfirmation = False Then
+            If DoNotShowConfirmation = False Then
 
                 MsgBox("Exported to C:\obsatiaCSV\" & Filename, MsgBoxStyle.Information, AppTitle)
             End If
