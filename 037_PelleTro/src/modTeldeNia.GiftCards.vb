@@ -90,7 +90,7 @@ Partial Module modTeldeNia
                 cmd.Parameters.Add(New SqlParameter("@CreatedBy", SqlDbType.NVarChar, 200)).Value = FixQuotes(gUserID + "-" + gUserName)
                 cmd.Parameters.Add(New SqlParameter("@TransactionType", SqlDbType.NVarChar, 50)).Value = TransactionType
                 cmd.Parameters.Add(New SqlParameter("@Error", SqlDbType.VarChar, 500)).Direction = ParameterDirection.Output
-                Dim intRowsAffected As Integer = CInt(cmd.ExecuteNonQuery())
+                Dim intRowsAffected As Integer = cmd.ExecuteNonQuery()
                 Dim s As String = getStringValue(cmd.Parameters.Item("@Error").Value, True)
                 Postgiftcard = s 'successfully posted
                 Postgiftcard = s
