@@ -47,7 +47,7 @@ Partial Module modTeldeNia
     ''' </summary>
     Public Function CalculateMaxValue(ByVal len As Int16) As Integer
         Dim len1, j As Integer
-        Dim rs, str As String
+        Dim str As String
         Try
             len1 = len
             j = 1
@@ -59,8 +59,7 @@ Partial Module modTeldeNia
                 End If
                 j = j + 1
             Loop
-            rs = str
-            Return CInt(rs)
+            Return CInt(str)
         Catch
         End Try
     End Function
