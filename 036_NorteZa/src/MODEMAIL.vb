@@ -19,7 +19,7 @@ Module MODEMAIL
         Dim MailMsg As New System.Net.Mail.MailMessage 'Instantiate a mail Message
         Dim SmtpServer As New System.Net.Mail.SmtpClient
         Try
-            Dim MESSAGe As String = ""
+            Dim Message As String = ""
             Dim mailAuthentication As New System.Net.NetworkCredential ' for Mail Authentication
             Dim Toaddress As Object
             Dim i As Integer
@@ -75,7 +75,7 @@ Module MODEMAIL
             SmtpServer.Dispose()
             MailMsg = Nothing
             SmtpServer = Nothing
-            Return MESSAGe
+            Return Message
         Catch ex As Exception
             MsgBox("EMAIL EXCEPTION, " & ex.Message)
             Return ex.Message
