@@ -78,7 +78,7 @@ Module modProducts
     Public Sub SaveProductMaster(ByVal v As Dictionary(Of String, Object), ByVal Insert As Boolean)
         v("ModifiedBy") = CStr(gUserID)
         v("ModifiedDateTime") = Now
-        v("Br_Code") = CStr(gBranchCode)
+        v("Br_Code") = gBranchCode
         If Insert Then
             v("CreatedBy") = CStr(gUserID)
             v("CreatedDateTime") = Now
