@@ -88,12 +88,9 @@ Module ModReports
             p.PrinterSettings.PrinterName = PrinterName
 
             Dim k As Integer = 0
-            Dim dm As String
 
-            ' This is an empty string when no installed printer matches PrinterName.
-            dm = getDimensions1(PrinterName)
-
-            sourcereport.PrintOptions.PaperSize = dm
+            ' getDimensions1 gives an empty string when no installed printer matches PrinterName.
+            sourcereport.PrintOptions.PaperSize = getDimensions1(PrinterName)
             ' This prints Copies copies, uncollated, pages 1 to 111111; the upper bound covers any
             ' realistic page count.
             sourcereport.PrintToPrinter(Copies, False, 1, 111111)
