@@ -91,8 +91,7 @@ Module ModColorSchemes
 
             Dim cc As New ColorConverter()
             ' Panels use their own scheme colour, not the form colour.
-            Dim backColor As Color = CType(cc.ConvertFromString(strpnlcolor), Color)
-            ctrl1.BackColor = backColor
+            ctrl1.BackColor = CType(cc.ConvertFromString(strpnlcolor), Color)
 
             ' Only these two forms get rounded panels. If the panel is not on a form yet, FindForm
             ' returns Nothing and the outer Catch ends the sub, leaving only the back colour set.
@@ -190,8 +189,7 @@ Module ModColorSchemes
 
                     ctrlGrid.Styles.Focus.BackColor = CType(cc.ConvertFromString(strgrdbghigh), Color)
                     ctrlGrid.Styles.Focus.ForeColor = CType(cc.ConvertFromString(strgrdfrhigh), Color)
-                    Dim grdBgEmptyArea As Color = CType(cc.ConvertFromString(strfrmcolor), Color)
-                    ctrlGrid.Styles.EmptyArea.BackColor = grdBgEmptyArea
+                    ctrlGrid.Styles.EmptyArea.BackColor = CType(cc.ConvertFromString(strfrmcolor), Color)
                     ' This replaces the form colour assigned just above, so the empty area follows
                     ' Default_EmptyArea_BackColor.
                     ctrlGrid.Styles.EmptyArea.BackColor = CType(cc.ConvertFromString(strgrdEmptyAreaBackColor), Color)
@@ -306,14 +304,9 @@ Module ModColorSchemes
             Dim ctrl As Control
             Dim cc As New ColorConverter()
 
-            Dim backColor As Color
-            backColor = CType(cc.ConvertFromString(strfrmcolor), Color)
+            child.BackColor = CType(cc.ConvertFromString(strfrmcolor), Color)
 
-            child.BackColor = backColor
-
-            Dim foreColor As Color
-            foreColor = CType(cc.ConvertFromString(strlblfore), Color)
-            child.ForeColor = foreColor
+            child.ForeColor = CType(cc.ConvertFromString(strlblfore), Color)
             For Each ctrl In child.Controls
                 If TypeOf ctrl Is Label Then
                     Dim FrmBgClr1 As Color = CType(cc.ConvertFromString(strfrmcolor), Color)
@@ -709,8 +702,7 @@ Module ModColorSchemes
                 Dim dt() As DataRow = dt_ColorScheme_Control.Select("FormName='" & FormName & "' and ControlName='" & pnl.Name & "'")
                 If dt.Length > 0 Then
                     Dim cc As New ColorConverter()
-                    Dim backColor As Color = CType(cc.ConvertFromString(dt(0)("BackColor")), Color)
-                    pnl.BackColor = backColor
+                    pnl.BackColor = CType(cc.ConvertFromString(dt(0)("BackColor")), Color)
                     cc = Nothing
                 End If
             End If
