@@ -630,16 +630,12 @@ Module ModColorSchemes
 
                 '***************************EmptyAreaBackColor*******************************
 
-                Dim clrEmptyAreaBackColor As System.Drawing.Color
-                clrEmptyAreaBackColor = cnvcolor.ConvertFromString(strfrmcolor)
-                grd.Styles.EmptyArea.BackColor = clrEmptyAreaBackColor
+                grd.Styles.EmptyArea.BackColor = cnvcolor.ConvertFromString(strfrmcolor)
 
 
                 ' This replaces the form colour set just above, so the grid empty-area setting is
                 ' what remains.
-                Dim EmptyAreaBackColor As System.Drawing.Color
-                EmptyAreaBackColor = cnvcolor.ConvertFromString(strgrdEmptyAreaBackColor)
-                grd.Styles.EmptyArea.BackColor = EmptyAreaBackColor
+                grd.Styles.EmptyArea.BackColor = cnvcolor.ConvertFromString(strgrdEmptyAreaBackColor)
 
                 '************************************************************************
             End If
@@ -764,11 +760,9 @@ Module ModColorSchemes
 
 
                 '*********************************************************
-                Dim clrEmptyAreaBackColor As System.Drawing.Color
                 ' In a group box the grid empty area takes the form colour, not
                 ' strgrdEmptyAreaBackColor.
-                clrEmptyAreaBackColor = cnvcolor.ConvertFromString(strfrmcolor)
-                grd.Styles.EmptyArea.BackColor = clrEmptyAreaBackColor
+                grd.Styles.EmptyArea.BackColor = cnvcolor.ConvertFromString(strfrmcolor)
 
             End If
             If TypeOf c Is Panel Then
