@@ -16,7 +16,7 @@ namespace OPOSDISPLib
 			System.Runtime.InteropServices.UCOMIConnectionPoint tmp = null;
 			System.Guid tmp2 = new System.Guid(new byte[]{(byte) 226, (byte) 148, (byte) 54, (byte) 206, (byte) 194, (byte) 15, (byte) 208, (byte) 17, (byte) 131, (byte) 112, (byte) 68, (byte) 69, (byte) 83, (byte) 84, (byte) 0, (byte) 0});
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.UCOMIConnectionPoint) tmp;
+			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 

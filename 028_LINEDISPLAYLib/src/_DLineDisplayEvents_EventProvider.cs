@@ -15,7 +15,7 @@ namespace LINEDISPLAYLib
 			UCOMIConnectionPoint pCP = null;
 			Guid theGuid = new Guid("4559CC02-36BF-11cf-88F3-02608CA3BE43");
 			m_ConnectionPointContainer.FindConnectionPoint(ref theGuid, out pCP);
-			m_ConnectionPoint = (UCOMIConnectionPoint)pCP;
+			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new ArrayList();
 		}
 

@@ -61,7 +61,7 @@ namespace DigiCashDrawerLib
                         (byte)64,
                         (byte)216});
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = ((UCOMIConnectionPoint)(tmp));
+            m_ConnectionPoint = tmp;
             // Each call to Init starts with an empty list of sink helpers.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }

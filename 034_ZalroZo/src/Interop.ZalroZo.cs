@@ -38,7 +38,7 @@ namespace ZalroZo
             // little-endian.
             Guid eventsIid = new Guid(new byte[] { 140, 203, 225, 216, 114, 122, 201, 69, 134, 54, 237, 50, 200, 112, 255, 247 });
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out pCP);
-            m_ConnectionPoint = (UCOMIConnectionPoint)pCP;
+            m_ConnectionPoint = pCP;
             m_aEventSinkHelpers = new ArrayList();
         }
 
