@@ -14,7 +14,7 @@ namespace OPOSDISPLib
 		private void  Init()
 		{
 			System.Runtime.InteropServices.UCOMIConnectionPoint tmp = null;
-			System.Guid tmp2 = new System.Guid(new byte[]{(byte) 226, (byte) 148, (byte) 54, (byte) 206, (byte) 194, (byte) 15, (byte) 208, (byte) 17, (byte) 131, (byte) 112, (byte) 68, (byte) 69, (byte) 83, (byte) 84, (byte) 0, (byte) 0});
+			System.Guid tmp2 = new System.Guid(new byte[]{226, 148, 54, 206, 194, 15, 208, 17, 131, 112, 68, 69, 83, 84, 0, 0});
 			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
 			m_ConnectionPoint = tmp;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();

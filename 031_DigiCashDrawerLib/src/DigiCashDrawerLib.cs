@@ -44,22 +44,22 @@ namespace DigiCashDrawerLib
             // The byte-array Guid constructor reads its first three fields little-endian, so this
             // byte order differs from the usual string form of the same IID.
             System.Guid g = new System.Guid(new byte[] {
-                        (byte)175,
-                        (byte)248,
-                        (byte)66,
-                        (byte)32,
-                        (byte)127,
-                        (byte)184,
-                        (byte)177,
-                        (byte)66,
-                        (byte)164,
-                        (byte)136,
-                        (byte)192,
-                        (byte)90,
-                        (byte)49,
-                        (byte)36,
-                        (byte)64,
-                        (byte)216});
+                        175,
+                        248,
+                        66,
+                        32,
+                        127,
+                        184,
+                        177,
+                        66,
+                        164,
+                        136,
+                        192,
+                        90,
+                        49,
+                        36,
+                        64,
+                        216});
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
             m_ConnectionPoint = tmp;
             // Each call to Init starts with an empty list of sink helpers.
