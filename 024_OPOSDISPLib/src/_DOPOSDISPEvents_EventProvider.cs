@@ -13,10 +13,10 @@ namespace OPOSDISPLib
 
 		private void  Init()
 		{
-			System.Runtime.InteropServices.UCOMIConnectionPoint tmp = null;
-			System.Guid tmp2 = new System.Guid(new byte[]{226, 148, 54, 206, 194, 15, 208, 17, 131, 112, 68, 69, 83, 84, 0, 0});
-			m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-			m_ConnectionPoint = tmp;
+			System.Runtime.InteropServices.UCOMIConnectionPoint pCP = null;
+			System.Guid eventsIid = new System.Guid(new byte[]{226, 148, 54, 206, 194, 15, 208, 17, 131, 112, 68, 69, 83, 84, 0, 0});
+			m_ConnectionPointContainer.FindConnectionPoint(ref eventsIid, out pCP);
+			m_ConnectionPoint = pCP;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 

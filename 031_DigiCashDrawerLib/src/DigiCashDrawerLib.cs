@@ -40,7 +40,7 @@ namespace DigiCashDrawerLib
         
         private void Init()
         {
-            UCOMIConnectionPoint tmp = null;
+            UCOMIConnectionPoint pCP = null;
             // The byte-array Guid constructor reads its first three fields little-endian, so this
             // byte order differs from the usual string form of the same IID.
             System.Guid g = new System.Guid(new byte[] {
@@ -60,8 +60,8 @@ namespace DigiCashDrawerLib
                         36,
                         64,
                         216});
-            m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
-            m_ConnectionPoint = tmp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref g, out pCP);
+            m_ConnectionPoint = pCP;
             // Each call to Init starts with an empty list of sink helpers.
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
