@@ -27,7 +27,7 @@ namespace AxLINEDISPLAYLib
         {
             // Handlers cannot take ref parameters, so the values travel in a mutable event object.
             _DLineDisplayEvents_DirectIOEventEvent e = new _DLineDisplayEvents_DirectIOEventEvent(eventNumber, pData, pString);
-            this.parent.RaiseOnDirectIOEvent((object)this.parent, e);
+            this.parent.RaiseOnDirectIOEvent(this.parent, e);
             // Copy the values back only after all handlers have run, so changes made by the
             // application reach the device through the ref parameters.
             pData = e.pData;

@@ -27,7 +27,7 @@ namespace AxOPOSDISPLib
         public virtual void DirectIOEvent(int eventNumber, ref int pData, ref string pString)
         {
             _DOPOSDISPEvents_DirectIOEventEvent e = new _DOPOSDISPEvents_DirectIOEventEvent(eventNumber, pData, pString);
-            parent.RaiseOnDirectIOEvent((object) parent,e);
+            parent.RaiseOnDirectIOEvent(parent,e);
             // Copying the fields back after the handlers run is what passes a handler's changes to
             // the device through the ref parameters.
             pData = e.pData;
