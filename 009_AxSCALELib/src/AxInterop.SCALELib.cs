@@ -796,12 +796,7 @@ namespace AxSCALELib
         public virtual int DirectIO(int command, ref int pData, ref string pString)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DirectIO", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            // The default is always overwritten. If the control call throws, the exception
-            // propagates and nothing is returned. Every value-returning method below has this
-            // shape.
-            int _retval = default(int);
-            _retval = ocx.DirectIO(command, ref pData, ref pString);
-            return _retval;
+            return ocx.DirectIO(command, ref pData, ref pString);
         }
         /// <summary>
         /// pWeightData receives whatever the control writes. timeout is passed through unchanged,
@@ -810,9 +805,7 @@ namespace AxSCALELib
         public virtual int ReadWeight(ref int pWeightData, int timeout)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReadWeight", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.ReadWeight(ref pWeightData, timeout);
-            return _retval;
+            return ocx.ReadWeight(ref pWeightData, timeout);
         }
         /// <summary>
         /// eventNumber is passed through unchanged. pData and pString may come back altered by the
@@ -855,9 +848,7 @@ namespace AxSCALELib
         public virtual int CompareFirmwareVersion(string firmwareFileName, ref int result)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CompareFirmwareVersion", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.CompareFirmwareVersion(firmwareFileName, ref result);
-            return _retval;
+            return ocx.CompareFirmwareVersion(firmwareFileName, ref result);
         }
         /// <summary>
         /// statisticsBuffer reaches the control as given. No null or empty check is made here.
@@ -865,9 +856,7 @@ namespace AxSCALELib
         public virtual int ResetStatistics(string statisticsBuffer)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ResetStatistics", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.ResetStatistics(statisticsBuffer);
-            return _retval;
+            return ocx.ResetStatistics(statisticsBuffer);
         }
         /// <summary>
         /// firmwareFileName reaches the control unchanged. No file check is made here.
@@ -875,9 +864,7 @@ namespace AxSCALELib
         public virtual int UpdateFirmware(string firmwareFileName)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UpdateFirmware", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.UpdateFirmware(firmwareFileName);
-            return _retval;
+            return ocx.UpdateFirmware(firmwareFileName);
         }
         /// <summary>
         /// statisticsBuffer reaches the control as given. No null or empty check is made here.
@@ -885,9 +872,7 @@ namespace AxSCALELib
         public virtual int UpdateStatistics(string statisticsBuffer)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("UpdateStatistics", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.UpdateStatistics(statisticsBuffer);
-            return _retval;
+            return ocx.UpdateStatistics(statisticsBuffer);
         }
         /// <summary>
         /// data goes to the control as is. This wrapper does not compare its length with
@@ -910,9 +895,7 @@ namespace AxSCALELib
         public virtual int RetrieveStatistics(ref string statisticsBuffer)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RetrieveStatistics", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.RetrieveStatistics(ref statisticsBuffer);
-            return _retval;
+            return ocx.RetrieveStatistics(ref statisticsBuffer);
         }
         /// <summary>
         /// Returns the control's value without interpretation.
@@ -920,9 +903,7 @@ namespace AxSCALELib
         public virtual int ReleaseDevice()
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ReleaseDevice", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.ReleaseDevice();
-            return _retval;
+            return ocx.ReleaseDevice();
         }
         /// <summary>
         /// deviceName is passed through unchanged. Open, Close, Claim, ReleaseDevice, CheckHealth
@@ -932,16 +913,12 @@ namespace AxSCALELib
         public virtual int Open(string deviceName)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Open", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.Open(deviceName);
-            return _retval;
+            return ocx.Open(deviceName);
         }
         public virtual int Close()
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Close", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.Close();
-            return _retval;
+            return ocx.Close();
         }
         /// <summary>
         /// timeout is passed through unchanged.
@@ -949,9 +926,7 @@ namespace AxSCALELib
         public virtual int Claim(int timeout)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("Claim", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.Claim(timeout);
-            return _retval;
+            return ocx.Claim(timeout);
         }
         /// <summary>
         /// level is passed through unchanged.
@@ -959,16 +934,12 @@ namespace AxSCALELib
         public virtual int CheckHealth(int level)
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CheckHealth", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.CheckHealth(level);
-            return _retval;
+            return ocx.CheckHealth(level);
         }
         public virtual int ClearInput()
         {
             if (ocx == null) { throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("ClearInput", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke); }
-            int _retval = default(int);
-            _retval = ocx.ClearInput();
-            return _retval;
+            return ocx.ClearInput();
         }
         /// <summary>
         /// AxHost calls this to connect the control's event source to this wrapper.
