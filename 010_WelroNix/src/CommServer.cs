@@ -221,7 +221,7 @@ namespace WelroNix
 						//AVS Responses
 						try
 						{
-							AvsState=(int) ParseAVSCode(RecFields[0]);							
+							AvsState=ParseAVSCode(RecFields[0]);							
 						}
 						catch(Exception Ex)
 						{
