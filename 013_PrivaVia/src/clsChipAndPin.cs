@@ -275,8 +275,7 @@ namespace PrivaVia
 				myFile.Close();
 				 CustomerReceiptText = s;
 				
-				string CardDetails = string.Empty;
-				_CardDetails = CardDetails;
+				_CardDetails = string.Empty;
 				myFile = File.OpenText(OutputDirectory.ToString() + @"\" + OutputFile.ToString());
 				
 				// Peek returns -1 at end of file. The > 0 test also stops at a NUL character.
