@@ -34,9 +34,7 @@ namespace Resolution
             try
             {
               
-                int formHeight = Fheight;
-                int formWidth = Fwidth;
-                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+                FrmControls.Size = new System.Drawing.Size(Fwidth, Fheight);
 
                 foreach (Control c in FrmControls.Controls)
                 {
@@ -184,10 +182,8 @@ namespace Resolution
             try
             {
               
-                int formHeight = Fheight;
-                int formWidth = Fwidth;
                 // Same steps as ScreenResoultion, applied to a tab page's children.
-                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+                FrmControls.Size = new System.Drawing.Size(Fwidth, Fheight);
 
                 foreach (Control c in FrmControls.Controls)
                 {
@@ -246,9 +242,7 @@ namespace Resolution
             try
             {
 
-                int formHeight = Fheight;
-                int formWidth = Fwidth;
-                FrmControls.Size = new System.Drawing.Size(formWidth, formHeight);
+                FrmControls.Size = new System.Drawing.Size(Fwidth, Fheight);
 
                 foreach (Control c in FrmControls.Controls)
                 {
