@@ -78,8 +78,7 @@ namespace Resolution
                             // becomes 10. The Font(name, size) constructor also resets the style
                             // to regular.
                             uint size = Convert.ToUInt16(c.Font.Size * FontSize);
-                            Font Fsize = new Font(c.Font.Name, size);
-                            c.Font = Fsize;
+                            c.Font = new Font(c.Font.Name, size);
                         }
 
                     }
@@ -127,8 +126,7 @@ namespace Resolution
                     {
                         // Whole-point rounding, as in the top-level pass.
                         uint FSize = Convert.ToUInt16(cntrlPanel.Font.Size * panelFont);
-                        Font FntSize = new Font(cntrlPanel.Font.Name, FSize);
-                        cntrlPanel.Font = FntSize;
+                        cntrlPanel.Font = new Font(cntrlPanel.Font.Name, FSize);
                     }
                 }
             }
@@ -167,8 +165,7 @@ namespace Resolution
                     if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(GroupBox) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
                     {
                         uint FSize = Convert.ToUInt16(c.Font.Size * BoxFont);
-                        Font FntSize = new Font(c.Font.Name, FSize);
-                        c.Font = FntSize;
+                        c.Font = new Font(c.Font.Name, FSize);
                     }
 
                 }
@@ -218,8 +215,7 @@ namespace Resolution
                         if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
                         {
                             uint size = Convert.ToUInt16(c.Font.Size * FontSize);
-                            Font Fsize = new Font(c.Font.Name, size);
-                            c.Font = Fsize;
+                            c.Font = new Font(c.Font.Name, size);
                         }
 
                     }
@@ -277,8 +273,7 @@ namespace Resolution
                         if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
                         {
                             uint size = Convert.ToUInt16(c.Font.Size * FontSize);
-                            Font Fsize = new Font(c.Font.Name, size);
-                            c.Font = Fsize;
+                            c.Font = new Font(c.Font.Name, size);
                         }
 
                     }
