@@ -7,20 +7,20 @@ namespace Resolution
 {
     /// <summary>
     /// Scales a container's children in place from their current bounds. Width and Left are
-    /// multiplied by Cwidth_Size1 and Top and Height by CSize, so calling any entry point twice on
-    /// the same controls compounds the growth.
+    /// multiplied by WidthFactor and Top and Height by HeightFactor, so calling any entry point
+    /// twice on the same controls compounds the growth.
     /// </summary>
     public class SResolution
     {
         /// <summary>
         /// Vertical factor, applied to Top and Height. A Top of 50 becomes 82.
         /// </summary>
-        double CSize = 1.64;
+        double HeightFactor = 1.64;
         /// <summary>
         /// Horizontal factor, applied to Left and Width and to grid column widths. A Left of 100
         /// becomes 136.
         /// </summary>
-        double Cwidth_Size1 = 1.36;
+        double WidthFactor = 1.36;
       
         /// <summary>
         /// Sets the form to the given size, then scales each direct child. GroupBox and Panel
@@ -48,26 +48,26 @@ namespace Resolution
                     // derived GroupBox go to the plain branch, and their children are not visited.
                     if (c.GetType() == typeof(GroupBox))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeGropBox((GroupBox)c, FontSize);
                     }
                     else if (c.GetType() == typeof(Panel))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeControls((Panel)c, FontSize);
                     }
                     else
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
 
 
                         // Only these exact control types get larger text. Text boxes, combo boxes
@@ -104,10 +104,10 @@ namespace Resolution
 
                 if (cntrlPanel.GetType() == typeof(Panel) || cntrlPanel.GetType() == typeof(GroupBox))
                 {
-                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * Cwidth_Size1);
-                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * CSize);
-                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * CSize);
-                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * Cwidth_Size1);
+                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * WidthFactor);
+                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * HeightFactor);
+                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * HeightFactor);
+                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * WidthFactor);
 
                     if (cntrlPanel.GetType() == typeof(GroupBox))
                         ResizeGropBox((GroupBox)cntrlPanel, panelFont);
@@ -116,10 +116,10 @@ namespace Resolution
                 }
                 else
                 {
-                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * Cwidth_Size1);
-                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * CSize);
-                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * CSize);
-                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * Cwidth_Size1);
+                    cntrlPanel.Left = Convert.ToInt16(cntrlPanel.Left * WidthFactor);
+                    cntrlPanel.Top = Convert.ToInt16(cntrlPanel.Top * HeightFactor);
+                    cntrlPanel.Height = Convert.ToInt16(cntrlPanel.Height * HeightFactor);
+                    cntrlPanel.Width = Convert.ToInt16(cntrlPanel.Width * WidthFactor);
 
 
                     if (cntrlPanel.GetType() == typeof(Button) || cntrlPanel.GetType() == typeof(Label) || cntrlPanel.GetType() == typeof(LinkLabel) || cntrlPanel.GetType() == typeof(DateTimePicker))
@@ -144,10 +144,10 @@ namespace Resolution
 
                 if (c.GetType() == typeof(GroupBox) || c.GetType() == typeof(Panel))
                 {
-                    c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                    c.Top = Convert.ToInt16(c.Top * CSize);
-                    c.Height = Convert.ToInt16(c.Height * CSize);
-                    c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                    c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                    c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                    c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                    c.Width = Convert.ToInt16(c.Width * WidthFactor);
                     if (c.GetType() == typeof(GroupBox))
                         ResizeGropBox((GroupBox)c, BoxFont);
                     else
@@ -155,10 +155,10 @@ namespace Resolution
                 }
                 else
                 {
-                    c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                    c.Top = Convert.ToInt16(c.Top * CSize);
-                    c.Height = Convert.ToInt16(c.Height * CSize);
-                    c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                    c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                    c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                    c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                    c.Width = Convert.ToInt16(c.Width * WidthFactor);
 
                     // The GroupBox test here never matches, because nested group boxes take the
                     // branch above. Their own caption font is left unchanged.
@@ -190,26 +190,26 @@ namespace Resolution
 
                     if (c.GetType() == typeof(GroupBox))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeGropBox((GroupBox)c, FontSize);
                     }
                     else if (c.GetType() == typeof(Panel))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeControls((Panel)c, FontSize);
                     }
                     else
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
 
 
                         if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
@@ -248,26 +248,26 @@ namespace Resolution
 
                     if (c.GetType() == typeof(GroupBox))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeGropBox((GroupBox)c, FontSize);
                     }
                     else if (c.GetType() == typeof(Panel))
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
                         ResizeControls((Panel)c, FontSize);
                     }
                     else
                     {
-                        c.Left = Convert.ToInt16(c.Left * Cwidth_Size1);
-                        c.Top = Convert.ToInt16(c.Top * CSize);
-                        c.Height = Convert.ToInt16(c.Height * CSize);
-                        c.Width = Convert.ToInt16(c.Width * Cwidth_Size1);
+                        c.Left = Convert.ToInt16(c.Left * WidthFactor);
+                        c.Top = Convert.ToInt16(c.Top * HeightFactor);
+                        c.Height = Convert.ToInt16(c.Height * HeightFactor);
+                        c.Width = Convert.ToInt16(c.Width * WidthFactor);
 
 
                         if (c.GetType() == typeof(Button) || c.GetType() == typeof(Label) || c.GetType() == typeof(LinkLabel) || c.GetType() == typeof(DateTimePicker))
@@ -291,7 +291,7 @@ namespace Resolution
             for (int x = 0; x <= colCount - 1; x++)
             {
                 // Column width grows by the horizontal factor, so 100 becomes 136.
-                Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * Cwidth_Size1);
+                Grd.Cols[x].Width = Convert.ToInt16(Grd.Cols[x].Width * WidthFactor);
             }
             // Grid fonts are scaled down by 0.93 and rounded to whole points. For example,
             // 9 becomes 8.37, which rounds to 8.
