@@ -16,23 +16,23 @@ namespace CODISPLib16
         /// </summary>
         public int m_dwCookie;
 
-        public void StatusUpdateEvent(int a)
+        public void StatusUpdateEvent(int Data)
         {
             if (this.m_StatusUpdateEventDelegate != null)
             {
                 // An event with no delegate attached is dropped without error.
-                this.m_StatusUpdateEventDelegate(a);
+                this.m_StatusUpdateEventDelegate(Data);
                 return;
             }
         }
 
-        public void DirectIOEvent(int a, ref int b, ref string c)
+        public void DirectIOEvent(int EventNumber, ref int pData, ref string pString)
         {
             if (this.m_DirectIOEventDelegate != null)
             {
-                // Both arguments are passed by ref, so a value the handler writes into b or c
-                // reaches the device.
-                this.m_DirectIOEventDelegate(a, ref b, ref c);
+                // Both arguments are passed by ref, so a value the handler writes into pData or
+                // pString reaches the device.
+                this.m_DirectIOEventDelegate(EventNumber, ref pData, ref pString);
                 return;
             }
         }

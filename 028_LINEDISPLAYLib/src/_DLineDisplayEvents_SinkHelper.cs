@@ -16,12 +16,12 @@ namespace LINEDISPLAYLib
         /// </summary>
         public int m_dwCookie;
 
-        public void DirectIOEvent(int a, ref int b, ref string c)
+        public void DirectIOEvent(int EventNumber, ref int pData, ref string pString)
         {
             // The ref arguments pass back to the control only the changes the delegate makes
             // before returning.
             if (this.m_DirectIOEventDelegate != null) {
-                this.m_DirectIOEventDelegate(a, ref b, ref c);
+                this.m_DirectIOEventDelegate(EventNumber, ref pData, ref pString);
                 return;
             }
         }
