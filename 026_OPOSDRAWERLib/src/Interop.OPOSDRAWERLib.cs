@@ -67,7 +67,7 @@ namespace OPOSDRAWERLib
 	/// as Open and Claim.
 	/// </summary>
 	[ComImport]
-	[TypeLibType(34)]
+	[TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl)]
 	[ComSourceInterfaces("OPOSDRAWERLib._DOPOSDRAWEREvents\0\0")]
 	[Guid("81C797A6-D4CA-11D3-A61E-00C0F6B05A9C")]
 	[ClassInterface(ClassInterfaceType.None)]
@@ -143,7 +143,7 @@ namespace OPOSDRAWERLib
 	/// </summary>
 	[ComImport]
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-	[TypeLibType(4112)]
+	[TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
 	[Guid("81C797A4-D4CA-11D3-A61E-00C0F6B05A9C")]
 	public partial interface _DOPOSDRAWER
 	{
@@ -202,7 +202,7 @@ namespace OPOSDRAWERLib
 
 	[ComImport]
 	[InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-	[TypeLibType(4096)]
+	[TypeLibType(TypeLibTypeFlags.FDispatchable)]
 	[Guid("81C797A5-D4CA-11D3-A61E-00C0F6B05A9C")]
 	public interface _DOPOSDRAWEREvents
 	{

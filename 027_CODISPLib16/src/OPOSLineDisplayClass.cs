@@ -8,7 +8,7 @@ namespace CODISPLib16
     /// Combines the dispatch interface, the class interface and the event interface on one COM
     /// object. The event names are taken from the source interface named here.
     /// </summary>
-    [ComImport, ComSourceInterfaces("CODISPLib16._DCoDispEvents\0\0"), TypeLibType((short) 0x22), ClassInterface((short) 0), Guid("49EDDE15-DE45-11D5-858D-006008C9A3C7")]
+    [ComImport, ComSourceInterfaces("CODISPLib16._DCoDispEvents\0\0"), TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None), Guid("49EDDE15-DE45-11D5-858D-006008C9A3C7")]
     public partial class OPOSLineDisplayClass : _DCoDisp, OPOSLineDisplay, _DCoDispEvents_Event
     {
         /// <summary>
@@ -23,9 +23,9 @@ namespace CODISPLib16
         /// TypeLibFunc 0x40 marks this member as hidden in the type library. It is still callable
         /// through its DispId.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x2e), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x2e), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern int Claim(int Timeout);
-        [DispId(0x2f), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc((short) 0x40)]
+        [DispId(0x2f), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern int Release();
         [DispId(0x30), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int CheckHealth(int Level);
@@ -39,11 +39,11 @@ namespace CODISPLib16
         /// The SO members are marked hidden and are paired with the DirectIO and StatusUpdate
         /// events. They keep their DispIds in the dispatch table.
         /// </summary>
-        [DispId(50), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(50), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void SODirectIO(int EventNumber, ref int pData, [MarshalAs(UnmanagedType.BStr)] ref string pString);
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x33)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x33)]
         public virtual extern void SOStatusUpdate(int Data);
-        [DispId(0x34), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(0x34), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int SOProcessID();
         /// <summary>
         /// Timeout is passed straight through to the device.
@@ -99,26 +99,26 @@ namespace CODISPLib16
     /// InterfaceType 2 makes this a pure dispatch interface, so calls are bound by DispId. Each
     /// DispId must match the one on the class member of the same name.
     /// </summary>
-    [ComImport, Guid("49EDDE13-DE45-11D5-858D-006008C9A3C7"), TypeLibType((short) 0x1010), InterfaceType((short) 2)]
+    [ComImport, Guid("49EDDE13-DE45-11D5-858D-006008C9A3C7"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public partial interface _DCoDisp
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x2c)]
         int Open([MarshalAs(UnmanagedType.BStr)] string DeviceName);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x2d)]
         int Close();
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc((short) 0x40), DispId(0x2e)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x2e)]
         int Claim(int Timeout);
-        [TypeLibFunc((short) 0x40), DispId(0x2f), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x2f), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         int Release();
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x30)]
         int CheckHealth(int Level);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x31)]
         int DirectIO(int Command, ref int pData, [MarshalAs(UnmanagedType.BStr)] ref string pString);
-        [TypeLibFunc((short) 0x40), DispId(50), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(50), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void SODirectIO(int EventNumber, ref int pData, [MarshalAs(UnmanagedType.BStr)] ref string pString);
-        [DispId(0x33), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(0x33), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void SOStatusUpdate(int Data);
-        [TypeLibFunc((short) 0x40), DispId(0x34), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0x34), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         int SOProcessID();
         [DispId(0x35), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         int ClaimDevice(int Timeout);
@@ -154,7 +154,7 @@ namespace CODISPLib16
     /// Source (event) interface implemented by the sink helper. DispIds 1 and 2 select which sink
     /// method receives a device event.
     /// </summary>
-    [ComImport, TypeLibType((short) 0x1000), Guid("49EDDE14-DE45-11D5-858D-006008C9A3C7"), InterfaceType((short) 2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FDispatchable), Guid("49EDDE14-DE45-11D5-858D-006008C9A3C7"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DCoDispEvents
     {
         [DispId(1), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

@@ -7,7 +7,7 @@ namespace LINEDISPLAYLib
     /// Only COM can create this class; every member runs through the registered control, and its
     /// events come through the _DLineDisplayEvents source interface.
     /// </summary>
-    [ComImport, TypeLibType((short) 34), Guid("4559CC03-36BF-11CF-88F3-02608CA3BE43"), ComSourceInterfaces("LINEDISPLAYLib._DLineDisplayEvents\0\0"), ClassInterface((short) 0)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate | TypeLibTypeFlags.FControl), Guid("4559CC03-36BF-11CF-88F3-02608CA3BE43"), ComSourceInterfaces("LINEDISPLAYLib._DLineDisplayEvents\0\0"), ClassInterface(ClassInterfaceType.None)]
     public partial class LineDisplayClass : _DLineDisplay, LineDisplay, _DLineDisplayEvents_Event
     {
         /// <summary>

@@ -7,7 +7,7 @@ namespace LINEDISPLAYLib
     /// Dispatch-only interface: every call is bound late by DispId, so the DispId values, not the
     /// member order, decide which control method runs.
     /// </summary>
-    [ComImport, Guid("4559CC01-36BF-11CF-88F3-02608CA3BE43"), TypeLibType((short) 4112), InterfaceType((short) 2)]
+    [ComImport, Guid("4559CC01-36BF-11CF-88F3-02608CA3BE43"), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public partial interface _DLineDisplay
     {
         /// <summary>

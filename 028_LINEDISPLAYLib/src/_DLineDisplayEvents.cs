@@ -7,7 +7,7 @@ namespace LINEDISPLAYLib
     /// Event source interface; the DispId 1 on DirectIOEvent is how the control picks which sink
     /// method to call.
     /// </summary>
-    [ComImport, InterfaceType((short)2), Guid("4559CC02-36BF-11CF-88F3-02608CA3BE43"), TypeLibType((short)0x1000)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("4559CC02-36BF-11CF-88F3-02608CA3BE43"), TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface _DLineDisplayEvents
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

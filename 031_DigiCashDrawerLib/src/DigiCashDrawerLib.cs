@@ -87,7 +87,7 @@ namespace DigiCashDrawerLib
     /// event interface.
     /// </summary>
     [Guid("B8EA979A-AB0D-4085-8C4F-46620A049B98")]
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [DefaultMember("COFreezeEvents")]
     [ComSourceInterfaces("DigiCashDrawerLib._ICashDrawer_SOEvents\0\0")]
     [ClassInterface(ClassInterfaceType.None)]
@@ -148,7 +148,7 @@ namespace DigiCashDrawerLib
     /// stay identical to those on CashDrawer_SOClass.
     /// </summary>
     [Guid("CED75165-D0CE-4579-9F95-2FF76CB451F0")]
-    [TypeLibType(4288)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FNonExtensible | TypeLibTypeFlags.FDual)]
     [DefaultMember("COFreezeEvents")]
     [ComImport()]
     public interface ICashDrawer_SO
