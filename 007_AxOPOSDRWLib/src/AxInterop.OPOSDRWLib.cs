@@ -34,7 +34,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(1)))]
+        [DispId(1)]
         public virtual string CheckHealthText {
             get {
                 if ((this.ocx == null)) {
@@ -51,7 +51,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(2)))]
+        [DispId(2)]
         public virtual bool Claimed {
             get {
                 if ((this.ocx == null)) {
@@ -67,7 +67,7 @@ namespace AxOPOSDRWLib {
             }
         }
 
-        [DispId(((int)(3)))]
+        [DispId(3)]
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual string ControlObjectDescription {
             get {
@@ -85,7 +85,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(4)))]
+        [DispId(4)]
         public virtual int ControlObjectVersion {
             get {
                 if ((this.ocx == null)) {
@@ -102,7 +102,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(5)))]
+        [DispId(5)]
         public virtual string DeviceDescription {
             get {
                 if ((this.ocx == null)) {
@@ -118,7 +118,7 @@ namespace AxOPOSDRWLib {
             }
         }
 
-        [DispId(((int)(6)))]
+        [DispId(6)]
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual bool DeviceEnabled {
             get {
@@ -136,7 +136,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(7)))]
+        [DispId(7)]
         public virtual string DeviceName {
             get {
                 if ((this.ocx == null)) {
@@ -152,7 +152,7 @@ namespace AxOPOSDRWLib {
             }
         }
 
-        [DispId(((int)(8)))]
+        [DispId(8)]
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int ResultCode {
             get {
@@ -170,7 +170,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(9)))]
+        [DispId(9)]
         public virtual int ResultCodeExtended {
             get {
                 if ((this.ocx == null)) {
@@ -187,7 +187,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(10)))]
+        [DispId(10)]
         public virtual string ServiceObjectDescription {
             get {
                 if ((this.ocx == null)) {
@@ -208,7 +208,7 @@ namespace AxOPOSDRWLib {
         /// AxHost already has members of its own.
         /// </summary>
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(11)))]
+        [DispId(11)]
         public virtual int CtlState {
             get {
                 if ((this.ocx == null)) {
@@ -225,7 +225,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(12)))]
+        [DispId(12)]
         public virtual bool CapStatus {
             get {
                 if ((this.ocx == null)) {
@@ -242,7 +242,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(13)))]
+        [DispId(13)]
         public virtual bool DrawerOpened {
             get {
                 if ((this.ocx == null)) {
@@ -263,7 +263,7 @@ namespace AxOPOSDRWLib {
         /// ocx.FreezEvents.
         /// </summary>
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(14)))]
+        [DispId(14)]
         public virtual bool FreezEvents {
             get {
                 if ((this.ocx == null)) {
@@ -280,7 +280,7 @@ namespace AxOPOSDRWLib {
         }
 
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
-        [DispId(((int)(15)))]
+        [DispId(15)]
         public virtual int ServiceObjectVersion {
             get {
                 if ((this.ocx == null)) {
@@ -296,7 +296,7 @@ namespace AxOPOSDRWLib {
             }
         }
 
-        [DispId(((int)(26)))]
+        [DispId(26)]
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         public virtual int BinaryConversion {
             get {
