@@ -279,7 +279,7 @@ namespace OPOSDRWLib
     [global::System.Runtime.InteropServices.ComImportAttribute()]
     [global::System.Runtime.InteropServices.GuidAttribute("38081423-01E0-11D0-9DD7-48543300406B")]
     [global::System.Runtime.InteropServices.ComSourceInterfacesAttribute("OPOSDRWLib._DOPOSDRWEvents\0\0")]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(34)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate | global::System.Runtime.InteropServices.TypeLibTypeFlags.FControl)]
     [global::System.Runtime.InteropServices.ClassInterfaceAttribute(global::System.Runtime.InteropServices.ClassInterfaceType.None)]
     public partial class OPOSDRWClass : global::OPOSDRWLib._DOPOSDRW, global::OPOSDRWLib.OPOSDRW, global::OPOSDRWLib._DOPOSDRWEvents_Event
     {
@@ -341,7 +341,7 @@ namespace OPOSDRWLib
     /// </summary>
     [global::System.Runtime.InteropServices.GuidAttribute("2A8B9E61-0240-11D0-9DD7-48543300406B")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4112)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public partial interface _DOPOSDRW
     {
@@ -388,7 +388,7 @@ namespace OPOSDRWLib
 
     [global::System.Runtime.InteropServices.GuidAttribute("2A8B9E62-0240-11D0-9DD7-48543300406B")]
     [global::System.Runtime.InteropServices.ComImportAttribute()]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(((short)(4096)))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(global::System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [global::System.Runtime.InteropServices.InterfaceTypeAttribute(global::System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
     public interface _DOPOSDRWEvents
     {
