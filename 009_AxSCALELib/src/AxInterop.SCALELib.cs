@@ -659,7 +659,7 @@ namespace AxSCALELib
             add
             {
                 _DScaleEvents_DirectIOEventEventHandler directIOEventEventHandler = DirectIOEventEvent;
-                _DScaleEvents_DirectIOEventEventHandler directIOEventEventHandler2;
+                _DScaleEvents_DirectIOEventEventHandler snapshot;
                 // Delegates are immutable, so subscribing builds a new combined list and swaps it
                 // in only if the field still holds the list read at the start. If another thread
                 // subscribed or unsubscribed in between, the loop repeats the combine on that
@@ -667,34 +667,34 @@ namespace AxSCALELib
                 // which is why it casts to object.
                 do
                 {
-                    directIOEventEventHandler2 = directIOEventEventHandler;
+                    snapshot = directIOEventEventHandler;
                     // Combining with an empty field yields value itself, so the first subscriber
                     // is stored directly. Adding null leaves the list unchanged. Subscribing the
                     // same handler twice makes it run twice per notification.
-                    _DScaleEvents_DirectIOEventEventHandler value2 = (_DScaleEvents_DirectIOEventEventHandler)System.Delegate.Combine(directIOEventEventHandler2, value);
+                    _DScaleEvents_DirectIOEventEventHandler updated = (_DScaleEvents_DirectIOEventEventHandler)System.Delegate.Combine(snapshot, value);
                     // CompareExchange returns what the field held before the call. That value
                     // equals the snapshot exactly when the swap took effect.
-                    directIOEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DirectIOEventEvent, value2, directIOEventEventHandler2);
+                    directIOEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DirectIOEventEvent, updated, snapshot);
                 }
-                while ((object)directIOEventEventHandler != directIOEventEventHandler2);
+                while ((object)directIOEventEventHandler != snapshot);
             }
             remove
             {
                 // Uses the same retry loop as add, so an unsubscribe racing a subscribe on another
                 // thread cannot undo it.
                 _DScaleEvents_DirectIOEventEventHandler directIOEventEventHandler = DirectIOEventEvent;
-                _DScaleEvents_DirectIOEventEventHandler directIOEventEventHandler2;
+                _DScaleEvents_DirectIOEventEventHandler snapshot;
                 do
                 {
-                    directIOEventEventHandler2 = directIOEventEventHandler;
+                    snapshot = directIOEventEventHandler;
                     // Delegate.Remove takes out only the last occurrence of value. For example,
                     // after adding A, B, A, one removal leaves A, B. Removing a handler that is
                     // not subscribed, or null, leaves the list as it was. Removing the only
                     // handler sets the field to null.
-                    _DScaleEvents_DirectIOEventEventHandler value2 = (_DScaleEvents_DirectIOEventEventHandler)System.Delegate.Remove(directIOEventEventHandler2, value);
-                    directIOEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DirectIOEventEvent, value2, directIOEventEventHandler2);
+                    _DScaleEvents_DirectIOEventEventHandler updated = (_DScaleEvents_DirectIOEventEventHandler)System.Delegate.Remove(snapshot, value);
+                    directIOEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DirectIOEventEvent, updated, snapshot);
                 }
-                while ((object)directIOEventEventHandler != directIOEventEventHandler2);
+                while ((object)directIOEventEventHandler != snapshot);
             }
         }
         /// <summary>
@@ -705,26 +705,26 @@ namespace AxSCALELib
             add
             {
                 _DScaleEvents_DataEventEventHandler dataEventEventHandler = DataEventEvent;
-                _DScaleEvents_DataEventEventHandler dataEventEventHandler2;
+                _DScaleEvents_DataEventEventHandler snapshot;
                 do
                 {
-                    dataEventEventHandler2 = dataEventEventHandler;
-                    _DScaleEvents_DataEventEventHandler value2 = (_DScaleEvents_DataEventEventHandler)System.Delegate.Combine(dataEventEventHandler2, value);
-                    dataEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DataEventEvent, value2, dataEventEventHandler2);
+                    snapshot = dataEventEventHandler;
+                    _DScaleEvents_DataEventEventHandler updated = (_DScaleEvents_DataEventEventHandler)System.Delegate.Combine(snapshot, value);
+                    dataEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DataEventEvent, updated, snapshot);
                 }
-                while ((object)dataEventEventHandler != dataEventEventHandler2);
+                while ((object)dataEventEventHandler != snapshot);
             }
             remove
             {
                 _DScaleEvents_DataEventEventHandler dataEventEventHandler = DataEventEvent;
-                _DScaleEvents_DataEventEventHandler dataEventEventHandler2;
+                _DScaleEvents_DataEventEventHandler snapshot;
                 do
                 {
-                    dataEventEventHandler2 = dataEventEventHandler;
-                    _DScaleEvents_DataEventEventHandler value2 = (_DScaleEvents_DataEventEventHandler)System.Delegate.Remove(dataEventEventHandler2, value);
-                    dataEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DataEventEvent, value2, dataEventEventHandler2);
+                    snapshot = dataEventEventHandler;
+                    _DScaleEvents_DataEventEventHandler updated = (_DScaleEvents_DataEventEventHandler)System.Delegate.Remove(snapshot, value);
+                    dataEventEventHandler = System.Threading.Interlocked.CompareExchange(ref DataEventEvent, updated, snapshot);
                 }
-                while ((object)dataEventEventHandler != dataEventEventHandler2);
+                while ((object)dataEventEventHandler != snapshot);
             }
         }
         /// <summary>
@@ -735,26 +735,26 @@ namespace AxSCALELib
             add
             {
                 _DScaleEvents_ErrorEventEventHandler errorEventEventHandler = ErrorEventEvent;
-                _DScaleEvents_ErrorEventEventHandler errorEventEventHandler2;
+                _DScaleEvents_ErrorEventEventHandler snapshot;
                 do
                 {
-                    errorEventEventHandler2 = errorEventEventHandler;
-                    _DScaleEvents_ErrorEventEventHandler value2 = (_DScaleEvents_ErrorEventEventHandler)System.Delegate.Combine(errorEventEventHandler2, value);
-                    errorEventEventHandler = System.Threading.Interlocked.CompareExchange(ref ErrorEventEvent, value2, errorEventEventHandler2);
+                    snapshot = errorEventEventHandler;
+                    _DScaleEvents_ErrorEventEventHandler updated = (_DScaleEvents_ErrorEventEventHandler)System.Delegate.Combine(snapshot, value);
+                    errorEventEventHandler = System.Threading.Interlocked.CompareExchange(ref ErrorEventEvent, updated, snapshot);
                 }
-                while ((object)errorEventEventHandler != errorEventEventHandler2);
+                while ((object)errorEventEventHandler != snapshot);
             }
             remove
             {
                 _DScaleEvents_ErrorEventEventHandler errorEventEventHandler = ErrorEventEvent;
-                _DScaleEvents_ErrorEventEventHandler errorEventEventHandler2;
+                _DScaleEvents_ErrorEventEventHandler snapshot;
                 do
                 {
-                    errorEventEventHandler2 = errorEventEventHandler;
-                    _DScaleEvents_ErrorEventEventHandler value2 = (_DScaleEvents_ErrorEventEventHandler)System.Delegate.Remove(errorEventEventHandler2, value);
-                    errorEventEventHandler = System.Threading.Interlocked.CompareExchange(ref ErrorEventEvent, value2, errorEventEventHandler2);
+                    snapshot = errorEventEventHandler;
+                    _DScaleEvents_ErrorEventEventHandler updated = (_DScaleEvents_ErrorEventEventHandler)System.Delegate.Remove(snapshot, value);
+                    errorEventEventHandler = System.Threading.Interlocked.CompareExchange(ref ErrorEventEvent, updated, snapshot);
                 }
-                while ((object)errorEventEventHandler != errorEventEventHandler2);
+                while ((object)errorEventEventHandler != snapshot);
             }
         }
         /// <summary>
@@ -766,26 +766,26 @@ namespace AxSCALELib
             add
             {
                 _DScaleEvents_StatusUpdateEventEventHandler statusUpdateEventEventHandler = StatusUpdateEventEvent;
-                _DScaleEvents_StatusUpdateEventEventHandler statusUpdateEventEventHandler2;
+                _DScaleEvents_StatusUpdateEventEventHandler snapshot;
                 do
                 {
-                    statusUpdateEventEventHandler2 = statusUpdateEventEventHandler;
-                    _DScaleEvents_StatusUpdateEventEventHandler value2 = (_DScaleEvents_StatusUpdateEventEventHandler)System.Delegate.Combine(statusUpdateEventEventHandler2, value);
-                    statusUpdateEventEventHandler = System.Threading.Interlocked.CompareExchange(ref StatusUpdateEventEvent, value2, statusUpdateEventEventHandler2);
+                    snapshot = statusUpdateEventEventHandler;
+                    _DScaleEvents_StatusUpdateEventEventHandler updated = (_DScaleEvents_StatusUpdateEventEventHandler)System.Delegate.Combine(snapshot, value);
+                    statusUpdateEventEventHandler = System.Threading.Interlocked.CompareExchange(ref StatusUpdateEventEvent, updated, snapshot);
                 }
-                while ((object)statusUpdateEventEventHandler != statusUpdateEventEventHandler2);
+                while ((object)statusUpdateEventEventHandler != snapshot);
             }
             remove
             {
                 _DScaleEvents_StatusUpdateEventEventHandler statusUpdateEventEventHandler = StatusUpdateEventEvent;
-                _DScaleEvents_StatusUpdateEventEventHandler statusUpdateEventEventHandler2;
+                _DScaleEvents_StatusUpdateEventEventHandler snapshot;
                 do
                 {
-                    statusUpdateEventEventHandler2 = statusUpdateEventEventHandler;
-                    _DScaleEvents_StatusUpdateEventEventHandler value2 = (_DScaleEvents_StatusUpdateEventEventHandler)System.Delegate.Remove(statusUpdateEventEventHandler2, value);
-                    statusUpdateEventEventHandler = System.Threading.Interlocked.CompareExchange(ref StatusUpdateEventEvent, value2, statusUpdateEventEventHandler2);
+                    snapshot = statusUpdateEventEventHandler;
+                    _DScaleEvents_StatusUpdateEventEventHandler updated = (_DScaleEvents_StatusUpdateEventEventHandler)System.Delegate.Remove(snapshot, value);
+                    statusUpdateEventEventHandler = System.Threading.Interlocked.CompareExchange(ref StatusUpdateEventEvent, updated, snapshot);
                 }
-                while ((object)statusUpdateEventEventHandler != statusUpdateEventEventHandler2);
+                while ((object)statusUpdateEventEventHandler != snapshot);
             }
         }
         /// <summary>
