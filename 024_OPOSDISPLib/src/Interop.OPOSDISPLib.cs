@@ -26,11 +26,11 @@ namespace OPOSDISPLib {
         /// Runs on the COM event callback; with no handler attached the event is dropped and the
         /// ref arguments go back to the control as received.
         /// </summary>
-        public void DirectIOEvent(int a, ref int b, ref string c) {
+        public void DirectIOEvent(int EventNumber, ref int pData, ref string pString) {
             if ((this.m_DirectIOEventDelegate != null)) {
-                // The handler may change b and c; because they are passed by ref, its new values
-                // are what the control sees after the event returns.
-                this.m_DirectIOEventDelegate(a, ref b, ref c);
+                // The handler may change pData and pString; because they are passed by ref, its new
+                // values are what the control sees after the event returns.
+                this.m_DirectIOEventDelegate(EventNumber, ref pData, ref pString);
             }
         }
 

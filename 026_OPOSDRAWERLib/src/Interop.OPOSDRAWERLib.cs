@@ -28,24 +28,24 @@ namespace OPOSDRAWERLib
 		/// With no handler assigned the event is dropped; nothing is queued, so a status update
 		/// raised before a handler is set is lost.
 		/// </summary>
-		public void StatusUpdateEvent(int a)
+		public void StatusUpdateEvent(int Data)
 		{
 			if (m_StatusUpdateEventDelegate != null)
 			{
-				m_StatusUpdateEventDelegate(a);
+				m_StatusUpdateEventDelegate(Data);
 				return;
 			}
 		}
 
 		/// <summary>
-		/// Both ref arguments go to the handler by reference, so any change it makes to b or c
-		/// reaches the driver that raised the event.
+		/// Both ref arguments go to the handler by reference, so any change it makes to pData or
+		/// pString reaches the driver that raised the event.
 		/// </summary>
-		public void DirectIOEvent(int a, ref int b, ref string c)
+		public void DirectIOEvent(int EventNumber, ref int pData, ref string pString)
 		{
 			if (m_DirectIOEventDelegate != null)
 			{
-				m_DirectIOEventDelegate(a, ref b, ref c);
+				m_DirectIOEventDelegate(EventNumber, ref pData, ref pString);
 				return;
 			}
 		}
