@@ -19,11 +19,11 @@ Public Class HospReports
 
     Private Sub PrintReporttoPrinter(ByVal dbcon As String, ByVal ReportName As String, ByVal Sql As String, ByVal ReportPath As String, ByVal ShowTree As Boolean, ByVal zoompercentage As Integer, ByVal PrinterName As String, Optional ByVal Copies As Integer = 1, Optional ByVal SubReportParam As String = "", Optional ByVal SubReportsql As String = "")
         Dim Recorfind As New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         'Load Report
         Dim r1 As New ReportDocument
         Dim gReportViewer As frmReportViewer = Nothing
@@ -46,7 +46,7 @@ Public Class HospReports
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
             subrecords = New ADODB.Recordset
-            subrecords.Open(SubReportsql, dbcon1, 3, 3)
+            subrecords.Open(SubReportsql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             sr.SetDataSource(subrecords)
         End If
@@ -77,7 +77,7 @@ Public Class HospReports
             If gReportViewer IsNot Nothing Then gReportViewer.Dispose()
             r1.Close()
             r1.Dispose()
-            If subrecords IsNot Nothing AndAlso subrecords.State <> 0 Then subrecords.Close()
+            If subrecords IsNot Nothing AndAlso subrecords.State <> ADODB.ObjectStateEnum.adStateClosed Then subrecords.Close()
             Recorfind.Close()
         End Try
 
@@ -87,12 +87,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
@@ -105,7 +105,7 @@ Public Class HospReports
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
             Dim subrecords As New ADODB.Recordset
-            subrecords.Open(SubReportSQL, dbcon1, 3, 3)
+            subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             sr.SetDataSource(subrecords)
         End If
@@ -133,12 +133,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
@@ -226,12 +226,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
@@ -246,7 +246,7 @@ Public Class HospReports
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
             Dim subrecords As New ADODB.Recordset
-            subrecords.Open(SubReportSQL, dbcon1, 3, 3)
+            subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             sr.SetDataSource(subrecords)
         End If
@@ -300,7 +300,7 @@ Public Class HospReports
         Dim printersql As String = String.Format("Select * from QryGarmetraAllItem where OrderID= {0} AND OrderPlaced=0 and deleted = 0", OrderID)
         Dim mprintersql As String = printersql
         rs = New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -327,7 +327,7 @@ Public Class HospReports
         Dim printersql As String = String.Format("Select * from QryTransferOrder where Orderid = {0} ", OrderID)
         Dim mprintersql As String = printersql
         rs = New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -352,7 +352,7 @@ Public Class HospReports
         Dim printersql As String = String.Format("Select * from QryGarmetraAllItem where Orderid = {0} and OrderPlaced = 1 ", OrderID)
         Dim mprintersql As String = printersql
         rs = New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -380,7 +380,7 @@ Public Class HospReports
         Dim printersql As String = String.Format("Select * from QryGarmetraAllItem where Orderid = {0} and OrderPlaced = 1 ", OrderID)
         Dim mprintersql As String = printersql
         rs = New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -408,7 +408,7 @@ Public Class HospReports
         Dim printersql As String = String.Format("Select * from QryGarmetraAllItem where OrderID= {0} AND OrderPlaced=1 AND Deleted = 1", OrderID)
         Dim mprintersql As String = printersql
         rs = New ADODB.Recordset
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -530,7 +530,7 @@ Public Class HospReports
 
     Public Sub ReportEndofDaySummary(ByVal connstr As String, Optional ByVal FromDate As String = "", Optional ByVal ToDate As String = "", Optional ByVal TillNumber As Integer = 0)
         Dim ifWhere As Boolean = False
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(connstr)
         End If
@@ -656,12 +656,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
@@ -676,7 +676,7 @@ Public Class HospReports
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
             Dim subrecords As New ADODB.Recordset
-            subrecords.Open(SubReportSQL, dbcon1, 3, 3)
+            subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             sr.SetDataSource(subrecords)
         End If
@@ -754,12 +754,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
@@ -774,7 +774,7 @@ Public Class HospReports
             rs = rpt.SubreportName
             sr = rpt.OpenSubreport(rs)
             Dim subrecords As New ADODB.Recordset
-            subrecords.Open(SubReportSQL, dbcon1, 3, 3)
+            subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             sr.SetDataSource(subrecords)
         End If
@@ -827,12 +827,12 @@ Public Class HospReports
         Dim Recorfind As New ADODB.Recordset
 
 
-        If dbcon1.State <> 1 Then
+        If dbcon1.State <> ADODB.ObjectStateEnum.adStateOpen Then
             dbcon1 = New ADODB.Connection
             dbcon1.Open(dbcon)
         End If
 
-        Recorfind.Open(Sql, dbcon1, 3, 3)
+        Recorfind.Open(Sql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Load Report
         Dim r1 As New ReportDocument
