@@ -41,10 +41,8 @@ Public Class HospReports
 
         If SubReportParam <> "" Then
             Dim sr As ReportDocument = New ReportDocument
-            Dim rs As String
             Dim rpt As SubreportObject = r1.ReportDefinition.ReportObjects(SubReportParam)
-            rs = rpt.SubreportName
-            sr = rpt.OpenSubreport(rs)
+            sr = rpt.OpenSubreport(rpt.SubreportName)
             subrecords = New ADODB.Recordset
             subrecords.Open(SubReportsql, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
@@ -100,10 +98,8 @@ Public Class HospReports
 
         If SubReportParam <> "" Then
             Dim sr As ReportDocument = New ReportDocument
-            Dim rs As String
             Dim rpt As SubreportObject = r1.ReportDefinition.ReportObjects(SubReportParam)
-            rs = rpt.SubreportName
-            sr = rpt.OpenSubreport(rs)
+            sr = rpt.OpenSubreport(rpt.SubreportName)
             Dim subrecords As New ADODB.Recordset
             subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
@@ -240,11 +236,9 @@ Public Class HospReports
 
         If SubReportParam <> "" Then
             Dim sr As ReportDocument = New ReportDocument
-            Dim rs As String
             Dim rpt As SubreportObject
             rpt = r1.ReportDefinition.ReportObjects(SubReportParam)
-            rs = rpt.SubreportName
-            sr = rpt.OpenSubreport(rs)
+            sr = rpt.OpenSubreport(rpt.SubreportName)
             Dim subrecords As New ADODB.Recordset
             subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
@@ -603,9 +597,7 @@ Public Class HospReports
 
     Private Function formatdate(ByVal DateInp As String) As String
         Dim txt As Object = Split(DateInp, "/")
-        Dim txt1 As String = ""
-        txt1 = txt(1) & "/" & txt(0) & "/" & txt(2)
-        Return txt1
+        Return txt(1) & "/" & txt(0) & "/" & txt(2)
     End Function
     ' Return the datasets with an Image from the target file
     Private Function getImageData() As DataSet
@@ -670,11 +662,9 @@ Public Class HospReports
 
         If SubReportParam <> "" Then
             Dim sr As ReportDocument = New ReportDocument
-            Dim rs As String
             Dim rpt As SubreportObject
             rpt = r1.ReportDefinition.ReportObjects(SubReportParam)
-            rs = rpt.SubreportName
-            sr = rpt.OpenSubreport(rs)
+            sr = rpt.OpenSubreport(rpt.SubreportName)
             Dim subrecords As New ADODB.Recordset
             subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
@@ -768,11 +758,9 @@ Public Class HospReports
 
         If SubReportParam <> "" Then
             Dim sr As ReportDocument = New ReportDocument
-            Dim rs As String
             Dim rpt As SubreportObject
             rpt = r1.ReportDefinition.ReportObjects(SubReportParam)
-            rs = rpt.SubreportName
-            sr = rpt.OpenSubreport(rs)
+            sr = rpt.OpenSubreport(rpt.SubreportName)
             Dim subrecords As New ADODB.Recordset
             subrecords.Open(SubReportSQL, dbcon1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
