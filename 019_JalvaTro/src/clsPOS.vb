@@ -107,9 +107,9 @@ Public Class clsPOS
             objIBM.ReleaseDevice()
             objIBM.Close()
         Catch ex As Exception
-            ' Style 64 shows an information icon. Every device error is shown and swallowed here,
-            ' so the caller cannot tell success from failure.
-            MsgBox(Err.Description, 64, AppTitle)
+            ' Every device error is shown and swallowed here, so the caller cannot tell success
+            ' from failure.
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     Private Sub DisplayCustomerDisplayForToshiba(ByVal Line1 As String, ByVal line2 As String, ByVal DeviceName As String)
@@ -135,7 +135,7 @@ Public Class clsPOS
             ' Disable the control and detach from device.
             objDSP.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     Private Sub DisplayCustomerDisplayForNone()
@@ -152,7 +152,7 @@ Public Class clsPOS
             oPOSDrawer.Release()
             oPOSDrawer.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     ''' <summary>
@@ -178,7 +178,7 @@ Public Class clsPOS
             oPOSDrawer.Close()
             Return bOpened
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Function
     'Start - added Code For Aures KeyBoard Command to Open CashDrawer
@@ -195,7 +195,7 @@ Public Class clsPOS
             dDrwr.ReleaseDevice()
             dDrwr.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'Added on 2016-03-03 due to TQ2-50
@@ -210,7 +210,7 @@ Public Class clsPOS
             dDrwr.ReleaseDevice()
             dDrwr.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     Private Sub OpenCashDrawerForBatchFileBased(ByVal DeviceName As String)
@@ -235,7 +235,7 @@ Public Class clsPOS
             dDrwr.ReleaseDevice()
             dDrwr.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'End - added Code For Aures KeyBoard Command to Open CashDrawer
@@ -251,7 +251,7 @@ Public Class clsPOS
             Out(&H40B9, 255)
             Sleep(10)
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'Start - 24/08/12 - Added Cash Drawer Name for A300 and D510
@@ -267,7 +267,7 @@ Public Class clsPOS
             dDrwr.CloseService()
             dDrwr = Nothing
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     Private Sub OpenCashDrawerForDigiposA300(ByVal DeviceName As String)
@@ -280,7 +280,7 @@ Public Class clsPOS
             dDrwr.CloseService()
             dDrwr = Nothing
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'End - 24/08/12 - Added Cash Drawer Name for A300 and D510
@@ -288,7 +288,7 @@ Public Class clsPOS
         Try
 
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'Start - added Code For Epson Open CashDrawer
@@ -303,7 +303,7 @@ Public Class clsPOS
             dDrwr.ReleaseDevice()
             dDrwr.Close()
         Catch ex As Exception
-            MsgBox(Err.Description, 64, AppTitle)
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
     'End - added Code For Epson Open CashDrawer
