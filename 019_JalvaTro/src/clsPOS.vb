@@ -21,7 +21,7 @@ Public Class clsPOS
         DigiPosD510 'Start - 24/08/12 - Added Cash Drawer Name for A300 and D510
         DigiPosA300
         'End - 24/08/12 - Added Cash Drawer Name for A300 and D510
-        APG     'Added on 2016-03-03 due to TQ2-50
+        APG     'Added on 2016-03-03
         ''' <summary>
         ''' Members without an explicit value are numbered from 0 upward in declaration order, so
         ''' inserting one before APG shifts the numbers of all that follow; None keeps 40
@@ -66,7 +66,7 @@ Public Class clsPOS
             Case CompanyType.DigiPosA300
                 OpenCashDrawerForDigiposA300(DeviceName)
             'End - 24/08/12 - Added Cash Drawer Name for A300 and D510
-            Case CompanyType.APG   'Added on 2016-03-03 due to TQ2-50
+            Case CompanyType.APG   'Added on 2016-03-03
                 OpenCashDrawerForAPG(DeviceName)
             Case CompanyType.None
                 OpenCashDrawerForNone()
@@ -198,7 +198,7 @@ Public Class clsPOS
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
-    'Added on 2016-03-03 due to TQ2-50
+    'Added on 2016-03-03
     Private Sub OpenCashDrawerForAPG(ByVal DeviceName As String)
         Try
             Dim dDrwr As New AxOposCashDrawer_1_7_Lib.AxOPOSCashDrawer
