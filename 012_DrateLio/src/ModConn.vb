@@ -76,8 +76,8 @@ Module ModConn
 
 
     Public Sub CloseConnection()
-        ' 1 is adStateOpen; closing an already closed connection raises an error.
-        If ModConn.Conn.State = 1 Then
+        ' Closing an already closed connection raises an error.
+        If ModConn.Conn.State = ObjectStateEnum.adStateOpen Then
             ModConn.Conn.Close()
         End If
     End Sub
