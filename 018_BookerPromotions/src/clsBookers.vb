@@ -218,14 +218,14 @@ Public Class ClsBookers
                             If Not (iPrmPkg <= 0 OrElse PkgAmt <= 0) And Not (PNo = "") Then
                                 If IsRowStarted Then
                                     IsRowStarted = False
-                                    Dim strVlCnm, sGcd As String
+                                    Dim strVlCnm As String
                                     Dim IsVlCode As Boolean = False
                                     If bPrdCnm.IndexOf("(") > 0 Then
                                         Dim bPrdarr As Object
                                         bPrdarr = Split(bPrdCnm, "(")
-                                        sGcd = Replace(bPrdarr(0), "*", "")
+                                        strVlCnm = Replace(bPrdarr(0), "*", "")
                                     Else
-                                        sGcd = bPrdCnm
+                                        strVlCnm = bPrdCnm
                                     End If
                                     Dim strVlCd As String
                                     Dim IsVcode As Boolean = False
@@ -240,7 +240,7 @@ Public Class ClsBookers
                                     strSQl = ""
                                     strSQl = strSQl & "Insert Into BK_DwdMst(Promotion_Id,NSPID,CONSUMERPROMOTIONNUMBER,Promotion_Name,Description,Promotion_From,Promotion_To,Type_Of_Promotion,CreatedBy,CreatedDateTime,Period,PType,PGroup,PSht) Values ( "
                                     strSQl = strSQl & "" & lngID & "," & iPrmNo & ",0,@p0,@p1,@p2,@p3,'','0001',getdate()," & strPrmNo & ",@p4,@p5,@p6)"
-                                    ExcuteQry_SqlConn_Scalar(strSQl, strPrmp1 & "-" & sGcd & "-" & strVlCd, strPrmp1 & "-" & sGcd, FormatDateAlongTime(datPrmFrm), FormatDateAlongTime(datPrmTo), bGcd, bVolCnm, WB)
+                                    ExcuteQry_SqlConn_Scalar(strSQl, strPrmp1 & "-" & strVlCnm & "-" & strVlCd, strPrmp1 & "-" & strVlCnm, FormatDateAlongTime(datPrmFrm), FormatDateAlongTime(datPrmTo), bGcd, bVolCnm, WB)
                                 End If
                                 strSQl = ""
                                 strSQl = strSQl & "Insert Into BK_DwdDtl (Promotion_MasterID,Buying_CentralProductCode,Buying_Qty,Getting_Qty,Getting_CentralProductCode,PkgAmt,Type,DisType,IsBoGoF,CreatedBy,CreatedDateTime) values ("
