@@ -58,7 +58,7 @@ Public Class frmSuppliers
     End Sub
     Private Sub FillRecord(ByVal SupplierCode As String)
         Dim SQLString As String
-        If rsSupplier.State = 1 Then rsSupplier.Close()
+        If rsSupplier.State = ObjectStateEnum.adStateOpen Then rsSupplier.Close()
 
         SQLString = "SELECT * from Supplier_Details "
 
@@ -173,7 +173,7 @@ Fin:
     Private Sub AddNewRecord()
 
         Try
-            If rsSupplier.State = 1 Then rsSupplier.Close()
+            If rsSupplier.State = ObjectStateEnum.adStateOpen Then rsSupplier.Close()
 
             ' Code uniqueness is checked against every row, deleted ones included.
             rsSupplier = Conn.Execute("Select Supplier_Code from Supplier_Details where Supplier_Code='" & FixQuotes(txtSupplierCode.Text) & "'")
@@ -245,7 +245,7 @@ Fin:
 
     Private Sub UpdateRecord()
         Try
-            If rsSupplier.State = 1 Then rsSupplier.Close()
+            If rsSupplier.State = ObjectStateEnum.adStateOpen Then rsSupplier.Close()
 
             ' The current code is excluded, so saving a supplier under its own unchanged name
             ' passes.
