@@ -213,7 +213,7 @@ Partial Public Class frm_AccessReports
     Private Sub grd_Products_Labels_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grd_Products_Labels.KeyUp
 
         Try
-            If e.KeyValue = 46 Then
+            If e.KeyValue = Keys.Delete Then
                 If grd_Products_Labels.Row >= 1 Then
                     If grd_Products_Labels.Row <> grd_Products_Labels.Rows.Count Then
                         If Len(grd_Products_Labels.Item(grd_Products_Labels.Row, 0)) = 0 And grd_Products_Labels.Row + 1 = grd_Products_Labels.Rows.Count Then
