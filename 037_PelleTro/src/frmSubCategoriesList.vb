@@ -81,7 +81,7 @@ Public Class frmSubCategoriesList
         cmd.Parameters.AddWithValue("@Description", txtDescription.Text)
         cmd.Parameters.AddWithValue("@Cat", CategoryID)
         cmd.Parameters.AddWithValue("@User", CStr(gUserID))
-        cmd.Parameters.AddWithValue("@Branch", CStr(gBranchCode))
+        cmd.Parameters.AddWithValue("@Branch", gBranchCode)
         ExecuteParameterised(cmd)
         MsgBox(RecordAdded, MsgBoxStyle.Information, AppTitle)
         IntializeGrids()
