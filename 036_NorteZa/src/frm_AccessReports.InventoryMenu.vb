@@ -23,8 +23,7 @@ Partial Public Class frm_AccessReports
             returnvalue = cmd.ExecuteNonQuery()
             ' Output parameters are filled only after the command has executed, so the value is
             ' read after ExecuteNonQuery.
-            Dim grd As Decimal = getDecimalValue((cmd.Parameters("@AVGCOSTPRICE").Value))
-            Return grd
+            Return getDecimalValue((cmd.Parameters("@AVGCOSTPRICE").Value))
         Catch ex As Exception
             MsgBox(ex.Message + " " + ProductCode)
             Exit Function
