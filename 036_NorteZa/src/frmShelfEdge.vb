@@ -185,9 +185,7 @@ Public Class frmShelfEdge
         If MsgBox("Are you sure you want to clear print queue", vbQuestion + vbYesNo, AppTitle) = MsgBoxResult.No Then
             Exit Sub
         End If
-        Dim maxid As Long
-        maxid = GetMaxID("ServiceBarCode")
-        ExcuteQry_SqlConn_Scalar("Update ShelfEdge_ProductsList set printedref=" & maxid & " where isNull(printedref,0)=0")
+        ExcuteQry_SqlConn_Scalar("Update ShelfEdge_ProductsList set printedref=" & GetMaxID("ServiceBarCode") & " where isNull(printedref,0)=0")
         MsgBox("Cleared print queue", MsgBoxStyle.Information, AppTitle)
     End Sub
 
