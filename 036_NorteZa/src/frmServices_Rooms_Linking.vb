@@ -128,7 +128,7 @@ Public Class frmServices_Rooms_Linking
         Dim I, J As Integer
         Dim RsSerRomlink As Recordset
         Dim RsTemp As Recordset
-        Dim RomNamrArr
+        Dim SerCodeArr
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -143,8 +143,8 @@ Public Class frmServices_Rooms_Linking
                 For J = 2 To grdServiceRoomsLinking.Cols.Count - 1
                     RsSerRomlink.AddNew()
                     RsSerRomlink.Fields("ServiceRoomLinkID").Value = CDec(GetMaxID("Service_Rooms_Linking"))
-                    RomNamrArr = Split(grdServiceRoomsLinking(I, 0), "-")
-                    RsSerRomlink.Fields("Service_Code").Value = RomNamrArr(0)
+                    SerCodeArr = Split(grdServiceRoomsLinking(I, 0), "-")
+                    RsSerRomlink.Fields("Service_Code").Value = SerCodeArr(0)
                     RsTemp = FetchRs("Select RoomID from Service_Rooms where Room_Name='" & FixQuotes(grdServiceRoomsLinking(0, J)) & "'")
                     RsSerRomlink.Fields("RoomID").Value = RsTemp.Fields(0).Value
                     RsSerRomlink.Fields("Br_Code").Value = gBranchCode
