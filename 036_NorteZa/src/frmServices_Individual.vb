@@ -175,7 +175,7 @@ Public Class frmServices_Individual
 
     End Sub
     Private Function ValidateForm() As Boolean
-        Dim Vatper As Decimal
+        Dim CommissionTotal As Decimal
         ValidateForm = True
         If Vldn_CheckNotNull(txtServiceCode, "Service Code") = False Then
             txtServiceCode.Focus()
@@ -287,14 +287,14 @@ Public Class frmServices_Individual
                                     End If
                                 End If
                             Next
-                            ' Vatper holds the sum of the column 5 percentages. The total may be
+                            ' CommissionTotal holds the sum of the column 5 percentages. The total may be
                             ' below 100 but not above it, so 60 + 50 = 110 is rejected.
                             For j = 1 To grdMixedServices.Rows.Count - 1
                                 If Len(grdMixedServices(j, 5)) > 0 Then
-                                    Vatper = Vatper + grdMixedServices(j, 5)
+                                    CommissionTotal = CommissionTotal + grdMixedServices(j, 5)
                                 End If
                             Next
-                            If Vatper > 100 Then
+                            If CommissionTotal > 100 Then
                                 MsgBox("Cannot have Service Percentage greater than 100", MsgBoxStyle.Information, AppTitle)
                                 ValidateForm = False
                                 Exit Function
