@@ -26,24 +26,24 @@ Partial Public Class frm_AccessReports
         ' Both handled controls are Buttons. The button Name is what tells an email click from a
         ' print click in every case below.
         Dim sButtonClick As Button = CType(sender, Button)
-        Using objStockTakeCount As New frm_AccessDisplayReportGrid
-        objStockTakeCount.ShowTree = False
+        Using frmReport As New frm_AccessDisplayReportGrid
+        frmReport.ShowTree = False
         ' Each Case string must match the menu item text exactly. "Re-order Products List" and
         ' "Reorder Products List" are different items. An item with no matching Case does nothing.
         Select Case lst_Inventory_Menu.SelectedItem
             Case "Locations List"
                 Try
-                    objStockTakeCount.ReportLabel = "Locations List"
+                    frmReport.ReportLabel = "Locations List"
                     ' Each grid query starts with a key column, then an empty [Sr.No] column, then
                     ' the display columns. The first of these repeats the key under a display
                     ' alias. Later reports follow the same shape.
-                    objStockTakeCount.SqlString = "Select Location_code,'' as [Sr.No],Location_code as [Location Code],Description,ExternalBranch as [External Branch] from Locations_Master Where Is_Deleted='N'  Order by ExternalBranch,Location_Name"
-                    objStockTakeCount.ReportSql = "Select * from Locations_Master Where Is_Deleted='N'  Order by ExternalBranch,Location_Name"
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptLocations.rpt"
-                    objStockTakeCount.ReportDisplay = "Locations List"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.Paramater1 = ""
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.SqlString = "Select Location_code,'' as [Sr.No],Location_code as [Location Code],Description,ExternalBranch as [External Branch] from Locations_Master Where Is_Deleted='N'  Order by ExternalBranch,Location_Name"
+                    frmReport.ReportSql = "Select * from Locations_Master Where Is_Deleted='N'  Order by ExternalBranch,Location_Name"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptLocations.rpt"
+                    frmReport.ReportDisplay = "Locations List"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.Paramater1 = ""
+                    frmReport.ReportType = "DisplayReport"
                     ' An email click with no address exits before ShowDialog, so nothing is shown.
                     ' Otherwise the menu text becomes the email's report name.
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
@@ -51,33 +51,33 @@ Partial Public Class frm_AccessReports
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Locations List " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
             Case "Stock Above Max Level"
                 Try
 
-                    objStockTakeCount.ReportLabel = "Stock Above Max. Level"
-                    objStockTakeCount.SqlString = "Select Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],Stock_Max_Level  as [Stock Above Max Level] from View_ProductListForStockAdjustment where  Physical_Qty>Stock_Max_Level  Order by Product_Description"
-                    objStockTakeCount.ReportSql = "Select Central_Product_Code,Product_Description,Physical_Qty,BackOrder_Qty,Stock_Max_Level from View_ProductListForStockAdjustment where  Physical_Qty>Stock_Max_Level Order by Product_Description"
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptStockListAboveMaxLevel.rpt"
-                    objStockTakeCount.ReportDisplay = "Stock Above Max. Level"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.Paramater1 = ""
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.ReportLabel = "Stock Above Max. Level"
+                    frmReport.SqlString = "Select Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],Stock_Max_Level  as [Stock Above Max Level] from View_ProductListForStockAdjustment where  Physical_Qty>Stock_Max_Level  Order by Product_Description"
+                    frmReport.ReportSql = "Select Central_Product_Code,Product_Description,Physical_Qty,BackOrder_Qty,Stock_Max_Level from View_ProductListForStockAdjustment where  Physical_Qty>Stock_Max_Level Order by Product_Description"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptStockListAboveMaxLevel.rpt"
+                    frmReport.ReportDisplay = "Stock Above Max. Level"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.Paramater1 = ""
+                    frmReport.ReportType = "DisplayReport"
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Stock Above Max Level " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -160,7 +160,7 @@ Partial Public Class frm_AccessReports
                     ' starts as Nothing, and concatenating Nothing adds nothing, so an unfiltered
                     ' run uses the base query as is.
                     SqlString = "Select distinct Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],ReOrder_Level as [Min Level],Stock_Max_Level  as [Stock Above Max Level] from View_rpt_ReorderItems where  1=1 "
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptReorderProductsList.rpt"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptReorderProductsList.rpt"
 
                     sSearchCriteria = ""
 
@@ -222,25 +222,25 @@ Partial Public Class frm_AccessReports
 
                     ' The same sWhereCondition is appended to both queries, so the grid and the
                     ' report list the same products. "Order By" must come after the filters.
-                    objStockTakeCount.SqlString = SqlString & sWhereCondition & " Order By  Product_Description"
+                    frmReport.SqlString = SqlString & sWhereCondition & " Order By  Product_Description"
                     sReportSql = sReportSql & sWhereCondition & " Order By  Product_Description"
-                    objStockTakeCount.ReportSql = sReportSql
+                    frmReport.ReportSql = sReportSql
                     ' Criteria lines are joined with vbLf and shown here comma-separated. For
                     ' example, product code A1 and category Food give "Reorder Price List for
                     ' SearchCriteria:Product Code=A1,Category=Food".
-                    objStockTakeCount.ReportLabel = "Reorder Price List for " & Replace(sSearchCriteria, vbLf, ",")
-                    objStockTakeCount.ReportDisplay = "Reorder Products List"
-                    objStockTakeCount.ZoomPercentage = 55
+                    frmReport.ReportLabel = "Reorder Price List for " & Replace(sSearchCriteria, vbLf, ",")
+                    frmReport.ReportDisplay = "Reorder Products List"
+                    frmReport.ZoomPercentage = 55
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ReportType = "DisplayReport"
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ReportType = "DisplayReport"
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Reorder Products List " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -249,7 +249,7 @@ Partial Public Class frm_AccessReports
 
 
                     SqlString = "Select distinct Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],ReOrder_Level as [Min Level],Stock_Max_Level  as [Stock Above Max Level] from View_BackOrderList where  1=1 "
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptBackOrder_ProductsList.rpt"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptBackOrder_ProductsList.rpt"
 
                     sSearchCriteria = ""
 
@@ -302,29 +302,29 @@ Partial Public Class frm_AccessReports
                     End If
 
 
-                    objStockTakeCount.SqlString = SqlString & sWhereCondition & " Order By  Product_Description"
+                    frmReport.SqlString = SqlString & sWhereCondition & " Order By  Product_Description"
                     ' Unlike the grid query above, this report query keeps only rows with a
                     ' BackOrder_Qty above zero. The search text travels in the Supplier_Code
                     ' column. The report is sorted by supplier first.
                     sReportSql = "Select  Central_Product_Code,Product_Description,MaxPrice,AvgPrice,MinPrice,Cost_Price,Physical_Qty,Vat_Percentage,Category_ID1,Category_ID2,Supplier_Name,Category_Name2 ,Category_Name1,Product_Name,
                                 Unit_Name, Stock_Max_Level, ReOrder_Level, BackOrder_Qty, '" & FixQuotes(sSearchCriteria) & "' as  Supplier_Code  from View_BackOrderList where  isnull(Backorder_qty, 0)>0 "
-                    objStockTakeCount.ReportSql = sReportSql & sWhereCondition & " Order By Supplier_Name, Product_Description"
+                    frmReport.ReportSql = sReportSql & sWhereCondition & " Order By Supplier_Name, Product_Description"
 
-                    objStockTakeCount.ReportLabel = "Back Order Products List for " & Replace(sSearchCriteria, vbLf, ",")
+                    frmReport.ReportLabel = "Back Order Products List for " & Replace(sSearchCriteria, vbLf, ",")
 
 
-                    objStockTakeCount.ReportDisplay = "BackOrder Products List"
-                    objStockTakeCount.ZoomPercentage = 55
+                    frmReport.ReportDisplay = "BackOrder Products List"
+                    frmReport.ZoomPercentage = 55
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ReportType = "DisplayReport"
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ReportType = "DisplayReport"
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying BackOrder Products List " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -399,50 +399,50 @@ Partial Public Class frm_AccessReports
                         Next
                     End If
 
-                    objStockTakeCount.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\Crpt_StockHistoryProduct.rpt"
-                    objStockTakeCount.ReportLabel = "Product Transactions for " & sSearchDates
-                    objStockTakeCount.ReportDisplay = "Product Transactions History"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.Paramater1 = sSearchDates
+                    frmReport.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.ReportPath = "..\Reports\Inventory\Crpt_StockHistoryProduct.rpt"
+                    frmReport.ReportLabel = "Product Transactions for " & sSearchDates
+                    frmReport.ReportDisplay = "Product Transactions History"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.Paramater1 = sSearchDates
                     If sSearchDates = "" Then
-                        objStockTakeCount.Paramater1 = " "
+                        frmReport.Paramater1 = " "
                     End If
-                    objStockTakeCount.ShowTree = True
+                    frmReport.ShowTree = True
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ReportType = "DisplayReport"
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ReportType = "DisplayReport"
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Stock History" & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
             Case "Reorder Products List Supplier Wise"
                 Try
-                    objStockTakeCount.ReportLabel = "Reorder Products List Supplier Wise"
-                    objStockTakeCount.SqlString = "Select Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],Stock_Max_Level  as [Stock Above Max Level],Supplier_Name from View_rpt_ReorderItems Order by Supplier_Name,Product_Description"
-                    objStockTakeCount.ReportSql = "Select * from View_rpt_ReorderItems Order by Supplier_Name,Product_Description "
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptReorderProductsList_SupplierWise.rpt"
-                    objStockTakeCount.ReportDisplay = "Reorder Products List Supplier Wise"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.ShowTree = True
-                    objStockTakeCount.Paramater1 = ""
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.ReportLabel = "Reorder Products List Supplier Wise"
+                    frmReport.SqlString = "Select Central_Product_Code as [Product Code],'' as [Sr.No],Central_Product_Code as [Product Code],Product_Description as [Description],Physical_Qty as [Physical Qty],BackOrder_Qty as [BackOrder Qty],Stock_Max_Level  as [Stock Above Max Level],Supplier_Name from View_rpt_ReorderItems Order by Supplier_Name,Product_Description"
+                    frmReport.ReportSql = "Select * from View_rpt_ReorderItems Order by Supplier_Name,Product_Description "
+                    frmReport.ReportPath = "..\Reports\Inventory\crptReorderProductsList_SupplierWise.rpt"
+                    frmReport.ReportDisplay = "Reorder Products List Supplier Wise"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.ShowTree = True
+                    frmReport.Paramater1 = ""
+                    frmReport.ReportType = "DisplayReport"
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Reorder Products List Supplier Wise " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -453,31 +453,31 @@ Partial Public Class frm_AccessReports
                         MsgBox("Please select the Adjusted Dates", MsgBoxStyle.Information, AppTitle)
                         Exit Sub
                     End If
-                    objStockTakeCount.ReportLabel = "Stock Adjustment Summary By Reasons"
+                    frmReport.ReportLabel = "Stock Adjustment Summary By Reasons"
                     ' SqlString is built here, before the product-code filter below is added to
                     ' sWhereCondition. So only ReportSql carries that filter. Both queries use the
                     ' picker values whichever picker is checked.
-                    objStockTakeCount.SqlString = "Select CentralProductCode as [Product Code],'' as [Sr.No],CentralProductCode as [Product Code],Product_Description as [Description],Quantity as [Qty],CostPrice as [Cost price],PickedLocation  as Location from View_StockAdjustmentByReasons where TransactionDate>='" & FormatDate(dtp_Inventory_StockMovement_FromDate.Value) & "' and TransactionDate<='" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Inventory_StockMovement_ToDate.Value)) & "'" & sWhereCondition & " Order by TransactionDate,Product_Description"
+                    frmReport.SqlString = "Select CentralProductCode as [Product Code],'' as [Sr.No],CentralProductCode as [Product Code],Product_Description as [Description],Quantity as [Qty],CostPrice as [Cost price],PickedLocation  as Location from View_StockAdjustmentByReasons where TransactionDate>='" & FormatDate(dtp_Inventory_StockMovement_FromDate.Value) & "' and TransactionDate<='" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Inventory_StockMovement_ToDate.Value)) & "'" & sWhereCondition & " Order by TransactionDate,Product_Description"
 
                     If txt_Inventory_StockMovement_ProductCode.Text <> "" Then
                         sWhereCondition = sWhereCondition & " and (CentralProductCode='" & FixQuotes(txt_Inventory_StockMovement_ProductCode.Text) & "')"
                     End If
                     sSearchCriteria = ""
                     sSearchCriteria = "Stock Adjsuted From  " & dtp_Inventory_StockMovement_FromDate.Value & " to " & dtp_Inventory_StockMovement_ToDate.Value
-                    objStockTakeCount.ReportSql = "Select ConversionID,TransactionType,UserName,'" & FixQuotes(sSearchCriteria) & "' as TransactionBy,CostPrice,Quantity,PickedLocation,TransactionDate,Product_Description,CentralProductCode,ReasonforAdjustment  from View_StockAdjustmentByReasons where TransactionDate>='" & FormatDate(dtp_Inventory_StockMovement_FromDate.Value) & "' and TransactionDate<='" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Inventory_StockMovement_ToDate.Value)) & "'" & sWhereCondition & " Order by TransactionDate,Product_Description "
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptStockAdjsutmentSummary.rpt"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.ShowTree = True
+                    frmReport.ReportSql = "Select ConversionID,TransactionType,UserName,'" & FixQuotes(sSearchCriteria) & "' as TransactionBy,CostPrice,Quantity,PickedLocation,TransactionDate,Product_Description,CentralProductCode,ReasonforAdjustment  from View_StockAdjustmentByReasons where TransactionDate>='" & FormatDate(dtp_Inventory_StockMovement_FromDate.Value) & "' and TransactionDate<='" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Inventory_StockMovement_ToDate.Value)) & "'" & sWhereCondition & " Order by TransactionDate,Product_Description "
+                    frmReport.ReportPath = "..\Reports\Inventory\crptStockAdjsutmentSummary.rpt"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.ShowTree = True
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ReportType = "DisplayReport"
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ReportType = "DisplayReport"
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Stock Adjustment Summary By Reasons " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -533,23 +533,23 @@ Partial Public Class frm_AccessReports
                     ' report can print it.
                     sReportSql = Replace(sReportSql, "*", "'" & FixQuotes(sSearchCriteria) & "' as TransactionBy,*,'" & FixQuotes(sSearchCriteria) & "' as TransactionBy")
 
-                    objStockTakeCount.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptStockHistory.rpt"
-                    objStockTakeCount.ReportLabel = "Stock History for " & sSearchCriteria
-                    objStockTakeCount.ReportDisplay = "Stock History"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.ShowTree = True
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptStockHistory.rpt"
+                    frmReport.ReportLabel = "Stock History for " & sSearchCriteria
+                    frmReport.ReportDisplay = "Stock History"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.ShowTree = True
+                    frmReport.ReportType = "DisplayReport"
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Stock History" & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -584,23 +584,23 @@ Partial Public Class frm_AccessReports
                         sWhereCondition = sWhereCondition & " and TransactionType='" & FixQuotes(cmb_Inventory_StockMovement_TransactionType.Text) & "'"
                     End If
                     sReportSql = "Select Central_Product_Code,Product_Description,TransactionType,'" & FixQuotes(sSearchDates) & "' as TransactionBy,TransactionDate,Quantity,UserName,Location,Physical_Qty,ExternalBranch from View_rpt_ProductTransactions where 1=1 "
-                    objStockTakeCount.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
-                    objStockTakeCount.ReportPath = "..\Reports\Inventory\crptProductTransactions_Location.rpt"
-                    objStockTakeCount.ReportLabel = "Product Transactions for " & sSearchDates
-                    objStockTakeCount.ReportDisplay = "Product Transactions History"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.ShowTree = True
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.ReportSql = sReportSql & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.SqlString = SqlString & sWhereCondition & " Order by TransactionDate desc"
+                    frmReport.ReportPath = "..\Reports\Inventory\crptProductTransactions_Location.rpt"
+                    frmReport.ReportLabel = "Product Transactions for " & sSearchDates
+                    frmReport.ReportDisplay = "Product Transactions History"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.ShowTree = True
+                    frmReport.ReportType = "DisplayReport"
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Stock History" & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -611,7 +611,7 @@ Partial Public Class frm_AccessReports
                 ' being processed when a failure occurs.
                 Dim sProductID As String
                 Try
-                    objStockTakeCount.ReportLabel = "Stock Valuation "
+                    frmReport.ReportLabel = "Stock Valuation "
 
                     Dim rstStockValutaion As New ADODB.Recordset
                     Dim rstStockValutaionData As New ADODB.Recordset
@@ -712,7 +712,7 @@ Partial Public Class frm_AccessReports
                     End If
 
                     If Trim(sSearchCriteria) <> "" Then
-                        objStockTakeCount.ReportLabel = "Stock Valuation for  " & sSearchCriteria
+                        frmReport.ReportLabel = "Stock Valuation for  " & sSearchCriteria
                     End If
                     dtStockValuation = LoadDataTable((sTempList & " Order By Product_Description"))
 
@@ -802,24 +802,24 @@ Partial Public Class frm_AccessReports
                         End If
 
                     Else
-                        objStockTakeCount.SqlString = ""
+                        frmReport.SqlString = ""
                         ' The standard valuation reads View_rptPricing_StockValuation for this
                         ' branch only. The grid query is left empty.
-                        objStockTakeCount.ReportSql = "Select Central_Product_Code,Product_Description,MinPrice,Vat_Percentage,Br_Code,Cost_Price,Physical_Qty   from View_rptPricing_StockValuation where br_code='" & gBranchCode & "' Order by Product_Description "
-                        objStockTakeCount.ReportPath = "..\Reports\Inventory\crptStockValuation.rpt"
-                        objStockTakeCount.ReportDisplay = "Stock Valuation"
-                        objStockTakeCount.ZoomPercentage = 55
-                        objStockTakeCount.ShowTree = False
-                        objStockTakeCount.ReportType = "DisplayReport"
+                        frmReport.ReportSql = "Select Central_Product_Code,Product_Description,MinPrice,Vat_Percentage,Br_Code,Cost_Price,Physical_Qty   from View_rptPricing_StockValuation where br_code='" & gBranchCode & "' Order by Product_Description "
+                        frmReport.ReportPath = "..\Reports\Inventory\crptStockValuation.rpt"
+                        frmReport.ReportDisplay = "Stock Valuation"
+                        frmReport.ZoomPercentage = 55
+                        frmReport.ShowTree = False
+                        frmReport.ReportType = "DisplayReport"
                         If sButtonClick.Name = "cmd_Inventory_Email" Then
                             If cmb_Inventory_Email.Text = "" Then
                                 MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                                 Exit Sub
                             End If
-                            objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                            objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                            frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                            frmReport.EmailAddresses = cmb_Inventory_Email.Text
                         End If
-                        objStockTakeCount.ShowDialog()
+                        frmReport.ShowDialog()
 
                     End If
 
@@ -828,7 +828,7 @@ Partial Public Class frm_AccessReports
                 End Try
             Case "Locations Wise Stock List"
                 Try
-                    objStockTakeCount.ReportLabel = "Locations Wise Stock List"
+                    frmReport.ReportLabel = "Locations Wise Stock List"
 
                     Dim rstSTLstLocationsWise As New ADODB.Recordset
                     Dim rstSTLstLocationsWiseData As New ADODB.Recordset
@@ -896,12 +896,12 @@ Partial Public Class frm_AccessReports
                         sWhereCondition = sWhereCondition & " and Quantity>0 "
                     End If
                     If Trim(sSearchCriteria) <> "" Then
-                        objStockTakeCount.ReportLabel = "Location Wise Stock List for  " & sSearchCriteria
+                        frmReport.ReportLabel = "Location Wise Stock List for  " & sSearchCriteria
                     Else
                         ' With no filters, a single space is used for both the criteria and the
                         ' label instead of an empty string.
                         sSearchCriteria = " "
-                        objStockTakeCount.ReportLabel = " "
+                        frmReport.ReportLabel = " "
                     End If
 
 
@@ -910,32 +910,32 @@ Partial Public Class frm_AccessReports
                     ' of 0. The search text is carried in the Supplier_Name column.
                     sReportSql = "SELECT Location_Code,Quantity,ExternalBranch,ServiceLocation,Central_Product_Code,Product_Description,Category_Name1,Product_Name, '" & FixQuotes(sSearchCriteria) & "' as Supplier_Name,Category_Name2  FROM View_StockList_LocationsWise where Quantity<>0 "
                     sReportSql = sReportSql & " " & sWhereCondition & " Order By Product_Description"
-                    objStockTakeCount.ReportSql = sReportSql
-                    objStockTakeCount.SqlString = SqlString
+                    frmReport.ReportSql = sReportSql
+                    frmReport.SqlString = SqlString
                     ' This is an exact, case-sensitive string compare. Only "Yes" selects the
                     ' layout with expiry dates.
                     If HASSTOCKTAKEV2 = "Yes" Then
 
-                        objStockTakeCount.ReportPath = "..\Reports\Inventory\crptLocationWise_StockList_withexpirydate.rpt"
+                        frmReport.ReportPath = "..\Reports\Inventory\crptLocationWise_StockList_withexpirydate.rpt"
 
                     Else
-                        objStockTakeCount.ReportPath = "..\Reports\Inventory\crptLocationWise_StockList.rpt"
+                        frmReport.ReportPath = "..\Reports\Inventory\crptLocationWise_StockList.rpt"
                     End If
 
 
-                    objStockTakeCount.ReportDisplay = "Location Wise Stock List"
-                    objStockTakeCount.ZoomPercentage = 55
-                    objStockTakeCount.ShowTree = False
-                    objStockTakeCount.ReportType = "DisplayReport"
+                    frmReport.ReportDisplay = "Location Wise Stock List"
+                    frmReport.ZoomPercentage = 55
+                    frmReport.ShowTree = False
+                    frmReport.ReportType = "DisplayReport"
                     If sButtonClick.Name = "cmd_Inventory_Email" Then
                         If cmb_Inventory_Email.Text = "" Then
                             MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                             Exit Sub
                         End If
-                        objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                        objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                        frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                        frmReport.EmailAddresses = cmb_Inventory_Email.Text
                     End If
-                    objStockTakeCount.ShowDialog()
+                    frmReport.ShowDialog()
                 Catch ex As Exception
                     MsgBox("Error in Displaying Location Wise Stock List " & ex.Message, MsgBoxStyle.Information, AppTitle)
                 End Try
@@ -944,7 +944,7 @@ Partial Public Class frm_AccessReports
             ' handler without a message box.
             Case "Location Wise Stock Valuation"
 
-                objStockTakeCount.ReportLabel = "Locations Wise Stock Valuation"
+                frmReport.ReportLabel = "Locations Wise Stock Valuation"
 
 
                 ' Sp_StockValuation is run before TEMPSTOCKVALUE is read, so this call must stay
@@ -952,54 +952,54 @@ Partial Public Class frm_AccessReports
                 ExcuteQry_SqlConn_Scalar("Sp_StockValuation")
                 SqlString = ""
                 sReportSql = "Select * from TEMPSTOCKVALUE"
-                objStockTakeCount.ReportSql = sReportSql
+                frmReport.ReportSql = sReportSql
 
-                objStockTakeCount.SqlString = SqlString
-                objStockTakeCount.ReportPath = "..\Reports\Inventory\crptLocationWise_StockValuation.rpt"
-                objStockTakeCount.ReportDisplay = "Location Wise Stock Valuation"
-                objStockTakeCount.ZoomPercentage = 55
-                objStockTakeCount.ShowTree = False
+                frmReport.SqlString = SqlString
+                frmReport.ReportPath = "..\Reports\Inventory\crptLocationWise_StockValuation.rpt"
+                frmReport.ReportDisplay = "Location Wise Stock Valuation"
+                frmReport.ZoomPercentage = 55
+                frmReport.ShowTree = False
                 ' sSearchCriteria is never assigned in this case, so Paramater1 receives Nothing.
-                objStockTakeCount.Paramater1 = sSearchCriteria
-                objStockTakeCount.ReportType = "DisplayReport"
+                frmReport.Paramater1 = sSearchCriteria
+                frmReport.ReportType = "DisplayReport"
                 If sButtonClick.Name = "cmd_Inventory_Email" Then
                     If cmb_Inventory_Email.Text = "" Then
                         MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                         Exit Sub
                     End If
-                    objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                    objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                    frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                    frmReport.EmailAddresses = cmb_Inventory_Email.Text
                 End If
-                objStockTakeCount.ShowDialog()
+                frmReport.ShowDialog()
             Case "Expiry Products by Date"
                 sReportSql = "Select distinct * from View_ExpiringProducts where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
                 Dim sCriteria As String
                 ' The criteria dates are always formatted dd/MM/yyyy, whatever the system culture.
                 sCriteria = "Expiring between " & dt_Inventory_FromExpiry.Value.ToString("dd/MM/yyyy") & " To " & dt_Inventory_ToExpiry.Value.ToString("dd/MM/yyyy")
-                objStockTakeCount.Paramater1 = ""
-                objStockTakeCount.ReportSql = "Select distinct '" & FixQuotes(sCriteria) & "' as Category_NAME2,* from View_ExpiringProducts where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
-                objStockTakeCount.ReportPath = "..\Reports\Inventory\crptExpiringProductsNew.rpt"
-                objStockTakeCount.ReportType = "DisplayReport"
+                frmReport.Paramater1 = ""
+                frmReport.ReportSql = "Select distinct '" & FixQuotes(sCriteria) & "' as Category_NAME2,* from View_ExpiringProducts where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
+                frmReport.ReportPath = "..\Reports\Inventory\crptExpiringProductsNew.rpt"
+                frmReport.ReportType = "DisplayReport"
                 If sButtonClick.Name = "cmd_Inventory_Email" Then
                     If cmb_Inventory_Email.Text = "" Then
                         MsgBox("Please enter email address", MsgBoxStyle.Information, AppTitle)
                         Exit Sub
                     End If
-                    objStockTakeCount.EmailReport = lst_Inventory_Menu.SelectedItem
-                    objStockTakeCount.EmailAddresses = cmb_Inventory_Email.Text
+                    frmReport.EmailReport = lst_Inventory_Menu.SelectedItem
+                    frmReport.EmailAddresses = cmb_Inventory_Email.Text
                 End If
-                objStockTakeCount.ShowDialog()
+                frmReport.ShowDialog()
             ' This case shares the expiry date pickers but reads View_ExpiringProducts_New. It has
             ' no email branch, so the email button just shows the report.
             Case "Individual Stock List"
                 sReportSql = "Select distinct * from View_ExpiringProducts where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
                 Dim sCriteria As String
                 sCriteria = "Expiring between " & dt_Inventory_FromExpiry.Value.ToString("dd/MM/yyyy") & " To " & dt_Inventory_ToExpiry.Value.ToString("dd/MM/yyyy")
-                objStockTakeCount.Paramater1 = ""
-                objStockTakeCount.ReportSql = "Select distinct '" & FixQuotes(sCriteria) & "' as Category_NAME2,* from View_ExpiringProducts_New where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
-                objStockTakeCount.ReportPath = "..\Reports\Inventory\crptIndividualStockList.rpt"
-                objStockTakeCount.ReportType = "DisplayReport"
-                objStockTakeCount.ShowDialog()
+                frmReport.Paramater1 = ""
+                frmReport.ReportSql = "Select distinct '" & FixQuotes(sCriteria) & "' as Category_NAME2,* from View_ExpiringProducts_New where Expiry_Date>='" & FormatDate(dt_Inventory_FromExpiry.Value) & "' and Expiry_Date<='" & FormatDate(DateAdd(DateInterval.Day, 1, dt_Inventory_ToExpiry.Value)) & "' order by Expiry_Date"
+                frmReport.ReportPath = "..\Reports\Inventory\crptIndividualStockList.rpt"
+                frmReport.ReportType = "DisplayReport"
+                frmReport.ShowDialog()
             Case "Stock Summary Snapshot"
 
                 ' The whole TempRunningStockbyDay table is cleared, not just this branch's rows,
@@ -1018,11 +1018,11 @@ Partial Public Class frm_AccessReports
                     End If
                 End If
 
-                objStockTakeCount.Paramater1 = sCriteria
-                objStockTakeCount.ReportSql = sReportSql
-                objStockTakeCount.ReportPath = "..\Reports\Inventory\crptStockSummarySnapshot.rpt"
-                objStockTakeCount.ReportType = "DisplayReport"
-                objStockTakeCount.ShowDialog()
+                frmReport.Paramater1 = sCriteria
+                frmReport.ReportSql = sReportSql
+                frmReport.ReportPath = "..\Reports\Inventory\crptStockSummarySnapshot.rpt"
+                frmReport.ReportType = "DisplayReport"
+                frmReport.ShowDialog()
             Case "Stock Take Variance Summary"
 
                 Dim scriteria As String
