@@ -254,9 +254,8 @@ Partial Public Class frm_AccessReports
             End If
         End If
         If rstr = "Commission Reports by Brand" Then
-            Dim weekno, getweekNo As Integer
-            getweekNo = Globalization.CultureInfo.CurrentCulture.Calendar.GetWeekOfYear(dtp_Sales_FromDate.Value, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)
-            weekno = getweekNo
+            Dim weekno As Integer
+            weekno = Globalization.CultureInfo.CurrentCulture.Calendar.GetWeekOfYear(dtp_Sales_FromDate.Value, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)
             Dim avp, frpath, criteria1 As String
             criteria1 = dtp_Sales_FromDate.Value & "-" & dtp_Sales_ToDate.Value
             avp = "Select  " & weekno & " as WeekNo,'" & FixQuotes(criteria1) & "' as Barcode,*,'" & FixQuotes(criteria1) & "' as Barcode," & weekno & " as WeekNo from CommissionByBrands1 where isNull(CommPerc,0)>0 and Sales_OrderDate>'" & FormatDate(dtp_Sales_FromDate.Value) & "' and Sales_OrderDate<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Sales_ToDate.Value)) & "'"
