@@ -232,9 +232,9 @@ Partial Public Class frm_AccessReports
             frmReport.ShowDialog()
         End If
         If rstr = "Miscellaneous sales commission" Then
-            Dim avp, frpath, criteria1 As String
+            Dim rptSql, frpath, criteria1 As String
             criteria1 = dtp_Sales_FromDate.Value & "     " & dtp_Sales_ToDate.Value
-            avp = "Select '" & FixQuotes(criteria1) & "' as Barcode,*,'" & FixQuotes(criteria1) & "' as Barcode from View_rpt_ProductServicesSales_MiscCommission where Sales_OrderDate>'" & FormatDate(dtp_Sales_FromDate.Value) & "' and Sales_OrderDate<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Sales_ToDate.Value)) & "'"
+            rptSql = "Select '" & FixQuotes(criteria1) & "' as Barcode,*,'" & FixQuotes(criteria1) & "' as Barcode from View_rpt_ProductServicesSales_MiscCommission where Sales_OrderDate>'" & FormatDate(dtp_Sales_FromDate.Value) & "' and Sales_OrderDate<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Sales_ToDate.Value)) & "'"
             frpath = "..\Reports\Sales\crptMiscSalesSummary.rpt"
             Dim attchementname, emailsubject, emailmsg, attachfilepath As String
             If btn.Name = "cmd_Sales_Email" Then
@@ -244,7 +244,7 @@ Partial Public Class frm_AccessReports
                 End If
                 attchementname = lst_Sales_Menu.SelectedItem.ToString.Replace("/", "") & getstringvaluefordatetime()
             End If
-            ModReports.DisplayReportwithSubReport(avp, frpath, "BranchDetails", "Select * from Branch_Information", "", "", "", 60, True, "", "", attchementname)
+            ModReports.DisplayReportwithSubReport(rptSql, frpath, "BranchDetails", "Select * from Branch_Information", "", "", "", 60, True, "", "", attchementname)
             If attchementname <> "" Then
                 Dim attachments1 As New ArrayList
                 attachments1.Add(Application.StartupPath & "\Export\" & attchementname & ".pdf")
@@ -256,9 +256,9 @@ Partial Public Class frm_AccessReports
         If rstr = "Commission Reports by Brand" Then
             Dim weekno As Integer
             weekno = Globalization.CultureInfo.CurrentCulture.Calendar.GetWeekOfYear(dtp_Sales_FromDate.Value, Globalization.CalendarWeekRule.FirstFourDayWeek, DayOfWeek.Monday)
-            Dim avp, frpath, criteria1 As String
+            Dim rptSql, frpath, criteria1 As String
             criteria1 = dtp_Sales_FromDate.Value & "-" & dtp_Sales_ToDate.Value
-            avp = "Select  " & weekno & " as WeekNo,'" & FixQuotes(criteria1) & "' as Barcode,*,'" & FixQuotes(criteria1) & "' as Barcode," & weekno & " as WeekNo from CommissionByBrands1 where isNull(CommPerc,0)>0 and Sales_OrderDate>'" & FormatDate(dtp_Sales_FromDate.Value) & "' and Sales_OrderDate<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Sales_ToDate.Value)) & "'"
+            rptSql = "Select  " & weekno & " as WeekNo,'" & FixQuotes(criteria1) & "' as Barcode,*,'" & FixQuotes(criteria1) & "' as Barcode," & weekno & " as WeekNo from CommissionByBrands1 where isNull(CommPerc,0)>0 and Sales_OrderDate>'" & FormatDate(dtp_Sales_FromDate.Value) & "' and Sales_OrderDate<'" & FormatDate(DateAdd(DateInterval.Day, 1, dtp_Sales_ToDate.Value)) & "'"
             frpath = "..\Reports\Sales\crptCommissionByBrands.rpt"
             Dim attchementname, emailsubject, emailmsg, attachfilepath As String
             If btn.Name = "cmd_Sales_Email" Then
@@ -268,7 +268,7 @@ Partial Public Class frm_AccessReports
                 End If
                 attchementname = lst_Sales_Menu.SelectedItem.ToString.Replace("/", "") & getstringvaluefordatetime()
             End If
-            ModReports.DisplayReportwithSubReport(avp, frpath, "BranchDetails", "Select * from Branch_Information", "", "", "", 60, True, "", "", attchementname)
+            ModReports.DisplayReportwithSubReport(rptSql, frpath, "BranchDetails", "Select * from Branch_Information", "", "", "", 60, True, "", "", attchementname)
             If attchementname <> "" Then
                 Dim attachments1 As New ArrayList
                 attachments1.Add(Application.StartupPath & "\Export\" & attchementname & ".pdf")
