@@ -456,19 +456,19 @@ Partial Public Class frm_AccessReports
                     MsgBox("Please select the Date range", MsgBoxStyle.Information, AppTitle)
                     Exit Sub
                 End If
-                Dim xcst As String
+                Dim ExcludeColumns As String
                 Dim dtable1 As DataTable
                 Dim xi As Integer
                 dtable1 = LoadDataTable("Select Reason from General_ReasonList where TableLinkedTo='N_ExcludeColumns'")
                 For xi = 0 To dtable1.Rows.Count - 1
-                    If xcst = "" Then
-                        xcst = dtable1.Rows(xi).Item("Reason")
+                    If ExcludeColumns = "" Then
+                        ExcludeColumns = dtable1.Rows(xi).Item("Reason")
                     Else
-                        xcst = xcst & "," & dtable1.Rows(xi).Item("Reason")
+                        ExcludeColumns = ExcludeColumns & "," & dtable1.Rows(xi).Item("Reason")
                     End If
                 Next
 
-                ExporttoCSV("AccountsSalesCSV " & getstringvaluefordate(dtp_Sales_FromDate.Value.Date) & " " & getstringvaluefordate(dtp_Sales_ToDate.Value.Date) & ".csv", "Post_Transactions_Category '" & FormatDate(dtp_Sales_FromDate.Value) & "','" & FormatDate(dtp_Sales_ToDate.Value) & "'", True, False, xcst, dtp_Sales_FromDate.Value.Date.ToShortDateString & "---" & dtp_Sales_ToDate.Value.Date.ToShortDateString)
+                ExporttoCSV("AccountsSalesCSV " & getstringvaluefordate(dtp_Sales_FromDate.Value.Date) & " " & getstringvaluefordate(dtp_Sales_ToDate.Value.Date) & ".csv", "Post_Transactions_Category '" & FormatDate(dtp_Sales_FromDate.Value) & "','" & FormatDate(dtp_Sales_ToDate.Value) & "'", True, False, ExcludeColumns, dtp_Sales_FromDate.Value.Date.ToShortDateString & "---" & dtp_Sales_ToDate.Value.Date.ToShortDateString)
             Catch ex As Exception
                 MsgBox("Error in getting Accounts Sales Report in CSV " & ex.Message, MsgBoxStyle.Information, AppTitle)
             End Try
