@@ -382,13 +382,11 @@ Partial Public Class frm_AccessReports
                         sWhereCondition = sWhereCondition & " and PLU='" & FixQuotes(txt_Inventory_StockMovement_ProductCode.Text) & "' "
                     End If
 
-                    Dim strst As Object
                     ' The date and product filters were written against the view, which calls the
                     ' code PLU. The join query above calls it Central_Product_Code, so the name is
                     ' swapped here. Replace hits every "PLU" in the string, including any inside
                     ' the typed product code.
-                    strst = Replace(sWhereCondition, "PLU", "Central_Product_Code")
-                    dttable = LoadDataTable(strsql & strst)
+                    dttable = LoadDataTable(strsql & Replace(sWhereCondition, "PLU", "Central_Product_Code"))
                     If dttable.Rows.Count >= 0 Then
                         For i As Integer = 0 To dttable.Rows.Count - 1
                             ' GetProductStockHistory is called once per product found, so the run
