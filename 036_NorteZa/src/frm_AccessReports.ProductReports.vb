@@ -281,18 +281,17 @@ Partial Public Class frm_AccessReports
                                 rsTemp.Fields("CurrencySymbol1").Value = getStringValue(MyDataTable.Rows(0)("currency1"), True)
                                 Dim baseprice As Double = 0
                                 Dim baseunit As String = ""
-                                Dim colcount1 As Integer = 0
-                                ' colcount1 counts result rows, not columns. Only the first six
-                                ' rows are used: row k fills Price(k+1) and NumberOfItems(k+1). An
-                                ' error setting these fields is swallowed, so a missing PriceN or
-                                ' NumberOfItemsN column skips that slot instead of stopping the
-                                ' label.
-                                For colcount1 = 0 To MyDataTable.Rows.Count - 1
-                                    If colcount1 < 6 Then
+                                Dim priceRow As Integer = 0
+                                ' Only the first six rows are used: row k fills Price(k+1) and
+                                ' NumberOfItems(k+1). An error setting these fields is swallowed, so a
+                                ' missing PriceN or NumberOfItemsN column skips that slot instead of
+                                ' stopping the label.
+                                For priceRow = 0 To MyDataTable.Rows.Count - 1
+                                    If priceRow < 6 Then
                                         Try
 
-                                            rsTemp.Fields("Price" & colcount1 + 1).Value = MyDataTable.Rows(colcount1)("Price")
-                                            rsTemp.Fields("NumberOfItems" & colcount1 + 1).Value = MyDataTable.Rows(colcount1)("Number_Of_Items")
+                                            rsTemp.Fields("Price" & priceRow + 1).Value = MyDataTable.Rows(priceRow)("Price")
+                                            rsTemp.Fields("NumberOfItems" & priceRow + 1).Value = MyDataTable.Rows(priceRow)("Number_Of_Items")
 
 
                                         Catch
