@@ -19,7 +19,7 @@ Public Class frmMultipleAddresses
 #End Region
 
     Private Sub frmMultipleAddresses_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Conn.State = ConnectionState.Closed Then OpenConnection1(ConnectionStr)
+        If Conn.State = ObjectStateEnum.adStateClosed Then OpenConnection1(ConnectionStr)
         ' The caller must set gSelectedCustomerID and ConnectionStr before the form loads. With an
         ' ID of 0 nothing is shown.
         If gSelectedCustomerID > 0 Then
