@@ -170,8 +170,7 @@ Public Class frmProductCategories2
             rsMax.Open("Select Category_Id1 from Product_Categories_Level1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and Is_Deleted='N' and IsProduct=1", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rsMax.EOF Then
                 rsMax.Close()
-                rsCategory.CancelUpdate()
-                rsCategory.Close()
+                CloseRecordset(rsCategory)
                 MsgBox("Please select a valid Category Level1", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
             End If
@@ -221,8 +220,7 @@ Public Class frmProductCategories2
             rsMax.Open("Select Category_Id1 from Product_Categories_Level1 where Category_Name1='" & FixQuotes(cmbCategoryLevel1.Text) & "' and Is_Deleted='N' and IsProduct=1", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If rsMax.EOF Then
                 rsMax.Close()
-                rsCategory.CancelUpdate()
-                rsCategory.Close()
+                CloseRecordset(rsCategory)
                 MsgBox("Please select a valid Category Level1", MsgBoxStyle.Information, AppTitle)
                 Exit Sub
             End If
