@@ -546,7 +546,7 @@ Partial Class frmCustomerDetails_New
         Me.txtHearAboutUs.BackColor = System.Drawing.Color.White
         Me.txtHearAboutUs.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.txtHearAboutUs.Location = New System.Drawing.Point(453, 211)
-        Me.txtHearAboutUs.MaxLength = 7
+        Me.txtHearAboutUs.MaxLength = 50
         Me.txtHearAboutUs.Name = "txtHearAboutUs"
         Me.txtHearAboutUs.Size = New System.Drawing.Size(305, 20)
         Me.txtHearAboutUs.TabIndex = 15

@@ -89,4 +89,28 @@ Public Class AppointmentTests
         Assert.Equal(New String() {AppTitle & ": Appointment Slot is Already defined against Pedicure in line 1"}, seen.ToArray())
         Assert.Equal(0, ParamTable("Select AppointmentID from Appointments_Master where CustomerAccNo=@p0", "AT" & Tag).Rows.Count)
     End Sub
+
+    ' ---- A customer added through the appointment screen's customer search (the optical customer screen) ----
+
+    <Fact>
+    Public Sub AHowDidYouHearAboutUsAnswerIsSavedWhole()
+        Dim frm As New frmCustomerDetails_New
+        frm.mode = "Add"
+        frm.Show()
+        Ctl(frm, "txtAccNo").Text = "HA" & Tag
+        Ctl(frm, "txtCustomerName").Text = "Ann Lee"
+        Ctl(frm, "txtAddressLine1").Text = "1 High Street"
+        Ctl(frm, "txtTown").Text = "Leeds"
+        Ctl(frm, "txtPostCode").Text = "LS1 1AA"
+        Ctl(frm, "cmbCustomerType").Text = "Staff"
+        ' Typed key by key (WM_CHAR), as a box's length limit holds only for typing.
+        Dim said As Control = Ctl(frm, "txtHearAboutUs")
+        For Each c As Char In "A friend at work"
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(said, New Object() {Message.Create(said.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(frm, "cmdSave"), Button).PerformClick())
+        frm.Dispose()
+        Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
+        Assert.Equal("A friend at work", ParamTable("Select Hear_AboutUs from Customers where CUSTOMER_ACNO=@p0", "HA" & Tag).Rows(0)(0))
+    End Sub
 End Class
