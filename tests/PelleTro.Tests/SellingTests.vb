@@ -65,6 +65,20 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub CategoryClickDisposesTheButtonsItReplaces(ByVal screen As String)
+        Dim disposed As Boolean() = Nothing, reloaded As Integer
+        OnScreen(screen, Sub(frm)
+                             Dim old As Button() = {Ctl(frm, "pnl_SubCategory2").Controls.OfType(Of Button)().First(), Ctl(frm, "pnl_Products2").Controls.OfType(Of Button)().First()}
+                             Ctl(frm, "pnlCategory_2").Controls.OfType(Of Button)().First().PerformClick()
+                             disposed = old.Select(Function(b) b.IsDisposed).ToArray()
+                             reloaded = Ctl(frm, "pnl_Products2").Controls.Count
+                         End Sub)
+        ' The sub-category and product panels are built again; the buttons taken off them give back their handles.
+        Assert.Equal({True, True}, disposed)
+        Assert.True(reloaded > 0)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub QuantityOfALineIsChanged(ByVal screen As String)
         Dim lines As Integer, qty As Decimal, total As String = ""
         OnScreen(screen, Sub(frm)
