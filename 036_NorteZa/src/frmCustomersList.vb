@@ -121,7 +121,7 @@ Public Class frmCustomersList
                             Exit Sub
                         End If
                         rsTemp.Close()
-                        rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 0)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                        rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 2)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                         If Not rsTemp.EOF Then
                             MsgBox("You cannot delete this record as some Customer Transactions Exists", MsgBoxStyle.Information, AppTitle)
                             rsTemp.Close()
@@ -236,7 +236,7 @@ Public Class frmCustomersList
                         Exit Sub
                     End If
                     rsTemp.Close()
-                    rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 0)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                    rsTemp.Open("Select Customer_AccNo from Sales_Payment_Master where Customer_AccNo='" & FixQuotes(grdCustomers(grdCustomers.Row, 2)) & "'", Conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     If Not rsTemp.EOF Then
                         MsgBox("You cannot delete this record as some Customer Transactions Exists", MsgBoxStyle.Information, AppTitle)
                         rsTemp.Close()

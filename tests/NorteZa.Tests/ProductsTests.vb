@@ -69,7 +69,7 @@ Public Class ProductsTests
     ''' Like Support.Answering, but a message box is answered Yes (an OK box closes the same way) and its text alone is
     ''' recorded; a modal form goes to onDialog, which fills it and saves (what it throws is recorded too).
     ''' </summary>
-    Private Shared Function AnsweringYes(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+    Friend Shared Function AnsweringYes(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim handled As New HashSet(Of Form)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}

@@ -59,6 +59,23 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub CustomerWithAPaymentOnAccountIsNotDeleted()
+        SignIn()
+        Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Is_Deleted) values (@p0,'Paid Ltd','N')", acc)
+        ParamExecute("Insert into Sales_Payment_Master(Payment_Id,PaymentType,Payment_Amount,Customer_AccNo) values (990201,'Cash',5,@p0)", acc)
+        openForm(NewMainScreen, "CustomerList")
+        Dim list As Form = NewCustomerList
+        Click(list, "btnShowAll")
+        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(list, "grdCustomers")
+        g.Select(Enumerable.Range(1, g.Rows.Count - 1).First(Function(r) CStr(g(r, 2)) = acc), 2)
+        Dim seen As List(Of String) = ProductsTests.AnsweringYes(Sub() Click(list, "Button2"))
+        Assert.Equal(New String() {DeleteRecordText, "You cannot delete this record as some Customer Transactions Exists"}, seen.ToArray())
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Customers where CUSTOMER_ACNO=@p0", acc)))
+        list.Close()
+    End Sub
+
+    <Fact>
     Public Sub NewCustomerIsSavedWithTheChosenGender()
         SignIn()
         Dim acc As String = "G" & (DateTime.Now.Ticks Mod 100000).ToString()

@@ -24,6 +24,22 @@ Public Class TillScreensTests
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
     End Sub
 
+    ''' <summary>Runs action with each message box answered Yes (an OK box closes the same way); the texts shown.</summary>
+    Private Shared Function AnsweringYes(ByVal action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In OpenForms().Where(Function(m) m.GetType().Name = "MessageBoxForm" AndAlso m.DialogResult = DialogResult.None)
+                                   seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                   f.DialogResult = DialogResult.Yes
+                               Next
+                           End Sub
+        t.Start()
+        action()
+        t.Dispose()
+        Return seen
+    End Function
+
     ''' <summary>The spool files the Crystal stand-in has printed, oldest first.</summary>
     Private Shared Function Printed() As String()
         Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
@@ -296,6 +312,22 @@ Public Class TillScreensTests
         Assert.Equal(New String() {AppTitle & ": Successfully Signed Out"}, seen.ToArray())
         Assert.True(CBool(Scalar("Select ClockedOut from User_ClockIn_ClockOut where UserCode='9001'")))
         Assert.False(CBool(Scalar("Select ClockedOut from User_ClockIn_ClockOut where UserCode='9002'")))
+    End Sub
+
+    <Fact>
+    Public Sub CustomerWithAPaymentOnAccountIsNotDeleted()
+        Dim acc As String = "PAY" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Is_Deleted) values (@p0,'Paid Ltd','N')", acc)
+        ParamExecute("Insert into Sales_Payment_Master(Payment_Id,PaymentType,Payment_Amount,Customer_AccNo) values (990201,'Cash',5,@p0)", acc)
+        Dim list As New frmCustomersList
+        list.Show()
+        Click(list, "btnShowAll")
+        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(list, "grdCustomers")
+        g.Select(Enumerable.Range(1, g.Rows.Count - 1).First(Function(r) CStr(g(r, 2)) = acc), 2)
+        Dim seen As List(Of String) = AnsweringYes(Sub() Click(list, "Button2"))
+        list.Dispose()
+        Assert.Equal(New String() {DeleteRecordText, "You cannot delete this record as some Customer Transactions Exists"}, seen.ToArray())
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Customers where CUSTOMER_ACNO='" & acc & "'")))
     End Sub
 
     <Fact>
