@@ -234,7 +234,12 @@ Public Class frmMultiPriceUpdate
                     If getStringValue(grdProductsList(i, 0), True) <> "" Then
                         If Me.cmbBranch.Text <> "" Then
                             Dim BranchArr() As Object = Split(Me.cmbBranch.Text, "-")
-                            ExcuteQry_SqlConn_Scalar("UpdateSalesPrice_Batch_ByBranch '" & getStringValue(grdProductsList(i, 0), True) & "','" & IIf(rdIncrease.Checked, "Increase", "Decrease") & "','" & IIf(rdPercentage.Checked, "Perc", "Val") & "'," & getDecimalValue(txtVal.Text) & ",'" & gUserID & "','" & Trim(BranchArr(0)) & "'")
+                            If Val(grdProductsList(i, 9)) > 0 Then
+                                ' A manual price replaces the branch's single-item price shown in column 8.
+                                ParamExecute("Update Product_Qty_PriceList_Branch set Price=@p0,ModifiedBy=@p1,ModifiedDateTime=getdate() where CentralProductCode=@p2 and Br_Code=@p3 and Number_Of_Items=1 and Is_Deleted='N'", CDec(grdProductsList(i, 9)), gUserID, getStringValue(grdProductsList(i, 0), True), Trim(BranchArr(0)))
+                            Else
+                                ExcuteQry_SqlConn_Scalar("UpdateSalesPrice_Batch_ByBranch '" & getStringValue(grdProductsList(i, 0), True) & "','" & IIf(rdIncrease.Checked, "Increase", "Decrease") & "','" & IIf(rdPercentage.Checked, "Perc", "Val") & "'," & getDecimalValue(txtVal.Text) & ",'" & gUserID & "','" & Trim(BranchArr(0)) & "'")
+                            End If
                         Else
                             Dim ManualPrice As String = ""
                             If Val(grdProductsList(i, 9)) > 0 Then

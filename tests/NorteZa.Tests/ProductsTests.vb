@@ -353,6 +353,27 @@ Public Class ProductsTests
     End Sub
 
     <Fact>
+    Public Sub MultiPriceUpdateSetsTheManualPriceOfABranch()
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Category_ID1,Is_Deleted) values ('W" & Run & "','Water','Water 1l',900,'N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList_Branch (CentralProductCode,Br_Code,Number_Of_Items,Price,Is_Deleted) values ('W" & Run & "','B" & Run & "',1,2,'N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Branches_List (BranchCode,BranchName) values ('B" & Run & "','Harbour')")
+        Dim frm As New frmMultiPriceUpdate
+        Try
+            frm.Show()
+            Ctl(frm, "cmbBranch").Text = "B" & Run & "-Harbour"
+            Ctl(frm, "txtCentralProductCode").Text = "W" & Run
+            Press(frm, "cmdSearch")
+            Dim grid As Object = Ctl(frm, "grdProductsList")
+            grid(1, 9) = "02.5000"
+            Assert.Equal(New String() {"Prices updated successfully"}, AnsweringYes(Sub() Press(frm, "cmdUpdatePrice")).ToArray())
+        Finally
+            frm.Close()
+            ExcuteQry_SqlConn_Scalar("Delete from Branches_List where BranchCode='B" & Run & "'")
+        End Try
+        Assert.Equal(1, Count("Product_Qty_PriceList_Branch where CentralProductCode='W" & Run & "' and Price=2.5"))
+    End Sub
+
+    <Fact>
     Public Sub GeneralListsAddAndDeleteAnEntry()
         For Each menu As MenuItem In New MenuItem() {NewMainScreen.mnuProductSize, NewMainScreen.mnuProductColors, NewMainScreen.mnuProductFittingsList, NewMainScreen.mnu_DiscountReasonLists}
             menu.PerformClick()
