@@ -111,6 +111,7 @@ Module modTeldeNia
             Rs = oRs
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Throw
         End Try
         Return Rs
     End Function

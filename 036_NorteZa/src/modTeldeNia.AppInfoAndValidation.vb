@@ -149,8 +149,8 @@ Partial Module modTeldeNia
 
         Try
 
-            ' The recordset is created before Open is tried, so on failure the caller gets a
-            ' recordset that was never opened rather than Nothing.
+            ' A failed Open is shown and then raised again, so the caller's own error handling
+            ' gets it instead of a recordset that was never opened.
             Rs = New ADODB.Recordset
             Dim RsTmp As New ADODB.Recordset
             RsTmp.Open(str, Conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -158,7 +158,7 @@ Partial Module modTeldeNia
 
         Catch ex As System.Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
-
+            Throw
         End Try
         Return Rs
     End Function

@@ -168,11 +168,12 @@ Partial Module modTeldeNia
         Try
             FetchRs = New ADODB.Recordset
             If FetchRs.State = ADODB.ObjectStateEnum.adStateOpen Then FetchRs = Nothing
-            ' If Open fails, the message is shown and the returned recordset is still closed, not
-            ' Nothing. Callers must check State.
+            ' If Open fails, the message is shown and the error is raised again to the caller,
+            ' instead of handing back a recordset that was never opened.
             FetchRs.Open(str, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         Catch ex As Exception
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Throw
         End Try
     End Function
 
