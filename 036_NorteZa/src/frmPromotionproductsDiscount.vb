@@ -517,9 +517,13 @@ Skip:
     Private Sub UpdateRecord()
 
         Dim rsMaster As New ADODB.Recordset
+        Dim inTrans As Boolean = False
 
         Try
 
+            ' The master, the removal of the old details and the new ones are saved together or not at all.
+            Conn.BeginTrans()
+            inTrans = True
             rsMaster.Open("Select * from Promotions_Master where Promotion_Id=" & SelectedID, Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             rsMaster.Fields("Promotion_Name").Value = txtPromotionName.Text
             rsMaster.Fields("Description").Value = txtDescription.Text
@@ -569,12 +573,15 @@ Skip:
             Next
 
             rs.Close()
+            Conn.CommitTrans()
+            inTrans = False
 
             MsgBox(RecordUpdated, MsgBoxStyle.Information, AppTitle)
 
             Me.Close()
 
         Catch ex As Exception
+            If inTrans Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 

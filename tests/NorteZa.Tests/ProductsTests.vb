@@ -350,6 +350,17 @@ Public Class ProductsTests
         Assert.Equal(New String() {RecordAdded}, seen.ToArray())
         Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
         Assert.True(RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run) > 0)
+
+        ' Made free (100% off, price 0), the modified offer fails to save its line: the line saved before stays.
+        SelectRow(list, "grdPromotionsList", RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run))
+        seen = AnsweringYes(Sub() Press(list, "btnModify"), Sub(dlg)
+                Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
+                grid(1, 4) = 0
+                grid(1, 5) = 100
+                Press(dlg, "cmdSave")
+            End Sub)
+        Assert.DoesNotContain(RecordUpdated, seen)
+        Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
     End Sub
 
     <Fact>
