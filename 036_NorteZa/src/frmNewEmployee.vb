@@ -89,7 +89,6 @@
 
     Private Function AddNewRecord() As Boolean
         Try
-            AddNewRecord = True
             Dim rsDetails As ADODB.Recordset
             rsUser = Conn.Execute("Select usr_code from User_Logins where usr_Code='" & FixQuotes(txtUserName.Text) & "'")
             If Not rsUser.EOF Then
@@ -137,6 +136,8 @@
             rsUser.Fields("Br_Code").Value = gBranchCode
             rsUser.Fields("AccessGroup").Value = FixQuotes(cmbAccessGroup.Text)
             rsUser.Update()
+            ' True only once the employee is written: an error before this returns False, so the screen stays adding.
+            AddNewRecord = True
             rsDetails = New ADODB.Recordset
             rsDetails = Conn.Execute("Select * from Titles_Master where Title_Name='" & FixQuotes(cmbTitle.Text) & "'")
             If rsDetails.EOF = True Then

@@ -67,6 +67,20 @@ Public Class BackOfficeTests
         frm.Close()
     End Sub
 
+    ''' <summary>Fills the new employee screen with a valid employee whose user code is code (pass code 5678).</summary>
+    Private Sub FillEmployee(ByVal dlg As Form, ByVal code As String)
+        Ctl(dlg, "cmbTitle").Text = "Mr"
+        Ctl(dlg, "txtFirstName").Text = "New"
+        Ctl(dlg, "txtLastName").Text = "Employee"
+        Ctl(dlg, "txtAddress").Text = "1 Example Street"
+        Ctl(dlg, "txtTown").Text = "Sampleton"
+        Ctl(dlg, "txtCounty").Text = "Exampleshire"
+        Ctl(dlg, "txtPostCode").Text = "ZZ1 1AA"
+        Ctl(dlg, "txtAmount").Text = "9"
+        Ctl(dlg, "txtUserName").Text = code
+        Ctl(dlg, "txtPassword").Text = "5678"
+    End Sub
+
     <Fact>
     Public Sub EmployeesListsTheUsersAndAddsOne()
         Start()
@@ -77,22 +91,34 @@ Public Class BackOfficeTests
         Dim code As String = "E" & (DateTime.Now.Ticks Mod 100000).ToString()
         Dim seen As List(Of String) = Answering(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
             Sub(dlg)
-                Ctl(dlg, "cmbTitle").Text = "Mr"
-                Ctl(dlg, "txtFirstName").Text = "New"
-                Ctl(dlg, "txtLastName").Text = "Employee"
-                Ctl(dlg, "txtAddress").Text = "1 Example Street"
-                Ctl(dlg, "txtTown").Text = "Sampleton"
-                Ctl(dlg, "txtCounty").Text = "Exampleshire"
-                Ctl(dlg, "txtPostCode").Text = "ZZ1 1AA"
-                Ctl(dlg, "txtAmount").Text = "9"
-                Ctl(dlg, "txtUserName").Text = code
-                Ctl(dlg, "txtPassword").Text = "5678"
+                FillEmployee(dlg, code)
                 CType(Ctl(dlg, "cmdSave"), Button).PerformClick()
                 dlg.Close()
             End Sub)
         Assert.Equal(New String() {AppTitle & ": " & RecordAdded}, seen.ToArray())
         Assert.Equal(1, CInt(Scalar("Select count(*) from User_Logins where Usr_Code='" & code & "' and Usr_Password='5678' and Is_Deleted='N'")))
         Assert.Contains(code, Enumerable.Range(1, grid.Rows.Count - 1).Select(Function(r) CStr(grid(r, 2))))
+        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub EmployeeWhoseSaveFailsIsAddedByTheNextSave()
+        Start()
+        NewMainScreen.mnuEmployees.PerformClick()
+        Dim list As Form = NewEmployeeList
+        Dim code As String = "F" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
+            Sub(dlg)
+                FillEmployee(dlg, code)
+                ' The connection is lost during the first save and back for the second.
+                Conn.Close()
+                CType(Ctl(dlg, "cmdSave"), Button).PerformClick()
+                OpenConnection()
+                CType(Ctl(dlg, "cmdSave"), Button).PerformClick()
+                dlg.Close()
+            End Sub)
+        Assert.Equal(AppTitle & ": " & RecordAdded, seen.Last())
+        Assert.Equal(1, CInt(Scalar("Select count(*) from User_Logins where Usr_Code='" & code & "'")))
         list.Close()
     End Sub
 
