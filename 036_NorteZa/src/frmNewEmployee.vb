@@ -321,13 +321,13 @@
             txtMiddleName.Text = rsUser.Fields("Usr_MName").Value
             txtLastName.Text = rsUser.Fields("Usr_LName").Value
 
-            txtAddress.Text = rsUser.Fields("Usr_Address").Value
-            txtTown.Text = rsUser.Fields("Usr_Town").Value
-            txtCounty.Text = rsUser.Fields("Usr_County").Value
-            txtPostCode.Text = rsUser.Fields("Usr_PostCode").Value
-            txtPhoneNo.Text = rsUser.Fields("Usr_PhoneNo").Value
-            txtMobileNo.Text = rsUser.Fields("Usr_MobileNo").Value
-            txtEmail.Text = rsUser.Fields("Usr_emailID").Value
+            txtAddress.Text = getStringValue(rsUser.Fields("Usr_Address").Value, True)
+            txtTown.Text = getStringValue(rsUser.Fields("Usr_Town").Value, True)
+            txtCounty.Text = getStringValue(rsUser.Fields("Usr_County").Value, True)
+            txtPostCode.Text = getStringValue(rsUser.Fields("Usr_PostCode").Value, True)
+            txtPhoneNo.Text = getStringValue(rsUser.Fields("Usr_PhoneNo").Value, True)
+            txtMobileNo.Text = getStringValue(rsUser.Fields("Usr_MobileNo").Value, True)
+            txtEmail.Text = getStringValue(rsUser.Fields("Usr_emailID").Value, True)
 
             cmbEmployeeType.Text = IIf(IsDBNull(rsUser.Fields("SalaryType").Value), "Permanent", rsUser.Fields("SalaryType").Value)
             txtAmount.Text = IIf(IsDBNull(rsUser.Fields("Amount").Value), "0", rsUser.Fields("Amount").Value)

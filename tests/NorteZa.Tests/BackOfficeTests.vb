@@ -123,6 +123,24 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub ModifyOpensTheSeededEmployeeWithNoAddressOnFile()
+        Start()
+        NewMainScreen.mnuEmployees.PerformClick()
+        Dim list As Form = NewEmployeeList
+        Dim grid As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(list, "grdEmployeesList")
+        grid.Select(Enumerable.Range(1, grid.Rows.Count - 1).First(Function(r) CStr(grid(r, 0)) = "1001"), 2)
+        Dim codeLocked As Boolean
+        Dim seen As List(Of String) = Answering(Sub() CType(Ctl(list, "btnModify"), Button).PerformClick(),
+            Sub(dlg)
+                If TypeOf dlg Is frmNewEmployee Then codeLocked = Not Ctl(dlg, "txtUserName").Enabled
+                dlg.Close()
+            End Sub)
+        Assert.Empty(seen)
+        Assert.True(codeLocked)
+        list.Close()
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordChangesTheUsersPasscode()
         Start()
         For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
