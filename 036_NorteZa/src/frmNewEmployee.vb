@@ -479,7 +479,7 @@
     End Sub
 
     Private Sub txtAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAmount.KeyPress
-        onlyNumbers(txtUserName, e, False, True) 'Send False for additional periods' & commas
+        onlyNumbers(txtAmount, e, False, True) 'Send False for additional periods' & commas
     End Sub
 
     Private Sub cmbEmployeeType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEmployeeType.SelectedIndexChanged

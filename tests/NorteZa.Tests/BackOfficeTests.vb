@@ -141,6 +141,23 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub EmployeeAmountRefusesASecondDecimalPoint()
+        Start()
+        NewMainScreen.mnuEmployees.PerformClick()
+        Dim list As Form = NewEmployeeList
+        Dim secondDot As New KeyPressEventArgs("."c)
+        Answering(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
+            Sub(dlg)
+                Ctl(dlg, "txtAmount").Text = "9.5"
+                GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ctl(dlg, "txtAmount"), New Object() {secondDot})
+                dlg.Close()
+            End Sub)
+        ' "9.5." would reach the save's amount check, which cannot read it as a number and throws.
+        Assert.True(secondDot.Handled)
+        list.Close()
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordChangesTheUsersPasscode()
         Start()
         For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
