@@ -141,6 +141,21 @@ update Promotions_Detail set Getting_CentralProductCode = @NewCode where Getting
 update QuickMenus set Central_product_code = @NewCode where Central_product_code = @OldCode;
 GO
 
+-- Multi Price Update: a product's single-item price raised or lowered by a percentage or a value, or set to the
+-- manual price (@Manual = 'Y', the price in @Value); the _ByBranch form does the same to one branch's price.
+CREATE PROCEDURE UpdateSalesPrice_Batch @Code nvarchar(50), @Direction nvarchar(20), @Mode nvarchar(10), @Value money,
+    @UserID nvarchar(50), @Manual nvarchar(1) AS
+update Product_Qty_PriceList set Price = case when @Manual = 'Y' then @Value
+    else Price + (case when @Direction = 'Decrease' then -1 else 1 end) * (case when @Mode = 'Perc' then Price * @Value / 100 else @Value end) end,
+    ModifiedBy = @UserID, ModifiedDateTime = getdate() where CentralProductCode = @Code and Number_Of_Items = 1 and Is_Deleted = 'N';
+GO
+
+CREATE PROCEDURE UpdateSalesPrice_Batch_ByBranch @Code nvarchar(50), @Direction nvarchar(20), @Mode nvarchar(10), @Value money,
+    @UserID nvarchar(50), @BrCode nvarchar(20) AS
+update Product_Qty_PriceList_Branch set Price = Price + (case when @Direction = 'Decrease' then -1 else 1 end) * (case when @Mode = 'Perc' then Price * @Value / 100 else @Value end),
+    ModifiedBy = @UserID, ModifiedDateTime = getdate() where CentralProductCode = @Code and Br_Code = @BrCode and Number_Of_Items = 1 and Is_Deleted = 'N';
+GO
+
 -- Promotions: one master row per promotion, its kind in Type_Of_Promotion ("Discount on Product/s",
 -- "Bundle For Fixed Price", "Free Less Price Products On Purchase"), details per kind.
 CREATE TABLE PromotionsBundle (

@@ -377,11 +377,34 @@ Public Class ProductsTests
             Dim grid As Object = Ctl(frm, "grdProductsList")
             grid(1, 9) = "02.5000"
             Assert.Equal(New String() {"Prices updated successfully"}, AnsweringYes(Sub() Press(frm, "cmdUpdatePrice")).ToArray())
+            Assert.Equal(1, Count("Product_Qty_PriceList_Branch where CentralProductCode='W" & Run & "' and Price=2.5"))
+            ' With no manual price, the branch's price goes up by the percentage keyed.
+            Ctl(frm, "txtVal").Text = "10"
+            AnsweringYes(Sub() Press(frm, "cmdUpdatePrice"))
         Finally
             frm.Close()
             ExcuteQry_SqlConn_Scalar("Delete from Branches_List where BranchCode='B" & Run & "'")
         End Try
-        Assert.Equal(1, Count("Product_Qty_PriceList_Branch where CentralProductCode='W" & Run & "' and Price=2.5"))
+        Assert.Equal(1, Count("Product_Qty_PriceList_Branch where CentralProductCode='W" & Run & "' and Price=2.75"))
+    End Sub
+
+    <Fact>
+    Public Sub MultiPriceUpdateLowersThePriceByAValue()
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Category_ID1,Is_Deleted) values ('V" & Run & "','Milk','Milk 1l',900,'N')")
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList (CentralProductCode,Number_Of_Items,Price,Is_Deleted) values ('V" & Run & "',1,2,'N')")
+        Dim frm As New frmMultiPriceUpdate
+        Try
+            frm.Show()
+            Ctl(frm, "txtCentralProductCode").Text = "V" & Run
+            Press(frm, "cmdSearch")
+            CType(Ctl(frm, "rdDecrease"), RadioButton).Checked = True
+            CType(Ctl(frm, "rdValue"), RadioButton).Checked = True
+            Ctl(frm, "txtVal").Text = "0.5"
+            Assert.Equal(New String() {"Prices updated successfully"}, AnsweringYes(Sub() Press(frm, "cmdUpdatePrice")).ToArray())
+        Finally
+            frm.Close()
+        End Try
+        Assert.Equal(1, Count("Product_Qty_PriceList where CentralProductCode='V" & Run & "' and Price=1.5"))
     End Sub
 
     <Fact>
