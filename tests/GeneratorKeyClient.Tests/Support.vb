@@ -108,6 +108,45 @@ Public Module Support
     End Function
 
     ''' <summary>
+    ''' Like Answering, but a message box is answered Yes (an OK box closes the same way) and its text alone is
+    ''' recorded; a modal form goes to onDialog, which fills it and saves (what it throws is recorded too).
+    ''' </summary>
+    Public Function AnsweringYes(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim handled As New HashSet(Of Form)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick,
+            Sub()
+                For Each f As Form In OpenForms()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        If handled.Add(f) Then
+                            seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                            f.DialogResult = DialogResult.Yes
+                        End If
+                    ElseIf f.Modal AndAlso f.IsHandleCreated AndAlso onDialog IsNot Nothing AndAlso handled.Add(f) Then
+                        Dim dlg As Form = f
+                        dlg.BeginInvoke(Sub()
+                                            Try
+                                                onDialog(dlg)
+                                            Catch ex As Exception
+                                                seen.Add(ex.ToString())
+                                            End Try
+                                            If dlg.Visible Then dlg.Close()
+                                        End Sub)
+                    End If
+                Next
+            End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>
     ''' The open forms, taken under the lock Mono adds and removes them under: other threads' message boxes (CommServer's
     ''' worker) come and go meanwhile, and read unlocked the list can change under the reader, which then throws.
     ''' </summary>

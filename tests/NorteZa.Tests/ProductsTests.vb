@@ -65,45 +65,6 @@ Public Class ProductsTests
         Return -1
     End Function
 
-    ''' <summary>
-    ''' Like Support.Answering, but a message box is answered Yes (an OK box closes the same way) and its text alone is
-    ''' recorded; a modal form goes to onDialog, which fills it and saves (what it throws is recorded too).
-    ''' </summary>
-    Friend Shared Function AnsweringYes(ByVal action As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim handled As New HashSet(Of Form)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick,
-            Sub()
-                For Each f As Form In OpenForms()
-                    If f.GetType().Name = "MessageBoxForm" Then
-                        If handled.Add(f) Then
-                            seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                            f.DialogResult = DialogResult.Yes
-                        End If
-                    ElseIf f.Modal AndAlso f.IsHandleCreated AndAlso onDialog IsNot Nothing AndAlso handled.Add(f) Then
-                        Dim dlg As Form = f
-                        dlg.BeginInvoke(Sub()
-                                            Try
-                                                onDialog(dlg)
-                                            Catch ex As Exception
-                                                seen.Add(ex.ToString())
-                                            End Try
-                                            If dlg.Visible Then dlg.Close()
-                                        End Sub)
-                    End If
-                Next
-            End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
     ''' <summary>Fills the product screen (frmProducts or frmProducts_MultiCurrency) with one bar code and a unit price.</summary>
     Private Shared Sub FillProduct(ByVal dlg As Form, ByVal code As String, ByVal barcode As String, ByVal cost As String, ByVal price As Decimal)
         Ctl(dlg, "txtCentralProductCode").Text = code

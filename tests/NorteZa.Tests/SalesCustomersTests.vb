@@ -69,7 +69,7 @@ Public Class SalesCustomersTests
         Click(list, "btnShowAll")
         Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(list, "grdCustomers")
         g.Select(Enumerable.Range(1, g.Rows.Count - 1).First(Function(r) CStr(g(r, 2)) = acc), 2)
-        Dim seen As List(Of String) = ProductsTests.AnsweringYes(Sub() Click(list, "Button2"))
+        Dim seen As List(Of String) = AnsweringYes(Sub() Click(list, "Button2"))
         Assert.Equal(New String() {DeleteRecordText, "You cannot delete this record as some Customer Transactions Exists"}, seen.ToArray())
         Assert.Equal(1, CInt(Scalar("Select count(*) from Customers where CUSTOMER_ACNO=@p0", acc)))
         list.Close()

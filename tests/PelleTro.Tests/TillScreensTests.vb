@@ -24,22 +24,6 @@ Public Class TillScreensTests
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(Chr(13))})
     End Sub
 
-    ''' <summary>Runs action with each message box answered Yes (an OK box closes the same way); the texts shown.</summary>
-    Private Shared Function AnsweringYes(ByVal action As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In OpenForms().Where(Function(m) m.GetType().Name = "MessageBoxForm" AndAlso m.DialogResult = DialogResult.None)
-                                   seen.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                   f.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
-        action()
-        t.Dispose()
-        Return seen
-    End Function
-
     ''' <summary>The spool files the Crystal stand-in has printed, oldest first.</summary>
     Private Shared Function Printed() As String()
         Dim spool As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Spool")
