@@ -479,7 +479,7 @@ Public Class frmPromotionProductsDiscount
                 If Len(grdPromotionGrid(Times, 2)) > 0 Then
                     For Cols As Integer = FixedRowValue To grdPromotionGrid.Cols.Count - 1
 
-                        If grdPromotionGrid(Times, Cols) > 0 Then
+                        If IsNumeric(grdPromotionGrid(Times, Cols)) Then
 
                             rs.AddNew()
 
@@ -547,7 +547,7 @@ Skip:
                 If Len(grdPromotionGrid(Times, 2)) > 0 Then
                     For Cols As Integer = FixedRowValue To grdPromotionGrid.Cols.Count - 1
 
-                        If grdPromotionGrid(Times, Cols) > 0 Then
+                        If IsNumeric(grdPromotionGrid(Times, Cols)) Then
 
                             rs.AddNew()
 

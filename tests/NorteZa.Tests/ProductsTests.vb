@@ -312,7 +312,7 @@ Public Class ProductsTests
         Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
         Assert.True(RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run) > 0)
 
-        ' Made free (100% off, price 0), the modified offer fails to save its line: the line saved before stays.
+        ' Made free (100% off, price 0), the modified offer saves its line in place of the 10% one.
         SelectRow(list, "grdPromotionsList", RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run))
         seen = AnsweringYes(Sub() Press(list, "btnModify"), Sub(dlg)
                 Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
@@ -320,8 +320,9 @@ Public Class ProductsTests
                 grid(1, 5) = 100
                 Press(dlg, "cmdSave")
             End Sub)
-        Assert.DoesNotContain(RecordUpdated, seen)
-        Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
+        Assert.Equal(New String() {RecordUpdated}, seen.ToArray())
+        Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=100"))
+        Assert.Equal(0, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Discount_Percentage=10"))
     End Sub
 
     <Fact>
