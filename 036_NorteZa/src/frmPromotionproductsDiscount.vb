@@ -301,7 +301,7 @@ Public Class frmPromotionProductsDiscount
 
         Dim rs1 As New ADODB.Recordset
 
-        rs1 = Conn.Execute("Select Promotion_DetailId,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,(Select Price from Product_Qty_PriceList where CentralProductCode=Buying_CentralProductCode and Number_Of_Items=Buying_Qty) as ActPrice from Promotions_Detail where Promotion_MasterID in (" & SelectedID & ") Order By Promotion_DetailId")
+        rs1 = Conn.Execute("Select Promotion_DetailId,Buying_CentralProductCode,Buying_Qty,Discount_Percentage,(Select Price from Product_Qty_PriceList where CentralProductCode=Buying_CentralProductCode and Number_Of_Items=Buying_Qty and Is_Deleted='N') as ActPrice from Promotions_Detail where Promotion_MasterID in (" & SelectedID & ") Order By Promotion_DetailId")
 
         If Not rs1.EOF Then
             While Not rs1.EOF

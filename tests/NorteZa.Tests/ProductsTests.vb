@@ -289,10 +289,21 @@ Public Class ProductsTests
         Assert.True(RowOf(NewClothingProductsList, "grdProductsList", 0, "C" & Run) > 0)
     End Sub
 
+    ''' <summary>A product of category 900 with a price for each quantity given (quantity, price, quantity, price ...).</summary>
+    Private Shared Sub PricedProduct(ByVal code As String, ByVal ParamArray qtyPrice() As Integer)
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Category_ID1,Is_Deleted) values ('" & code & "','Juice','Juice 1l',900,'N')")
+        For i As Integer = 0 To qtyPrice.Length - 1 Step 2
+            ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList (CentralProductCode,Number_Of_Items,Price,Is_Deleted) values ('" & code & "'," & qtyPrice(i) & "," & qtyPrice(i + 1) & ",'N')")
+        Next
+    End Sub
+
     <Fact>
     Public Sub PromotionIsSavedAndListed()
         ExcuteQry_SqlConn_Scalar("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Category_ID1,Is_Deleted) values ('R" & Run & "','Juice','Juice 1l',900,'N')")
+        ' A price the product had once, deleted, before its price now.
+        ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList (CentralProductCode,Number_Of_Items,Price,Is_Deleted) values ('R" & Run & "',1,5,'Y')")
         ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList (CentralProductCode,Number_Of_Items,Price,Is_Deleted) values ('R" & Run & "',1,2,'N')")
+        PricedProduct("S" & Run, 1, 4)
         NewMainScreen.mnuPromotions.PerformClick()
         Dim list As Form = NewPromotionsList
         Dim seen As List(Of String) = AnsweringYes(Sub() Press(list, "btnAddDiscount"), Sub(dlg)
@@ -312,10 +323,17 @@ Public Class ProductsTests
         Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice offer " & Run & "' and Buying_CentralProductCode='R" & Run & "' and Discount_Percentage=10"))
         Assert.True(RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run) > 0)
 
-        ' Made free (100% off, price 0), the modified offer saves its line in place of the 10% one.
+        ' A product added to the offer shows its saved line again, 10% off the price now; made free (100% off, price 0),
+        ' the line is saved in place of the 10% one.
         SelectRow(list, "grdPromotionsList", RowOf(list, "grdPromotionsList", 2, "Juice offer " & Run))
         seen = AnsweringYes(Sub() Press(list, "btnModify"), Sub(dlg)
+                If TypeOf dlg Is frmProductSearch Then
+                    CType(dlg, frmProductSearch).SearchStr = "'S" & Run & "'"
+                    Exit Sub
+                End If
+                Edited(dlg, "grdPromotionGrid", 2, 2, "_DoubleClick")
                 Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
+                Assert.Equal(1.8D, CDec(grid(1, 4)))
                 grid(1, 4) = 0
                 grid(1, 5) = 100
                 Press(dlg, "cmdSave")
