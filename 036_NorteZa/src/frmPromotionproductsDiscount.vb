@@ -355,7 +355,7 @@ Public Class frmPromotionProductsDiscount
                 For Times As Integer = 1 To grdPromotionGrid.Rows.Count - 1
 
                     If StrComp(grdPromotionGrid(Times, 0), rs1.Fields("Central_Product_Code").Value, vbTextCompare) = 0 Then
-                        For Cols As Integer = StartFrom To (StartFrom + rs1.Fields("ColCount").Value) - 1
+                        For Cols As Integer = StartFrom To FixedRowValue - 1
 
                             If StrComp(Trim(Replace(grdPromotionGrid.Cols(Cols).Caption, "@", "")), rs1.Fields("Number_Of_Items").Value, vbTextCompare) = 0 Then
                                 grdPromotionGrid(Times, Cols) = rs1.Fields("Price").Value
