@@ -220,7 +220,7 @@ Public Class frmPromotionProductsDiscount
                 PrevStr = frmObj.SearchStr
             Else
                 Str = PrevStr & "," & frmObj.SearchStr
-                PrevStr = frmObj.SearchStr
+                PrevStr = Str
             End If
 
             '-- Filling Columns headers of the grid --
@@ -259,17 +259,17 @@ Public Class frmPromotionProductsDiscount
                 lngTotalCols = grdPromotionGrid.Cols.Count + (3 * NoOfNewCols)
 
                 grdPromotionGrid.Cols.Count = lngTotalCols
-                If FixedRowValue > 3 + NoOfNewCols Then
+                If FixedRowValue > 3 + rs.RecordCount Then
 
 
                 Else
-                    FixedRowValue = 3 + NoOfNewCols
+                    FixedRowValue = 3 + rs.RecordCount
                 End If
 
                 '-- Adding Columns and filling them with values---
 
                 AddColumnstoGrid(rs.RecordCount, 3, PrevStr, rs.RecordCount, False)
-                FillValuesinGrid(PrevStr, 3, lngTotalCols)
+                FillValuesinGrid(frmObj.SearchStr, 3, lngTotalCols)
 
                 Dim rs1 As New ADODB.Recordset
 

@@ -344,6 +344,36 @@ Public Class ProductsTests
     End Sub
 
     <Fact>
+    Public Sub PromotionOfProductsFromTwoSearchesIsSaved()
+        ' A sells singly and by 6, B singly and by 12: B's 12 comes in after A's 6, among the columns of both.
+        PricedProduct("PA" & Run, 1, 2, 6, 10)
+        PricedProduct("PB" & Run, 1, 3, 12, 30)
+        NewMainScreen.mnuPromotions.PerformClick()
+        Dim searches As New Queue(Of String)(New String() {"'PA" & Run & "'", "'PB" & Run & "'"})
+        Dim seen As List(Of String) = AnsweringYes(Sub() Press(NewPromotionsList, "btnAddDiscount"), Sub(dlg)
+                If TypeOf dlg Is frmProductSearch Then
+                    CType(dlg, frmProductSearch).SearchStr = searches.Dequeue()
+                    Exit Sub
+                End If
+                Ctl(dlg, "txtPromotionName").Text = "Juice pair " & Run
+                Edited(dlg, "grdPromotionGrid", 1, 2, "_DoubleClick")
+                Edited(dlg, "grdPromotionGrid", 2, 2, "_DoubleClick")
+                ' The prices @ 1, 6 and 12, then a promotion price and its discount for each.
+                Dim grid As Object = Ctl(dlg, "grdPromotionGrid")
+                Assert.Equal(30, CInt(grid(2, 5)))
+                grid(1, 8) = 9
+                grid(1, 9) = 10
+                grid(2, 10) = 0
+                grid(2, 11) = 100
+                Press(dlg, "cmdSave")
+            End Sub)
+        Assert.Equal(New String() {RecordAdded}, seen.ToArray())
+        Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice pair " & Run & "' and Buying_CentralProductCode='PA" & Run & "' and Buying_Qty=6 and Discount_Percentage=10"))
+        Assert.Equal(1, Count("viewpromotions where Promotion_Name='Juice pair " & Run & "' and Buying_CentralProductCode='PB" & Run & "' and Buying_Qty=12 and Discount_Percentage=100"))
+        Assert.Equal(2, Count("viewpromotions where Promotion_Name='Juice pair " & Run & "'"))
+    End Sub
+
+    <Fact>
     Public Sub MultiPriceUpdateSetsTheManualPriceOfABranch()
         ExcuteQry_SqlConn_Scalar("Insert into Product_Master (Central_Product_Code,Product_Name,Product_Description,Category_ID1,Is_Deleted) values ('W" & Run & "','Water','Water 1l',900,'N')")
         ExcuteQry_SqlConn_Scalar("Insert into Product_Qty_PriceList_Branch (CentralProductCode,Br_Code,Number_Of_Items,Price,Is_Deleted) values ('W" & Run & "','B" & Run & "',1,2,'N')")
