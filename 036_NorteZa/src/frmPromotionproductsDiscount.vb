@@ -670,9 +670,9 @@ Skip:
                     strArray = Split(grdPromotionGrid(i, 2), "~")
 
                     If Mode = "Add" Then
-                        Str = "SELECT * from viewpromotions where  ((Promotion_From between '" & FormatDate(dtpFromDate.Value) & "' and  '" & FormatDate(dtpToDate.Value) & "') or  (Promotion_To between '" & FormatDate(dtpFromDate.Value) & "' and  '" & FormatDate(dtpToDate.Value) & "')) and Buying_CentralProductCode='" & Replace(strArray(0), "'", "''") & "'"
+                        Str = "SELECT * from viewpromotions where  (Promotion_From <= '" & FormatDate(dtpToDate.Value) & "' and  Promotion_To >= '" & FormatDate(dtpFromDate.Value) & "') and Buying_CentralProductCode='" & Replace(strArray(0), "'", "''") & "'"
                     ElseIf Mode = "Modify" Then
-                        Str = "SELECT * from viewpromotions where  ((Promotion_From between '" & FormatDate(dtpFromDate.Value) & "' and  '" & FormatDate(dtpToDate.Value) & "') or  (Promotion_To between '" & FormatDate(dtpFromDate.Value) & "' and  '" & FormatDate(dtpToDate.Value) & "')) and Buying_CentralProductCode='" & Replace(strArray(0), "'", "''") & "' and Promotion_ID<>" & SelectedID
+                        Str = "SELECT * from viewpromotions where  (Promotion_From <= '" & FormatDate(dtpToDate.Value) & "' and  Promotion_To >= '" & FormatDate(dtpFromDate.Value) & "') and Buying_CentralProductCode='" & Replace(strArray(0), "'", "''") & "' and Promotion_ID<>" & SelectedID
                     End If
 
                     If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
