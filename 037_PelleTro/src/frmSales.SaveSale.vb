@@ -57,7 +57,7 @@ Partial Public Class frmSales
                 ProductsOverallDiscountAmount = ((((CDec(lblProductsTotal.Text) - CDec(lblProducts_LineDiscount.Text)) * CDec(lblProducts_OverallDiscount.Text)) / 100))
                 ProductsOverallDiscountAmount = ((getDecimalValue((lblProductsTotal.Text)) - CDec(lblProducts_LineDiscount.Text)) - getDecimalValue(lblProductsNett.Text))
 
-                ExcuteQry_SqlConn_Scalar("Insert into Sales_mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,DeliveryAmount," &
+                If Not ExcuteQry_SqlConn_Scalar("Insert into Sales_mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,DeliveryAmount," &
                                          "DeliveryAddressSameAsCustomerAddress,Delivery_Title,Delivery_FirstName," &
                                          "Delivery_LastName,Delivery_CompanyName,Delivery_AddressLine1,Delivery_Town," &
                                          "Delivery_County,Delivery_Postcode,Sales_Type,vat_Percentage,Cust_Id," &
@@ -91,7 +91,7 @@ Partial Public Class frmSales
                                           IIf(ZeroRatedVAT, "Y", "0") & "','" & _
                                              FixQuotes_getstingval(gDeliveryPhoneNumber) & "'," & _
                                              PreviousGratuity + Gratuity & "," & _
-                                         getDecimalValue(lblDeposit.Text) + gTotalExcludingCredit & ",'" & gUserID & "'," & chkIsGiftCard.CheckState & ")")
+                                         getDecimalValue(lblDeposit.Text) + gTotalExcludingCredit & ",'" & gUserID & "'," & chkIsGiftCard.CheckState & ")") Then Throw New Exception("The sale could not be saved")
 
 
                 If InvEmailaddr <> "" Then

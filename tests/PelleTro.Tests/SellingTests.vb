@@ -326,6 +326,41 @@ Public Class SellingTests
         Assert.EndsWith("Total           2.30", shown)
     End Sub
 
+    ''' <summary>Scans the codes, pays 10.00 cash and returns the messages shown; the payment summary is closed.</summary>
+    Private Shared Function SellForCash(ByVal screen As String, ByVal ParamArray codes As String()) As List(Of String)
+        Return OnScreen(screen, Sub(frm)
+                                    For Each code As String In codes
+                                        Scan(frm, code)
+                                    Next
+                                    Click(frm, "cmdTakePayment")
+                                End Sub,
+                        Sub(dlg)
+                            If TypeOf dlg Is frmPaymentForm_1 Then
+                                Pay(CType(dlg, frmPaymentForm_1), "1000", "cmdCash")
+                            ElseIf TypeOf dlg Is frmdialogForm Then
+                                Click(dlg, "cmdYes")
+                            Else
+                                dlg.Close()
+                            End If
+                        End Sub)
+    End Function
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub SaleWhoseHeaderIsRefusedIsReportedAndWritesNoLines(ByVal screen As String)
+        Dim popups As List(Of String)
+        ' The sales table lacks a column the sale's header writes, so the server refuses the header.
+        ParamExecute("ALTER TABLE Sales_Mst RENAME COLUMN isgiftcard TO isgiftcard_refused")
+        Try
+            popups = SellForCash(screen, "5000112548167")
+        Finally
+            ParamExecute("ALTER TABLE Sales_Mst RENAME COLUMN isgiftcard_refused TO isgiftcard")
+        End Try
+        Dim id As Decimal = gLastTransactionId
+        Assert.Contains(popups, Function(p) p.EndsWith("The sale could not be saved"))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & id)))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Payment_Details where Sales_OrderID=" & id)))
+    End Sub
+
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub UnknownBarcodeShowsTheScreensMessage(ByVal screen As String)
         Dim lines As Integer = -1
