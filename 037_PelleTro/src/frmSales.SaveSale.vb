@@ -74,7 +74,7 @@ Partial Public Class frmSales
                                          FixQuotes(PayDeliveryAddress) & "','" & _
                                          FixQuotes(PayDeliveryTown) & "','" & _
                                          FixQuotes(PayDeliveryCounty) & "','" & _
-                                         FixQuotes(PayDeliveryPostCode) & "','" & TypeOfCustomer & "'," & _
+                                         FixQuotes(PayDeliveryPostCode) & "','" & FixQuotes(TypeOfCustomer) & "'," & _
                                             StandardVATPercentage & ",'" & _
                                                                FixQuotes_getstingval(IIf(lblAddress.Tag <> "", lblAddress.Tag, "")) & "','" & FixQuotes(DeliveryType) & "',getdate(),'" & FixQuotes(gReceiptText) & "'," & _
                                          PayTotalBillAmt + CDec(lblDeposit.Text) & "," & _

@@ -326,9 +326,13 @@ Public Class SellingTests
         Assert.EndsWith("Total           2.30", shown)
     End Sub
 
-    ''' <summary>Scans the codes, pays 10.00 cash and returns the messages shown; the payment summary is closed.</summary>
-    Private Shared Function SellForCash(ByVal screen As String, ByVal ParamArray codes As String()) As List(Of String)
+    ''' <summary>
+    ''' Picks the customer type (when one is given), scans the codes, pays 10.00 cash and returns the messages shown; the
+    ''' payment summary is closed.
+    ''' </summary>
+    Private Shared Function SellForCash(ByVal screen As String, ByVal codes As String(), Optional ByVal customerType As String = Nothing) As List(Of String)
         Return OnScreen(screen, Sub(frm)
+                                    If customerType IsNot Nothing Then CType(Ctl(frm, "cmbTypeOfCustomer"), ComboBox).SelectedItem = customerType
                                     For Each code As String In codes
                                         Scan(frm, code)
                                     Next
@@ -351,7 +355,7 @@ Public Class SellingTests
         ' The sales table lacks a column the sale's header writes, so the server refuses the header.
         ParamExecute("ALTER TABLE Sales_Mst RENAME COLUMN isgiftcard TO isgiftcard_refused")
         Try
-            popups = SellForCash(screen, "5000112548167")
+            popups = SellForCash(screen, {"5000112548167"})
         Finally
             ParamExecute("ALTER TABLE Sales_Mst RENAME COLUMN isgiftcard_refused TO isgiftcard")
         End Try
@@ -359,6 +363,17 @@ Public Class SellingTests
         Assert.Contains(popups, Function(p) p.EndsWith("The sale could not be saved"))
         Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Dtl where Sales_OrderID=" & id)))
         Assert.Equal(0, CInt(Scalar("Select count(*) from Payment_Details where Sales_OrderID=" & id)))
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub SaleToACustomerTypeWithAnApostropheIsSaved(ByVal screen As String)
+        ParamExecute("Insert into Customer_Types(Customer_Type,RegistrationRequired,CustomerFlatDisc,Is_Deleted,Credit_Available,Flat_Discount) values (@p0,'N',0,'N','N',0)", "Members' Club")
+        Try
+            SellForCash(screen, {"5000112548167"}, "Members' Club")
+        Finally
+            ParamExecute("Delete from Customer_Types where Customer_Type=@p0", "Members' Club")
+        End Try
+        Assert.Equal("Members' Club", CStr(Scalar("Select isNull(max(Sales_Type),'') from Sales_Mst where Sales_OrderID=" & gLastTransactionId)))
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
