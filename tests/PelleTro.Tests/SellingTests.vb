@@ -327,12 +327,13 @@ Public Class SellingTests
     End Sub
 
     ''' <summary>
-    ''' Picks the customer type (when one is given), scans the codes, pays 10.00 cash and returns the messages shown; the
-    ''' payment summary is closed.
+    ''' Picks the customer type or finds the customer by account (when one is given), scans the codes, pays 10.00 cash and
+    ''' returns the messages shown; the payment summary is closed.
     ''' </summary>
-    Private Shared Function SellForCash(ByVal screen As String, ByVal codes As String(), Optional ByVal customerType As String = Nothing) As List(Of String)
+    Private Shared Function SellForCash(ByVal screen As String, ByVal codes As String(), Optional ByVal customerType As String = Nothing, Optional ByVal account As String = Nothing) As List(Of String)
         Return OnScreen(screen, Sub(frm)
                                     If customerType IsNot Nothing Then CType(Ctl(frm, "cmbTypeOfCustomer"), ComboBox).SelectedItem = customerType
+                                    If account IsNot Nothing Then Click(frm, "cmdCustomer")
                                     For Each code As String In codes
                                         Scan(frm, code)
                                     Next
@@ -343,6 +344,11 @@ Public Class SellingTests
                                 Pay(CType(dlg, frmPaymentForm_1), "1000", "cmdCash")
                             ElseIf TypeOf dlg Is frmdialogForm Then
                                 Click(dlg, "cmdYes")
+                            ElseIf TypeOf dlg Is frmSalesCustomerSearch Then
+                                Ctl(dlg, "txtAccNo").Text = account
+                                Click(dlg, "cmdSearch")
+                                CType(Ctl(dlg, "grdCustomerSearch"), C1.Win.C1FlexGrid.C1FlexGrid).RowSel = 1
+                                Click(dlg, "cmdSelect")
                             Else
                                 dlg.Close()
                             End If
@@ -374,6 +380,19 @@ Public Class SellingTests
             ParamExecute("Delete from Customer_Types where Customer_Type=@p0", "Members' Club")
         End Try
         Assert.Equal("Members' Club", CStr(Scalar("Select isNull(max(Sales_Type),'') from Sales_Mst where Sales_OrderID=" & gLastTransactionId)))
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub SaleToAnAccountWithAnApostropheIsSavedWithItsPayment(ByVal screen As String)
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,CUSTOMER_ADDRESS,Customer_Town,CUSTOMER_POSTCODE,CUSTOMER_Type,CREDIT_LIMIT,PopUpNotes) values (@p0,'Sean O''Neill','1 Mill Lane','Leeds','LS2 7AA','1',0,'')", "O'NEILL1")
+        Try
+            SellForCash(screen, {"5000112548167"}, account:="O'NEILL1")
+        Finally
+            ParamExecute("Delete from Customers where CUSTOMER_ACNO=@p0", "O'NEILL1")
+        End Try
+        Dim id As Decimal = gLastTransactionId
+        Assert.Equal("O'NEILL1", CStr(Scalar("Select isNull(max(Cust_Id),'') from Sales_Mst where Sales_OrderID=" & id)))
+        Assert.Equal("O'NEILL1", CStr(Scalar("Select isNull(max(Customer_AccNo),'') from Payment_Details where Sales_OrderID=" & id)))
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
