@@ -368,6 +368,9 @@ Partial Public Class frmSales_V1_EV
             Dim LoadCount As Integer
             Dim ButtonWidth As Integer
             Dim ButtonHeight As Integer
+            Do While pnl.Controls.Count > 0
+                pnl.Controls(0).Dispose()
+            Loop
             pnl.Controls.Clear()
             LoadCount = dt.Rows.Count
 
