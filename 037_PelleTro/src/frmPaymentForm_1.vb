@@ -8,7 +8,7 @@ Partial Public Class frmPaymentForm_1
     Inherits System.Windows.Forms.Form
 
     Private Sub frmPaymentForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Any error ends the rest of the setup silently, so later steps may not run.
+        ' Any error ends the rest of the setup and is shown, so later steps may not run.
         Try
             Dim DT As DataTable
             gPaymentDetails = ""
@@ -181,6 +181,7 @@ Partial Public Class frmPaymentForm_1
             SetFormColors(Me)
 
         Catch ex As Exception
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
     End Sub
 

@@ -15,6 +15,7 @@ Public Class PaymentTests
 
     Public Sub New()
         StartBehindTheLicenceCheck()
+        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
         DisableCashRegister = False
         gBranchCode = "BR01"
         ChipandPinActivated = False
@@ -55,6 +56,20 @@ Public Class PaymentTests
         Assert.Equal("5.00", Ctl(f, "lblBalance").Text)
         f.Close()
         Assert.Equal("", f.gPaymentDetails)
+    End Sub
+
+    <Fact>
+    Public Sub SetupErrorOnThePaymentScreenIsShown()
+        ' A till whose sales printer is left empty: reading it ends the screen's setup with an error.
+        ParamExecute("Update TillSettings set Sales=NULL where TillNo=@p0", Appinfo(4))
+        Dim seen As List(Of String)
+        Try
+            seen = Answering(Sub() PaymentScreen(10D).Close())
+        Finally
+            ParamExecute("Update TillSettings set Sales='POSPrinter' where TillNo=@p0", Appinfo(4))
+        End Try
+        Assert.Equal(1, seen.Count)
+        Assert.StartsWith(AppTitle & ": ", seen(0))
     End Sub
 
     <Fact>
