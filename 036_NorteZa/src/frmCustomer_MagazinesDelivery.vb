@@ -102,7 +102,7 @@ Public Class frmCustomer_MagazinesDelivery
                 rsCust.Close()
                 ' Appends at Rows.Count, so rows stay in the order the loop meets them. The column
                 ' list must keep the grid's 13 column positions.
-                Call FillGridAddFromRow("Select Top 1 '','' as SrNo,CustomerAccNo,Customer_Type,CompanyName as Name,Customer_Address,CentralProductCode,Product_Description ,0 as Pick,'' as MaxDeliveryDate,'',0 as dtlid,'' as MagazineType" _
+                Call FillGridAddFromRow("Select Top 1 CustomerAccNo,'' as SrNo,CustomerAccNo,Customer_Type,CompanyName as Name,Customer_Address,CentralProductCode,Product_Description ,0 as Pick,'' as MaxDeliveryDate,'',0 as dtlid,'' as MagazineType" _
                 & " from ViewCustomerMagazine_DeliveryList where DeliveryGroup='" & FixQuotes(cmbAddressLine2.Text) & "' and CustomerAccNo='" & FixQuotes(CustomerAccNo & "") & "' and magazinetype='" & FixQuotes(MagazineType & "") & "' and CentralProductCode='" & FixQuotes(CentralProductCode) & "' Order By DeliveryOrder", grdCustomers.Rows.Count, grdCustomers, False, False)
             Else
                 rsCust.Close()

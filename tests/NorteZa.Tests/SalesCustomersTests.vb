@@ -301,6 +301,24 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
+    Public Sub MagazineRoundNumbersEachCustomerOfItsGroup()
+        SignIn()
+        Dim road As String = "Lane " & (DateTime.Now.Ticks Mod 100000).ToString()
+        For Each acc As String In {"R1", "R2"}
+            ParamExecute("Insert into CustomerMagazinesLink_Master (LinkID,CustomerAccNo,CentralProductCode,MagazineType,Qty,DeliveryGroup,Shift,DeliveryOrder,Active,StartDate) values (1,@p0,'MZ1','Weekly',1,@p1,'Morning',1,1,@p2)", acc & road, road, Today.AddDays(-7))
+        Next
+        NewMainScreen.mnuCustomerMagazineRounding.PerformClick()
+        Dim frm As frmCustomer_MagazinesDelivery = Child(Of frmCustomer_MagazinesDelivery)()
+        Dim shift As ComboBox = Ctl(frm, "cmbShift"), group As ComboBox = Ctl(frm, "cmbAddressLine2")
+        shift.SelectedIndex = shift.FindStringExact("Morning")
+        Assert.Empty(Answering(Sub() group.SelectedIndex = group.FindStringExact(road)))
+        ' One customer a row, so each has its own Sr.No.
+        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdCustomers")
+        Assert.Equal({"1", "2"}, Enumerable.Range(1, g.Rows.Count - 1).Select(Function(r) CStr(g(r, 1))).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub CustomerWithNoPopUpNoteIsChosenWithoutAMessage()
         SignIn()
         Dim acc As String = "NONOTE" & (DateTime.Now.Ticks Mod 100000).ToString()
