@@ -118,14 +118,14 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
         End If
         ' Double-click opens an allocation form in Modify mode only for rows with column 12 set.
         ' Existing locations come from column 18 for branch orders and from column 13 otherwise,
-        ' and the quantity comes from column 14.
+        ' and the quantity comes from column 10.
         If grdDeliveryNote(grdDeliveryNote.RowSel, 12) = True Then
             If lblMultiBranchingOrder.Text = "True" Then
                 Dim frm As New frm_Branch_AllocateBinLocations
                 frm.Mode = "Modify"
                 frm.CentralCode = grdDeliveryNote(grdDeliveryNote.RowSel, 2)
                 frm.ProductDescription = grdDeliveryNote(grdDeliveryNote.RowSel, 3)
-                frm.ReceivedQty = grdDeliveryNote(grdDeliveryNote.RowSel, 14)
+                frm.ReceivedQty = grdDeliveryNote(grdDeliveryNote.RowSel, 10)
                 frm.AllocatedLocations = grdDeliveryNote(grdDeliveryNote.RowSel, 18)
                 frm.ShowDialog()
             Else
@@ -133,7 +133,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
                 frm.Mode = "Modify"
                 frm.CentralCode = grdDeliveryNote(grdDeliveryNote.RowSel, 2)
                 frm.ProductDescription = grdDeliveryNote(grdDeliveryNote.RowSel, 3)
-                frm.ReceivedQty = grdDeliveryNote(grdDeliveryNote.RowSel, 14)
+                frm.ReceivedQty = grdDeliveryNote(grdDeliveryNote.RowSel, 10)
                 frm.AllocatedLocations = grdDeliveryNote(grdDeliveryNote.RowSel, 13)
                 frm.ShowDialog()
 
