@@ -247,6 +247,8 @@ Public Class frmCustomerSalesPayments
 
         Dim rs As New ADODB.Recordset
         Dim rsIssueDetails As ADODB.Recordset
+        Dim inTrans As Boolean = False
+        Try
         rs.Open("Select Top 1 * from Payment_Details", Conn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         Dim i As Integer
         rsIssueDetails = New ADODB.Recordset
@@ -259,6 +261,10 @@ Public Class frmCustomerSalesPayments
             ' This one number links the master row, each detail row and every Payment_Details line
             ' through CustRefPaymentID. It is also the key for both receipt queries.
             gPaymentRecNumber = GetMaxID("Sales_Payment_Master")
+            ' From here the master, its detail rows, the sales they pay and the tender lines are
+            ' saved together or not at all.
+            Conn.BeginTrans()
+            inTrans = True
             rsPaymentSales_Master.Fields("Payment_Id").Value = gPaymentRecNumber
             rsPaymentSales_Master.Fields("PaymentType").Value = "Customer Payment"
             rsPaymentSales_Master.Fields("Payment_Amount").Value = gTotalPaidAmt
@@ -355,6 +361,14 @@ Public Class frmCustomerSalesPayments
             End If
         Next
         rs.Close()
+        If inTrans Then Conn.CommitTrans()
+        inTrans = False
+        Catch ex As Exception
+            If inTrans Then Conn.RollbackTrans()
+            Me.Enabled = True
+            MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
+            Exit Sub
+        End Try
         Me.Enabled = True
         MsgBox("Payments Successfully Posted", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, AppTitle)
         ' Keeping only the header row clears the posted rows before the grid is reloaded.

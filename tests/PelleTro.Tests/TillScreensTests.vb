@@ -324,4 +324,25 @@ Public Class TillScreensTests
         cnp.Dispose()
         Assert.Equal("1 High Street", address)
     End Sub
+
+    <Fact>
+    Public Sub AccountPayOffThatFailsPartWayWritesNothingAndFreesTheScreen()
+        Dim acc As String = "MAG" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1)", acc)
+        ' A magazine bill as the back office's Magazine Billing writes it, with no appointment: paying it stops after the payment's master row.
+        Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
+        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Sales_Type,Cust_Id,TotalBillAmount,PaidAmount,Change,ActuallyPaidExcludingCredit) values (@p0,@p1,'Magazine Billing',@p2,7.5,0,0,0)", sale, Now, acc)
+        Dim frm As New frmCustomerSalesPayments
+        frm.Show()
+        frm.FillInvoiceDetails("Acme", acc)
+        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdRemmits")
+        g(1, 10) = True
+        g(1, 11) = g(1, 9)
+        Ctl(frm, "lblToPay").Text = "7.50"
+        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdPaymentDetails"), Sub(dlg) Pay(CType(dlg, frmPaymentForm_1), "750", "cmdCash"))
+        Assert.DoesNotContain(AppTitle & ": Payments Successfully Posted", seen)
+        Assert.True(frm.Enabled)
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Payment_Master where Customer_AccNo='" & acc & "'")))
+        frm.Dispose()
+    End Sub
 End Class
