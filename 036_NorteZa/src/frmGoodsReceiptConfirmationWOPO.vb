@@ -27,6 +27,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
         Dim i2 As Integer
         Dim rsAddStockReq As New Recordset
         Dim rsPrice As New Recordset
+        Dim inTrans As Boolean = False
 
 
         Try
@@ -62,6 +63,9 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             End If
             goPurchase.Close()
 
+            ' The GRN, its order, the logs, the cost prices and the stock are saved together or not at all.
+            Conn.BeginTrans()
+            inTrans = True
 
             bIsFullRec = True
             Dim sSuppCode As Object = Split(Me.cmbSupplierList.Text, "-")
@@ -95,7 +99,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             sqlString = ""
             sqlString += "Insert Into Purchase_Orders(PURCHASE_ID,PUR_ORDER_CODE, ORDER_DATE, DELIVERY_DATE, NOTES, SUPPLIER_CODE, IS_DELETED, STATUS, FINISH_FLAG,BRANCHCODE,CREATEDBY,CREATEDDATETIME,MODIFIEDBY,MODIFIEDDATETIME,TotalEx_VAT,Total_VAT,TotalInc_VAT,Supp_InvoiceRef,Br_Code) Values ( "
             sqlString += lPurchaseId & ",'" & sPurOrderCd & "','" & FormatDateAlongTime(Date.Now) & "','" & FormatDateAlongTime(Date.Now) & "','" & FixQuotes(Me.txtNotes.Text) & "','" & FixQuotes(sSuppCode(0)) & "','N','Full Order Received','N','" & sBranchCode & "','" & gUserID & "',Getdate(),'" & gUserID & "',Getdate()," & CDec(lblOrderValue.Text) & "," & CDec(lblVATTotal.Text) & "," & CDec(lblTotalIncVAT.Text) & ",'" & FixQuotes(txtSupplierInvRef.Text) & "','" & sBranchCode & "')"
-            ExcuteQry_SqlConn_Scalar(sqlString)
+            Conn.Execute(sqlString)
 
             goLkpTbl = FetchRs("Select Unit_Id from unit_Of_Measure where Unit_Name='EACH'")
             iUOMId = 0
@@ -127,39 +131,39 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
                     Dim strAddLogs As String = ""
                     strAddLogs = ""
                     strAddLogs += "AddModifyGrnLogs '" & sGrnMstNo & "','" & FixQuotes(grdDeliveryNote(iProdCnt, 23)) & "','" & FixQuotes(grdDeliveryNote(iProdCnt, 4)) & "','" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "'," & CDec(grdDeliveryNote(iProdCnt, 10)) & "," & CDec(grdDeliveryNote(iProdCnt, 9)) & ",'" & gUserID & "'"
-                    ExcuteQry_SqlConn_Scalar(strAddLogs)
+                    Conn.Execute(strAddLogs)
 
                     strAddLogs = ""
                     strAddLogs += "Insert Into Purchase_Order_Details(PUR_ORDER_CODE,CentralProductCode,SUPP_PROD_CODE,NOTES,COST_PER_UOP,QTY_IN_UOP,TOTAL_COST,QTY_RECEIVED,UOP_ID,QTY_IN_UOS,Vat_Percentage,OrderedDate_Cost_Per_UOP,Total_Cost_IncVAT,ModifiedDate,StockUpdatedAt) Values ("
                     strAddLogs += "'" & sPurOrderCd & "','" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "','" & FixQuotes(grdDeliveryNote(iProdCnt, 4)) & "','',"
                     strAddLogs += "" & CDec(grdDeliveryNote(iProdCnt, 9)) & "," & CDec(grdDeliveryNote(iProdCnt, 10)) & "," & CDec(grdDeliveryNote(iProdCnt, 24)) & "," & CDec(grdDeliveryNote(iProdCnt, 10)) & "," & iUOMId & "," & grdDeliveryNote(iProdCnt, 10) * grdDeliveryNote(iProdCnt, 28) & "," & CDec(grdDeliveryNote(iProdCnt, 27)) & "," & CDec(grdDeliveryNote(iProdCnt, 9)) & "," & FormatNumber((grdDeliveryNote(iProdCnt, 24) * (1 + (grdDeliveryNote(iProdCnt, 27) / 100))), 2) & ",Getdate(),Getdate())"
-                    ExcuteQry_SqlConn_Scalar(strAddLogs)
+                    Conn.Execute(strAddLogs)
 
 
                     ''----When Cost Price Updated at the time of GRN is Yes to Update cost price in Product Master and Product_Supplier_Barcodes
                     If UpdateCostPriceattimeofGRN = "Yes" Then
-                        Dim dtByCostPerPriceList As DataTable
+                        Dim dtByCostPerPriceList As Recordset
                         Dim strcst_pr_suppbarcodes As String = ""
                         Dim dblProductMasterCostPrice As Decimal
-                        dtByCostPerPriceList = LoadDataTable("Select * FROM Purchase_Order_Details where PUR_ORDER_CODE='" & sPurOrderCd & "' and CentralProductCode='" & getStringValue(grdDeliveryNote(iProdCnt, 2), True) & "'")
-                        If dtByCostPerPriceList.Rows.Count > 0 Then
-                            If getDecimalValue(dtByCostPerPriceList.Rows(0).Item("COST_PER_UOP")) > 0 Then
+                        dtByCostPerPriceList = FetchRs("Select * FROM Purchase_Order_Details where PUR_ORDER_CODE='" & sPurOrderCd & "' and CentralProductCode='" & getStringValue(grdDeliveryNote(iProdCnt, 2), True) & "'")
+                        If dtByCostPerPriceList.EOF = False Then
+                            If getDecimalValue(dtByCostPerPriceList.Fields("COST_PER_UOP").Value) > 0 Then
                                 If strcst_pr_suppbarcodes = "" Then
-                                    strcst_pr_suppbarcodes = " Purchase_Price=" & getDecimalValue(dtByCostPerPriceList.Rows(0).Item("COST_PER_UOP")) & ",Unit_Of_Sale_Equivalent=" & getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOS")) / getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOP")) & ""
+                                    strcst_pr_suppbarcodes = " Purchase_Price=" & getDecimalValue(dtByCostPerPriceList.Fields("COST_PER_UOP").Value) & ",Unit_Of_Sale_Equivalent=" & getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOS").Value) / getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOP").Value) & ""
                                 Else
-                                    strcst_pr_suppbarcodes = strcst_pr_suppbarcodes & ",Purchase_Price=" & getDecimalValue(dtByCostPerPriceList.Rows(0).Item("COST_PER_UOP")) & ",Unit_Of_Sale_Equivalent=" & getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOS")) / getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOP")) & ""
+                                    strcst_pr_suppbarcodes = strcst_pr_suppbarcodes & ",Purchase_Price=" & getDecimalValue(dtByCostPerPriceList.Fields("COST_PER_UOP").Value) & ",Unit_Of_Sale_Equivalent=" & getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOS").Value) / getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOP").Value) & ""
                                 End If
                             End If
                             If strcst_pr_suppbarcodes <> "" Then
-                                ExcuteQry_SqlConn_Scalar("Update Product_Supplier_BarCodes SET ModifiedDateTime=getdate()," & strcst_pr_suppbarcodes & " where CentralProductCode='" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "' and Supplier_Code='" & FixQuotes(sSuppCode(0)) & "'")
+                                Conn.Execute("Update Product_Supplier_BarCodes SET ModifiedDateTime=getdate()," & strcst_pr_suppbarcodes & " where CentralProductCode='" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "' and Supplier_Code='" & FixQuotes(sSuppCode(0)) & "'")
                             End If
 
-                            If getDecimalValue(dtByCostPerPriceList.Rows(0).Item("COST_PER_UOP")) > 0 And getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOS")) / getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOP")) > 0 Then
-                                dblProductMasterCostPrice = FormatNumber(getDecimalValue(dtByCostPerPriceList.Rows(0).Item("COST_PER_UOP")) / (getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOS")) / getDecimalValue(dtByCostPerPriceList.Rows(0).Item("QTY_IN_UOP"))), 2)
-                                ExcuteQry_SqlConn_Scalar("Update Product_Master SET ModifiedDateTime=getdate(),Cost_Price=" & dblProductMasterCostPrice & " where Central_Product_Code='" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "'")
+                            If getDecimalValue(dtByCostPerPriceList.Fields("COST_PER_UOP").Value) > 0 And getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOS").Value) / getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOP").Value) > 0 Then
+                                dblProductMasterCostPrice = FormatNumber(getDecimalValue(dtByCostPerPriceList.Fields("COST_PER_UOP").Value) / (getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOS").Value) / getDecimalValue(dtByCostPerPriceList.Fields("QTY_IN_UOP").Value)), 2)
+                                Conn.Execute("Update Product_Master SET ModifiedDateTime=getdate(),Cost_Price=" & dblProductMasterCostPrice & " where Central_Product_Code='" & FixQuotes(grdDeliveryNote(iProdCnt, 2)) & "'")
                             End If
                         End If
-                        dtByCostPerPriceList.Dispose()
+                        dtByCostPerPriceList.Close()
 
                     End If
                 End If
@@ -252,9 +256,9 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
                                 If Me.lblMultiBranchingOrder.Text = "False" Then
 
                                     If sBarCheck2 = "T" Then
-                                        ExcuteQry_SqlConn_Scalar("Update Product_StockList set Quantity=Quantity+" & myUnitDetails(1) * grdDeliveryNote(i, 28) & ",Expiry_Date='" & FormatDate(lExpiryDate2) & "' where Location_Code='" & FixQuotes(myUnitDetails(0)) & "' and CentralProductCode='" & FixQuotes(grdDeliveryNote(i, 2)) & "'")
+                                        Conn.Execute("Update Product_StockList set Quantity=Quantity+" & myUnitDetails(1) * grdDeliveryNote(i, 28) & ",Expiry_Date='" & FormatDate(lExpiryDate2) & "' where Location_Code='" & FixQuotes(myUnitDetails(0)) & "' and CentralProductCode='" & FixQuotes(grdDeliveryNote(i, 2)) & "'")
                                     Else
-                                        ExcuteQry_SqlConn_Scalar("insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,Location_Code,br_code,Expiry_Date) values ('" & FixQuotes(grdDeliveryNote(i, 2)) & "'," & myUnitDetails(1) * grdDeliveryNote(i, 28) & ",'" & gUserID & "',getdate(),'" & FixQuotes(myUnitDetails(0)) & "','" & FixQuotes(sBranchCode) & "','" & FormatDate(lExpiryDate2) & "')")
+                                        Conn.Execute("insert into Product_StockList (CentralProductCode,Quantity,ModifiedBy,ModifiedDateTime,Location_Code,br_code,Expiry_Date) values ('" & FixQuotes(grdDeliveryNote(i, 2)) & "'," & myUnitDetails(1) * grdDeliveryNote(i, 28) & ",'" & gUserID & "',getdate(),'" & FixQuotes(myUnitDetails(0)) & "','" & FixQuotes(sBranchCode) & "','" & FormatDate(lExpiryDate2) & "')")
                                     End If
 
                                     rsPrice = FetchRs("Select Cost_Price,Vat_Percentage,(Select Top 1 Price from Product_Qty_PriceList where Is_Deleted='N' and Product_Qty_PriceList.CentralProductCode=Product_Master.Central_Product_Code and Number_Of_Items<=" & CDec(myUnitDetails(1)) & ") as SellingPrice from   Product_Master where Central_Product_Code='" & FixQuotes(grdDeliveryNote(i, 2)) & "'")
@@ -271,7 +275,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
                                     rsPrice.Close()
 
                                     sqlStr = "Sp_GrnConfirmation_DeliveryNote " & DtlId2 & ",'" & FixQuotes(grdDeliveryNote(i, 2)) & "'" & "," & OOB2 & "," & CDec(grdDeliveryNote(i, 10)) & ",'" & FixQuotes(cmbPurchaseOrderList.Text) & "','" & sGrnMstNo & "','" & FixQuotes(myUnitDetails(0)) & "'," & myUnitDetails(1) * grdDeliveryNote(i, 28) & ",'" & sBarCheck2 & "','" & gUserID & "','" & sBranchCode & "'," & bCost_Price2 & "," & bSellingPrice2 & "," & bVat_Percentage2 & ""
-                                    ExcuteQry_SqlConn_Scalar(sqlStr)
+                                    Conn.Execute(sqlStr)
 
                                 End If
 
@@ -285,6 +289,8 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
 
 
             rsAddStockReq.Close()
+            Conn.CommitTrans()
+            inTrans = False
 
             MsgBox("GRN Process Successfully Done", MsgBoxStyle.Information, AppTitle)
             Me.Close()
@@ -292,6 +298,7 @@ Partial Public Class frmGoodsReceiptConfirmationWOPO
             If rsAddStockReq.State = ObjectStateEnum.adStateOpen Then rsAddStockReq.Close()
             If rsPrice IsNot Nothing AndAlso rsPrice.State = ObjectStateEnum.adStateOpen Then rsPrice.Close()
             If goGrn IsNot Nothing AndAlso goGrn.State = ObjectStateEnum.adStateOpen Then goGrn.Close()
+            If inTrans Then Conn.RollbackTrans()
             MsgBox(Err.Description, MsgBoxStyle.Information, AppTitle)
         End Try
 

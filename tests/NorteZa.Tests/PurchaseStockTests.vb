@@ -145,13 +145,12 @@ Public Class PurchaseStockTests
         Assert.Equal(0D, getDecimalValue(Scalar("Select BackOrder_Qty from Product_Master where Central_Product_Code=@p0", A)))
     End Sub
 
-    <Fact>
-    Public Sub ReceiptWithoutAnOrderAddsStock()
-        Seed()
+    ''' <summary>Goods Receipt > without an order: 3 cases of the supplier's first line, saved. Returns the messages shown.</summary>
+    Private Function ReceiveThreeCasesWithoutAnOrder() As List(Of String)
         ActivateGRNWithoutPO = "Yes"
         NewMainScreen.mnuGRN.PerformClick()
         Dim list As Form = NewGRNList
-        Dim seen As List(Of String) = Answering(Sub() Btn(list, "btnAddWOPO").PerformClick(),
+        ReceiveThreeCasesWithoutAnOrder = Answering(Sub() Btn(list, "btnAddWOPO").PerformClick(),
             Sub(dlg)
                 Pick(dlg, "cmbSupplierList", Supplier & "-")
                 Btn(dlg, "cmdConfirm").PerformClick()
@@ -159,11 +158,29 @@ Public Class PurchaseStockTests
                 Btn(dlg, "cmdSave").PerformClick()
                 If dlg.Visible Then dlg.Close()
             End Sub)
+        list.Close()
+    End Function
+
+    <Fact>
+    Public Sub ReceiptWithoutAnOrderAddsStock()
+        Seed()
+        Dim seen As List(Of String) = ReceiveThreeCasesWithoutAnOrder()
         Assert.Equal(New String() {"GRN Process Successfully Done"}, Texts(seen))
         ' 3 cases of 12.
         Assert.Equal(36D, Stock(A))
         Assert.Equal(0D, Stock(B))
-        list.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptWithoutAnOrderThatFailsPartWayWritesNothing()
+        Seed()
+        ' A with no cost price on file: the receipt stops at A's stock, after its GRN, order and stock row were written.
+        ParamExecute("Update Product_Master set Cost_Price=NULL where Central_Product_Code=@p0", A)
+        Dim seen As List(Of String) = ReceiveThreeCasesWithoutAnOrder()
+        Assert.DoesNotContain("GRN Process Successfully Done", Texts(seen))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Grn_Mst where Supplier_Code=@p0", Supplier)))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Purchase_Orders where SUPPLIER_CODE=@p0", Supplier)))
+        Assert.Equal(0, CInt(Scalar("Select count(*) from Product_StockList where CentralProductCode=@p0", A)))
     End Sub
 
     <Fact>
