@@ -200,8 +200,7 @@ namespace WelroNix
 		{
 			RecFields=_WholeMess.Split(new char[] { ',' });
 			_RefPhonenumber="";
-			// Responses without exactly 17 fields are marked SystemError, but no status event is
-			// raised.
+			// Responses without exactly 17 fields end the transaction as SystemError.
 			if(RecFields.Length==17)
 			{
 				
@@ -309,7 +308,11 @@ namespace WelroNix
  
 			}	
 			else
+			{
 				_TransactionStatus=TranStatus.SystemError;
+				TransProcessed=true;
+				UpdateTransactionStatus();
+			}
 		}
 			
 		public string AVSMessage

@@ -79,6 +79,24 @@ namespace WelroNix.Tests
             finally { typeof(CommServer).GetField("TimeOutPeriod", BindingFlags.NonPublic | BindingFlags.Static).SetValue(null, 45000); }
         }
 
+        // An answer whose message holds a comma (18 fields) is reported as a host error at once, and the next payment is taken.
+        [Fact]
+        public void AnswerWithoutSeventeenFieldsIsAHostError()
+        {
+            new Thread(() =>
+            {
+                Thread.Sleep(500);
+                // The request is taken and the answer written aside and moved in whole, as the terminal stand-in does.
+                File.Delete(Path.Combine(folder, "T0000001.in"));
+                string part = Path.Combine(Directory.CreateDirectory(Path.Combine(folder, ".part")).FullName, "T0000001.out");
+                File.WriteAllText(part, "5,1,,,4929123123123,1204,,,,M123,T0001,VISA,,000001,,,DECLINED, CARD EXPIRED\r\n");
+                File.Move(part, Path.Combine(folder, "T0000001.out"));
+            }) { IsBackground = true }.Start();
+            Assert.Equal(new[] { (int)CommServer.TransactionStatus.HostError }, Pay(23.30m, 1));
+            new CommServerTerminal.Terminal(folder).Start();
+            Assert.Equal(new[] { (int)CommServer.TransactionStatus.HostError, 6, 0 }, Pay(23.30m, 3));
+        }
+
         public void Dispose()
         {
             // The worker parks itself (Suspend) after a final result; CloseServer lets it end.
