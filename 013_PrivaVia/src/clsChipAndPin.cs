@@ -128,7 +128,8 @@ namespace PrivaVia
 			HandleFileChanged(null, null);
 		}
 		/// <summary>
-		/// Runs once the output file exists. An undecided parse is reported once as Rejected.
+		/// Runs once the output file exists. A file read to its closing "99=" line without a decisive
+		/// result is reported once as Rejected; one without that line yet is read again next tick.
 		/// </summary>
 		void HandleFileChanged(object sender, FileSystemEventArgs e)
 		{
@@ -141,11 +142,16 @@ namespace PrivaVia
 			string FilePath = OutputDirectory + @"\" + OutputFile.ToString();
 			if (File.Exists(FilePath))
 			{
-				// Set before parsing and never cleared, so later ticks return early even if
-				// parsing throws.
+				// Set before parsing, so later ticks return early even if parsing throws. It is
+				// cleared only while the terminal is still writing the file.
 				isProcessing = true;
 				if (!ProcessOutputPath())
 				{
+					if (!isEofReached)
+					{
+						isProcessing = false;
+						return;
+					}
                     CurrentChipAndPinOutputProcessState = ChipAndPinOutputProcessState.Rejected;
                     DelegateCardTransactionFinishedObj(CurrentChipAndPinOutputProcessState, this);
                     isProcessedThrown = true;
@@ -282,6 +288,8 @@ namespace PrivaVia
 				while (myFile.Peek() > 0)
 				{
 					String myLine = myFile.ReadLine();
+					// The terminal ends its answer with a "99=" line; until then it is still writing.
+					isEofReached = myLine.StartsWith("99=");
 					ProcessOutput(myLine);
 					if (CurrentChipAndPinOutputProcessState == ChipAndPinOutputProcessState.Approved)
 					{
@@ -297,7 +305,6 @@ namespace PrivaVia
 					}
 				}
 				myFile.Close();
-				isEofReached = true;
 				return false;
 		}
 		/// <summary>

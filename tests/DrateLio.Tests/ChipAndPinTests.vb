@@ -21,14 +21,18 @@ Public Class ChipAndPinTests
         terminal = New YesPayTerminal.Terminal(folder)
     End Sub
 
-    ''' <summary>The finished callback's result and the receipt's outcome line, or "none" within 2 s.</summary>
-    Private Function Pay(ByVal amount As Single, ByVal answered As Boolean) As String
+    ''' <summary>
+    ''' The finished callback's result and the receipt's outcome line, or "none" within 2 s. With inTwoWrites the
+    ''' output file first holds only the lines before the result, and the rest 300 ms later.
+    ''' </summary>
+    Private Function Pay(ByVal amount As Single, ByVal answered As Boolean, Optional ByVal inTwoWrites As Boolean = False) As String
         Dim card As New YesPayChipAndPin
         Dim result As String = "none"
         card.InitializeChipAndPin("C:\YESEFT", "input.txt", "C:\YESEFT\FILE", "output.txt", "C:\YESEFT", "MainReceipt.txt", "CustomerReceipt.txt", amount, YesPayChipAndPin.TransactionType.Sales, "CP1")
         ' A window's loop for the class's Windows Forms timer, closed by the callback or after 2 s.
         Dim host As New Form With {.ShowInTaskbar = False}
         Dim stopper As New System.Windows.Forms.Timer With {.Interval = 2000}
+        Dim rest As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler stopper.Tick, Sub() host.Close()
         card.setCardTransactionFinished(Sub(r, c)
                                             result = r.ToString() & " " & c.CustomerReceiptText.Split(Chr(10))(3)
@@ -37,10 +41,21 @@ Public Class ChipAndPinTests
         AddHandler host.Shown, Sub()
                                    card.ActivateChipAndPin()
                                    If answered Then terminal.AnswerRequests()
+                                   If inTwoWrites Then
+                                       Dim output As String = Path.Combine(folder, "C:/YESEFT/FILE/output.txt")
+                                       Dim whole As String = File.ReadAllText(output)
+                                       File.WriteAllText(output, whole.Substring(0, whole.IndexOf("3=")))
+                                       AddHandler rest.Tick, Sub()
+                                                                 rest.Stop()
+                                                                 File.WriteAllText(output, whole)
+                                                             End Sub
+                                       rest.Start()
+                                   End If
                                    stopper.Start()
                                End Sub
         host.ShowDialog()
         stopper.Dispose()
+        rest.Dispose()
         card.KillFileSystemWatcher()
         Return result
     End Function
@@ -58,6 +73,11 @@ Public Class ChipAndPinTests
         Finally
             Thread.CurrentThread.CurrentCulture = culture
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResultWrittenAfterTheOutputFileIsMadeIsWaitedFor()
+        Assert.Equal("Approved APPROVED", Pay(12.34F, True, True))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
