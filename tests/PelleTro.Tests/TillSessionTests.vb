@@ -7,7 +7,8 @@ Imports Xunit
 ''' <summary>
 ''' A selling session on the till behind its licence check, long enough for the collector to finalize the
 ''' dialogs the till shows and never disposes (number pads, the hold's message), against the SQL Server stand-in
-''' (database PelleTroTest); and the Sentinel sign-on and two YesPay payments in a row through the till's own code.
+''' (database PelleTroTest); and the Sentinel sign-on, two YesPay payments in a row and the card terminal's receipt
+''' printing through the till's own code.
 ''' </summary>
 <Collection("Till")>
 Public Class TillSessionTests
@@ -96,5 +97,51 @@ Public Class TillSessionTests
             main.Dispose()
             If Not terminal.HasExited Then terminal.Kill()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The ECR terminal's print server on 5187: a connection the terminal drops before its line is confirmed is closed,
+    ''' and the line of another connection, read while the till printed, is still confirmed.
+    ''' </summary>
+    <Fact>
+    Public Sub ECRPrintServerGoesOnAfterAConnectionIsDropped()
+        Dim ecr As New Services.ECRServices
+        Dim lines As New List(Of String)
+        ' Each line is printed (the print section ended) when the test says so.
+        AddHandler ecr.OnDoPrintJobOutput, Sub() lines.Add(ecr.GetLine())
+        Dim server As New Threading.Thread(AddressOf ecr.DoPrintJob) With {.IsBackground = True}
+        server.Start()
+        Threading.Thread.Sleep(500)
+        Dim b As New Net.Sockets.TcpClient("127.0.0.1", 5187)
+        Threading.Thread.Sleep(200)
+        Dim a As New Net.Sockets.TcpClient("127.0.0.1", 5187)
+        Threading.Thread.Sleep(200)
+        PrintRequest(a, "A")
+        Threading.Thread.Sleep(300)
+        PrintRequest(b, "B")
+        Threading.Thread.Sleep(300)
+        ecr.UpdatePrintJobSection(False)
+        Threading.Thread.Sleep(300)
+        a.LingerState = New Net.Sockets.LingerOption(True, 0)
+        a.Close()
+        Threading.Thread.Sleep(300)
+        ecr.UpdatePrintJobSection(False)
+        Dim confirmed As Boolean = b.Client.Poll(5000000, Net.Sockets.SelectMode.SelectRead) AndAlso b.GetStream().Read(New Byte(15) {}, 0, 16) = 16
+        b.Close()
+        ecr.StopPrintServer()
+        Assert.Equal(New String() {"A", "B"}, lines.ToArray())
+        Assert.True(confirmed)
+    End Sub
+
+    ''' <summary>A print request as the terminal sends it: length, version, tag 4, then the line's TLV.</summary>
+    Private Sub PrintRequest(ByVal terminal As Net.Sockets.TcpClient, ByVal text As String)
+        Dim line As Byte() = System.Text.Encoding.ASCII.GetBytes(text & vbLf)
+        Dim msg As New List(Of Byte)(BitConverter.GetBytes(4 + line.Length))
+        msg.AddRange(BitConverter.GetBytes(CShort(&H100)))
+        msg.Add(4)
+        msg.AddRange(BitConverter.GetBytes(CShort(1)))
+        msg.AddRange(BitConverter.GetBytes(CShort(line.Length)))
+        msg.AddRange(line)
+        terminal.GetStream().Write(msg.ToArray(), 0, msg.Count)
     End Sub
 End Class

@@ -385,6 +385,9 @@ Public Class ECRServices
             Dim PortMsgLength As Int32
             Dim PortData() As Byte
             Dim TagFieldValue As Int16
+            ' A client's socket error is returned here instead of thrown: its read or write gives 0
+            ' and only that client is closed, while the server goes on with the others.
+            Dim ClientError As SocketError
 
             ' Start the port to listen for incoming connection
             ServerSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
@@ -410,7 +413,7 @@ Public Class ECRServices
                         Dim ActiveCnxt As Boolean = False
                         Dim DataRead As Integer
                         ' Receive Port Message header
-                        DataRead = Socket.Receive(PortMsg, PortMsg.Length, SocketFlags.None)
+                        DataRead = Socket.Receive(PortMsg, 0, PortMsg.Length, SocketFlags.None, ClientError)
                         If DataRead = 7 Then
                             ' Get the length of the Port Message
                             PortMsgLength = BitConverter.ToInt32(PortMsg, 0)
@@ -424,7 +427,7 @@ Public Class ECRServices
                             ' Receive Port Message data
                             DataRead = 0
                             Do
-                                Dim Chunk As Integer = Socket.Receive(PortData, 7 + DataRead, PortMsgLength - DataRead, SocketFlags.None)
+                                Dim Chunk As Integer = Socket.Receive(PortData, 7 + DataRead, PortMsgLength - DataRead, SocketFlags.None, ClientError)
                                 If Chunk <= 0 Then Exit Do
                                 DataRead += Chunk
                             Loop While DataRead < PortMsgLength
@@ -564,7 +567,7 @@ Public Class ECRServices
                         ' Confirmation status
                         msg(MsgIdx) = 1
                         MsgIdx += 1
-                        Socket.Send(msg, 0, MsgIdx, SocketFlags.None)
+                        Socket.Send(msg, 0, MsgIdx, SocketFlags.None, ClientError)
                         checkError.Add(Socket)
                     Next '  Write events
                     For Each Socket As Socket In checkError
