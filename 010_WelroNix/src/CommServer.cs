@@ -682,8 +682,9 @@ namespace WelroNix
 			FilWatcher.Path=_LookupDirectory;
 			FilWatcher.NotifyFilter=NotifyFilters.FileName;
 			FilWatcher.Filter= BasePaymentMess.ResponseFileName;
-			// The handler is added on every call, so after n payments one file raises
-			// OnFileCreated n times. That is harmless only because Set is idempotent.
+			// The handler is taken off before it is added, so one file raises OnFileCreated once:
+			// a second Set after the worker's Reset would wake it again for a file already read.
+			FilWatcher.Created-=new FileSystemEventHandler(OnFileCreated);
 			FilWatcher.Created+=new FileSystemEventHandler(OnFileCreated);
 			FilWatcher.EnableRaisingEvents= true;
 
@@ -761,6 +762,7 @@ namespace WelroNix
 				// wait for response 
 				FilWatcher.Path=_LookupDirectory;
 				FilWatcher.Filter= BasePaymentMess.ResponseFileName;
+				FilWatcher.Created-=new FileSystemEventHandler(OnFileCreated);
 				FilWatcher.Created+=new FileSystemEventHandler(OnFileCreated);
 				FilWatcher.EnableRaisingEvents= true;
 				this.SendMessage(mess);
