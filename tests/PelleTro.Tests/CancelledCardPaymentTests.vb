@@ -15,6 +15,7 @@ Public Class CancelledCardPaymentTests
 
     Public Sub New()
         StartBehindTheLicenceCheck()
+        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
         DisableCashRegister = False
     End Sub
 

@@ -79,6 +79,21 @@ Public Class SellingTests
     End Sub
 
     <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
+    Public Sub HotKeysPanelReloadDisposesTheButtonsItReplaces(ByVal screen As String)
+        Dim disposed As Boolean, reloaded As Integer
+        OnScreen(screen, Sub(frm)
+                             Dim pnl As Panel = Ctl(frm, "pnl_Products2")
+                             Dim old As Button = pnl.Controls.OfType(Of Button)().First()
+                             CallByName(frm, "LoadPanel_datatable", CallType.Method, pnl.Height, pnl.Width, LoadDataTable("Select Central_Product_Code, Product_Description from Product_Master where HotProduct=1"), pnl, "Products")
+                             disposed = old.IsDisposed
+                             reloaded = pnl.Controls.Count
+                         End Sub)
+        ' LoadPanel_datatable builds the panel again from a table; the buttons taken off it give back their handles.
+        Assert.True(disposed)
+        Assert.True(reloaded > 0)
+    End Sub
+
+    <Theory, InlineData("frmSales"), InlineData("frmSales_V1"), InlineData("frmSales_V1_EV")>
     Public Sub QuantityOfALineIsChanged(ByVal screen As String)
         Dim lines As Integer, qty As Decimal, total As String = ""
         OnScreen(screen, Sub(frm)

@@ -16,6 +16,7 @@ Public Class TillSessionTests
 
     Public Sub New()
         StartBehindTheLicenceCheck()
+        If NewMainScreen Is Nothing Then NewMainScreen = New frmMain
         gSalesModule_Discount = True
         DisableCashRegister = False
     End Sub
