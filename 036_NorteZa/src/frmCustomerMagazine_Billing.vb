@@ -38,8 +38,8 @@ Public Class frmCustomerMagazine_Billing
                 For Each x As DataRow In dt.Rows
                     If getStringValue(x("CustomerAccNo")) = Customer Then Total += getDecimalValue(x("Price"))
                 Next
-                ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,Sales_Type,Cust_Id,TotalBillAmount,PaidAmount,Change,ActuallyPaidExcludingCredit,Br_Code) " & _
-                             "values (@p0,getdate(),@p1,@p2,'Magazine Billing',@p3,@p4,0,0,0,@p5)", SalesID, Appinfo(4), getStringValue(gUserID), Customer, Total, getStringValue(gBranchCode))
+                ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TillNo,UserID,Sales_Type,Cust_Id,TotalBillAmount,PaidAmount,Change,ActuallyPaidExcludingCredit,Br_Code,AppointmentID) " & _
+                             "values (@p0,getdate(),@p1,@p2,'Magazine Billing',@p3,@p4,0,0,0,@p5,0)", SalesID, Appinfo(4), getStringValue(gUserID), Customer, Total, getStringValue(gBranchCode))
                 Bills += 1
             End If
             ParamExecute("Insert into Sales_Dtl(Sales_OrderID,CentralProductCode,Qty,UserID,UnitPrice,Selling_Price,Br_Code) values (@p0,@p1,1,@p2,@p3,@p3,@p4)", _

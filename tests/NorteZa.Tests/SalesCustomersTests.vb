@@ -319,35 +319,44 @@ Public Class SalesCustomersTests
     End Sub
 
     <Fact>
-    Public Sub AccountPayOffThatFailsPartWayWritesNothingAndFreesTheScreen()
+    Public Sub MagazineBillIsPaidOffAndAPayOffThatFailsPartWayWritesNothing()
         SignIn()
         ' As Sub Main sets it (the tests start at frmMain).
         gCustomer_DetailsQuery = "Select CompanyName,Customers.Customer_Title,Customer_FirstName,Customer_LastName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,(Select isNull(Sum(TotalBillAmount-ActuallyPaidExcludingCredit),0) from Sales_Mst where  Cust_Id=Customer_AcNo) as SalesDueAmount,(Select isNull(Sum(TotalAmount-ActuallyPaidExcludingCredit),0) from Appointments_Master where  CustomerAccNo=Customer_AcNo  and (SalesID is Null or SalesID=0)) as ServicesDueAmount,(Select isNull(Sum(RefundAmount-RefundActuallyPaidExcludingCredit),0) from Refund_Mst where  CustomerID=Customer_AcNo) as RefundAmt,DoNotDisplayOnReceipt,(Select Flat_Discount from Customer_Types where Customer_TypeId=Customers.Customer_Type) as FlatDiscountPercentage from Customers "
         Dim acc As String = "MAG" & (DateTime.Now.Ticks Mod 100000).ToString()
         ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1)", acc)
-        ' A magazine bill as Magazine Billing writes it, with no appointment: paying it stops after the payment's master row.
+        Dim payOff As Func(Of List(Of String)) = Function()
+                                                     NewMainScreen.mnuCustomerPayments.PerformClick()
+                                                     Dim frm As frmCustomerSalesPayments = Application.OpenForms.OfType(Of frmCustomerSalesPayments)().Last()
+                                                     frm.FillInvoiceDetails("Acme", acc)
+                                                     Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdRemmits")
+                                                     g(1, 10) = True
+                                                     g(1, 11) = g(1, 9)
+                                                     Ctl(frm, "lblToPay").Text = "7.50"
+                                                     Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdPaymentDetails"), Sub(dlg)
+                                                                                                                                       If dlg.Name = "frmPaymentForm" Then
+                                                                                                                                           Click(dlg, "cmdCash")
+                                                                                                                                           Click(dlg, "cmdDone")
+                                                                                                                                       Else
+                                                                                                                                           Pad(dlg, "7.50")
+                                                                                                                                       End If
+                                                                                                                                   End Sub)
+                                                     Assert.True(frm.Enabled)
+                                                     frm.Close()
+                                                     Return seen
+                                                 End Function
+        ' A magazine delivered and billed by Magazine Billing is paid off.
+        Dim delivery As Integer = GetMaxID("CustomerMagazines_DeliveryMaster")
+        ParamExecute("Insert into CustomerMagazines_DeliveryMaster(DeliveryID,DeliveryDateTime) values (@p0,@p1)", delivery, Now)
+        ParamExecute("Insert into CustomerMagazines_DeliveryDetail(DeliveryMstID,CustomerAccNo,CentralProductCode,MagazinePrice) values (@p0,@p1,'MZ1',7.5)", delivery, acc)
+        AnsweringYes(Sub() NewMainScreen.MenuItem7.PerformClick(), Sub(dlg) Click(dlg, "cmdBill"))
+        Assert.Contains(": Payments Successfully Posted", String.Join(vbLf, payOff()))
+        ' A bill with no appointment on it (as Magazine Billing once wrote them): paying it stops after the payment's master row.
         Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
         ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Sales_Type,Cust_Id,TotalBillAmount,PaidAmount,Change,ActuallyPaidExcludingCredit) values (@p0,@p1,'Magazine Billing',@p2,7.5,0,0,0)", sale, Now, acc)
-        NewMainScreen.mnuCustomerPayments.PerformClick()
-        Dim frm As frmCustomerSalesPayments = Application.OpenForms.OfType(Of frmCustomerSalesPayments)().Last()
-        frm.FillInvoiceDetails("Acme", acc)
-        Dim g As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdRemmits")
-        g(1, 10) = True
-        g(1, 11) = g(1, 9)
-        Ctl(frm, "lblToPay").Text = "7.50"
-        Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdPaymentDetails"), Sub(dlg)
-                                                                                          If dlg.Name = "frmPaymentForm" Then
-                                                                                              Click(dlg, "cmdCash")
-                                                                                              Click(dlg, "cmdDone")
-                                                                                          Else
-                                                                                              Pad(dlg, "7.50")
-                                                                                          End If
-                                                                                      End Sub)
-        Assert.DoesNotContain(": Payments Successfully Posted", String.Join(vbLf, seen))
-        Assert.True(frm.Enabled)
-        Assert.Equal(0, CInt(Scalar("Select count(*) from Sales_Payment_Master where Customer_AccNo=@p0", acc)))
+        Assert.DoesNotContain(": Payments Successfully Posted", String.Join(vbLf, payOff()))
+        Assert.Equal(1, CInt(Scalar("Select count(*) from Sales_Payment_Master where Customer_AccNo=@p0", acc)))
         Assert.Equal(0D, getDecimalValue(Scalar("Select ActuallyPaidExcludingCredit from Sales_Mst where Sales_OrderID=@p0", sale)))
-        frm.Close()
     End Sub
 
     <Fact>

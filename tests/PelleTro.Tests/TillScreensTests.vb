@@ -329,7 +329,7 @@ Public Class TillScreensTests
     Public Sub AccountPayOffThatFailsPartWayWritesNothingAndFreesTheScreen()
         Dim acc As String = "MAG" & (DateTime.Now.Ticks Mod 100000).ToString()
         ParamExecute("Insert into Customers(CUSTOMER_ACNO,CompanyName,Customer_Address,Customer_AddressLine2,Customer_Town,Customer_PostCode,Credit_Limit,PopUpNotes,CUSTOMER_Type) values (@p0,'Acme','1 High St','','Leeds','LS1 1AA',100,'',1)", acc)
-        ' A magazine bill as the back office's Magazine Billing writes it, with no appointment: paying it stops after the payment's master row.
+        ' A bill with no appointment on it (as the back office's Magazine Billing once wrote them): paying it stops after the payment's master row.
         Dim sale As Integer = CInt(Scalar("Select isNull(max(Sales_OrderID),0)+1000 from Sales_Mst"))
         ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,Sales_Type,Cust_Id,TotalBillAmount,PaidAmount,Change,ActuallyPaidExcludingCredit) values (@p0,@p1,'Magazine Billing',@p2,7.5,0,0,0)", sale, Now, acc)
         Dim frm As New frmCustomerSalesPayments
