@@ -69,7 +69,9 @@
                     ScrIndex = 0
                 ElseIf strModule = rsAccess.Fields("AccessModule").Value Then
 
-                    ScrIndex = ScrIndex + 1
+                    ' The next screen's index is the number of screens the module holds so far: a row
+                    ' with no screen adds none.
+                    ScrIndex = tvwAccessRights.Nodes(ModIndex).Nodes.Count
                 End If
 
                 If rsAccess.Fields("AccessScreen").Value <> "" Then

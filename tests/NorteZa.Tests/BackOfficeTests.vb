@@ -158,6 +158,30 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub NewEmployeeListsTheScreensOfAModuleWhoseFirstRowHasNoScreen()
+        Start()
+        ' The module's row with no screen sorts before its screen.
+        ExcuteQry_SqlConn_Scalar("Insert into AccessRightsScreen (AccessRightID,AccessModule,AccessScreen,DisplayOnRetail,DisplayOnSizes) values (901,'Extras','',1,1)")
+        ExcuteQry_SqlConn_Scalar("Insert into AccessRightsScreen (AccessRightID,AccessModule,AccessScreen,DisplayOnRetail,DisplayOnSizes) values (902,'Extras','Extra Screen',1,1)")
+        Try
+            NewMainScreen.mnuEmployees.PerformClick()
+            Dim list As Form = NewEmployeeList
+            Dim screens As TreeNode() = Nothing
+            Answering(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
+                Sub(dlg)
+                    Dim tree As TreeView = Ctl(dlg, "tvwAccessRights")
+                    screens = tree.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Extras").Nodes.Cast(Of TreeNode).ToArray()
+                    dlg.Close()
+                End Sub)
+            list.Close()
+            Assert.Equal("Extra Screen", screens.Single().Text)
+            Assert.EndsWith(" 902", CStr(screens.Single().Tag))
+        Finally
+            ExcuteQry_SqlConn_Scalar("Delete from AccessRightsScreen where AccessRightID in (901,902)")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordChangesTheUsersPasscode()
         Start()
         For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
