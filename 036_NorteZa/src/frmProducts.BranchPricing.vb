@@ -76,9 +76,9 @@ Partial Public Class frmProducts
                 ' Margin is measured on the selling price: (2.5 - 2.4) / 2.5 * 100 = 4.00.
                 grdBranchwisePricing.Item(e.Row, 5) = Format(((grdBranchwisePricing.Item(e.Row, 4) - d1) / grdBranchwisePricing.Item(e.Row, 4)) * 100, "0.00")
 
-                If DisplayMarkuponProductScreen = "Yes" Then
+                If DisplayMarkuponProductScreen = "Yes" And d1 > 0 Then
                     ' Markup is measured on the VAT-inclusive cost: (2.5 - 2.4) / 2.4 * 100 =
-                    ' 4.17.
+                    ' 4.17. With no cost there is none.
                     grdBranchwisePricing.Item(e.Row, 7) = Format(((grdBranchwisePricing.Item(e.Row, 4) - d1) / d1) * 100, "0.00")
                 End If
 

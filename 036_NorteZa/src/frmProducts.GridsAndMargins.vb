@@ -257,8 +257,8 @@ Partial Public Class frmProducts
     ''' the price as it is.
     ''' </summary>
     Private Sub Updatemargins(ByVal CostPrice As Decimal)
-        ' CDec throws on non-numeric VAT or cost text, and this method has no Try block.
-        Dim VatAmount As Decimal = txtCostPrice.Text + CDec(cmbVatPercentage.Text) * CDec(txtCostPrice.Text) / 100
+        ' Blank VAT or cost text counts as 0; other non-numeric text throws, and this method has no Try block.
+        Dim VatAmount As Decimal = getDecimalValue(txtCostPrice.Text) + getDecimalValue(cmbVatPercentage.Text) * getDecimalValue(txtCostPrice.Text) / 100
         txtCostPriceIncVAT.Text = FormatNumber(VatAmount, 2)
         If PriceType = "Wholesale" Then
             VatAmount = getDecimalValue(txtCostPrice.Text)

@@ -182,6 +182,43 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub NewProductTakesAMarginAndABranchPackPriceBeforeItsCost()
+        Start()
+        NewMainScreen.mnuProducts.PerformClick()
+        Dim list As Form = NewProductsList
+        Dim typed As Action(Of C1.Win.C1FlexGrid.C1FlexGrid, Integer, Integer, String) =
+            Sub(grid, row, col, text)
+                grid.StartEditing(row, col)
+                grid.Editor.Text = text
+                grid.FinishEditing(False)
+            End Sub
+        Dim packUnitPrice As Object = Nothing
+        Dim settingsBefore As String() = {ProductMasterBranchwise, DisplayMarkuponProductScreen}
+        ProductMasterBranchwise = "Yes"
+        DisplayMarkuponProductScreen = "Yes"
+        Try
+            ' The cost box is left empty.
+            Dim seen As List(Of String) = AnsweringYes(Sub() CType(Ctl(list, "btnAdd"), Button).PerformClick(),
+                Sub(dlg)
+                    Dim prices As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdProductPricing")
+                    prices(1, 2) = 1
+                    typed(prices, 1, 5, "20")
+                    Dim branches As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdBranchwisePricing")
+                    branches(1, 2) = "B1-Branch"
+                    branches(1, 3) = 2
+                    typed(branches, 1, 6, "5")
+                    packUnitPrice = branches(1, 4)
+                End Sub)
+            Assert.Empty(seen)
+            Assert.Equal(2.5D, CDec(packUnitPrice))
+        Finally
+            ProductMasterBranchwise = settingsBefore(0)
+            DisplayMarkuponProductScreen = settingsBefore(1)
+            list.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordChangesTheUsersPasscode()
         Start()
         For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
