@@ -718,11 +718,11 @@ Partial Module modTeldeNia
 
         Try
             GetAppInfo()
-            ' ADODB counts these timeouts in seconds.
-            Conn.ConnectionTimeout = 6000
+            ' ADODB counts these timeouts in seconds: 6 to connect, 60 for a command.
+            Conn.ConnectionTimeout = 6
             Conn.Open("Driver={SQL Server};Server=" & Appinfo(15) & ";Database=" & Appinfo(16) _
                       & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
-            Conn.CommandTimeout = 60000
+            Conn.CommandTimeout = 60
             ' This holds the same server, database and credentials as a SqlClient-style string for
             ' the ADO.NET connections.
             sqlstr = "server=" & Appinfo(15) & ";database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3)

@@ -106,8 +106,8 @@ Partial Module modTeldeNia
         ' Conn must already hold an ADODB.Connection; this line only opens it. Appinfo(16) is the
         ' database name GetAppInfo fills in.
         Conn.Open("Driver={SQL Server};Server=" & Appinfo(15) & ";Database=" & Appinfo(16) & ";Uid=" & Appinfo(2) & ";Pwd=" & Appinfo(3))
-        ' ADO counts CommandTimeout in seconds, so 60000 is about 16.7 hours per command.
-        Conn.CommandTimeout = 60000
+        ' ADO counts CommandTimeout in seconds: a command may run for a minute.
+        Conn.CommandTimeout = 60
     End Sub
 
     ''' <summary>

@@ -52,6 +52,39 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub ConnectingToAServerThatDoesNotAnswerGivesUpWithinSeconds()
+        ' A server that answers after 40 seconds: only then is what it was sent handed on to the stand-in.
+        Dim slow As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        slow.Start()
+        Threading.Tasks.Task.Run(Sub()
+                                     Dim client As Net.Sockets.NetworkStream = slow.AcceptTcpClient().GetStream()
+                                     Threading.Thread.Sleep(40000)
+                                     Dim standIn As Net.Sockets.NetworkStream = New Net.Sockets.TcpClient("127.0.0.1", 1433).GetStream()
+                                     standIn.CopyToAsync(client)
+                                     client.CopyTo(standIn)
+                                 End Sub)
+        ' The server named in the test host's settings (as GetAppInfo reads them) is the slow one meanwhile.
+        Dim settings As Object = GetType(Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim serverName As Configuration.KeyValueConfigurationElement = CType(settings.GetType().GetField("cfg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(settings), Configuration.Configuration).AppSettings.Settings("ServerName")
+        Dim server As String = serverName.Value
+        If Conn.State = 1 Then Conn.Close()
+        serverName.Value = "127.0.0.1," & CType(slow.LocalEndpoint, Net.IPEndPoint).Port
+        Dim took As Stopwatch = Stopwatch.StartNew()
+        Dim seen As List(Of String)
+        Try
+            seen = Answering(Sub() OpenConnection())
+            took.Stop()
+        Finally
+            serverName.Value = server
+            slow.Stop()
+            If Conn.State = 1 Then Conn.Close()
+            OpenConnection()
+        End Try
+        Assert.Equal(1, seen.Count)
+        Assert.InRange(took.Elapsed.TotalSeconds, 0, 20)
+    End Sub
+
+    <Fact>
     Public Sub CompanyInformationSavesAChangedBranchName()
         Start()
         NewMainScreen.mnuCompanyInformation.PerformClick()
