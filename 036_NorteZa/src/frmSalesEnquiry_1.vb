@@ -438,19 +438,24 @@ Public Class frmSalesEnquiry_1
                 End If
 
                 Dim iSalesRef As Decimal = CType(grdSales.Item(i, 11), Decimal)
+                Dim inTrans As Boolean = False
                 Try
                     Me.Enabled = False
                     ' Child rows go first (payments, payment details, lines, stock movements) and
                     ' the Sales_Mst header goes last, so no step leaves rows pointing at a missing
-                    ' master.
-                    ExcuteQry_SqlConn_Scalar("Delete from Sales_Payment_Details where Sales_Ref=" & grdSales.Item(i, 11))
-                    ExcuteQry_SqlConn_Scalar("Delete from Payment_Details where Sales_OrderID=" & grdSales.Item(i, 11))
+                    ' master. The five are deleted together or not at all.
+                    Conn.BeginTrans()
+                    inTrans = True
+                    Conn.Execute("Delete from Sales_Payment_Details where Sales_Ref=" & grdSales.Item(i, 11))
+                    Conn.Execute("Delete from Payment_Details where Sales_OrderID=" & grdSales.Item(i, 11))
 
 
-                    ExcuteQry_SqlConn_Scalar("Delete from  sales_dtl where Sales_OrderID=" & grdSales.Item(i, 11))
+                    Conn.Execute("Delete from  sales_dtl where Sales_OrderID=" & grdSales.Item(i, 11))
 
-                    ExcuteQry_SqlConn_Scalar("Delete from  Stock_Transactions where (TransactionType='Sales' or TransactionType='SalesAdjustedQty') and   SalesRef=" & grdSales.Item(i, 11))
-                    ExcuteQry_SqlConn_Scalar("Delete from  sales_mst where Sales_OrderID=" & grdSales.Item(i, 11))
+                    Conn.Execute("Delete from  Stock_Transactions where (TransactionType='Sales' or TransactionType='SalesAdjustedQty') and   SalesRef=" & grdSales.Item(i, 11))
+                    Conn.Execute("Delete from  sales_mst where Sales_OrderID=" & grdSales.Item(i, 11))
+                    Conn.CommitTrans()
+                    inTrans = False
 
                     ' The same five deletes, in the same order, are repeated on the database
                     ' linked to the till chosen in ComboBox1, using the connection details held in
@@ -482,8 +487,9 @@ Public Class frmSalesEnquiry_1
                     End If
                     Me.Enabled = True
                 Catch ex As Exception
+                    If inTrans Then Conn.RollbackTrans()
                     Me.Enabled = True
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, AppTitle)
 
                 End Try
 

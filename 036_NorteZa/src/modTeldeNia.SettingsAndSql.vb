@@ -313,7 +313,7 @@ Partial Public Module modTeldeNia
     End Sub
 
     ''' <summary>
-    ''' The caller must open con_other and owns it. Errors are swallowed.
+    ''' The caller must open con_other and owns it. Errors reach the caller.
     ''' </summary>
     Public Sub ExcuteQry_SqlConn_Scalar_OtherDb(ByVal qry As String, ByVal con_other As SqlConnection)
 
@@ -322,6 +322,7 @@ Partial Public Module modTeldeNia
             Cmd.CommandTimeout = 60000
             Cmd.ExecuteScalar()
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub

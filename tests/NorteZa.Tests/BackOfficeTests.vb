@@ -252,6 +252,33 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub ReconciliationDeletesATickedSaleAndSaysSoWhenItsLinkedTillCannotBeReached()
+        Start()
+        Dim sale As Integer = 700000 + CInt(DateTime.Now.Ticks \ 10000 Mod 100000)
+        ParamExecute("Insert into Sales_Mst(Sales_OrderID,Sales_OrderDate,TotalBillAmount,ActuallyPaidExcludingCredit,PaidAmount,AppointmentID,TillNo) values (@p0,@p1,5,5,5,0,'Till01')", sale, Now)
+        ParamExecute("Insert into Payment_Details(Sales_OrderID,PaymentType,Payment_Amount,Payment_Date,TillNo,PaymentFor) values (@p0,'Cash',5,@p1,'Till01','Sales')", sale, Now)
+        ' The till whose database keeps a copy of the sales is switched off.
+        ParamExecute("Insert into GMSBTillLinking (TillNo,IPAddress,DbName,UserID,PWD) values ('Till01','127.0.0.1,1','TillDb','sa','x')")
+        Dim resilienceBefore As String = UPDATE_RECONCILIATION_RESILIENCE_TILLS
+        UPDATE_RECONCILIATION_RESILIENCE_TILLS = "Yes"
+        Try
+            NewMainScreen.mnuReconciliation.PerformClick()
+            Dim frm As frmSalesEnquiry_1 = Child(Of frmSalesEnquiry_1)()
+            Ctl(frm, "ComboBox1").Text = "Till01"
+            Click(frm, "cmdSearch")
+            Dim sales As C1.Win.C1FlexGrid.C1FlexGrid = Grid(frm, "grdSales")
+            sales(Enumerable.Range(1, sales.Rows.Count - 1).First(Function(r) CInt(sales(r, 11)) = sale), 13) = True
+            Dim seen As List(Of String) = Answering(Sub() Click(frm, "cmdPrint"))
+            frm.Close()
+            Assert.Single(seen)
+            Assert.Equal(0, CInt(Scalar("Select count(*) from Payment_Details where Sales_OrderID=" & sale)) + CInt(Scalar("Select count(*) from Sales_Mst where Sales_OrderID=" & sale)))
+        Finally
+            UPDATE_RECONCILIATION_RESILIENCE_TILLS = resilienceBefore
+            ParamExecute("Delete from GMSBTillLinking where IPAddress='127.0.0.1,1'")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ChangePasswordChangesTheUsersPasscode()
         Start()
         For Each change As String() In {New String() {"1234", "4321"}, New String() {"4321", "1234"}}
