@@ -46,6 +46,14 @@ Public Module BackOffice
         Return CType(Ctl(frm, name), C1.Win.C1FlexGrid.C1FlexGrid)
     End Function
 
+    ''' <summary>Types text into a grid cell as a user does (the grid's editor, then AfterEdit).</summary>
+    Public Sub Edit(ByVal grd As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        grd.Select(row, col)
+        grd.StartEditing(row, col)
+        grd.Editor.Text = text
+        grd.FinishEditing(False)
+    End Sub
+
     ''' <summary>
     ''' Opens the product code from the products list (Products menu) with Modify; onScreen gets the product screen. The
     ''' messages shown.

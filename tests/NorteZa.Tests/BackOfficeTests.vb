@@ -219,12 +219,6 @@ Public Class BackOfficeTests
         Start()
         NewMainScreen.mnuProducts.PerformClick()
         Dim list As Form = NewProductsList
-        Dim typed As Action(Of C1.Win.C1FlexGrid.C1FlexGrid, Integer, Integer, String) =
-            Sub(grid, row, col, text)
-                grid.StartEditing(row, col)
-                grid.Editor.Text = text
-                grid.FinishEditing(False)
-            End Sub
         Dim packUnitPrice As Object = Nothing
         Dim settingsBefore As String() = {ProductMasterBranchwise, DisplayMarkuponProductScreen}
         ProductMasterBranchwise = "Yes"
@@ -235,11 +229,11 @@ Public Class BackOfficeTests
                 Sub(dlg)
                     Dim prices As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdProductPricing")
                     prices(1, 2) = 1
-                    typed(prices, 1, 5, "20")
+                    Edit(prices, 1, 5, "20")
                     Dim branches As C1.Win.C1FlexGrid.C1FlexGrid = Ctl(dlg, "grdBranchwisePricing")
                     branches(1, 2) = "B1-Branch"
                     branches(1, 3) = 2
-                    typed(branches, 1, 6, "5")
+                    Edit(branches, 1, 6, "5")
                     packUnitPrice = branches(1, 4)
                 End Sub)
             Assert.Empty(seen)

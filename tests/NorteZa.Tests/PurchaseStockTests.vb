@@ -55,14 +55,6 @@ Public Class PurchaseStockTests
         Next
     End Sub
 
-    ''' <summary>Types text into a grid cell as a user does (the grid's editor, then AfterEdit).</summary>
-    Private Sub Edit(ByVal grd As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
-        grd.Select(row, col)
-        grd.StartEditing(row, col)
-        grd.Editor.Text = text
-        grd.FinishEditing(False)
-    End Sub
-
     Private Sub Press(ByVal box As Control, ByVal key As Char)
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyPressEventArgs(key)})
     End Sub
